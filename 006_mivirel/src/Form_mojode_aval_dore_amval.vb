@@ -123,7 +123,7 @@ Partial Public Class Form_mojode_aval_dore_amval
 
     Private Function data() As Boolean
         data = False
-        Dim sanat, roz As Integer
+        Dim rooz_ta_akhar, rooz_ta_aval As Integer
         ' The "0" returned for bad input is what makes this IsDate check fail.
         If IsDate(ShamsiToMiladi(TextBox2.Text)) = False Then
             Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, vbOKOnly)
@@ -139,8 +139,8 @@ Partial Public Class Form_mojode_aval_dore_amval
         objcmdDS.SelectCommand.CommandText = "SELECT *FROM sal_mali where name='" & RTrim(Mid(namesalmali, 11, Len(namesalmali))) & "'"
         objcmdDS.SelectCommand.CommandType = CommandType.Text
         objcmdDS.Fill(objDS, "sal_mali1")
-        roz = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(objDS.Tables("sal_mali1").Rows(0).Item(2).ToString))
-        sanat = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(objDS.Tables("sal_mali1").Rows(0).Item(3).ToString))
+        rooz_ta_aval = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(objDS.Tables("sal_mali1").Rows(0).Item(2).ToString))
+        rooz_ta_akhar = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(objDS.Tables("sal_mali1").Rows(0).Item(3).ToString))
         ' Columns 2 and 3 of sal_mali serve by position as the first and last day of the fiscal
         ' year. Plain string comparison orders dates correctly only because both sides are
         ' zero-padded yyyy/mm/dd.
