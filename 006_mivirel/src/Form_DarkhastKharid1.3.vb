@@ -28,27 +28,25 @@ Partial Public Class Form_DarkhastKharid1
             da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
-            ' These locals hide the form fields of the same names, so this function never changes
-            ' the fields code_g, code_k or i.
-            Dim code_g As Integer
-            Dim code_k As Integer
+            Dim found As Integer
+            Dim satr As Integer
             Dim s As Integer
-            Dim i As Integer
-            code_g = 0
-            i = 0
+            Dim tedad As Integer
+            found = 0
+            tedad = 0
             For s = 0 To ds.Tables("kala").Rows.Count - 1
                 ' A row matches when its trimmed column 0 and column 1, joined, equal the code
                 ' typed in column 1. For example "12" and "345" match "12345".
                 If Trim(Trim(ds.Tables("kala").Rows(s).Item(0).ToString()) & Trim(ds.Tables("kala").Rows(s).Item(1).ToString())) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString()) Then
-                    code_g = 1
-                    code_k = s
-                    i = i + 1
+                    found = 1
+                    satr = s
+                    tedad = tedad + 1
                 End If
 
             Next
             ' When nothing matches, j and k record the rejected cell, and the code and description
             ' cells are reset before False is returned.
-            If code_g = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -58,10 +56,10 @@ Partial Public Class Form_DarkhastKharid1
                 DataGridView1.CurrentRow.Cells(12).Value = 0
                 DataGridView1.CurrentRow.Cells(13).Value = 0
                 test_code_kala1 = False
-            ElseIf i = 1 Then
-                DataGridView1.CurrentRow.Cells(2).Value = Trim(ds.Tables("kala").Rows(code_k).Item(2).ToString())
-                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(code_k).Item(0).ToString())
-                DataGridView1.CurrentRow.Cells(13).Value = Trim(ds.Tables("kala").Rows(code_k).Item(1).ToString())
+            ElseIf tedad = 1 Then
+                DataGridView1.CurrentRow.Cells(2).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString())
+                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString())
+                DataGridView1.CurrentRow.Cells(13).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString())
 
                 test_code_kala1 = True
             Else
