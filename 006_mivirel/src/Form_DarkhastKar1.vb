@@ -371,7 +371,7 @@ Partial Public Class Form_DarkhastKar1
     ''' </summary>
     Private Sub t3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t3.TextChanged
         Dim i, j As Integer
-        Dim s As Integer
+        Dim found As Integer
         ' Clearing raises TextChanged again with empty text before this call continues.
         If Trim(t3.Text) = "0" Then
             t3.Clear()
@@ -386,25 +386,25 @@ Partial Public Class Form_DarkhastKar1
         da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "hasab_moein")
-        Dim deb As Integer
-        s = 0
-        deb = 0
+        Dim satr As Integer
+        found = 0
+        satr = 0
         For i = 0 To ds.Tables("hasab_moein").Rows.Count - 1
             ' The code typed is column 0 and column 1 joined. For example, parts "12" and "345"
             ' match "12345", and so would "1" and "2345". When several rows match, the last one
-            ' wins because deb is overwritten.
+            ' wins because satr is overwritten.
             If Trim(Trim(ds.Tables("hasab_moein").Rows(i).Item(0).ToString) + Trim(ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t3.Text) Then
-                s = 1
-                deb = i
+                found = 1
+                satr = i
             End If
         Next
         ' With no match, or an empty table, the name box is emptied and the codes stay 0.
-        If s = 0 Then
+        If found = 0 Then
             t4.Text = ""
         Else
-            t4.Text = Trim(ds.Tables("hasab_moein").Rows(deb).Item(2).ToString)
-            Code1D = Val(ds.Tables("hasab_moein").Rows(deb).Item(0).ToString)
-            Code2D = Val(ds.Tables("hasab_moein").Rows(deb).Item(1).ToString)
+            t4.Text = Trim(ds.Tables("hasab_moein").Rows(satr).Item(2).ToString)
+            Code1D = Val(ds.Tables("hasab_moein").Rows(satr).Item(0).ToString)
+            Code2D = Val(ds.Tables("hasab_moein").Rows(satr).Item(1).ToString)
         End If
         ds = Nothing
     End Sub
@@ -414,7 +414,7 @@ Partial Public Class Form_DarkhastKar1
     ''' </summary>
     Private Sub t5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t5.TextChanged
         Dim i, j As Integer
-        Dim s As Integer
+        Dim found As Integer
         If Trim(t5.Text) = "0" Then
             t5.Clear()
         End If
@@ -428,22 +428,22 @@ Partial Public Class Form_DarkhastKar1
         da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "hasab_moein")
-        Dim deb As Integer
-        s = 0
-        deb = 0
+        Dim satr As Integer
+        found = 0
+        satr = 0
         For i = 0 To ds.Tables("hasab_moein").Rows.Count - 1
             ' Same joined-code match as for t3; the last matching row wins.
             If Trim(Trim(ds.Tables("hasab_moein").Rows(i).Item(0).ToString) + Trim(ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t5.Text) Then
-                s = 1
-                deb = i
+                found = 1
+                satr = i
             End If
         Next
-        If s = 0 Then
+        If found = 0 Then
             t6.Text = ""
         Else
-            t6.Text = Trim(ds.Tables("hasab_moein").Rows(deb).Item(2).ToString)
-            Code1M = Val(ds.Tables("hasab_moein").Rows(deb).Item(0).ToString)
-            Code2M = Val(ds.Tables("hasab_moein").Rows(deb).Item(1).ToString)
+            t6.Text = Trim(ds.Tables("hasab_moein").Rows(satr).Item(2).ToString)
+            Code1M = Val(ds.Tables("hasab_moein").Rows(satr).Item(0).ToString)
+            Code2M = Val(ds.Tables("hasab_moein").Rows(satr).Item(1).ToString)
         End If
         ds = Nothing
     End Sub
