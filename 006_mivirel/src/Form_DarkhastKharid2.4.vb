@@ -91,21 +91,21 @@ Partial Public Class Form_DarkhastKharid2
     Private Sub prints()
         ' Text of 16 or more characters stores an empty string instead of words.
         If Len(Trim(t10.Text)) < 16 Then
-            Dim s As String
+            Dim mab_horof As String
             If Len(Trim(t10.Text)) > 3 Then
                 ' The last three characters go to Three and the rest, with "000" appended, goes to
                 ' Adad. For "1250000" the last group "000" becomes 0, Three returns "", and the "
                 ' و " joiner is left out.
                 If Trim(Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3))) = "" Then
-                    s = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " " & "ریال"
+                    mab_horof = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " " & "ریال"
                 Else
 
-                    s = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " و " & Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3)) & " " & "ریال"
+                    mab_horof = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " و " & Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3)) & " " & "ریال"
                 End If
             Else
                 ' For 3 characters or fewer the whole amount goes to Three. Val returns 0 for
-                ' empty or non-numeric text, so s is then just " ریال".
-                s = Three(Trim(Val(t10.Text))) & " " & "ریال"
+                ' empty or non-numeric text, so mab_horof is then just " ریال".
+                mab_horof = Three(Trim(Val(t10.Text))) & " " & "ریال"
             End If
 
             Dim cmd As New SqlCommand()
@@ -116,7 +116,7 @@ Partial Public Class Form_DarkhastKharid2
             ' report is shown, so a report that reads mab gets this request's text.
             cmd.CommandText = " update mab set mab=@mab "
             cmd.CommandType = CommandType.Text
-            cmd.Parameters.AddWithValue("@mab", s)
+            cmd.Parameters.AddWithValue("@mab", mab_horof)
 
             cmd.ExecuteNonQuery()
         Else
@@ -166,26 +166,26 @@ Partial Public Class Form_DarkhastKharid2
 
             If Len(Trim(t10.Text)) < 16 Then
 
-                Dim s As String
+                Dim mab_horof As String
 
                 If Len(Trim(t10.Text)) > 3 Then
 
                     If Trim(Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3))) = "" Then
 
-                        s = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " " & "ریال"
+                        mab_horof = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " " & "ریال"
                     Else
 
-                        s = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " و " & Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3)) & " " & "ریال"
+                        mab_horof = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " و " & Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3)) & " " & "ریال"
 
                     End If
                 Else
-                    s = Three(Trim(Val(t10.Text))) & " " & "ریال"
+                    mab_horof = Three(Trim(Val(t10.Text))) & " " & "ریال"
                 End If
                 Dim cmd As New SqlCommand()
                 cmd.Connection = Form_voroda.con
                 cmd.CommandText = " update mab set mab=@mab "
                 cmd.CommandType = CommandType.Text
-                cmd.Parameters.AddWithValue("@mab", s)
+                cmd.Parameters.AddWithValue("@mab", mab_horof)
 
                 cmd.ExecuteNonQuery()
 
@@ -277,26 +277,26 @@ Partial Public Class Form_DarkhastKharid2
 
                 If Len(Trim(t10.Text)) < 16 Then
 
-                    Dim s As String
+                    Dim mab_horof As String
 
                     If Len(Trim(t10.Text)) > 3 Then
 
                         If Trim(Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3))) = "" Then
 
-                            s = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " " & "ریال"
+                            mab_horof = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " " & "ریال"
                         Else
 
-                            s = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " و " & Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3)) & " " & "ریال"
+                            mab_horof = Adad(Mid(Trim(t10.Text), 1, Len(Trim(t10.Text)) - 3) & "000") & " و " & Three(Mid(Trim(t10.Text), Len(Trim(t10.Text)) - 2, 3)) & " " & "ریال"
 
                         End If
                     Else
-                        s = Three(Trim(Val(t10.Text))) & " " & "ریال"
+                        mab_horof = Three(Trim(Val(t10.Text))) & " " & "ریال"
                     End If
                     Dim cmd As New SqlCommand()
                     cmd.Connection = Form_voroda.con
                     cmd.CommandText = " update mab set mab=@mab "
                     cmd.CommandType = CommandType.Text
-                    cmd.Parameters.AddWithValue("@mab", s)
+                    cmd.Parameters.AddWithValue("@mab", mab_horof)
 
                     cmd.ExecuteNonQuery()
 
