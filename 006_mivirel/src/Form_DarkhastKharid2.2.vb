@@ -7,7 +7,6 @@ Partial Public Class Form_DarkhastKharid2
     ''' </summary>
     Public i As Integer
     Public j As Integer
-    Dim s As String
     Dim k As Integer
     Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
     Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
