@@ -6,7 +6,6 @@ Partial Public Class Form_Gabz_Anbar_riyali1
     Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
 
 
-    Dim s As String
     Dim k As Integer
 
 
