@@ -8,7 +8,6 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
 
     Public j As Integer
 
-    Dim s As String
     Dim mab As Decimal
     Dim k As Integer
 
