@@ -10,23 +10,23 @@ Partial Public Class Form_factor_b_kharid_A
             Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return False
         End If
-        Dim d As String = Trim(TextBox2.Text)
+        Dim tarikh As String = Trim(TextBox2.Text)
         Dim year As New DataTable
         Dim da As New SqlDataAdapter(New SqlCommand("SELECT shoro,payan FROM sal_mali where code=@code", Form_voroda.con))
         da.SelectCommand.Parameters.AddWithValue("@code", Val(codesalmali))
         da.Fill(year)
-        If year.Rows.Count > 0 AndAlso (d < Trim(year.Rows(0)(0).ToString) Or d > Trim(year.Rows(0)(1).ToString)) Then
+        If year.Rows.Count > 0 AndAlso (tarikh < Trim(year.Rows(0)(0).ToString) Or tarikh > Trim(year.Rows(0)(1).ToString)) Then
             Pmsgbox.ShowMessage(1, "تاریخ مورد نظر در سال مالی جاری نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return False
         End If
         Dim code As Integer = If(Trim(TextBox1.Text) = "", max_code(), CInt(Val(TextBox1.Text)))
         Dim before As Object = neighbour("SELECT max(date) FROM factor_b_kharid1 where code_f_b<@code and salmali=@salmali", code)
         Dim after As Object = neighbour("SELECT min(date) FROM factor_b_kharid1 where code_f_b>@code and salmali=@salmali", code)
-        If before IsNot Nothing AndAlso d < Trim(before.ToString) Then
+        If before IsNot Nothing AndAlso tarikh < Trim(before.ToString) Then
             Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از تاریخ فاکتور های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-        ElseIf after IsNot Nothing AndAlso d > Trim(after.ToString) Then
+        ElseIf after IsNot Nothing AndAlso tarikh > Trim(after.ToString) Then
             Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از تاریخ فاکتور های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-        ElseIf d > RTrim(Form_main.data1) Then
+        ElseIf tarikh > RTrim(Form_main.data1) Then
             Return Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes
         End If
         Return True
