@@ -35,15 +35,15 @@ Partial Public Class Form_mojode_aval_dore_amval
                         Exit Sub
                     End Try
 
-                    Dim l1 As Integer = DataGridView1.Rows.Count
-                    Dim u As Integer = DataGridView1.CurrentRow.Cells(0).Value
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
+                    Dim radif_jari As Integer = DataGridView1.CurrentRow.Cells(0).Value
 
                     ' Rows are shifted up from the last number down to the selected one, so each
                     ' update moves a row into a slot that has already been vacated. With r = 1..5
                     ' and row 3 selected, this runs 5→6, 4→5, 3→4, and then the insert below takes
                     ' r = 3. Running the loop upward would move row 3 to 4 and then move both rows
                     ' numbered 4 to 5.
-                    For i As Integer = l1 To u Step -1
+                    For i As Integer = radif_akhar To radif_jari Step -1
                         Dim cmd1 As New SqlCommand
                         cmd1.Connection = Form_voroda.con
 
@@ -117,13 +117,13 @@ Partial Public Class Form_mojode_aval_dore_amval
                         ' Both renumbering loops assume that r runs 1..N with no gaps, where N is
                         ' the grid's row count. A gap or duplicate left in the table would make
                         ' the loops skip rows or merge them.
-                        Dim l1 As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
-                        Dim u As Integer = DataGridView1.Rows.Count
+                        Dim radif_aval As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
+                        Dim radif_akhar As Integer = DataGridView1.Rows.Count
 
                         ' The shift runs upward from the row after the deleted one, so each row
                         ' drops into a slot that is already free. Deleting 3 of r = 1..5 gives
                         ' 4→3, then 5→4. Running it downward would make two rows share a number.
-                        For i As Integer = l1 To u
+                        For i As Integer = radif_aval To radif_akhar
 
                             Dim cmd1 As New SqlCommand
                             cmd1.Connection = Form_voroda.con
