@@ -114,12 +114,12 @@ Partial Public Class Form_mojode_aval_dorea_m
             Dim cmd, cmd1 As SqlCommand
             If DataGridView1.Rows.Count > 0 Then
                 Dim number As Integer = DataGridView1.Rows.Count
-                Dim s1 As Integer = DataGridView1.CurrentRow.Cells(0).Value
+                Dim radif_jari As Integer = DataGridView1.CurrentRow.Cells(0).Value
                 ' Moves the current row and all rows after it up by one, going from the last
                 ' number down so each target number is already free. With rows 1 to 5 and row 3
                 ' current: 5→6, 4→5, 3→4, then the new row takes 3. This relies on the rows being
                 ' numbered 1 to Rows.Count with no gaps.
-                For i As Integer = number To s1 Step -1
+                For i As Integer = number To radif_jari Step -1
                     cmd1 = New SqlCommand
                     cmd1.Connection = Form_voroda.con
                     cmd1.CommandText = " update mojode_aval_dore_m set r=@r " _
@@ -175,9 +175,9 @@ Partial Public Class Form_mojode_aval_dorea_m
                     ' Rows after the deleted one move down by one in ascending order, so each
                     ' target number has just been vacated. Deleting 3 of 5 gives 4→3, then 5→4.
                     ' Rows.Count is read before db_show, so it still counts the last row.
-                    Dim s1 As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
+                    Dim radif_aval As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
                     number = DataGridView1.Rows.Count
-                    For i As Integer = s1 To number
+                    For i As Integer = radif_aval To number
                         cmd1 = New SqlCommand
                         cmd1.Connection = Form_voroda.con
                         cmd1.CommandText = " update mojode_aval_dore_m set r=@r " _
