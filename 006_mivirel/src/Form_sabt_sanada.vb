@@ -35,46 +35,46 @@ Partial Public Class Form_sabt_sanada
         If Form_chek_moshtary_a.Visible = True Then
             If Form_chek_moshtary_a.TabControl1.SelectedTab.Name = "TabPage2" And Trim(Form_chek_moshtary_a.TextBox13.Text) = "4" Then
 
-                Dim t As String = ""
+                Dim akharin_tarikh As String = ""
                 If Form_chek_moshtary_a.DataGridView2.Rows.Count > 0 Then
                     For i = 0 To Form_chek_moshtary_a.DataGridView2.Rows.Count - 1
 
 
-                        ' Only ticked rows count. t keeps the largest trimmed text value, so with
-                        ' none ticked it stays empty.
+                        ' Only ticked rows count. akharin_tarikh keeps the largest trimmed text value, so
+                        ' with none ticked it stays empty.
                         If Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(7).Value = True Then
                             ' This is a text comparison, so the latest date wins only while every
                             ' date has the same fixed-width layout.
-                            If Trim(Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(3).Value.ToString) >= t Then
-                                t = Trim(Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(3).Value.ToString)
+                            If Trim(Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(3).Value.ToString) >= akharin_tarikh Then
+                                akharin_tarikh = Trim(Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(3).Value.ToString)
                             End If
                         End If
 
                     Next
                 End If
                 da9.SelectCommand.CommandText = "SELECT code_s,date FROM  sanad1  where sabt='false' and date >=@date and  salmali=@salmali"
-                da9.SelectCommand.Parameters("@date").Value = t
+                da9.SelectCommand.Parameters("@date").Value = akharin_tarikh
             End If
         End If
         ' This runs after the customer-cheque branch, so when both apply this date replaces the
         ' earlier one.
         If Form_chek_sherkat_a.Visible = True And Form_chek_sherkat_a.TextBox13.Text = "2" Then
 
-            Dim t As String = ""
+            Dim akharin_tarikh As String = ""
             If Form_chek_sherkat_a.DataGridView1.Rows.Count > 0 Then
                 For i = 0 To Form_chek_sherkat_a.DataGridView1.Rows.Count - 1
 
 
                     If Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(7).Value = True Then
-                        If Trim(Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(3).Value.ToString) >= t Then
-                            t = Trim(Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(3).Value.ToString)
+                        If Trim(Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(3).Value.ToString) >= akharin_tarikh Then
+                            akharin_tarikh = Trim(Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(3).Value.ToString)
                         End If
                     End If
 
                 Next
             End If
             da9.SelectCommand.CommandText = "SELECT code_s,date FROM  sanad1  where sabt='false' and date >=@date and  salmali=@salmali"
-            da9.SelectCommand.Parameters("@date").Value = t
+            da9.SelectCommand.Parameters("@date").Value = akharin_tarikh
         End If
 
         da9.SelectCommand.CommandType = CommandType.Text
