@@ -41,26 +41,25 @@ Partial Public Class Form_DarkhastKharid2
             da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, String.Empty))
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
-            Dim i, j, pa, fa As Integer
-            pa = 0
-            fa = 0
+            Dim i, satr, found, tedad As Integer
+            found = 0
+            tedad = 0
             For i = 0 To ds.Tables("kala").Rows.Count - 1
                 ' The catalogue key is the two code parts joined after trimming. For example, item
-                ' 0 "12" and item 1 "345" match a typed code "12345". fa counts every match,
+                ' 0 "12" and item 1 "345" match a typed code "12345". tedad counts every match,
                 ' because the same joined text can come from different splits such as "1" +
                 ' "2345".
                 If Trim(Trim(ds.Tables("kala").Rows(i).Item(0).ToString) & Trim(ds.Tables("kala").Rows(i).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    pa = 1
-                    j = i
-                    fa = fa + 1
+                    found = 1
+                    satr = i
+                    tedad = tedad + 1
                 End If
             Next
             ' On no match, the code, description and code parts of the row are reset so no stale
             ' item details remain. j and k mark this cell for KeyUp to return to.
-            If pa = 0 Then
+            If found = 0 Then
 
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
-                ' Me is needed here because the local j declared above shadows the field.
                 Me.j = Me.DataGridView1.CurrentCell.RowIndex
                 Me.k = Me.DataGridView1.CurrentCell.ColumnIndex
                 Call ShowMessage(1, "کد کالا موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -73,11 +72,11 @@ Partial Public Class Form_DarkhastKharid2
             Else
                 ' On exactly one match, column 4 gets item 2 and column 12 gets item 3. The two
                 ' code parts are kept separately in columns 10 and 11.
-                If fa = 1 Then
-                    DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(j).Item(2).ToString)
-                    DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(j).Item(3).ToString)
-                    DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(j).Item(0).ToString)
-                    DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(j).Item(1).ToString)
+                If tedad = 1 Then
+                    DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                    DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                    DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                    DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
                     Return True
                 Else
                     ' Several catalogue rows gave the same joined code, so the row is cleared and
@@ -114,17 +113,17 @@ Partial Public Class Form_DarkhastKharid2
             da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, String.Empty))
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
-            Dim i, j, pa, fa As Integer
-            pa = 0
-            fa = 0
+            Dim i, satr, found, tedad As Integer
+            found = 0
+            tedad = 0
             For i = 0 To ds.Tables("kala").Rows.Count - 1
                 If Trim(Trim(ds.Tables("kala").Rows(i).Item(0).ToString) & Trim(ds.Tables("kala").Rows(i).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    pa = 1
-                    j = i
-                    fa = fa + 1
+                    found = 1
+                    satr = i
+                    tedad = tedad + 1
                 End If
             Next
-            If pa = 0 Then
+            If found = 0 Then
 
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
                 Me.j = Me.DataGridView1.CurrentCell.RowIndex
@@ -137,11 +136,11 @@ Partial Public Class Form_DarkhastKharid2
                 DataGridView1.CurrentRow.Cells(11).Value = 0
                 Return False
             Else
-                If fa = 1 Then
-                    DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(j).Item(2).ToString)
-                    DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(j).Item(3).ToString)
-                    DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(j).Item(0).ToString)
-                    DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(j).Item(1).ToString)
+                If tedad = 1 Then
+                    DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                    DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                    DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                    DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
                     Return True
                 Else
 
