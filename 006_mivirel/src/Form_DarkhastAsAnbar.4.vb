@@ -369,7 +369,7 @@ Partial Public Class Form_DarkhastAsAnbar
         End If
         Code1D = 0
         Code2D = 0
-        Dim i, k, radif As Integer
+        Dim i, found, radif As Integer
         Dim adp As New SqlClient.SqlDataAdapter
         Dim ds As New DataSet
         adp.SelectCommand = New SqlClient.SqlCommand
@@ -380,19 +380,19 @@ Partial Public Class Form_DarkhastAsAnbar
         adp.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
         adp.SelectCommand.CommandType = CommandType.Text
         adp.Fill(ds, "hasab_moein")
-        k = 0
+        found = 0
         For i = 0 To ds.Tables("hasab_moein").Rows.Count - 1
 
             ' The key is code1 and code2 joined as text. For example, code1 101 and code2 5 give
             ' "1015". Code1 10 with code2 15 also gives "1015". The loop does not stop at a match,
             ' so the last matching row wins.
             If Trim(Trim(ds.Tables("hasab_moein").Rows(i).Item(0).ToString) & Trim(ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t3.Text) Then
-                k = 1
+                found = 1
                 radif = i
             End If
 
         Next
-        If k = 0 Then
+        If found = 0 Then
             t4.Text = ""
         Else
             t4.Text = Trim(ds.Tables("hasab_moein").Rows(radif).Item(2).ToString)
