@@ -22,22 +22,22 @@ Partial Public Class Form_DarkhastAsAnbar
         da.Fill(ds, "hasab_moein")
         Dim find As Integer = 0
         Dim i As Integer
-        Dim m As Integer
+        Dim radif As Integer
         For i = 0 To ds.Tables("hasab_moein").Rows.Count - 1
             ' Each key is column 0 followed by column 1, both trimmed. With "12" and "034", typing
             ' "12034" matches, giving Code1M 12 and Code2M 34. The loop does not stop at a match,
             ' so the last matching row wins.
             If Trim(Trim(ds.Tables("hasab_moein").Rows(i).Item(0).ToString) + Trim(ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t5.Text) Then
                 find = 1
-                m = i
+                radif = i
             End If
         Next
         If find = 0 Then
             t6.Text = ""
         Else
-            t6.Text = Trim(ds.Tables("hasab_moein").Rows(m).Item(2).ToString)
-            Code1M = Val(ds.Tables("hasab_moein").Rows(m).Item(0).ToString)
-            Code2M = Val(ds.Tables("hasab_moein").Rows(m).Item(1).ToString)
+            t6.Text = Trim(ds.Tables("hasab_moein").Rows(radif).Item(2).ToString)
+            Code1M = Val(ds.Tables("hasab_moein").Rows(radif).Item(0).ToString)
+            Code2M = Val(ds.Tables("hasab_moein").Rows(radif).Item(1).ToString)
 
         End If
         ds = Nothing
