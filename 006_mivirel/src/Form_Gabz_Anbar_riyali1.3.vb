@@ -26,18 +26,18 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             da.SelectCommand.Parameters.AddWithValue("@salmali", If(modPublic.codesalmali, ""))
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
-            Dim se As Integer, ff As Integer, p, a As Integer
-            se = 0 : ff = 0
+            Dim found As Integer, tedad As Integer, p, satr As Integer
+            found = 0 : tedad = 0
             For p = 0 To ds.Tables("kala").Rows.Count - 1
-                ' The code in the grid is the first two kala columns trimmed and joined. ff counts
-                ' matches and a keeps the index of the last one, so duplicates are detected rather
+                ' The code in the grid is the first two kala columns trimmed and joined. tedad counts
+                ' matches and satr keeps the index of the last one, so duplicates are detected rather
                 ' than silently picking one.
                 If Trim(Trim(ds.Tables("kala").Rows(p).Item(0).ToString) + Trim(ds.Tables("kala").Rows(p).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    se = 1 : a = p
-                    ff = ff + 1
+                    found = 1 : satr = p
+                    tedad = tedad + 1
                 End If
             Next
-            If se = 0 Then
+            If found = 0 Then
 
                 Me.DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
 
@@ -51,13 +51,13 @@ Partial Public Class Form_Gabz_Anbar_riyali1
                 DataGridView1.CurrentRow.Cells(11).Value = 0
                 DataGridView1.CurrentRow.Cells(12).Value = 0
                 Return False
-            ElseIf ff = 1 Then
+            ElseIf tedad = 1 Then
                 ' Columns 4 and 7 receive the item's display fields. Columns 11 and 12 keep the
                 ' two code parts separately for later use.
-                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(a).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(7).Value = Trim(ds.Tables("kala").Rows(a).Item(3).ToString)
-                DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(a).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(a).Item(1).ToString)
+                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(7).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
 
                 Return True
             Else
@@ -88,7 +88,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
     ''' untouched and no picker opens. That case, like any exception, returns False.
     ''' </summary>
     Private Function test_code_kala1() As Boolean
-        Dim se As Integer, ff As Integer, p, a As Integer
+        Dim found As Integer, tedad As Integer, p, satr As Integer
         Try
 
             Dim da As New SqlDataAdapter, ds As New DataSet
@@ -100,14 +100,14 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
 
-            se = 0 : ff = 0
+            found = 0 : tedad = 0
             For p = 0 To ds.Tables("kala").Rows.Count - 1
                 If Trim(Trim(ds.Tables("kala").Rows(p).Item(0).ToString) + Trim(ds.Tables("kala").Rows(p).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    se = 1 : a = p
-                    ff = ff + 1
+                    found = 1 : satr = p
+                    tedad = tedad + 1
                 End If
             Next
-            If se = 0 Then
+            If found = 0 Then
 
                 Me.DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
 
@@ -120,11 +120,11 @@ Partial Public Class Form_Gabz_Anbar_riyali1
                 DataGridView1.CurrentRow.Cells(11).Value = 0
                 DataGridView1.CurrentRow.Cells(12).Value = 0
                 Return False
-            ElseIf ff = 1 Then
-                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(a).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(7).Value = Trim(ds.Tables("kala").Rows(a).Item(3).ToString)
-                DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(a).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(a).Item(1).ToString)
+            ElseIf tedad = 1 Then
+                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(7).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
                 Return True
 
             Else
