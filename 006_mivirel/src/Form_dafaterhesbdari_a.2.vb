@@ -285,28 +285,28 @@ Partial Public Class Form_dafaterhesbdari_a
     ''' </summary>
     Private Sub TextBox49_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox49.TextChanged
         Dim dttf As DataTable
-        Dim k, I, V As Integer
+        Dim found, I, satr As Integer
         ' The whole year's table is read on every keystroke and matched in memory.
         dttf = objDbfunctions.FunQry("SELECT *FROM hasab_moein where  ( salmali='" & Replace(codesalmali, "'", "''") & "')", ClsFunction.DataType.DataTable)
 
-        k = 0
+        found = 0
         For I = 0 To dttf.Rows.Count - 1
             ' The full code is column 0 followed by column 1, each trimmed: "11" and "05" give
-            ' "1105". When several rows match, the last one wins, because V is overwritten.
+            ' "1105". When several rows match, the last one wins, because satr is overwritten.
             If Trim(Trim(dttf.Rows(I).Item(0).ToString) & Trim(dttf.Rows(I).Item(1).ToString)) = Trim(TextBox49.Text) Then
-                k = 1
-                V = I
+                found = 1
+                satr = I
             End If
 
         Next
         ' No match clears the name, which show1 and the Enter check then treat as "account not
         ' found".
-        If k = 0 Then
+        If found = 0 Then
             TextBox47.Text = ""
 
         Else
 
-            TextBox47.Text = Trim(dttf.Rows(V).Item(2).ToString)
+            TextBox47.Text = Trim(dttf.Rows(satr).Item(2).ToString)
         End If
 
 
