@@ -115,18 +115,18 @@ Partial Public Class Form_entegal_amval
         da.SelectCommand.Parameters.AddWithValue("@salmali", "" & codesalmali)
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "hasab_moein")
-        Dim ta = 0
+        Dim found = 0
         Dim foundRow As Integer
         For r = 0 To ds.Tables("hasab_moein").Rows.Count - 1
             If Trim(Trim(ds.Tables("hasab_moein").Rows(r)(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(4).Value.ToString) Then
-                ta = 1
+                found = 1
                 foundRow = r
 
             End If
         Next
         ' On failure the receiver code is zeroed, the four header boxes are cleared, and j keeps
         ' the row.
-        If ta = 0 Then
+        If found = 0 Then
             DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
             DataGridView1.CurrentRow.Cells(5).Value = ""
             DataGridView1.CurrentRow.Cells(4).Value = 0
