@@ -22,7 +22,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
     Private Function code_hasab() As Boolean
         Dim da1 As New SqlDataAdapter
         Dim ds3 As New DataSet
-        Dim n3 As Integer
+        Dim found As Integer
         Dim rad As Integer
         code_hasab = False
         da1.SelectCommand = New SqlCommand()
@@ -37,7 +37,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
 
 
         If Trim(TabControl1.SelectedTab.Name) = "چکهای نزد صندوق" Then
-            n3 = 0
+            found = 0
 
             If Me.DataGridView1.CurrentCell.ColumnIndex = 7 Then
                 Dim co As Integer
@@ -47,13 +47,13 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                     ' holding "12345". If several rows match, rad ends on the last one, and its
                     ' column 2 supplies the account name.
                     If Trim(Trim(ds3.Tables("hasab_moein").Rows(co).Item(0).ToString) & Trim(ds3.Tables("hasab_moein").Rows(co).Item(1).ToString)) = Trim(Me.DataGridView1.CurrentRow.Cells(7).Value.ToString) Then
-                        n3 = 1
+                        found = 1
                         rad = co
                     End If
                 Next
             End If
 
-            If n3 = 0 Then
+            If found = 0 Then
                 Me.DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 If Me.DataGridView1.CurrentCell.ColumnIndex = 7 Then
@@ -74,14 +74,14 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                 code_hasab = True
             End If
         ElseIf Trim(TabControl1.SelectedTab.Name) = "چکهای نزد بانک" Then
-            n3 = 0
+            found = 0
 
 
             If Me.DataGridView2.CurrentCell.ColumnIndex = 7 Then
                 Dim co As Integer
                 For co = 0 To ds3.Tables("hasab_moein").Rows.Count - 1
                     If Trim(Trim(ds3.Tables("hasab_moein").Rows(co).Item(0).ToString) & Trim(ds3.Tables("hasab_moein").Rows(co).Item(1).ToString)) = Trim(Me.DataGridView2.CurrentRow.Cells(7).Value.ToString) Then
-                        n3 = 1
+                        found = 1
                         rad = co
                     End If
                 Next
@@ -93,13 +93,13 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                 Dim co As Integer
                 For co = 0 To ds3.Tables("hasab_moein").Rows.Count - 1
                     If Trim(Trim(ds3.Tables("hasab_moein").Rows(co).Item(0).ToString) & Trim(ds3.Tables("hasab_moein").Rows(co).Item(1).ToString)) = Trim(Me.DataGridView2.CurrentRow.Cells(9).Value.ToString) Then
-                        n3 = 1
+                        found = 1
                         rad = co
                     End If
                 Next
             End If
 
-            If n3 = 0 Then
+            If found = 0 Then
                 Me.DataGridView2.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 If Me.DataGridView2.CurrentCell.ColumnIndex = 7 Then
@@ -131,14 +131,14 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
             End If
 
         ElseIf Trim(TabControl1.SelectedTab.Name) = "چکهای واگذار شده" Then
-            n3 = 0
+            found = 0
 
 
             If Me.DataGridView3.CurrentCell.ColumnIndex = 7 Then
                 Dim co As Integer
                 For co = 0 To ds3.Tables("hasab_moein").Rows.Count - 1
                     If Trim(Trim(ds3.Tables("hasab_moein").Rows(co).Item(0).ToString) & Trim(ds3.Tables("hasab_moein").Rows(co).Item(1).ToString)) = Trim(Me.DataGridView3.CurrentRow.Cells(7).Value.ToString) Then
-                        n3 = 1
+                        found = 1
                         rad = co
                     End If
                 Next
@@ -147,13 +147,13 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                 Dim co As Integer
                 For co = 0 To ds3.Tables("hasab_moein").Rows.Count - 1
                     If Trim(Trim(ds3.Tables("hasab_moein").Rows(co).Item(0).ToString) & Trim(ds3.Tables("hasab_moein").Rows(co).Item(1).ToString)) = Trim(Me.DataGridView3.CurrentRow.Cells(9).Value.ToString) Then
-                        n3 = 1
+                        found = 1
                         rad = co
                     End If
                 Next
             End If
 
-            If n3 = 0 Then
+            If found = 0 Then
                 Me.DataGridView3.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 If Me.DataGridView3.CurrentCell.ColumnIndex = 7 Then
