@@ -521,27 +521,27 @@ Public Class Form_chek_aval_dore_sharcat_a
         da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "hasab_moein")
-        Dim j1 As Integer
-        Dim k1 As Integer = 0
-        j1 = 0
+        Dim found As Integer
+        Dim satr As Integer = 0
+        found = 0
         If DataGridView1.CurrentCell.ColumnIndex = 5 Then
             For i1 = 0 To ds.Tables("hasab_moein").Rows.Count - 1
                 ' For example, columns holding "103" and "05" match the entry "10305".
                 If Trim(Trim(ds.Tables("hasab_moein").Rows(i1).Item(0).ToString) & Trim(ds.Tables("hasab_moein").Rows(i1).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(5).Value.ToString) Then
-                    j1 = 1
-                    k1 = i1
+                    found = 1
+                    satr = i1
                 End If
             Next
         End If
         If DataGridView1.CurrentCell.ColumnIndex = 7 Then
             For i1 = 0 To ds.Tables("hasab_moein").Rows.Count - 1
                 If Trim(Trim(ds.Tables("hasab_moein").Rows(i1).Item(0).ToString) & Trim(ds.Tables("hasab_moein").Rows(i1).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(7).Value.ToString) Then
-                    j1 = 1
-                    k1 = i1
+                    found = 1
+                    satr = i1
                 End If
             Next
         End If
-        If j1 = 0 Then
+        If found = 0 Then
             DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
             Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             If DataGridView1.CurrentCell.ColumnIndex = 5 Then
@@ -560,10 +560,10 @@ Public Class Form_chek_aval_dore_sharcat_a
             code_hasab = False
         Else
             If DataGridView1.CurrentCell.ColumnIndex = 5 Then
-                DataGridView1.CurrentRow.Cells(6).Value = Trim(ds.Tables("hasab_moein").Rows(k1).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(6).Value = Trim(ds.Tables("hasab_moein").Rows(satr).Item(2).ToString)
             End If
             If DataGridView1.CurrentCell.ColumnIndex = 7 Then
-                DataGridView1.CurrentRow.Cells(8).Value = Trim(ds.Tables("hasab_moein").Rows(k1).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(8).Value = Trim(ds.Tables("hasab_moein").Rows(satr).Item(2).ToString)
             End If
             code_hasab = True
         End If
