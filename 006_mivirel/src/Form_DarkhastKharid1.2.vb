@@ -251,15 +251,15 @@ Partial Public Class Form_DarkhastKharid1
             cm.SelectCommand.CommandType = CommandType.Text
             cm.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
             cm.Fill(ds, "kala")
-            Dim found As Integer, kdr As Integer = 0, jj As Integer = 0
+            Dim found As Integer, satr As Integer = 0, tedad As Integer = 0
             For i = 0 To ds.Tables("kala").Rows.Count - 1
                 ' The entered code must equal the first two columns joined. For example, "12" and
                 ' "7" match "127". Different splits can match the same text, so matches are
                 ' counted.
                 If Trim(Trim(ds.Tables("kala").Rows(i).Item(0).ToString) & Trim(ds.Tables("kala").Rows(i).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
                     found = 1
-                    kdr = i
-                    jj = jj + 1
+                    satr = i
+                    tedad = tedad + 1
                 End If
             Next
             ' No match clears the code, name and both code parts of the row and returns False.
@@ -270,10 +270,10 @@ Partial Public Class Form_DarkhastKharid1
                 Pmsgbox.ShowMessage(1, "کد کالا موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 DataGridView1.CurrentRow.Cells(1).Value = 0 : DataGridView1.CurrentRow.Cells(2).Value = "" : DataGridView1.CurrentRow.Cells(12).Value = 0 : DataGridView1.CurrentRow.Cells(13).Value = 0
                 test_code_kala = False
-            ElseIf jj = 1 Then
-                DataGridView1.CurrentRow.Cells(2).Value = Trim(ds.Tables("kala").Rows(kdr).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(kdr).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(13).Value = Trim(ds.Tables("kala").Rows(kdr).Item(1).ToString)
+            ElseIf tedad = 1 Then
+                DataGridView1.CurrentRow.Cells(2).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(12).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(13).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
                 test_code_kala = True
             Else
                 ' Several matches clear the row and open the selection dialog, filtered by the
