@@ -39,17 +39,17 @@ Partial Public Class Form_Havale_Anbar_magdari
             Dim index As Integer
             Dim row_index As Integer
             found = 0
-            Dim index1 As Integer
-            index1 = 0
+            Dim tedad As Integer
+            tedad = 0
             For index = 0 To data2.Tables("kala").Rows.Count - 1
 
                 ' The catalogue code is the trimmed column 0 text followed by the trimmed column 1
                 ' text, with no separator, so "12" and "5" give "125". "1" and "25" also give
-                ' "125", so every catalogue row is scanned and index1 counts the hits.
+                ' "125", so every catalogue row is scanned and tedad counts the hits.
                 If Trim(Trim(data2.Tables("kala").Rows(index).Item(0).ToString) & Trim(data2.Tables("kala").Rows(index).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
                     found = 1
                     row_index = index
-                    index1 = index1 + 1
+                    tedad = tedad + 1
 
                 End If
 
@@ -70,7 +70,7 @@ Partial Public Class Form_Havale_Anbar_magdari
                 test_code_kala = False
 
 
-            ElseIf index1 = 1 Then
+            ElseIf tedad = 1 Then
 
                 DataGridView1.CurrentRow.Cells(2).Value = Trim(data2.Tables("kala").Rows(row_index).Item(2).ToString)
                 DataGridView1.CurrentRow.Cells(3).Value = Trim(data2.Tables("kala").Rows(row_index).Item(3).ToString)
@@ -134,14 +134,14 @@ Partial Public Class Form_Havale_Anbar_magdari
             Dim index As Integer
             Dim row_index As Integer
             found = 0
-            Dim index1 As Integer
-            index1 = 0
+            Dim tedad As Integer
+            tedad = 0
             For index = 0 To data2.Tables("kala").Rows.Count - 1
 
                 If Trim(Trim(data2.Tables("kala").Rows(index).Item(0).ToString) & Trim(data2.Tables("kala").Rows(index).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
                     found = 1
                     row_index = index
-                    index1 = index1 + 1
+                    tedad = tedad + 1
 
                 End If
 
@@ -160,7 +160,7 @@ Partial Public Class Form_Havale_Anbar_magdari
                 test_code_kala1 = False
 
 
-            ElseIf index1 = 1 Then
+            ElseIf tedad = 1 Then
                 test_code_kala1 = True
 
             Else
