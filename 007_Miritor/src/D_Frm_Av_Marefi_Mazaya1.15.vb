@@ -25,7 +25,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
 
         Try
 
-            Dim hjk As String = ""
+            Dim qry_copy As String = ""
             Dim hfff As String = ""
             Dim chks4 As Integer = 0
             For i5 = 0 To DataGridView2.Rows.Count - 1
@@ -118,7 +118,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                 Exit Sub
             End If
 pppo40:
-            hjk = ""
+            qry_copy = ""
 
             ' Second pass: one settings copy and its formula copies for each ticked benefit and
             ' each source employee row.
@@ -166,11 +166,11 @@ pppo40:
                             ' Formula rows are tied to settings rows through code_khososiat =
                             ' code_makhfi. Both inserts write the same new code, aab, so the
                             ' copied formulas stay attached to the copied settings.
-                            hjk = hjk & " insert into p_av_mazaya_khososiat select N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   as name_mazaya,  code_estekhdam, '" & aab & "' as  code_makhfi, '0' as sale_sodor,'0' as mahe_sodor,'0' as sale_ejra, '0' as  mahe_ejra, mabnaye_mohasebe, bime, maliat, bazneshastegi, anbashtgar, moavage_sale_jari, moavage_na_pazir, entegal,  estegrar, '0' as sabt, geyre_faal, sal_etabar, mah_etabar, code_a, code_sh, code_b, code_da, code_dy from p_av_mazaya_khososiat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_makhfi='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'   "
-                            hjk = hjk & " insert into p_avmazaya_mohasebat select N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   as name_mazaya,  code_estekhdam,  '" & aab & "' as code_khososiat, ebarat_mohasabati, tarjome_ebarat_mohasabati, ebarat_sharti, tarjome_ebarat_sharti, sabt, code_a, code_sh, code_b, code_da, code_dy from p_avmazaya_mohasebat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_khososiat='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'"
+                            qry_copy = qry_copy & " insert into p_av_mazaya_khososiat select N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   as name_mazaya,  code_estekhdam, '" & aab & "' as  code_makhfi, '0' as sale_sodor,'0' as mahe_sodor,'0' as sale_ejra, '0' as  mahe_ejra, mabnaye_mohasebe, bime, maliat, bazneshastegi, anbashtgar, moavage_sale_jari, moavage_na_pazir, entegal,  estegrar, '0' as sabt, geyre_faal, sal_etabar, mah_etabar, code_a, code_sh, code_b, code_da, code_dy from p_av_mazaya_khososiat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_makhfi='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'   "
+                            qry_copy = qry_copy & " insert into p_avmazaya_mohasebat select N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   as name_mazaya,  code_estekhdam,  '" & aab & "' as code_khososiat, ebarat_mohasabati, tarjome_ebarat_mohasabati, ebarat_sharti, tarjome_ebarat_sharti, sabt, code_a, code_sh, code_b, code_da, code_dy from p_avmazaya_mohasebat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_khososiat='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'"
                         Else
-                            hjk = hjk & " insert into p_av_mazaya_khososiat select N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   asname_mazaya,  code_estekhdam, '" & aab & "' as  code_makhfi, sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, mabnaye_mohasebe, bime, maliat, bazneshastegi, anbashtgar, moavage_sale_jari, moavage_na_pazir, entegal,  estegrar, sabt, geyre_faal, sal_etabar, mah_etabar, code_a, code_sh, code_b, code_da, code_dy from p_av_mazaya_khososiat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_makhfi='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'   "
-                            hjk = hjk & " insert into p_avmazaya_mohasebat select  N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   as name_mazaya,  code_estekhdam,  '" & aab & "' as code_khososiat, ebarat_mohasabati, tarjome_ebarat_mohasabati, ebarat_sharti, tarjome_ebarat_sharti, sabt, code_a, code_sh, code_b, code_da, code_dy from p_avmazaya_mohasebat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_khososiat='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'"
+                            qry_copy = qry_copy & " insert into p_av_mazaya_khososiat select N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   asname_mazaya,  code_estekhdam, '" & aab & "' as  code_makhfi, sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, mabnaye_mohasebe, bime, maliat, bazneshastegi, anbashtgar, moavage_sale_jari, moavage_na_pazir, entegal,  estegrar, sabt, geyre_faal, sal_etabar, mah_etabar, code_a, code_sh, code_b, code_da, code_dy from p_av_mazaya_khososiat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_makhfi='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'   "
+                            qry_copy = qry_copy & " insert into p_avmazaya_mohasebat select  N'" & Trim(DataGridView2.Rows(i5).Cells(0).Value.ToString).Replace("'", "''") & "'   as name_mazaya,  code_estekhdam,  '" & aab & "' as code_khososiat, ebarat_mohasabati, tarjome_ebarat_mohasabati, ebarat_sharti, tarjome_ebarat_sharti, sabt, code_a, code_sh, code_b, code_da, code_dy from p_avmazaya_mohasebat where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_estekhdam = '" & Val(dt8.Rows(i22)("code_estekhdam").ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_khososiat='" & Val(dt8.Rows(i22)("code_makhfi").ToString) & "'"
                         End If
 
                     Next
@@ -180,8 +180,8 @@ pppo40:
             ' All inserts go to the database as one batch in a single call, in one transaction: a
             ' failure undoes the whole batch and its message is shown. Nothing is sent when no
             ' statement was built.
-            If hjk <> "" Then
-                objDbfunctions.FunQry(" begin tran begin try " & hjk & " commit tran end try begin catch if @@trancount > 0 rollback tran declare @m nvarchar(2048) set @m = ERROR_MESSAGE() raiserror('%s', 16, 1, @m) end catch ", ClsFunction.DataType.[string])
+            If qry_copy <> "" Then
+                objDbfunctions.FunQry(" begin tran begin try " & qry_copy & " commit tran end try begin catch if @@trancount > 0 rollback tran declare @m nvarchar(2048) set @m = ERROR_MESSAGE() raiserror('%s', 16, 1, @m) end catch ", ClsFunction.DataType.[string])
             End If
 
             ' Clearing the copy buffer means another paste needs a new copy.
