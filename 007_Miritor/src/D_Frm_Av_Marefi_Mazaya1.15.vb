@@ -26,18 +26,18 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         Try
 
             Dim qry_copy As String = ""
-            Dim hfff As String = ""
+            Dim list_name_mazaya As String = ""
             Dim chks4 As Integer = 0
             For i5 = 0 To DataGridView2.Rows.Count - 1
                 If DataGridView2.Rows(i5).Cells(10).Value = True Then
 
 
-                    If hfff = "" Then
+                    If list_name_mazaya = "" Then
                         ' Builds the IN list for the settings check below, with quotes doubled.
                         ' For example, A and B's become N'A',N'B''s'.
-                        hfff = "N'" & DataGridView2.Rows(i5).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
+                        list_name_mazaya = "N'" & DataGridView2.Rows(i5).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
                     Else
-                        hfff = hfff & ",N'" & DataGridView2.Rows(i5).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
+                        list_name_mazaya = list_name_mazaya & ",N'" & DataGridView2.Rows(i5).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
                     End If
 
 
@@ -93,7 +93,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                             Dim dt37 As New DataTable
                             ' Looks for settings that the ticked benefits already have for this
                             ' employee in or after the same period.
-                            dt37 = objDbfunctions.FunQry("select code_estekhdam from p_av_mazaya_khososiat where   name_mazaya in (" & hfff & ") and  code_estekhdam ='" & Val(dt8.Rows(i25).Item("code_estekhdam")).ToString.Trim & "' and ((sale_sodor='" & Val(dt8.Rows(i25).Item("sale_sodor")).ToString.Trim & "' and mahe_sodor>='" & Val(dt8.Rows(i25).Item("mahe_sodor")).ToString.Trim & "')or sale_sodor>'" & Val(dt8.Rows(i25).Item("sale_sodor")).ToString.Trim & "')   ", ClsFunction.DataType.DataTable)
+                            dt37 = objDbfunctions.FunQry("select code_estekhdam from p_av_mazaya_khososiat where   name_mazaya in (" & list_name_mazaya & ") and  code_estekhdam ='" & Val(dt8.Rows(i25).Item("code_estekhdam")).ToString.Trim & "' and ((sale_sodor='" & Val(dt8.Rows(i25).Item("sale_sodor")).ToString.Trim & "' and mahe_sodor>='" & Val(dt8.Rows(i25).Item("mahe_sodor")).ToString.Trim & "')or sale_sodor>'" & Val(dt8.Rows(i25).Item("sale_sodor")).ToString.Trim & "')   ", ClsFunction.DataType.DataTable)
                             If dt37.Rows.Count > 0 Then
                                 If ShowMessage(1, "برای نوع مزایای انتخابی خصوصیات ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
                                     Exit Sub
