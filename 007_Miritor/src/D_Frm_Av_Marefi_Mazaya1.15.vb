@@ -27,7 +27,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
 
             Dim qry_copy As String = ""
             Dim list_name_mazaya As String = ""
-            Dim chks4 As Integer = 0
+            Dim tedad_entekhab As Integer = 0
             For i5 = 0 To DataGridView2.Rows.Count - 1
                 If DataGridView2.Rows(i5).Cells(10).Value = True Then
 
@@ -49,12 +49,12 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                     End If
 
 
-                    chks4 += 1
+                    tedad_entekhab += 1
 
                 End If
 
             Next
-            If chks4 = 0 Then
+            If tedad_entekhab = 0 Then
                 ShowMessage(1, "لطفا مزایای مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
