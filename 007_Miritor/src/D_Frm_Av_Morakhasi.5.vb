@@ -212,25 +212,25 @@ Partial Public Class D_Frm_Av_Morakhasi
             Me.zakhire_m_dagige.Clear()
             Me.zakhire_m_rooz.Clear()
         End If
-        Dim x As String
+        Dim noe_karkard As String
         ' These are exact string matches after Trim, including the spaces around "/" in the third
         ' value. Any other text leaves every unit field unchanged.
-        x = Trim(dt.Rows(0).Item(0).ToString)
-        If x = "روز" Then
+        noe_karkard = Trim(dt.Rows(0).Item(0).ToString)
+        If noe_karkard = "روز" Then
             Me.sagfe_m_rooz.Enabled = True
             Me.zakhire_m_rooz.Enabled = Me.zakhire.Checked
             Me.sagfe_m_saat.Enabled = False
             Me.zakhire_m_saat.Enabled = False
             Me.sagfe_m_dagige.Enabled = False
             Me.zakhire_m_dagige.Enabled = False
-        ElseIf x = "روز/ساعت/دقیقه" Then
+        ElseIf noe_karkard = "روز/ساعت/دقیقه" Then
             Me.sagfe_m_rooz.Enabled = True
             Me.zakhire_m_rooz.Enabled = Me.zakhire.Checked
             Me.sagfe_m_saat.Enabled = True
             Me.zakhire_m_saat.Enabled = Me.zakhire.Checked
             Me.sagfe_m_dagige.Enabled = True
             Me.zakhire_m_dagige.Enabled = Me.zakhire.Checked
-        ElseIf x = "ساعت / دقیقه" Then
+        ElseIf noe_karkard = "ساعت / دقیقه" Then
             Me.sagfe_m_rooz.Enabled = False
             Me.zakhire_m_rooz.Enabled = False
             ' Only the day carry-over box is cleared here; the day ceiling box is disabled but
