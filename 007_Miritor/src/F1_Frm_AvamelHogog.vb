@@ -50,11 +50,11 @@ Public Class F1_Frm_AvamelHogog
                 Case 0
 
 
-                    Dim s01 As String = ""
+                    Dim qry As String = ""
 
                     ' The CASE gives each row the same type label the single-kind cases use. Keep
                     ' them in step, or the type filter will match differently per kind.
-                    s01 = " SELECT  distinct         substring(noe_amalkar, 1, 1) AS noe_amalkar, 'False' as entekhab, case when (noe_amalkar  like 'M%' or noe_amalkar='sum_moavage') and  noe_amalkar<>'mablag_maliat' then 'مزایا' else  case when  noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli'  then   'کسورات' else 'تعهدات' end end      as Noe,  name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%'  or noe_amalkar='sum_daryafti'  or noe_amalkar='sum_moavage' or noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli' or noe_amalkar like 't%' ) and noe_amalkar<>''  and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and magdar<> '0' " & s & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+                    qry = " SELECT  distinct         substring(noe_amalkar, 1, 1) AS noe_amalkar, 'False' as entekhab, case when (noe_amalkar  like 'M%' or noe_amalkar='sum_moavage') and  noe_amalkar<>'mablag_maliat' then 'مزایا' else  case when  noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli'  then   'کسورات' else 'تعهدات' end end      as Noe,  name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%'  or noe_amalkar='sum_daryafti'  or noe_amalkar='sum_moavage' or noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli' or noe_amalkar like 't%' ) and noe_amalkar<>''  and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and magdar<> '0' " & s & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
 
 
                     Dim str1 As String = ""
@@ -64,9 +64,9 @@ Public Class F1_Frm_AvamelHogog
                     ' This fixed row has no FROM, so the name filter and magdar check never drop
                     ' it. The ORDER BY at the end sorts the whole union by type, then name.
                     str1 = str1 & "  union  SELECT  'm' AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, N'عیدی و پاداش'     order by Noe ,name_amalkar    "
-                    s01 = s01 & str1
+                    qry = qry & str1
 
-                    Me.dt = objDbfunctions.FunQry(s01, ClsFunction.DataType.DataTable)
+                    Me.dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
 
                     Me.DataGridView1.AutoGenerateColumns = False
 
