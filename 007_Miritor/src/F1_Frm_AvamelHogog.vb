@@ -57,14 +57,14 @@ Public Class F1_Frm_AvamelHogog
                     qry = " SELECT  distinct         substring(noe_amalkar, 1, 1) AS noe_amalkar, 'False' as entekhab, case when (noe_amalkar  like 'M%' or noe_amalkar='sum_moavage') and  noe_amalkar<>'mablag_maliat' then 'مزایا' else  case when  noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli'  then   'کسورات' else 'تعهدات' end end      as Noe,  name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%'  or noe_amalkar='sum_daryafti'  or noe_amalkar='sum_moavage' or noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli' or noe_amalkar like 't%' ) and noe_amalkar<>''  and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and magdar<> '0' " & s & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
 
 
-                    Dim str1 As String = ""
+                    Dim qry_union As String = ""
 
-                    str1 = str1 & " union SELECT distinct  substring(noe, 1, 1) AS noe_amalkar,'False' as entekhab, 'کارکرد' as Noe, name as name_amalkar from    p_Ev_Etelaate_Mahane  where  (noe like 'k%' ) and magdar<>'0' " & s & s1.Replace("name_amalkar", "name") & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
+                    qry_union = qry_union & " union SELECT distinct  substring(noe, 1, 1) AS noe_amalkar,'False' as entekhab, 'کارکرد' as Noe, name as name_amalkar from    p_Ev_Etelaate_Mahane  where  (noe like 'k%' ) and magdar<>'0' " & s & s1.Replace("name_amalkar", "name") & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
 
                     ' This fixed row has no FROM, so the name filter and magdar check never drop
                     ' it. The ORDER BY at the end sorts the whole union by type, then name.
-                    str1 = str1 & "  union  SELECT  'm' AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, N'عیدی و پاداش'     order by Noe ,name_amalkar    "
-                    qry = qry & str1
+                    qry_union = qry_union & "  union  SELECT  'm' AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, N'عیدی و پاداش'     order by Noe ,name_amalkar    "
+                    qry = qry & qry_union
 
                     Me.dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
 
