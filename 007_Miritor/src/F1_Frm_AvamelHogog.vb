@@ -31,9 +31,9 @@ Public Class F1_Frm_AvamelHogog
         ' Grid columns are mapped by index. Columns(1) is Column3 (type) and Columns(2) is Column2
         ' (name), following the AddRange order rather than the column names.
         Me.DataGridView1.AutoGenerateColumns = False
-        Dim s As String = ""
+        Dim shart_code_p As String = ""
         If G_Frm_M_gozaresh_Hogog2.t3.Text <> "" Then
-            s = " and code_p='" & Trim(G_Frm_M_gozaresh_Hogog2.t2.Text).Replace("'", "''") & "'"
+            shart_code_p = " and code_p='" & Trim(G_Frm_M_gozaresh_Hogog2.t2.Text).Replace("'", "''") & "'"
         End If
         If G_Frm_M_gozaresh_Hogog1.Visible = True Then
             ' c2 sets the item kind. 0 is all kinds, 1 benefits, 2 deductions, 3 obligations, 4
@@ -43,7 +43,7 @@ Public Class F1_Frm_AvamelHogog
                     Me.Text = "                        انتخاب کارکرد"
                     ' This table names its column name, not name_amalkar, so the name filter is
                     ' rewritten to match.
-                    Me.dt = objDbfunctions.FunQry(" SELECT distinct  substring(noe, 1, 1) AS noe_amalkar,'False' as entekhab, 'کارکرد' as Noe, name as name_amalkar from    p_Ev_Etelaate_Mahane  where  (noe like 'k%' ) and magdar<>'0' " & s & s1.Replace("name_amalkar", "name") & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
+                    Me.dt = objDbfunctions.FunQry(" SELECT distinct  substring(noe, 1, 1) AS noe_amalkar,'False' as entekhab, 'کارکرد' as Noe, name as name_amalkar from    p_Ev_Etelaate_Mahane  where  (noe like 'k%' ) and magdar<>'0' " & shart_code_p & s1.Replace("name_amalkar", "name") & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
 
                     Me.DataGridView1.AutoGenerateColumns = False
 
@@ -54,12 +54,12 @@ Public Class F1_Frm_AvamelHogog
 
                     ' The CASE gives each row the same type label the single-kind cases use. Keep
                     ' them in step, or the type filter will match differently per kind.
-                    qry = " SELECT  distinct         substring(noe_amalkar, 1, 1) AS noe_amalkar, 'False' as entekhab, case when (noe_amalkar  like 'M%' or noe_amalkar='sum_moavage') and  noe_amalkar<>'mablag_maliat' then 'مزایا' else  case when  noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli'  then   'کسورات' else 'تعهدات' end end      as Noe,  name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%'  or noe_amalkar='sum_daryafti'  or noe_amalkar='sum_moavage' or noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli' or noe_amalkar like 't%' ) and noe_amalkar<>''  and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and magdar<> '0' " & s & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+                    qry = " SELECT  distinct         substring(noe_amalkar, 1, 1) AS noe_amalkar, 'False' as entekhab, case when (noe_amalkar  like 'M%' or noe_amalkar='sum_moavage') and  noe_amalkar<>'mablag_maliat' then 'مزایا' else  case when  noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli'  then   'کسورات' else 'تعهدات' end end      as Noe,  name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%'  or noe_amalkar='sum_daryafti'  or noe_amalkar='sum_moavage' or noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli' or noe_amalkar like 't%' ) and noe_amalkar<>''  and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and magdar<> '0' " & shart_code_p & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
 
 
                     Dim qry_union As String = ""
 
-                    qry_union = qry_union & " union SELECT distinct  substring(noe, 1, 1) AS noe_amalkar,'False' as entekhab, 'کارکرد' as Noe, name as name_amalkar from    p_Ev_Etelaate_Mahane  where  (noe like 'k%' ) and magdar<>'0' " & s & s1.Replace("name_amalkar", "name") & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
+                    qry_union = qry_union & " union SELECT distinct  substring(noe, 1, 1) AS noe_amalkar,'False' as entekhab, 'کارکرد' as Noe, name as name_amalkar from    p_Ev_Etelaate_Mahane  where  (noe like 'k%' ) and magdar<>'0' " & shart_code_p & s1.Replace("name_amalkar", "name") & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
 
                     ' This fixed row has no FROM, so the name filter and magdar check never drop
                     ' it. The ORDER BY at the end sorts the whole union by type, then name.
@@ -71,17 +71,17 @@ Public Class F1_Frm_AvamelHogog
                     Me.DataGridView1.AutoGenerateColumns = False
 
                 Case 1 ' mazaya
-                    Me.dt = objDbfunctions.FunQry(" SELECT distinct        substring(noe_amalkar, 1, 1) AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%' or noe_amalkar='sum_moavage' ) and noe_amalkar<>'' and noe_amalkar<>'mablag_maliat' and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and noe_amalkar<>'mogarrymahaval' and magdar<>'0' " & s & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' union SELECT  'm' AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, N'عیدی و پاداش'    ", ClsFunction.DataType.DataTable)
+                    Me.dt = objDbfunctions.FunQry(" SELECT distinct        substring(noe_amalkar, 1, 1) AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, name_amalkar from p_M_Mohasebe_Hogog  where name_amalkar<>N'کارکرد موثر' and (noe_amalkar like 'M%' or noe_amalkar='sum_moavage' ) and noe_amalkar<>'' and noe_amalkar<>'mablag_maliat' and noe_amalkar<>'maliat_mashmol' and noe_amalkar<>'maliat_mashmol_asli' and noe_amalkar<>'maliayat_azafekari' and noe_amalkar<>'mogarrymahaval_gabl' and noe_amalkar<>'mogarrymahaval' and magdar<>'0' " & shart_code_p & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' union SELECT  'm' AS noe_amalkar,'False' as entekhab, 'مزایا' as Noe, N'عیدی و پاداش'    ", ClsFunction.DataType.DataTable)
 
                     Me.DataGridView1.AutoGenerateColumns = False
 
                 Case 2 'kosurat
-                    Me.dt = objDbfunctions.FunQry(" SELECT distinct  substring(noe_amalkar, 1, 1) AS noe_amalkar,'False' as entekhab, 'کسورات' as Noe, name_amalkar from p_M_Mohasebe_Hogog  where  (noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli') and magdar<>'0' " & s & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
+                    Me.dt = objDbfunctions.FunQry(" SELECT distinct  substring(noe_amalkar, 1, 1) AS noe_amalkar,'False' as entekhab, 'کسورات' as Noe, name_amalkar from p_M_Mohasebe_Hogog  where  (noe_amalkar like 'o%' or  noe_amalkar='mablag_maliat' or noe_amalkar='sum_moavage_k' or noe_amalkar='mogarrymahaval' or noe_amalkar='sum_mablag_maliat_gamli') and magdar<>'0' " & shart_code_p & s1 & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
 
                     Me.DataGridView1.AutoGenerateColumns = False
 
                 Case 3
-                    Me.dt = objDbfunctions.FunQry("SELECT distinct  substring(noe_amalkar, 1, 1) AS noe_amalkar,'False' as entekhab, 'تعهدات' as Noe, name_amalkar from p_M_Mohasebe_Hogog  where  noe_amalkar like 't%'  and magdar<> '0' " & s & s1 & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'     ", ClsFunction.DataType.DataTable)
+                    Me.dt = objDbfunctions.FunQry("SELECT distinct  substring(noe_amalkar, 1, 1) AS noe_amalkar,'False' as entekhab, 'تعهدات' as Noe, name_amalkar from p_M_Mohasebe_Hogog  where  noe_amalkar like 't%'  and magdar<> '0' " & shart_code_p & s1 & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'     ", ClsFunction.DataType.DataTable)
 
                     Me.DataGridView1.AutoGenerateColumns = False
 
