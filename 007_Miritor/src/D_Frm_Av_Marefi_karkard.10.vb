@@ -38,7 +38,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
                 End If
 
-                Dim test As Boolean = False
+                Dim sahih As Boolean = False
                 Dim dts_kararkard_copy As New DataTable
                 ' For each employee this keeps only the copied item's row with the highest
                 ' code_makhfi, the latest settings. Those rows drive both the warnings and the
@@ -50,7 +50,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                                   " code_a='" & set_data.code_a & "' and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and " & _
                                                   " name_karkard=N'" & NamekarkardKoliCopy.Replace("'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
                 If dts_kararkard_copy.Rows.Count > 0 Then
-                    If test = False Then
+                    If sahih = False Then
                         For j = 0 To dts_kararkard_copy.Rows.Count - 1
                             Dim sal_jari_copy As Double
                             sal_jari_copy = Val(dts_kararkard_copy.Rows(j).Item("sale_sodor"))
@@ -72,7 +72,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                     If Pmsgbox.ShowMessage(1, "برای کارکرد انتخابی حقوق ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
                                         Return
                                     Else
-                                        test = False
+                                        sahih = False
                                         GoTo goto1
                                     End If
                                 Else
@@ -90,7 +90,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                         If Pmsgbox.ShowMessage(1, "برای نوع کارکرد انتخابی خصوصیات ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
                                             Return
                                         Else
-                                            test = False
+                                            sahih = False
                                             GoTo goto1
                                         End If
 
@@ -109,7 +109,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 If Pmsgbox.ShowMessage(1, "آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
                     Return
                 End If
-' Both warning paths land here. test is recomputed for each row below, so the value set before the
+' Both warning paths land here. sahih is recomputed for each row below, so the value set before the
 ' jump does not matter.
 goto1:
 
@@ -122,10 +122,10 @@ goto1:
                         For j = 0 To dts_kararkard_copy.Rows.Count - 1
                             Dim dts_kararkard_jari As New DataTable
                             Dim dts_kararkard_possond As New DataTable
-                            ' test stays True only when no later salary and no later settings
+                            ' sahih stays True only when no later salary and no later settings
                             ' exist for this target. In that case the source periods and sabt are
                             ' kept. Otherwise the copy is written with zero periods and sabt 0.
-                            test = True
+                            sahih = True
 
                             dts_kararkard_jari = objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_Hogog where  " & _
                                                                     "    code_estakhdam = '" & Val(dts_kararkard_copy.Rows(j).Item("code_estekhdam")).ToString.Trim & "'" & _
@@ -133,7 +133,7 @@ goto1:
                                                                     "or sal_jari>'" & Val(dts_kararkard_copy.Rows(j).Item("sale_sodor")).ToString.Trim & "')  " & _
                                                                     " ", ClsFunction.DataType.DataTable)
                             If dts_kararkard_jari.Rows.Count > 0 Then
-                                test = False
+                                sahih = False
                             End If
 
                             dts_kararkard_possond = objDbfunctions.FunQry("select code_estekhdam from p_av_karkard_khososiat where  " & _
@@ -143,7 +143,7 @@ goto1:
                                                                     "or sale_sodor>'" & Val(dts_kararkard_copy.Rows(j).Item("sale_sodor")).ToString.Trim & "')  " & _
                                                                     " ", ClsFunction.DataType.DataTable)
                             If dts_kararkard_possond.Rows.Count > 0 Then
-                                test = False
+                                sahih = False
                             End If
 
                             Dim code_makhfi As String = ""
@@ -172,7 +172,7 @@ goto1:
                                 code_makhfi = 0
                             End If
 
-                            If test = False Then
+                            If sahih = False Then
                                 ' Copies one source row, picked by the copied item, employee,
                                 ' set_data codes and the code_makhfi chosen above. Only
                                 ' name_karkard and code_makhfi are replaced, plus the zeroed
