@@ -18,16 +18,16 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             End Try
             Try
                 Dim cmd As String = ""
-                Dim cmd2 As String = ""
+                Dim list_name_karkard As String = ""
                 Dim m_i As Integer = 0
                 For i = 0 To DataGridView2.Rows.Count - 1
                     If DataGridView2.Rows(i).Cells(2).Value = True Then
-                        If cmd2 = "" Then
+                        If list_name_karkard = "" Then
                             ' Builds an N'...' list of the ticked item names, with quotes doubled,
                             ' for the IN clause below.
-                            cmd2 = "N" & "'" & DataGridView2.Rows(i).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
+                            list_name_karkard = "N" & "'" & DataGridView2.Rows(i).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
                         Else
-                            cmd2 = cmd2 & "," & "N" & "'" & DataGridView2.Rows(i).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
+                            list_name_karkard = list_name_karkard & "," & "N" & "'" & DataGridView2.Rows(i).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
                         End If
                         m_i = m_i + 1
                     End If
@@ -81,7 +81,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                         ' Checks every ticked item at once, unlike the per-item
                                         ' query in the insert loop.
                                         dts_kararkard_possond = objDbfunctions.FunQry("select code_estekhdam from p_av_karkard_khososiat where  " & _
-                                                                         " name_karkard in (" & cmd2 & ") and " & _
+                                                                         " name_karkard in (" & list_name_karkard & ") and " & _
                                                                          " code_estekhdam ='" & Val(dts_kararkard_copy.Rows(j).Item("code_estekhdam")).ToString.Trim & "'" & _
                                                                          " and ((sale_sodor='" & Val(dts_kararkard_copy.Rows(j).Item("sale_sodor")).ToString.Trim & "' and mahe_sodor>='" & Val(dts_kararkard_copy.Rows(j).Item("mahe_sodor")).ToString.Trim & "')" & _
                                                                          "or sale_sodor>'" & Val(dts_kararkard_copy.Rows(j).Item("sale_sodor")).ToString.Trim & "')  " & _
