@@ -19,7 +19,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             Try
                 Dim cmd As String = ""
                 Dim list_name_karkard As String = ""
-                Dim m_i As Integer = 0
+                Dim tedad_entekhab As Integer = 0
                 For i = 0 To DataGridView2.Rows.Count - 1
                     If DataGridView2.Rows(i).Cells(2).Value = True Then
                         If list_name_karkard = "" Then
@@ -29,10 +29,10 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                         Else
                             list_name_karkard = list_name_karkard & "," & "N" & "'" & DataGridView2.Rows(i).Cells(0).Value.ToString.Trim.Replace("'", "''") & "'"
                         End If
-                        m_i = m_i + 1
+                        tedad_entekhab = tedad_entekhab + 1
                     End If
                 Next
-                If m_i = 0 Then
+                If tedad_entekhab = 0 Then
                     Pmsgbox.ShowMessage(1, "لطفا کارکرد مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Return
 
