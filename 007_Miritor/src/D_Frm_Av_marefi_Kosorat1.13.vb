@@ -46,14 +46,14 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
 
                     Exit Sub
                 End If
-                Dim Havij As Boolean = False
+                Dim sahih As Boolean = False
                 Dim DT_kosorat_Khosos As New DataTable
                 ' Takes the newest settings row (highest code_makhfi) of the copied deduction for
                 ' each employment type. Every row returned here is one source that gets copied to
                 ' each selected deduction below.
                 DT_kosorat_Khosos = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_kosorat_khososiat as a  where name_kosorat=N'" & Replace(NamekosoratKoliCopy, "'", "''") & "' and a.code_a='" & Replace(set_data.code_a, "'", "''") & "'  and a.code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and a.code_b='" & Replace(set_data.code_b, "'", "''") & "' and a.code_da='" & Replace(set_data.code_da, "'", "''") & "' and a.code_dy='" & Replace(set_data.code_dy, "'", "''") & "' and  code_makhfi in (select max(code_makhfi) from p_av_kosorat_khososiat where  code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "' and name_kosorat=N'" & Replace(NamekosoratKoliCopy, "'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
                 If DT_kosorat_Khosos.Rows.Count > 0 Then
-                    If Havij = False Then
+                    If sahih = False Then
                         For i As Integer = 0 To DT_kosorat_Khosos.Rows.Count - 1
                             If Val(DT_kosorat_Khosos.Rows(i).Item("sale_sodor")).ToString.Trim > 0 Then 'تاریخ شروع عدد است
                                 Dim DT_chek_Mohasabat As New DataTable
@@ -65,7 +65,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                                     If Pmsgbox.ShowMessage(1, "برای کسورات انتخابی حقوق ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then
                                         Exit Sub
                                     Else
-                                        Havij = False
+                                        sahih = False
                                         ' Answering Yes skips the remaining source rows' checks
                                         ' and the general confirmation below. Conflicts are
                                         ' re-checked per pair during the copy.
@@ -80,7 +80,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                                     If Pmsgbox.ShowMessage(1, "برای نوع کسورات انتخابی خصوصیات ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then
                                         Exit Sub
                                     Else
-                                        Havij = False
+                                        sahih = False
                                         GoTo Jaygozari
                                     End If
                                 End If
@@ -106,14 +106,14 @@ Jaygozari:
                             Dim DT_chek_Khososiat As New DataTable
                             ' Starts each target and employment-type pair as conflict-free. Either
                             ' check below can clear it, which picks the insert form.
-                            Havij = True
+                            sahih = True
                             DT_chek_Mohasabat = objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_Hogog where      code_estakhdam = '" & Val(DT_kosorat_Khosos.Rows(y).Item("code_estekhdam")).ToString.Trim & "' and ((sal_jari='" & Val(DT_kosorat_Khosos.Rows(y).Item("sale_sodor")).ToString.Trim & "' and mah_jari>='" & Val(DT_kosorat_Khosos.Rows(y).Item("mahe_sodor")).ToString.Trim & "')or sal_jari>'" & Val(DT_kosorat_Khosos.Rows(y).Item("sale_sodor")).ToString.Trim & "')   ", ClsFunction.DataType.DataTable)
                             If DT_chek_Mohasabat.Rows.Count > 0 Then
-                                Havij = False
+                                sahih = False
                             End If
                             DT_chek_Khososiat = objDbfunctions.FunQry("select code_estekhdam from p_av_kosorat_khososiat where   name_kosorat = N'" & Replace(Trim(DataGridView2.Rows(x).Cells(0).Value.ToString), "'", "''") & "' and  code_estekhdam ='" & Val(DT_kosorat_Khosos.Rows(y).Item("code_estekhdam")).ToString.Trim & "' and ((sale_sodor='" & Val(DT_kosorat_Khosos.Rows(y).Item("sale_sodor")).ToString.Trim & "' and mahe_sodor>='" & Val(DT_kosorat_Khosos.Rows(y).Item("mahe_sodor")).ToString.Trim & "')or sale_sodor>'" & Val(DT_kosorat_Khosos.Rows(y).Item("sale_sodor")).ToString.Trim & "')   ", ClsFunction.DataType.DataTable)
                             If DT_chek_Khososiat.Rows.Count > 0 Then
-                                Havij = False
+                                sahih = False
                             End If
                             Dim code_makhfi As String = ""
                             Dim dt_max_code As New DataTable
@@ -130,7 +130,7 @@ Jaygozari:
                             If Val(code_makhfi) > 999999999 Then
                                 code_makhfi = 0
                             End If
-                            If Havij = False Then
+                            If sahih = False Then
                                 ' Conflict path: payroll or settings already exist from the start
                                 ' period on. The copy is inserted with year and month fields set
                                 ' to 0 and sabt set to 0, so it carries no start period. The
