@@ -20,7 +20,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 Dim insert_kosorat, kosorat_st As String
                 insert_kosorat = ""
                 kosorat_st = ""
-                Dim m As Integer = 0
+                Dim tedad_entekhab As Integer = 0
                 For x As Integer = 0 To DataGridView2.Rows.Count - 1
                     If DataGridView2.Rows(x).Cells(11).Value = True Then
                         If kosorat_st = "" Then
@@ -37,11 +37,11 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                             Pmsgbox.ShowMessage(1, "نوع کسورات کپی شده با کسورات انتخابی برابر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                             Exit Sub
                         End If
-                        m = m + 1
+                        tedad_entekhab = tedad_entekhab + 1
                     End If
                 Next
-                ' m counts selected rows. With none selected there is nothing to paste into.
-                If m = 0 Then
+                ' tedad_entekhab counts selected rows. With none selected there is nothing to paste into.
+                If tedad_entekhab = 0 Then
                     Pmsgbox.ShowMessage(1, "لطفا کسورات مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
 
                     Exit Sub
