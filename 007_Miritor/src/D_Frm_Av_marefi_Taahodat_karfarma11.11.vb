@@ -33,7 +33,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
             Dim Qrystr As String = ""
 
-            Dim t As Integer = 0
+            Dim tedad_entekhab As Integer = 0
 
             Dim intRow As Integer = 0
             ' Builds a comma list of the checked employment codes for the IN clauses below. Val
@@ -46,14 +46,14 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                     Else
                         Qrystr = Qrystr & "," & CStr(Val(DataGridView3.Rows(intRow).Cells(0).Value.ToString.Trim))
                     End If
-                    t += 1
+                    tedad_entekhab += 1
 
                 End If
 
 
             Next
 
-            If t = 0 Then
+            If tedad_entekhab = 0 Then
                 Call ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             Else
