@@ -117,9 +117,9 @@ Public Class Form_karbar
         TextBox2.Clear()
         s1 = ""
         s2 = ""
-        Dim x As New DataGridViewCellStyle
-        x.BackColor = Color.WhiteSmoke
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = x
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
         db_show()
         Try
             Me.ActiveControl = (DataGridView1)
