@@ -129,9 +129,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         End If
     End Sub
     Private Sub F_Frm_Ev_Etelaate_Mahane_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim x As New DataGridViewCellStyle
-        x.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = x
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
         t3.Focus()
         ' The server date is converted to Shamsi as yyyy/mm/dd. Characters 1 to 4 give the year
         ' and 6 to 7 the month, so "1402/07/15" gives "1402" and index 6.
