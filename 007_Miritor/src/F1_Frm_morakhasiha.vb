@@ -119,11 +119,11 @@ Public Class F1_Frm_morakhasiha
 
         '***----‌----***
         'ایجاد سبک ستون ها
-        Dim d As New DataGridViewCellStyle
+        Dim altRowStyle As New DataGridViewCellStyle
         'تعیین رنگ پس زمینه برای سطرهای زوج
-        d.BackColor = Color.WhiteSmoke
+        altRowStyle.BackColor = Color.WhiteSmoke
         'اعمال تغییرات
-        DataGridView1.AlternatingRowsDefaultCellStyle = d
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
     End Sub
 
