@@ -279,10 +279,10 @@ Public Class F1_Frm_AvamelHogog
         s1 = ""
 
 
-        Dim d As DataGridViewCellStyle
-        d = New DataGridViewCellStyle
-        d.BackColor = Color.WhiteSmoke
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = d
+        Dim altRowStyle As DataGridViewCellStyle
+        altRowStyle = New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
 
     End Sub
