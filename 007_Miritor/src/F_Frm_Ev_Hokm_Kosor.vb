@@ -337,10 +337,10 @@ Public Class F_Frm_Ev_Hokm_Kosor
         lodeaval = False
 
         dg1_show()
-        Dim dt As New DataGridViewCellStyle
-        dt.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dt
-        DataGridView2.AlternatingRowsDefaultCellStyle = dt
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
+        DataGridView2.AlternatingRowsDefaultCellStyle = altRowStyle
         DataGridView2.DefaultCellStyle.ForeColor = Color.Black
     End Sub
 
