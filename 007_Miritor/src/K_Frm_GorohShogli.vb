@@ -349,9 +349,9 @@ vbTab & "[MabHP] [int] NULL," & _
         editToolStripButton.Visible = False
         PrintToolStripButton.Visible = False
         reset_reshte()
-        Dim ds As New DataGridViewCellStyle
-        ds.BackColor = Color.WhiteSmoke
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = ds
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
         t1.Focus()
     End Sub
 
