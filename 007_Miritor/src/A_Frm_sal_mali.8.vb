@@ -284,9 +284,9 @@ Partial Public Class A_Frm_sal_mali
         reset()
 
 
-        Dim dtv As New DataGridViewCellStyle
-        dtv.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dtv
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
     End Sub
 
     Private Sub DataGridView1_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.Sorted
