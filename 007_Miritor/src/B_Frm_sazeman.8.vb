@@ -258,12 +258,12 @@ Partial Public Class B_Frm_sazeman
         TDeh.Clear()
         TDeh.Text = Frm_Main_payroll.ToolStripTextBox4.Text
         reset()
-        Dim dvg As New DataGridViewCellStyle
-        dvg.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dvg
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
 
-        DataGridView2.AlternatingRowsDefaultCellStyle = dvg
+        DataGridView2.AlternatingRowsDefaultCellStyle = altRowStyle
 
     End Sub
 
