@@ -279,10 +279,10 @@ Partial Public Class C_Frm_Ep_Bime
     ''' these keys.
     ''' </summary>
     Private Sub Form_Ep_Bime_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim dg As New DataGridViewCellStyle
-        dg.BackColor = Color.WhiteSmoke
-        DataGridView2.AlternatingRowsDefaultCellStyle = dg
-        DataGridView3.AlternatingRowsDefaultCellStyle = dg
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView2.AlternatingRowsDefaultCellStyle = altRowStyle
+        DataGridView3.AlternatingRowsDefaultCellStyle = altRowStyle
         Dim dt2 As New DataTable
         dt2 = objDbfunctions.FunQry("SELECT  noe_bime,mafiat_takmili FROM p_ep_bime_sarbarg where code_p ='" & SqlText(Trim(My.Forms.C_Frm_Etlate_persnel12.TextBox1.Text)) & "'  and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'  and Id in (select max(Id) FROM p_ep_bime_sarbarg where code_p ='" & SqlText(Trim(My.Forms.C_Frm_Etlate_persnel12.TextBox1.Text)) & "'  and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' )  ", ClsFunction.DataType.DataTable)
         If dt2.Rows.Count > 0 Then
