@@ -92,9 +92,9 @@ Public Class F1_Frm_estekhdam1
 
         ' Resets the search filter so later reloads start unfiltered.
         s1 = ""
-        Dim dg As New DataGridViewCellStyle
-        dg.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dg
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
 
     End Sub
