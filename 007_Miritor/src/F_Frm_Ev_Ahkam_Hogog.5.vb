@@ -51,9 +51,9 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
 
         dg_show()
         Call set_sabt()
-        Dim dg As New DataGridViewCellStyle
-        dg.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dg
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
         ' A value of -1 in i or j means no rejected cell is waiting to be reselected.
         i = -1
