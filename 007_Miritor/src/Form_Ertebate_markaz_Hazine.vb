@@ -125,9 +125,9 @@ Public Class Form_Ertebate_markaz_Hazine
         Me.DataGridView1.Columns(2).DataPropertyName = "ertabat"
 
 
-        Dim dg As New DataGridViewCellStyle
-        dg.BackColor = Color.WhiteSmoke
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = dg
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
         Try
             Me.DataGridView1.CurrentCell = Nothing
         Catch ex As Exception
