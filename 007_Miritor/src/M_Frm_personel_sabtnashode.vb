@@ -53,11 +53,11 @@ Public Class M_Frm_personel_sabtnashode
         End Try
         s1 = ""
 
-        Dim dg As DataGridViewCellStyle
+        Dim altRowStyle As DataGridViewCellStyle
 
-        dg = New DataGridViewCellStyle()
-        dg.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dg
+        altRowStyle = New DataGridViewCellStyle()
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
 
     End Sub
