@@ -297,9 +297,9 @@ Public Class K_Frm_MablagMazaya
         editToolStripButton.Visible = False
         PrintToolStripButton.Visible = False
         reset_reshte()
-        Dim dsg As New DataGridViewCellStyle
-        dsg.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dsg
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
         t1.Focus()
     End Sub
 
