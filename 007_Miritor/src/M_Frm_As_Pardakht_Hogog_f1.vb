@@ -67,9 +67,9 @@ Public Class M_Frm_As_Pardakht_Hogog_f1
 
         s1 = ""
 
-        Dim dgs As New DataGridViewCellStyle
-        dgs.BackColor = System.Drawing.Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = dgs
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = System.Drawing.Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
     End Sub
 
