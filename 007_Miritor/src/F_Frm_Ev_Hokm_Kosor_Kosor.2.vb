@@ -134,7 +134,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
                             End If
                         End If
                         kol = 0
-                        Dim ol As Integer = max_code_kosor()
+                        Dim olaviat As Integer = max_code_kosor()
 
                         Dim sql2 As New SqlCommand
                         sql2.Connection = ClsFunction.setcon()
@@ -144,7 +144,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
                         sql2.Parameters.AddWithValue("@name_kosorat", Trim(DataGridView1.Rows(i).Cells(0).Value.ToString))
                         sql2.Parameters.AddWithValue("@mablag", Val(dt1.Rows(0).Item(0).ToString))
                         sql2.Parameters.AddWithValue("@date_ejra", Trim(Me.DataGridView1.Rows(i).Cells(2).Value.ToString))
-                        sql2.Parameters.AddWithValue("@olaviat", ol)
+                        sql2.Parameters.AddWithValue("@olaviat", olaviat)
                         sql2.Parameters.AddWithValue("@sabt", 0)
                         sql2.Parameters.AddWithValue("@flag", 0)
                         sql2.Parameters.AddWithValue("@code_estekhdam", Val(Me.DataGridView1.Rows(i).Cells(4).Value.ToString))
@@ -158,7 +158,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
                         ' the next row. The cells are updated only after a successful insert.
                         Try
                             sql2.ExecuteNonQuery()
-                            Me.DataGridView1.Rows(i).Cells(3).Value = ol
+                            Me.DataGridView1.Rows(i).Cells(3).Value = olaviat
                             Me.DataGridView1.Rows(i).Cells(1).Value = Val(dt1.Rows(0).Item(0).ToString)
                         Catch ex As Exception
                         End Try
@@ -183,7 +183,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
 
                         End If
                         kol = 0
-                        Dim ol As Integer = max_code_taahodat()
+                        Dim olaviat As Integer = max_code_taahodat()
 
                         Dim sql2 As New SqlCommand
                         sql2.Connection = ClsFunction.setcon()
@@ -193,7 +193,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
                         sql2.Parameters.AddWithValue("@name_taahodat", Trim(DataGridView2.Rows(i).Cells(0).Value.ToString))
                         sql2.Parameters.AddWithValue("@mablag", Val(dt2.Rows(0).Item(0).ToString))
                         sql2.Parameters.AddWithValue("@date_ejra", Trim(Me.DataGridView2.Rows(i).Cells(2).Value.ToString))
-                        sql2.Parameters.AddWithValue("@olaviat", ol)
+                        sql2.Parameters.AddWithValue("@olaviat", olaviat)
                         sql2.Parameters.AddWithValue("@sabt", 0)
                         sql2.Parameters.AddWithValue("@flag", 0)
                         sql2.Parameters.AddWithValue("@code_estekhdam", Val(Me.DataGridView2.Rows(i).Cells(4).Value.ToString))
@@ -205,7 +205,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
                         sql2.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                         Try
                             sql2.ExecuteNonQuery()
-                            Me.DataGridView2.Rows(i).Cells(3).Value = ol
+                            Me.DataGridView2.Rows(i).Cells(3).Value = olaviat
                             Me.DataGridView2.Rows(i).Cells(1).Value = Val(dt2.Rows(0).Item(0).ToString)
                         Catch ex As Exception
                         End Try
