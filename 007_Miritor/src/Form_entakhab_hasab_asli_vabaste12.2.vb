@@ -33,22 +33,22 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
     Private Sub db_goroh_show()
 
         set_data.set_code_bank()
-        Dim S As String = ""
+        Dim shart_code_g As String = ""
         If CheckBox22.Checked = False And CheckBox22.Visible = True Then
             If Fensaro.set_narmafzar.NoeMali = 3 Then
-                S = " and code_g=7 "
+                shart_code_g = " and code_g=7 "
             Else
-                S = " and code_g=8 "
+                shart_code_g = " and code_g=8 "
             End If
         End If
         If set_narmafzar.NoeMali = 1 Then ShartCodeHesab += " code_g<>6 and "
         If set_data.salsalmali >= 1399 And set_narmafzar.NoeMali = 1 And (Miritor.Frm_KososoiyatAvamel.Visible Or D_Frm_Av_Marefi_Mazaya1.Visible Or D_Frm_Av_marefi_Taahodat_karfarma11.Visible) And CheckBox22.Visible = False Then
-            dtab = objDbfunctions.FunQry("select * from  code_hasabF(" & set_data.id_salmali & ",'" & set_data.code_dy & "')  where " & ShartCodeHesab & " salmali  =" & set_data.id_salmali & "  " & s1 & s2 & s5 & S & " and code_g=8  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
+            dtab = objDbfunctions.FunQry("select * from  code_hasabF(" & set_data.id_salmali & ",'" & set_data.code_dy & "')  where " & ShartCodeHesab & " salmali  =" & set_data.id_salmali & "  " & s1 & s2 & s5 & shart_code_g & " and code_g=8  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
         Else
             If set_data.salsalmali >= 1399 And set_narmafzar.NoeMali = 1 And CheckBox22.Visible = False Then
-                dtab = objDbfunctions.FunQry("select * from  code_hasabF(" & set_data.id_salmali & ",'" & set_data.code_dy & "')  where " & ShartCodeHesab & " salmali  =" & set_data.id_salmali & "  " & s1 & s2 & s5 & S & "  and code_g<>8 and   code_g<>7 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
+                dtab = objDbfunctions.FunQry("select * from  code_hasabF(" & set_data.id_salmali & ",'" & set_data.code_dy & "')  where " & ShartCodeHesab & " salmali  =" & set_data.id_salmali & "  " & s1 & s2 & s5 & shart_code_g & "  and code_g<>8 and   code_g<>7 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
             Else
-                dtab = objDbfunctions.FunQry("select * from  code_hasabF(" & set_data.id_salmali & ",'" & set_data.code_dy & "')  where " & ShartCodeHesab & " salmali  =" & set_data.id_salmali & "  " & s1 & s2 & s5 & S & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
+                dtab = objDbfunctions.FunQry("select * from  code_hasabF(" & set_data.id_salmali & ",'" & set_data.code_dy & "')  where " & ShartCodeHesab & " salmali  =" & set_data.id_salmali & "  " & s1 & s2 & s5 & shart_code_g & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
             End If
         End If
 
