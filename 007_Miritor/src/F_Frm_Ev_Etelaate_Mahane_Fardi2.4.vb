@@ -183,16 +183,16 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
     End Sub
 
     Private Sub validatecell(ByVal sender As Object, ByVal e As KeyPressEventArgs)
-        Dim y As Integer
+        Dim namotabar As Integer
 
         ' Only Enter (13), Backspace (8) and digits get through. A minus sign or decimal point is
         ' swallowed, so typed amounts are whole and non-negative.
         If Not (Asc(e.KeyChar) = 13 OrElse Asc(e.KeyChar) = 8 OrElse IsNumeric(e.KeyChar)) Then
-            y = 1
+            namotabar = 1
         Else
-            y = 0
+            namotabar = 0
         End If
-        If y <> 0 Then
+        If namotabar <> 0 Then
             e.Handled = True
         End If
     End Sub
