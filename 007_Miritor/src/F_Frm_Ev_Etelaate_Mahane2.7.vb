@@ -96,16 +96,16 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End Try
     End Sub
     Private Sub validatecell(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim dd As Integer
+        Dim namotabar As Integer
         ' Enter (13), Backspace (8) and digits always pass; "." passes only in column 14, and
         ' every other key is swallowed.
         If Asc(e.KeyChar) = 13 OrElse Asc(e.KeyChar) = 8 OrElse IsNumeric(e.KeyChar) = True Then
-            dd = 0
+            namotabar = 0
         Else
-            dd = 1
+            namotabar = 1
         End If
 
-        If dd <> 0 Then
+        If namotabar <> 0 Then
             If DataGridView1.CurrentCell.ColumnIndex = 14 Then
                 If e.KeyChar <> "." Then
                     e.Handled = True
