@@ -208,20 +208,20 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
     ''' </summary>
     Private Sub validatecell(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
-        Dim fla As Int32
+        Dim namotabar As Int32
 
         If (Asc(e.KeyChar) = &HD Or Asc(e.KeyChar) = &H8) Then
-            fla = 0
+            namotabar = 0
 
         ElseIf (IsNumeric(e.KeyChar)) Then
-            fla = 0
+            namotabar = 0
 
         Else
-            fla = 1
+            namotabar = 1
 
         End If
 
-        If (fla = 1) Then
+        If (namotabar = 1) Then
             e.Handled = True
         End If
     End Sub
