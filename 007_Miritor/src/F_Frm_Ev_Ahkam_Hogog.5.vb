@@ -252,15 +252,15 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
     ''' slashes are inserted later in CellEndEdit.
     ''' </summary>
     Private Sub validatecell(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim isValid As Integer
+        Dim namotabar As Integer
         If Asc(e.KeyChar) = Keys.Enter _
         OrElse Asc(e.KeyChar) = 8 OrElse IsNumeric(e.KeyChar) Then
-            isValid = 0
+            namotabar = 0
 
         Else
-            isValid = 1
+            namotabar = 1
         End If
-        If isValid = 1 Then
+        If namotabar = 1 Then
             e.Handled = True
         End If
     End Sub
