@@ -87,10 +87,10 @@ Partial Class F_Frm_Ev_Ahkam
 
         End If
 
-        Dim D As DataTable
+        Dim dt_hokm As DataTable
         DTEstan = New DataTable
         Dim tedad_deh As Integer = 0
-        D = New DataTable
+        dt_hokm = New DataTable
         Dim noe_kar As Integer = 0
         Dim code_estekhdam As Integer = 0
         Dim tarikh_ejra2, hogog As String
@@ -102,13 +102,13 @@ Partial Class F_Frm_Ev_Ahkam
 
         Dim hogogSolaye, hogogmoabna, taalol, Fozolozat, SarparastiKhanevar, EzafehKar, Fogozolozat, Taklif, sayer, aezafekar, moghimibih As Decimal
 
-        D = objDbfunctions.FunQry("SELECT date_ejra,NoeKar,date_atabar, code_estekhdam,TedadDeh FROM p_Ev_Ahkam_Moshakhasat_show where  code_p=N'" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "'  and  sh_hokm =N'" & code_Sh & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
-        If D.Rows.Count > 0 Then
-            mah_a = Trim(D.Rows(0).Item(0).ToString)
-            noe_kar = Val(D.Rows(0).Item(1).ToString)
-            code_estekhdam = Val(D.Rows(0).Item("code_estekhdam").ToString)
-            tedad_deh = Val(D.Rows(0).Item("TedadDeh").ToString)
-            sal = Trim(D.Rows(0).Item(0).ToString).Substring(0, 4)
+        dt_hokm = objDbfunctions.FunQry("SELECT date_ejra,NoeKar,date_atabar, code_estekhdam,TedadDeh FROM p_Ev_Ahkam_Moshakhasat_show where  code_p=N'" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "'  and  sh_hokm =N'" & code_Sh & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        If dt_hokm.Rows.Count > 0 Then
+            mah_a = Trim(dt_hokm.Rows(0).Item(0).ToString)
+            noe_kar = Val(dt_hokm.Rows(0).Item(1).ToString)
+            code_estekhdam = Val(dt_hokm.Rows(0).Item("code_estekhdam").ToString)
+            tedad_deh = Val(dt_hokm.Rows(0).Item("TedadDeh").ToString)
+            sal = Trim(dt_hokm.Rows(0).Item(0).ToString).Substring(0, 4)
         End If
 
         Dim D21 As DataTable
@@ -365,9 +365,9 @@ Partial Class F_Frm_Ev_Ahkam
             End Try
             repttt.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
 
-            If D.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(D.Rows(0).Item(2).ToString.Trim)) = True Then
+            If dt_hokm.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_hokm.Rows(0).Item(2).ToString.Trim)) = True Then
 
-                repttt.SetParameterValue("mahb", D.Rows(0).Item(2).ToString.Trim)
+                repttt.SetParameterValue("mahb", dt_hokm.Rows(0).Item(2).ToString.Trim)
 
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/" & "12" & "/" & "30")) = True Then
@@ -434,9 +434,9 @@ Partial Class F_Frm_Ev_Ahkam
             End Try
             reptt.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
 
-            If D.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(D.Rows(0).Item(2).ToString.Trim)) = True Then
+            If dt_hokm.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_hokm.Rows(0).Item(2).ToString.Trim)) = True Then
 
-                reptt.SetParameterValue("mahb", D.Rows(0).Item(2).ToString.Trim)
+                reptt.SetParameterValue("mahb", dt_hokm.Rows(0).Item(2).ToString.Trim)
 
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/" & "12" & "/" & "30")) = True Then
