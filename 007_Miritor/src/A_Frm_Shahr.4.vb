@@ -144,16 +144,16 @@ Partial Public Class A_Frm_Shahr
         Dim kelid_shahr As String = Trim(TextboxX_fensaroAll10.Text) & "~" & Trim(TextboxX_fensaroAll11.Text) & "~" & Trim(TextboxX_fensaroAll6.Text)
         ' Doubling single quotes keeps the key inside the N'' literal.
         kelid_shahr = kelid_shahr.Replace("'", "''")
-        Dim q As String
+        Dim qry As String
         ' Each table's three codes are cast and joined the same way and compared as one string.
         ' Unlike the Val-based checks, the codes here are trimmed text, so the input must match
         ' the stored digits exactly.
-        q = "select code_keshvar as code_keshvar from p_ep_adres where cast(code_keshvar as nvarchar(200))+'~'+cast(code_ostan as nvarchar(200))+'~'+cast(code_shahr as nvarchar(200))=N'" & kelid_shahr & "' "
-        q = q & "union select code_keshvar as code_keshvar from p_ep_tahsilat where cast(code_keshvar as nvarchar(200))+'~'+cast(code_ostan as nvarchar(200))+'~'+cast(code_shahr as nvarchar(200))=N'" & kelid_shahr & "' "
-        q = q & "union select code_keshvar_sodor as code_keshvar from p_etlate_persnel where cast(code_keshvar_sodor as nvarchar(200))+'~'+cast(code_ostan_sodor as nvarchar(200))+'~'+cast(code_shahr_sodor as nvarchar(200))=N'" & kelid_shahr & "' "
-        q = q & "union select code_keshvar_tavalod as code_keshvar from p_etlate_persnel where cast(code_keshvar_tavalod as nvarchar(200))+'~'+cast(code_ostan_tavalod as nvarchar(200))+'~'+cast(code_shahr_tavalod as nvarchar(200))=N'" & kelid_shahr & "' "
+        qry = "select code_keshvar as code_keshvar from p_ep_adres where cast(code_keshvar as nvarchar(200))+'~'+cast(code_ostan as nvarchar(200))+'~'+cast(code_shahr as nvarchar(200))=N'" & kelid_shahr & "' "
+        qry = qry & "union select code_keshvar as code_keshvar from p_ep_tahsilat where cast(code_keshvar as nvarchar(200))+'~'+cast(code_ostan as nvarchar(200))+'~'+cast(code_shahr as nvarchar(200))=N'" & kelid_shahr & "' "
+        qry = qry & "union select code_keshvar_sodor as code_keshvar from p_etlate_persnel where cast(code_keshvar_sodor as nvarchar(200))+'~'+cast(code_ostan_sodor as nvarchar(200))+'~'+cast(code_shahr_sodor as nvarchar(200))=N'" & kelid_shahr & "' "
+        qry = qry & "union select code_keshvar_tavalod as code_keshvar from p_etlate_persnel where cast(code_keshvar_tavalod as nvarchar(200))+'~'+cast(code_ostan_tavalod as nvarchar(200))+'~'+cast(code_shahr_tavalod as nvarchar(200))=N'" & kelid_shahr & "' "
         Dim dt As New DataTable
-        dt = objDbfunctions.FunQry(q, ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
         ' Delete is only switched on here, and only when no address, education or personnel row
         ' uses the city. Otherwise Delete keeps whatever state it had before.
         If dt.Rows.Count < 1 Then
