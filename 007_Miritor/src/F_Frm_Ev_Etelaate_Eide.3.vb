@@ -158,7 +158,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
 
         Else
             'در حالت شروع مجدد تعداد کل ریکوردها محاسبه می شود
-            Dim tmp As String = "  SELECT     'ّFalse' as Entekhab , " & _
+            Dim qry As String = "  SELECT     'ّFalse' as Entekhab , " & _
                                          " p_M_Mohasebe_Eydi.code_p, " & _
                                          " p_M_Mohasebe_Eydi.Karkard, p_M_Mohasebe_Eydi.Mablag, p_M_Mohasebe_Eydi.Maliayat, p_M_Mohasebe_Eydi.KhalasPay,  " & _
                                          " p_etlate_persnel.name_p + ' ' + p_etlate_persnel.family_p AS Name_p ," & _
@@ -173,7 +173,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             ' entitled-leave days up to the chosen month, plus sick leave capped at 3 per record.
             ' For example, records of 5 and 2 sick days add 3 + 2 = 5. New rows start with bonus,
             ' tax and net pay at 0.
-            tmp = tmp _
+            qry = qry _
                                         & " union" & _
                                             " SELECT  'False' as Entekhab , " & _
                                          " code_p, " & _
@@ -197,7 +197,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
                                          " from  p_M_Mohasebe_EydiSarbarg where " & _
                                         "   code_estakhdam='" & Replace(t1.Text, "'", "''") & "'  and sal_jari='" & Replace(t3.Text, "'", "''") & "' ) ) " & _
                                          " order by code_p "
-            dt0 = objDbfunctions.FunQry(tmp, DataType.DataTable)
+            dt0 = objDbfunctions.FunQry(qry, DataType.DataTable)
         End If
 
         ' Nothing is written when no staff qualify. The header row is only inserted after at least
