@@ -137,11 +137,11 @@ Public Class B_Frm_Mashagel
     Private Function delete_chek() As Boolean
         Dim bl As Boolean = False
         Dim dt As New DataTable
-        Dim s As String = ""
-        s = " SELECT code_shogl FROM p_ep_famil where code_shogl=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
-        s &= "union SELECT code_shogle FROM p_Ev_Ahkam_Moshakhasat where code_shogle=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
-        If s <> "" Then
-            dt = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        Dim qry As String = ""
+        qry = " SELECT code_shogl FROM p_ep_famil where code_shogl=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
+        qry &= "union SELECT code_shogle FROM p_Ev_Ahkam_Moshakhasat where code_shogle=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
+        If qry <> "" Then
+            dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return bl
