@@ -15,12 +15,12 @@ Partial Public Class A_Frm_Etelaate_Maliat
     Private Function delete_jadvale_maliati_chek() As Boolean
         delete_jadvale_maliati_chek = False
         Dim dt1 As New DataTable
-        Dim s As String = ""
+        Dim qry As String = ""
         ' Val keeps only the leading number: "12abc" becomes 12 and "" becomes 0.
-        s = "SELECT code_p FROM p_jadvale_peyvast where code_makhfi = '" & Val(TextboxX_chekadAll3.Text) & _
+        qry = "SELECT code_p FROM p_jadvale_peyvast where code_makhfi = '" & Val(TextboxX_chekadAll3.Text) & _
         "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   "
-        If s <> "" Then
-            dt1 = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        If qry <> "" Then
+            dt1 = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
