@@ -125,24 +125,24 @@ Partial Public Class B_Frm_sazeman
     Private Function delete_sazeman_chek() As Boolean
         delete_sazeman_chek = False
         Dim dt As New DataTable
-        Dim s As String = ""
-        s = "SELECT code_sazeman FROM p_bank where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        Dim qry As String = ""
+        qry = "SELECT code_sazeman FROM p_bank where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
         ' UNION merges duplicate codes. Only whether any row comes back matters.
-        s = s & " union SELECT code_sazeman FROM p_etelaate_maliat where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_sazeman FROM p_kargah where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_sazeman FROM p_ep_Bank where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_sazeman FROM p_av_moarefi_kosorat where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_sazeman FROM p_av_moarefi_taahodat where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_sazeman FROM p_av_moarefi_vam where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_sazeman FROM p_etelaate_maliat where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_sazeman FROM p_kargah where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_sazeman FROM p_ep_Bank where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_sazeman FROM p_av_moarefi_kosorat where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_sazeman FROM p_av_moarefi_taahodat where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_sazeman FROM p_av_moarefi_vam where code_sazeman='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
 
         ' p_Ev_Ahkam_Sayer refers to organisations through three separate columns, so each column
         ' is checked.
-        s = s & " union SELECT code_bimedarmani FROM p_Ev_Ahkam_Sayer where code_bimedarmani='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_bimedana FROM p_Ev_Ahkam_Sayer where code_bimedana='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        s = s & " union SELECT code_bimealborz FROM p_Ev_Ahkam_Sayer where code_bimealborz='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        ' s is always filled above, so the query always runs.
-        If Not s = "" Then
-            dt = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        qry = qry & " union SELECT code_bimedarmani FROM p_Ev_Ahkam_Sayer where code_bimedarmani='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_bimedana FROM p_Ev_Ahkam_Sayer where code_bimedana='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        qry = qry & " union SELECT code_bimealborz FROM p_Ev_Ahkam_Sayer where code_bimealborz='" & Val(TextboxX_chekadAll7.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        ' qry is always filled above, so the query always runs.
+        If Not qry = "" Then
+            dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
