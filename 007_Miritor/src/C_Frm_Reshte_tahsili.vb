@@ -156,16 +156,16 @@ Public Class C_Frm_Reshte_tahsili
         Dim tah_dt As New DataTable
 
 
-        Dim sq As String = ""
-        sq = "SELECT code_reshte FROM p_ep_tahsilat where code_reshte='" & Val(TextBox1.Text) & "' and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  "
+        Dim qry As String = ""
+        qry = "SELECT code_reshte FROM p_ep_tahsilat where code_reshte='" & Val(TextBox1.Text) & "' and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  "
 
-        If sq = "" Then
+        If qry = "" Then
 
 
         Else
 
 
-            tah_dt = objDbfunctions.FunQry(sq, ClsFunction.DataType.DataTable)
+            tah_dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If tah_dt.Rows.Count > 0 Then
                 ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return False
