@@ -127,10 +127,10 @@ Public Class C_Frm_madarek
     Private Function delet_chek() As Boolean
         delet_chek = False
         Dim dttmp1 As New DataTable
-        Dim s As String = ""
-        s = "SELECT code_madrak FROM p_ep_tahsilat where code_madrak ='" & Val(Me.TextBox1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
-        If s <> "" Then
-            dttmp1 = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        Dim qry As String = ""
+        qry = "SELECT code_madrak FROM p_ep_tahsilat where code_madrak ='" & Val(Me.TextBox1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        If qry <> "" Then
+            dttmp1 = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
 
             If dttmp1.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
