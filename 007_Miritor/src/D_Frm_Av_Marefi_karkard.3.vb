@@ -171,10 +171,10 @@ Partial Public Class D_Frm_Av_Marefi_karkard
     Private Function delete_karkard_chek() As Boolean
         delete_karkard_chek = False
         Dim dt_kh As New DataTable
-        Dim s As String = ""
-        s = "SELECT name_karkard FROM p_av_karkard_khososiat where name_karkard =N'" & Trim(TextBox2.Tag).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
-        If s <> "" Then
-            dt_kh = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        Dim qry As String = ""
+        qry = "SELECT name_karkard FROM p_av_karkard_khososiat where name_karkard =N'" & Trim(TextBox2.Tag).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
+        If qry <> "" Then
+            dt_kh = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt_kh.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمي باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
