@@ -260,10 +260,10 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
     Private Function delete_chek() As Boolean
         delete_chek = False
         Dim dt As New DataTable
-        Dim s As String = ""
-        s = "SELECT name_kosorat FROM p_av_kosorat_khososiat where name_kosorat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
-        If s <> "" Then
-            dt = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        Dim qry As String = ""
+        qry = "SELECT name_kosorat FROM p_av_kosorat_khososiat where name_kosorat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
+        If qry <> "" Then
+            dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 PMsgBox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمي باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
