@@ -229,10 +229,10 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
     Private Function delete_chek() As Boolean
         delete_chek = False
         Dim dt As New DataTable
-        Dim s As String = ""
-        s = "SELECT name_taahodat FROM p_av_taahodat_khososiat where name_taahodat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'      and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  "
-        If s <> "" Then
-            dt = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        Dim qry As String = ""
+        qry = "SELECT name_taahodat FROM p_av_taahodat_khososiat where name_taahodat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'      and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  "
+        If qry <> "" Then
+            dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمي باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
