@@ -430,14 +430,14 @@ Public Class F_Frm_Ev_Anvae_Hokm
     End Sub
     Private Function delete_chek() As Boolean
         delete_chek = False
-        Dim s As String = ""
+        Dim qry As String = ""
         Dim dt_h As New DataTable
 
-        s = "SELECT name_hokm FROM p_Ev_Ahkam_Moshakhasat where name_hokm =N'" & Replace(Trim(t1.Text), "'", "''") & "'" & _
+        qry = "SELECT name_hokm FROM p_Ev_Ahkam_Moshakhasat where name_hokm =N'" & Replace(Trim(t1.Text), "'", "''") & "'" & _
                      "      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
         'كنترل قبل از حذف
-        If Not s = "" Then
-            dt_h = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        If Not qry = "" Then
+            dt_h = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt_h.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمي باشد", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
