@@ -59,10 +59,10 @@ Public Class D_Frm_Av_Sanavat_Tarikh
                     cmd.CommandType = CommandType.Text
                     If dt.Rows.Count < 1 Then
                         cmd.CommandText = " insert into p_av_sanavat_tarikh(tarikh,code_p)values(@tarikh,@code_p)"
-                        cmd.Parameters.AddWithValue("@code_p", CStr(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)))
+                        cmd.Parameters.AddWithValue("@code_p", Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString))
                     Else
                         cmd.CommandText = " update p_av_sanavat_tarikh set tarikh=@tarikh where code_p = @code_p "
-                        cmd.Parameters.AddWithValue("@code_p", CStr(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)))
+                        cmd.Parameters.AddWithValue("@code_p", Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString))
                     End If
                     cmd.Parameters.AddWithValue("@tarikh", Trim(DataGridView1.CurrentCell.Value.ToString))
                     cmd.ExecuteNonQuery()
@@ -726,7 +726,7 @@ Public Class D_Frm_Av_Sanavat_Tarikh
                 cmd.Connection = setcon()
                 cmd.CommandType = CommandType.Text
                 cmd.CommandText = " if exists(select code_p from p_av_sanavat_tarikh where code_p = @code_p) update p_av_sanavat_tarikh set tarikh=@tarikh where code_p = @code_p else insert into p_av_sanavat_tarikh(tarikh,code_p)values(@tarikh,@code_p)"
-                cmd.Parameters.AddWithValue("@code_p", CStr(Trim(DataGridView1.Rows(i).Cells(0).Value.ToString)))
+                cmd.Parameters.AddWithValue("@code_p", Trim(DataGridView1.Rows(i).Cells(0).Value.ToString))
                 cmd.Parameters.AddWithValue("@tarikh", tarikh_baraye_kopi)
 
                 Try
