@@ -27,12 +27,12 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     rep.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
                     ' The combo index is zero-based, so index 0 gives month 1.
                     rep.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
-                    rep.SetParameterValue("estakhdam", CStr(Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text)))
+                    rep.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
                     ' When NoeMali is 3, the organization is the village council named in TDeh.
                     If NoeMali = 3 Then
                         rep.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
                     Else
-                        rep.SetParameterValue("shercat", CStr(Trim(name_shercat)))
+                        rep.SetParameterValue("shercat", Trim(name_shercat))
                     End If
                     ' A checked CheckBx2 leaves the issue date blank.
                     If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
