@@ -80,7 +80,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                             G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(code_p), Trim(t7.Text), Mid(date_jari, 1, 4), Val(Mid(date_jari, 6, 2)).ToString, Val(t1.Text), olaviat)
                             G_Frm_M_gozaresh_Hogog_M0A.sabt_moavge()
                         End If
-                        date_jari = CStr(Mid(date_jari, 1, 4) & "/" & Mid(date_jari, 6, 2) & "/10")
+                        date_jari = Mid(date_jari, 1, 4) & "/" & Mid(date_jari, 6, 2) & "/10"
 
                         Dim newDate As Date = DateAdd(DateInterval.Month, 1, CDate(shamsi_to_miliadi.tabdil(date_jari)))
 
