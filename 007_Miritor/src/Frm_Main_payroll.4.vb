@@ -79,7 +79,7 @@ out:
         End Try
 
         ' Only the first row of shercat is read. An empty table turns the flag off.
-        dt = CType(objDbfunctions.FunQry_sys("select SabtHogogBadonSanadMAhGAbl from  shercat ", ClsFunction.DataType.DataTable), System.Data.DataTable)
+        dt = objDbfunctions.FunQry_sys("select SabtHogogBadonSanadMAhGAbl from  shercat ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             If dt.Rows(0).Item(0) = True Then
                 SabtHogogBadonSanadMAhGAbl = True
@@ -101,7 +101,7 @@ out:
         ' Picks the fiscal year whose start date shoro begins with that year, limited to the
         ' current code_a, code_sh, code_b, code_da and code_dy. Only the first row is used. With
         ' no match, id_salmali and both labels keep their previous values.
-        dt = CType(objDbfunctions.FunQry(" SELECT code,name FROM p_sal_mali where substring(shoro,1,4)='" & s & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", ClsFunction.DataType.DataTable), System.Data.DataTable)
+        dt = objDbfunctions.FunQry(" SELECT code,name FROM p_sal_mali where substring(shoro,1,4)='" & s & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             id_salmali = Val(dt.Rows(0).Item(0).ToString)
             ' Runs only when a fiscal year was found, and only after id_salmali has been set from
@@ -184,7 +184,7 @@ out:
 
         ' Re-reads the selected fiscal year on every tick. If another user deletes that year, or
         ' id_salmali is 0, both fiscal-year labels are blanked instead of showing a stale name.
-        dt = CType(objDbfunctions.FunQry(" SELECT code, name FROM p_sal_mali where    code ='" & id_salmali & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable), System.Data.DataTable)
+        dt = objDbfunctions.FunQry(" SELECT code, name FROM p_sal_mali where    code ='" & id_salmali & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             id_salmali = Val(dt.Rows(0).Item(0).ToString)
             ToolStripTextBox5.Text = "سال مالی :" & Trim(dt.Rows(0).Item(1).ToString)
@@ -520,7 +520,7 @@ out:
         ' Confirms the selected fiscal year still exists before opening settings, because another
         ' user may have deleted it after this window loaded it.
         Dim dtt As New DataTable
-        dtt = CType(objDbfunctions.FunQry("Select code from p_sal_mali where code ='" & id_salmali & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'        and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable), System.Data.DataTable)
+        dtt = objDbfunctions.FunQry("Select code from p_sal_mali where code ='" & id_salmali & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'        and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
         If dtt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, "سال مالی انتخاب شده توسط کاربر دیگری حذف شده است", "خطا", _
                MessageBoxButtons.OK, _
