@@ -18,13 +18,13 @@ Partial Public Class Form_tarif_hasab
             TextBoxX1.Focus()
             Exit Sub
         End If
-        Dim b As DataTable
+        Dim dt_boje As DataTable
         Dim strtmp As String = ""
         strtmp = "select code_k from budje_pishnahadi_daramad where (mab_boje_p>'0' or mab_boje_m>'0' or mab_boje_motamem_p>'0' or mab_boje_motamem>'0') and   code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & code_t & "'  and code_t2='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
         strtmp &= " union select code_k from budje_pishnahadi_hazinejari where (mab_pishnadi>'0' or mab_mosavab>'0' or mab_motamem>'0' or mab_motamem_p>'0') and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & code_t & "'  and code_t2='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
         strtmp &= " union select code_k from budje_pishnahadi_hazineomrani_manabetamin where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & code_t & "'  and code_t2='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
         strtmp &= " union select code_k from boje_kol where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & code_t & "'  and code_t2='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and sum_mande <> 0 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
-        b = objDbfunctions.FunQry(strtmp, ClsFunction.DataType.DataTable)
+        dt_boje = objDbfunctions.FunQry(strtmp, ClsFunction.DataType.DataTable)
         Dim dtab3 As DataTable
         dtab3 = objDbfunctions.FunQry("select code_h from sanad2 where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & code_t & "'  and   code_t2='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
         Dim dtab1 As DataTable
@@ -49,7 +49,7 @@ Partial Public Class Form_tarif_hasab
             TextBoxX1.Focus()
             Exit Sub
         End If
-        If b.Rows.Count > 0 Then
+        If dt_boje.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در بودجه استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             TextBoxX1.Focus()
             Exit Sub
