@@ -6,7 +6,7 @@ Partial Public Class Form_tarif_hasab
 #Region "m_codeHesab"
     Private Sub del_m()
         Dim goal1, tafsili_1, daramad_1, daramad_daramad As New DataTable
-        Dim qu As String
+        Dim qry As String
         Dim code_m_safe As String
 
         If Trim(TextBoxX1.Text) = "" Then
@@ -46,9 +46,9 @@ Partial Public Class Form_tarif_hasab
         daramad_1 = objDbfunctions.FunQry("select code_h,code_s from sanad2 where code_kd='" & code_k & "'and " & _
        "code_gd='" & code_g & "'and code_md='" & code_m_safe & _
        "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-        qu = ""
+        qry = ""
 
-        qu = " select code_g_daryaftkonande" & _
+        qry = " select code_g_daryaftkonande" & _
        " from daryaft1" & _
        " where code_k_daryaftkonande='" & code_k & "'and code_g_daryaftkonande='" & code_g & "'" & _
          "and    code_m_daryaftkonande='" & code_m_safe & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
@@ -101,15 +101,15 @@ Partial Public Class Form_tarif_hasab
             TextBoxX1.Focus()
             Return
         End If
-        daramad_daramad = objDbfunctions.FunQry(qu, ClsFunction.DataType.DataTable)
+        daramad_daramad = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
         If daramad_daramad.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم دریافت استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             TextBoxX1.Focus()
             Return
         End If
-        qu = ""
-        qu = " select '1' from p_av_moarefi_kosorat" & _
+        qry = ""
+        qry = " select '1' from p_av_moarefi_kosorat" & _
                  " where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m_safe & "'" & _
                  "and  code_t =0  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & _
                  "  union select '2' from p_av_moarefi_mazaya" & _
@@ -138,7 +138,7 @@ Partial Public Class Form_tarif_hasab
                  "and  code_talalhasabh =0  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
 
         Dim dt As New DataTable
-        dt = objDbfunctions.FunQry(qu, ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TextBoxX1.Focus()
