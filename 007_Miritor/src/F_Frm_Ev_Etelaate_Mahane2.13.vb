@@ -69,7 +69,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
         '**************************************************************** 
 
-        Dim h As New DataTable
+        Dim dtuser As New DataTable
         If DataGridView1.Rows.Count < 2 Then
             Pmsgbox.ShowMessage(1, "فرم فوق خالی می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -90,21 +90,21 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید محاسبه حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
         Filter = ""
-        h = objDbfunctions.FunQry_sys("select max(Sath) from UserD where    Id='" & set_data.code_karbar & "' and Sath>'0'  ", ClsFunction.DataType.DataTable)
-        If h.Rows.Count > 0 Then
-            If Val(h.Rows(0).Item(0).ToString) = 5 Then
+        dtuser = objDbfunctions.FunQry_sys("select max(Sath) from UserD where    Id='" & set_data.code_karbar & "' and Sath>'0'  ", ClsFunction.DataType.DataTable)
+        If dtuser.Rows.Count > 0 Then
+            If Val(dtuser.Rows(0).Item(0).ToString) = 5 Then
                 Filter = Filter & " and code_dy in( select  code_dy from Fensaro_SysAll.dbo.UserD where Id='" & set_data.code_karbar & "' and  p_Ev_Etelaate_Mahane.code_a=code_a and p_Ev_Etelaate_Mahane.code_sh=code_sh and p_Ev_Etelaate_Mahane.code_b=code_b and p_Ev_Etelaate_Mahane.code_da=code_da and p_Ev_Etelaate_Mahane.code_dy=code_dy  ) "
             End If
-            If Val(h.Rows(0).Item(0).ToString) = 4 Then
+            If Val(dtuser.Rows(0).Item(0).ToString) = 4 Then
                 Filter = Filter & " and code_da in( select  code_da from Fensaro_SysAll.dbo.UserD where Id='" & set_data.code_karbar & "' and  p_Ev_Etelaate_Mahane.code_a=code_a and p_Ev_Etelaate_Mahane.code_sh=code_sh and p_Ev_Etelaate_Mahane.code_b=code_b and p_Ev_Etelaate_Mahane.code_da=code_da   ) "
             End If
-            If Val(h.Rows(0).Item(0).ToString) = 3 Then
+            If Val(dtuser.Rows(0).Item(0).ToString) = 3 Then
                 Filter = Filter & " and code_b in( select  code_b from Fensaro_SysAll.dbo.UserD where Id='" & set_data.code_karbar & "' and  p_Ev_Etelaate_Mahane.code_a=code_a and p_Ev_Etelaate_Mahane.code_sh=code_sh and p_Ev_Etelaate_Mahane.code_b=code_b    ) "
             End If
-            If Val(h.Rows(0).Item(0).ToString) = 2 Then
+            If Val(dtuser.Rows(0).Item(0).ToString) = 2 Then
                 Filter = Filter & " and code_sh in( select  code_sh from Fensaro_SysAll.dbo.UserD where Id='" & set_data.code_karbar & "' and  p_Ev_Etelaate_Mahane.code_a=code_a and p_Ev_Etelaate_Mahane.code_sh=code_sh   ) "
             End If
-            If Val(h.Rows(0).Item(0).ToString) = 1 Then
+            If Val(dtuser.Rows(0).Item(0).ToString) = 1 Then
                 Filter = Filter & " and code_a in( select  code_a from Fensaro_SysAll.dbo.UserD where Id='" & set_data.code_karbar & "' and  p_Ev_Etelaate_Mahane.code_a=code_a   ) "
             End If
         End If
