@@ -22,7 +22,7 @@ Partial Public Class Frm_main
         ' With no cheque books the method returns before the loop and shows no message.
         If dtsetup.Rows.Count < 1 Then Exit Sub
         Dim i As Double = 0
-        Dim m As Double
+        Dim max_r As Double
         Dim k As Double = 0
         Dim n As Double
         For i = 0 To dtsetup.Rows.Count - 1
@@ -52,9 +52,9 @@ Partial Public Class Frm_main
 " SELECT max(r) FROM moror_dasta_chek where  code_d=@code_d and  code_gb=@code_gb and code_kb=@code_kb and code_mb=@code_mb  and code_tb=@code_tb    and code_t2b=@code_t2b   and  salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy" _
      , dtsetup.Rows(i), Nothing)
                     If dtmax.Rows.Count > 0 Then
-                        m = Val(dtmax.Rows(0).Item(0).ToString)
+                        max_r = Val(dtmax.Rows(0).Item(0).ToString)
                     Else
-                        m = 0
+                        max_r = 0
                     End If
                     Dim cm As New SqlCommand
 
@@ -76,7 +76,7 @@ Partial Public Class Frm_main
                     ' compared its ToString text.
                     cm.Parameters.AddWithValue("@sh_chek", k)
                     cm.Parameters.AddWithValue("@salmali", dtsetup.Rows(i).Item("salmali").ToString.Trim)
-                    cm.Parameters.AddWithValue("@r", m + 1)
+                    cm.Parameters.AddWithValue("@r", max_r + 1)
 
                     cm.Parameters.AddWithValue("@code_a", dtsetup.Rows(i).Item("code_a").ToString.Trim)
                     cm.Parameters.AddWithValue("@code_sh", dtsetup.Rows(i).Item("code_sh").ToString.Trim)
