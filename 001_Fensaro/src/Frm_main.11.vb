@@ -29,12 +29,12 @@ Partial Public Class Frm_main
 
             ' Val reads only the leading number, so a blank or non-numeric sh_sh or sh_pa becomes
             ' 0.
-            Dim ss As Double = Val(dtsetup.Rows(i).Item("sh_sh").ToString)
-            Dim sp As Double = Val(dtsetup.Rows(i).Item("sh_pa").ToString)
+            Dim sh_aval As Double = Val(dtsetup.Rows(i).Item("sh_sh").ToString)
+            Dim sh_akhar As Double = Val(dtsetup.Rows(i).Item("sh_pa").ToString)
 
             ' Both ends are included. If sh_sh is greater than sh_pa, this book is skipped without
             ' any message.
-            For k = ss To sp
+            For k = sh_aval To sh_akhar
 
                 ' The lookup matches on the book, the ledger codes, the fiscal year and the five
                 ' unit codes. A number already registered under the same key is left alone.
