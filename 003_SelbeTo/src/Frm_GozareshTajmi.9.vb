@@ -7,7 +7,7 @@ Partial Public Class Frm_GozareshTajmi
         Dim i As Integer = 1
         Dim CoTafrigRep As New amar
         CoTafrigRep.Tables("tafrig").Rows.Clear()
-        Dim q1, q2, q3 As Double
+        Dim jam_kol, jam_jari, jam_omrani As Double
         Dim j As Integer
 
         Dim k, c1Sum, c2, c3 As Double
@@ -27,14 +27,14 @@ Partial Public Class Frm_GozareshTajmi
                 ' development, total), 8 the running row number and 9/10 the revenue and spending
                 ' codes. Both sides share rows by position.
                 CoTafrigRep.Tables("tafrig").Rows.Add(Trim(dt.Rows(j)(0).ToString), Val(dt.Rows(j)(1).ToString), Val(dt.Rows(j)(2).ToString), Val(dt.Rows(j)(3).ToString), "", 0, 0, 0, i, Trim(dt.Rows(j)(4).ToString), "")
-                q1 = q1 + Val(dt.Rows(j)(1).ToString)
-                q2 = q2 + Val(dt.Rows(j)(2).ToString)
-                q3 = q3 + Val(dt.Rows(j)(3).ToString)
+                jam_kol = jam_kol + Val(dt.Rows(j)(1).ToString)
+                jam_jari = jam_jari + Val(dt.Rows(j)(2).ToString)
+                jam_omrani = jam_omrani + Val(dt.Rows(j)(3).ToString)
                 i = i + 1
                 sum_k_daramad = sum_k_daramad + Val(dt.Rows(j)(1).ToString)
 
             Next
-            CoTafrigRep.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", q1, q2, q3, "", 0, 0, 0, i, "", "")
+            CoTafrigRep.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", jam_kol, jam_jari, jam_omrani, "", 0, 0, 0, i, "", "")
             i = i + 1
 
             dt = objDbfunctions.FunQry("select sum (mab_pishnadi) from budje_pishnahadi_hazinejari_show where   salmali=" & Val(set_data.id_salmali) & "  " & ClsFunction.SetSelectDeh("budje_pishnahadi_hazinejari_show"), ClsFunction.DataType.DataTable)
@@ -43,7 +43,7 @@ Partial Public Class Frm_GozareshTajmi
                 c2 = Val(dt.Rows(0)(0).ToString)
 
             End If
-            ' This current-revenue total is rounded once over all rows, so it can differ from q2,
+            ' This current-revenue total is rounded once over all rows, so it can differ from jam_jari,
             ' which sums per-row rounded shares.
             dt = objDbfunctions.FunQry("select round(sum(mab_boje_p*sahm_jari)/100,0) from budje_pishnahadi_daramad_show where  salmali=" & Val(set_data.id_salmali) & " " & ClsFunction.SetSelectDeh("budje_pishnahadi_daramad_show"), ClsFunction.DataType.DataTable)
             c1Sum = 0
@@ -176,7 +176,7 @@ Partial Public Class Frm_GozareshTajmi
         Else
             rptDocument_8.SetParameterValue("tatarikh", "")
         End If
-        ' sum_k_daramad is summed from the same column as q1.
+        ' sum_k_daramad is summed from the same column as jam_kol.
         rptDocument_8.SetParameterValue("sum_k_daramad", sum_k_daramad)
         ' sum_j is built from the spending queries, not from the revenue shares.
         rptDocument_8.SetParameterValue("sum_j", c1Sum + c2)
