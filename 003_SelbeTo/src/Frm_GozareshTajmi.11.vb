@@ -6,7 +6,7 @@ Partial Public Class Frm_GozareshTajmi
     Public Sub Print8_3()
         Dim adp As New DataTable
         Dim dt As New DataTable
-        Dim j1, k1, s1 As Double
+        Dim jam_kol, jam_jari, jam_omrani As Double
         Dim radif As Integer = 1
         Dim dss As New amar
         dss.Tables("tafrig").Rows.Clear()
@@ -27,13 +27,13 @@ Partial Public Class Frm_GozareshTajmi
                 ' share). Columns 4-7 stay empty here and are filled later by the expense side, so
                 ' both sides print on the same rows.
                 dss.Tables("tafrig").Rows.Add(Trim(adp.Rows(i).Item(0).ToString), Val(adp.Rows(i).Item(1).ToString), Val(adp.Rows(i).Item(2).ToString), Val(adp.Rows(i).Item(3).ToString), "", 0, 0, 0, radif, Trim(adp.Rows(i).Item(4).ToString), "")
-                j1 += Val(adp.Rows(i).Item(1).ToString)
-                k1 += Val(adp.Rows(i).Item(2).ToString)
-                s1 += Val(adp.Rows(i).Item(3).ToString)
+                jam_kol += Val(adp.Rows(i).Item(1).ToString)
+                jam_jari += Val(adp.Rows(i).Item(2).ToString)
+                jam_omrani += Val(adp.Rows(i).Item(3).ToString)
                 radif += 1
                 jamayedat_kol_daramad += Val(adp.Rows(i).Item(1).ToString)
             Next i
-            dss.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", j1, k1, s1, "", 0, 0, 0, radif, "", "")
+            dss.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", jam_kol, jam_jari, jam_omrani, "", 0, 0, 0, radif, "", "")
             radif += 1
             ' SUM with no GROUP BY returns one row even when nothing matches; the NULL becomes ""
             ' and Val gives 0.
@@ -171,7 +171,7 @@ Partial Public Class Frm_GozareshTajmi
             rep_fish_gozaresh_my.SetParameterValue("tatarikh", "")
         End If
 
-        ' jamayedat_kol_daramad holds the same sum as j1, but as Decimal. It stays 0 when no
+        ' jamayedat_kol_daramad holds the same sum as jam_kol, but as Decimal. It stays 0 when no
         ' income rows exist.
         rep_fish_gozaresh_my.SetParameterValue("sum_k_daramad", jamayedat_kol_daramad)
         rep_fish_gozaresh_my.SetParameterValue("sum_j", eadi + khademat_rostaei)
