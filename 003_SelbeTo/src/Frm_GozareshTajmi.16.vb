@@ -59,11 +59,11 @@ Partial Public Class Frm_GozareshTajmi
         If dtselect.Rows.Count > 0 Then
             For ic As Integer = 0 To dtselect.Rows.Count - 1
                 Dim dtname As New DataTable
-                Dim namea As String = ""
+                Dim nam_bakhsh As String = ""
                 ' When no bakhsh matches, the name stays empty and the row is still added.
                 dtname = objDbfunctions.FunQry_Sys("select name_b from bakhsh  where code_a='" & Trim(dtselect.Rows(ic)(0).ToString) & "'  and code_sh='" & Trim(dtselect.Rows(ic)(1).ToString) & "' and code_b='" & Trim(dtselect.Rows(ic)(2).ToString) & "'   ", DataType.DataTable)
                 If dtname.Rows.Count > 0 Then
-                    namea = dtname.Rows(0)(0).ToString.Trim
+                    nam_bakhsh = dtname.Rows(0)(0).ToString.Trim
                 End If
 
                 Dim jam11 As Double = 0
@@ -112,7 +112,7 @@ Partial Public Class Frm_GozareshTajmi
                 ' The values go in by position. Their order must match the column order of
                 ' ListEtebaratDeh: row number from 1, bakhsh name (empty when not found), village
                 ' name, then the five totals.
-                dtp.Tables("ListEtebaratDeh").Rows.Add(ic + 1, namea, Trim(dtselect.Rows(ic)("name_dy").ToString), jam11, jam12, jam13, jam21, jam22)
+                dtp.Tables("ListEtebaratDeh").Rows.Add(ic + 1, nam_bakhsh, Trim(dtselect.Rows(ic)("name_dy").ToString), jam11, jam12, jam13, jam21, jam22)
 
             Next
 
