@@ -392,16 +392,16 @@ Partial Public Class Frm_jadavele_paye_sazman
     Private Sub TextBoxX18_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX18.TextChanged
         If Trim(TextBoxX18.Text) <> "" Then
             ' Matches onvan against both a Unicode and a non-Unicode literal of the same text.
-            s4 = " and (onvan like N'%" & Replace(Trim(TextBoxX18.Text), "'", "''") & "%' or onvan like '%" & Replace(Trim(TextBoxX18.Text), "'", "''") & "%' )"
+            s_onvan_d = " and (onvan like N'%" & Replace(Trim(TextBoxX18.Text), "'", "''") & "%' or onvan like '%" & Replace(Trim(TextBoxX18.Text), "'", "''") & "%' )"
         Else
-            s4 = ""
+            s_onvan_d = ""
         End If
         dg_show1()
     End Sub
 
     ''' <summary>
     ''' Entering one search box empties the others, so only one text filter is active at a time.
-    ''' Clearing TextBoxX18 also fires its TextChanged, which resets s4.
+    ''' Clearing TextBoxX18 also fires its TextChanged, which resets s_onvan_d.
     ''' </summary>
     Private Sub TextBoxX12_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX12.Enter
         TextBoxX4.Clear()

@@ -14,7 +14,7 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' <summary>Lists the people inside the organisation under the search filters.</summary>
     Private Sub dg_show1()
         Dim where As String = If(Trim(s_fd & "") = "", " (g_fal=0 or g_fal=1) ", s_fd)
-        Dim dt As DataTable = Query(" select code_sh, name, famili, onvan from d_shakhs_daronsazmani where " & where & s3 & s4, find_a, " order by code_sh ")
+        Dim dt As DataTable = Query(" select code_sh, name, famili, onvan from d_shakhs_daronsazmani where " & where & s3 & s_onvan_d, find_a, " order by code_sh ")
         DataGridView_a.AutoGenerateColumns = False
         Dim names() As String = {"code_sh", "name", "famili", "onvan"}
         For i As Integer = 0 To names.Length - 1

@@ -76,7 +76,7 @@ Partial Public Class Frm_jadavele_paye_sazman
     Dim s1 As String
     Dim s2 As String
     Dim s3 As String
-    Dim s4 As String
+    Dim s_onvan_d As String
     Dim s_fd As String
     Dim s_fb As String
     Dim s5 As String
