@@ -5,19 +5,19 @@ Partial Public Class Frm_jadavele_paye_sazman
 
     Private Sub te15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles te15.TextChanged
         ' Reset first so a blank or whitespace-only box drops the filter.
-        s5 = ""
+        s_onvan_b = ""
         If Trim(te15.Text) <> "" Then
             ' Doubling single quotes keeps typed text inside the N'...' literal; the leading "and"
             ' appends this to an existing condition.
-            s5 = " and (onvan like N'%" & Replace(Trim(te15.Text), "'", "''") & "%' )"
+            s_onvan_b = " and (onvan like N'%" & Replace(Trim(te15.Text), "'", "''") & "%' )"
         End If
         dg_show2()
     End Sub
 
     Private Sub te13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles te13.TextChanged
-        s6 = ""
+        s_moasese = ""
         If Trim(te13.Text) <> "" Then
-            s6 = " and (moasese like N'%" & Replace(Trim(te13.Text), "'", "''") & "%' )"
+            s_moasese = " and (moasese like N'%" & Replace(Trim(te13.Text), "'", "''") & "%' )"
         End If
         dg_show2()
     End Sub

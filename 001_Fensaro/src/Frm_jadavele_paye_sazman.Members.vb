@@ -26,7 +26,7 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' <summary>Lists the people outside the organisation under the search filters.</summary>
     Private Sub dg_show2()
         Dim where As String = If(Trim(s_fb & "") = "", " (g_fal=0 or g_fal=1) ", s_fb)
-        Dim dt As DataTable = Query(" select code_sh, groh, moasese, name, onvan, noe from d_shakhs_boronsazmani where " & where & s5 & s6, find_b, " order by code_sh ")
+        Dim dt As DataTable = Query(" select code_sh, groh, moasese, name, onvan, noe from d_shakhs_boronsazmani where " & where & s_onvan_b & s_moasese, find_b, " order by code_sh ")
         DataGridView_b.AutoGenerateColumns = False
         Dim names() As String = {"code_sh", "groh", "moasese", "name", "onvan", "noe"}
         For i As Integer = 0 To names.Length - 1

@@ -79,8 +79,8 @@ Partial Public Class Frm_jadavele_paye_sazman
     Dim s_onvan_d As String
     Dim s_fd As String
     Dim s_fb As String
-    Dim s5 As String
-    Dim s6 As String
+    Dim s_onvan_b As String
+    Dim s_moasese As String
 
     ''' <summary>
     ''' InitializeComponent must run before any other code in the constructor. Until it does, every
