@@ -73,8 +73,6 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' Starts False, so the form begins outside edit mode until code sets it.
     ''' </summary>
     Dim edit_mode As Boolean
-    Dim s1 As String
-    Dim s2 As String
     Dim s3 As String
     Dim s_onvan_d As String
     Dim s_fd As String
