@@ -9,7 +9,6 @@ Public Class Form_moro_asnad
 
     Public dt As New DataTable()
     Dim s1, s2, s3, s4, s5, s6, s7, s8 As String
-    Dim l, p As Integer
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
 
