@@ -7,8 +7,8 @@ Imports Janus.Windows.GridEX
 Public Class Form_entakhab_hasab1
 
     Dim dtab As New DataTable
-    Dim s1 As String
-    Dim s2 As String
+    Dim s_codeh As String
+    Dim s_name As String
     Public noe As Integer
 
     Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
@@ -79,10 +79,10 @@ Public Class Form_entakhab_hasab1
         End If
 
 
-        ' Every filter piece starts with " and", so s1, s2 and s_where just append to the
+        ' Every filter piece starts with " and", so s_codeh, s_name and s_where just append to the
         ' fiscal-year condition. Rows with CodeDy '00' are always listed; other rows only when
         ' dehyariShow lists their CodeDy for IdDeh.
-        dtab = objDbfunctions.FunQry("select  DISTINCT  ltrim(rtrim(CodeH)) as CodeH , ltrim(rtrim(Name)) as Name  ,CodeG,CodeK,CodeM,CodeT1,CodeT2 from Coding as a where   salmali=" & Trim(set_data.id_salmali) & "  " & s1 & s2 & s_where & "   and    (CodeDy='00' or  CodeDy in(select code_dy from  dehyariShow where a.CodeDy=code_dy and Id='" & IdDeh & "') )  group by CodeH,Name ,CodeG,CodeK,CodeM,CodeT1,CodeT2    order by CodeG,CodeK,CodeM,CodeT1,CodeT2  ", DataType.DataTable)
+        dtab = objDbfunctions.FunQry("select  DISTINCT  ltrim(rtrim(CodeH)) as CodeH , ltrim(rtrim(Name)) as Name  ,CodeG,CodeK,CodeM,CodeT1,CodeT2 from Coding as a where   salmali=" & Trim(set_data.id_salmali) & "  " & s_codeh & s_name & s_where & "   and    (CodeDy='00' or  CodeDy in(select code_dy from  dehyariShow where a.CodeDy=code_dy and Id='" & IdDeh & "') )  group by CodeH,Name ,CodeG,CodeK,CodeM,CodeT1,CodeT2    order by CodeG,CodeK,CodeM,CodeT1,CodeT2  ", DataType.DataTable)
 
         ' Unbinding first and turning off AutoGenerateColumns keeps only the seven designer
         ' columns. The DataPropertyName mapping goes by column position, so reordering the
@@ -123,8 +123,8 @@ Public Class Form_entakhab_hasab1
     Private Sub Form_entakhab_hasab_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Both filters are emptied before the first load, so the full list for the chosen level is
         ' shown.
-        s1 = ""
-        s2 = ""
+        s_codeh = ""
+        s_name = ""
         db_goroh_show()
         TextBox1.Clear()
         TextBox2.Clear()
@@ -234,10 +234,10 @@ Public Class Form_entakhab_hasab1
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         If Trim(TextBox1.Text) = "" Then
-            s1 = ""
+            s_codeh = ""
         Else
             ' Doubling the apostrophe keeps a typed quote inside the SQL literal.
-            s1 = " and CodeH like '%" & Replace(Trim(TextBox1.Text), "'", "''") & "%' "
+            s_codeh = " and CodeH like '%" & Replace(Trim(TextBox1.Text), "'", "''") & "%' "
         End If
         ' Each change in the box runs the query again.
         db_goroh_show()
@@ -245,10 +245,10 @@ Public Class Form_entakhab_hasab1
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         If Trim(TextBox2.Text) = "" Then
-            s2 = ""
+            s_name = ""
         Else
             ' The N prefix makes the name pattern a Unicode literal.
-            s2 = " and  " & toPersianSQL(" Name like N'%" & Replace(Trim(TextBox2.Text), "'", "''") & "%' ")
+            s_name = " and  " & toPersianSQL(" Name like N'%" & Replace(Trim(TextBox2.Text), "'", "''") & "%' ")
         End If
         db_goroh_show()
     End Sub
