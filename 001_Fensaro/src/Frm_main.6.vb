@@ -12,8 +12,8 @@ Partial Public Class Frm_main
     Public Sub Bakup()
         Dim d As New DataTable
         d = objDbfunctions.FunQry_Sys(" select database_name from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
-        Dim t As String = con.ServerVersion
-        Dim i2() As String = t.Split(".")
+        Dim ver As String = con.ServerVersion
+        Dim i2() As String = ver.Split(".")
         Dim ServerVer As Integer = Integer.Parse(i2(0))
         ' Doubling single quotes keeps the path inside the T-SQL string literal, so "O'Neil.bak"
         ' becomes "O''Neil.bak".
