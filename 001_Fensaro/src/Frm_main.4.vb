@@ -112,7 +112,7 @@ Partial Public Class Frm_main
                 objDbfunctions.FunQry_Sys(" update    shercat  set Bakup='0'  where  id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
 
                 Dim masir_bakup As New DataTable
-                Dim ntoe As New DataTable
+                Dim bakupNoe As New DataTable
 
                 masir_bakup = objDbfunctions.FunQry_Sys("select PatchBakUp from  shercat where id ='" & id_shercat & "'", ClsFunction.DataType.DataTable)
 
@@ -128,8 +128,8 @@ Partial Public Class Frm_main
                 ' This checks every company row, not only id_shercat. If no row has BakupNoe='1',
                 ' the backup is differential. Otherwise NoeBakup keeps whatever value it already
                 ' had.
-                ntoe = objDbfunctions.FunQry_Sys("select top(1) BakupNoe from  shercat where BakupNoe='1'  ", ClsFunction.DataType.DataTable)
-                If ntoe.Rows.Count < 1 Then
+                bakupNoe = objDbfunctions.FunQry_Sys("select top(1) BakupNoe from  shercat where BakupNoe='1'  ", ClsFunction.DataType.DataTable)
+                If bakupNoe.Rows.Count < 1 Then
                     NoeBakup = 1
                 End If
                 Dim Compression As New DataTable
