@@ -45,18 +45,18 @@ Partial Public Class Form_sanad_h
         End If
 
         Try
-            Dim d1 As Decimal
-            Dim w1 As Decimal
-            d1 = 0
-            w1 = 0
+            Dim jam_bad As Decimal
+            Dim jam_bas As Decimal
+            jam_bad = 0
+            jam_bas = 0
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                d1 += CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
-                w1 += CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                jam_bad += CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
+                jam_bas += CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
 
             Next
-            TextBox5.Text = d1
-            TextBox4.Text = w1
-            TextBox11.Text = d1 - w1
+            TextBox5.Text = jam_bad
+            TextBox4.Text = jam_bas
+            TextBox11.Text = jam_bad - jam_bas
         Catch ex As Exception
 
         End Try
