@@ -62,7 +62,7 @@ Partial Public Class Frm_main
 
 
         Dim dt, dtsh, dt_sal_mali As DataTable
-        Dim inq As String
+        Dim sahm_jari As String
         Dim i As Integer
 
         ' Answering No leaves every table untouched.
@@ -91,7 +91,7 @@ Partial Public Class Frm_main
         For i = 0 To dt.Rows.Count - 1
             ' Reset for every row, so a row with no matching sahm_jari gets "0" rather than the
             ' previous row's share.
-            inq = "0"
+            sahm_jari = "0"
 
             ' Rows are routed by code: code_g 7 goes to daramad. code_g 8 with code_k 1 or 2 goes
             ' to hazinejari. code_g 8 with code_k 3 goes to hazineomrani and manabetamin. The
@@ -99,7 +99,7 @@ Partial Public Class Frm_main
             If dt.Rows(i).Item("code_g").ToString.Trim = "7" Then
                 dtsh = objDbfunctions.FunQry("select sahm_jari from budje_pishnahadi_daramad_sh where code_g='" & SqlLiteral(dt.Rows(i).Item("code_g")) & "' and  code_k='" & SqlLiteral(dt.Rows(i).Item("code_k")) & "' and  code_m='" & SqlLiteral(dt.Rows(i).Item("code_m")) & "' and  code_t='" & SqlLiteral(dt.Rows(i).Item("code_t")) & "' and  code_t2='" & SqlLiteral(dt.Rows(i).Item("code_t2")) & "' ", ClsFunction.DataType.DataTable)
                 If dtsh.Rows.Count > 0 Then
-                    inq = SqlLiteral(dtsh.Rows(0).Item("sahm_jari"))
+                    sahm_jari = SqlLiteral(dtsh.Rows(0).Item("sahm_jari"))
                 End If
                 ' The motamem amounts are mab_m + mab_af - mab_ka, rounded. For example, 1000 +
                 ' 250.6 - 100 = 1150.6, which is stored as 1151. Math.Round rounds halves to even,
@@ -109,9 +109,9 @@ Partial Public Class Frm_main
                                                  "sahm_jarie_motamem_p,mab_boje_motamem_p,code_a,code_b,code_sh,code_da,code_dy) " &
                                                  "values ('" & SqlLiteral(dt.Rows(i).Item("salmali")) & "','" & SqlLiteral(dt.Rows(i).Item("code_g")) & "','" & SqlLiteral(dt.Rows(i).Item("code_k")) & "','" & SqlLiteral(dt.Rows(i).Item("code_m")) & "','" & SqlLiteral(dt.Rows(i).Item("code_t")) & "','" &
                                                  SqlLiteral(dt.Rows(i).Item("code_t2")) & "','" & Math.Round(Val(dt.Rows(i).Item("mab_m").ToString.Trim)).ToString &
-                                                 "','" & inq & "','" & Math.Round(Val(dt.Rows(i).Item("mab_m").ToString.Trim)).ToString &
-                                                 "','" & inq &
-                                                  "','" & inq & "','" & Math.Round(Val((Val(dt.Rows(i).Item("mab_m")) + Val(dt.Rows(i).Item("mab_af")) - Val(dt.Rows(i).Item("mab_ka"))).ToString)).ToString & "','" & inq & "','" & Math.Round(Val((Val(dt.Rows(i).Item("mab_m")) + Val(dt.Rows(i).Item("mab_af")) - Val(dt.Rows(i).Item("mab_ka"))).ToString)).ToString &
+                                                 "','" & sahm_jari & "','" & Math.Round(Val(dt.Rows(i).Item("mab_m").ToString.Trim)).ToString &
+                                                 "','" & sahm_jari &
+                                                  "','" & sahm_jari & "','" & Math.Round(Val((Val(dt.Rows(i).Item("mab_m")) + Val(dt.Rows(i).Item("mab_af")) - Val(dt.Rows(i).Item("mab_ka"))).ToString)).ToString & "','" & sahm_jari & "','" & Math.Round(Val((Val(dt.Rows(i).Item("mab_m")) + Val(dt.Rows(i).Item("mab_af")) - Val(dt.Rows(i).Item("mab_ka"))).ToString)).ToString &
                                                  "',0,0,0,0,0)", ClsFunction.DataType.DataTable)
             End If
             If dt.Rows(i).Item("code_g").ToString.Trim = "8" And (dt.Rows(i).Item("code_k").ToString.Trim = "1" Or dt.Rows(i).Item("code_k").ToString.Trim = "2") Then
