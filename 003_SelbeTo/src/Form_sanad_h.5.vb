@@ -62,14 +62,14 @@ Partial Public Class Form_sanad_h
                 hesabCommand.Parameters.AddWithValue("@date_s", Trim(TextBox2.Text))
                 dtab = QueryCurrentRow(hesabCommand)
                 If dtab.Rows.Count > 0 Then
-                    Dim m As Double = 0
+                    Dim mandeh As Double = 0
                     For i As Integer = 0 To dtab.Rows.Count - 1
                         ' The balance is the sum of mab_bad minus mab_bas over the rows. For
                         ' example, rows (100, 0) and (0, 30) give 70. Text that is not numeric
                         ' counts as 0.
-                        m = m + Val(dtab.Rows(i).Item(0).ToString) - Val(dtab.Rows(i).Item(1).ToString)
+                        mandeh = mandeh + Val(dtab.Rows(i).Item(0).ToString) - Val(dtab.Rows(i).Item(1).ToString)
                     Next
-                    TextBoxX3.Text = m
+                    TextBoxX3.Text = mandeh
                 Else
                     TextBoxX3.Text = 0
                 End If
@@ -91,11 +91,11 @@ Partial Public Class Form_sanad_h
                 gorohCommand.Parameters.AddWithValue("@code_zirgoroh", Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString))
                 dtab = QueryCurrentRow(gorohCommand)
                 If dtab.Rows.Count > 0 Then
-                    Dim m As Double = 0
+                    Dim mandeh As Double = 0
                     For i As Integer = 0 To dtab.Rows.Count - 1
-                        m = m + Val(dtab.Rows(i).Item(0).ToString) - Val(dtab.Rows(i).Item(1).ToString)
+                        mandeh = mandeh + Val(dtab.Rows(i).Item(0).ToString) - Val(dtab.Rows(i).Item(1).ToString)
                     Next
-                    TextBoxX3.Text = m
+                    TextBoxX3.Text = mandeh
                 Else
                     TextBoxX3.Text = 0
                 End If
