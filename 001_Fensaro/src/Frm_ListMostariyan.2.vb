@@ -189,35 +189,35 @@ Partial Public Class Frm_ListMostariyan
         ' A number is proposed only when TId is empty, meaning the record has no stored id yet.
         If TId.Text = "" Then
 
-            Dim t4 As New DataTable, sda4 As SqlDataAdapter
+            Dim dtMaxId As New DataTable, sda4 As SqlDataAdapter
             ' Each product line takes ids from its own block: other lines up to 199999, then
             ' 200000–299999, 300000–399999, 400000–499999 and 500000–599999. The block's current
             ' maximum plus one is proposed.
             If tt1.Text <> "مالی سازمان" And tt1.Text <> "مالی دهیاری" And tt1.Text <> "مالی" And tt1.Text <> "مالی شورا" And tt1.Text <> "مالی شورا و بودجه" And tt1.Text <> "اطلاعات دهیاری" Then
                 sda4 = New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id <= '199999'  ", cone)
-                sda4.Fill(t4)
+                sda4.Fill(dtMaxId)
             Else
                 Dim TedadGerua As Integer = 0
                 If tt1.Text = "مالی سازمان" Then
                     Dim sda4a As New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id > '199999' and Id <= '299999'  ", cone)
-                    sda4a.Fill(t4)
+                    sda4a.Fill(dtMaxId)
                 End If
                 If tt1.Text = "مالی دهیاری" Or tt1.Text = "اطلاعات دهیاری" Then
                     Dim sda4a As New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id > '299999' and Id <= '399999'  ", cone)
-                    sda4a.Fill(t4)
+                    sda4a.Fill(dtMaxId)
                 End If
                 If tt1.Text = "مالی" Then
                     Dim sda4a As New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id > '399999' and Id <= '499999'  ", cone)
-                    sda4a.Fill(t4)
+                    sda4a.Fill(dtMaxId)
                 End If
                 If tt1.Text = "مالی شورا" Or tt1.Text = "مالی شورا و بودجه" Then
                     Dim sda4a As New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id > '499999' and Id <= '599999'  ", cone)
-                    sda4a.Fill(t4)
+                    sda4a.Fill(dtMaxId)
                 End If
             End If
             Try
                 ' For example, a maximum of 300125 in the block proposes 300126.
-                tt2.Text = Val(t4.Rows(0).Item(0).ToString) + 1
+                tt2.Text = Val(dtMaxId.Rows(0).Item(0).ToString) + 1
             Catch ex As Exception
                 tt2.Text = ""
             End Try
