@@ -11,7 +11,7 @@ Partial Public Class Frm_GozareshTajmi
         Dim rp As New amar
         rp.Tables("tafrig").Rows.Clear()
 
-        Dim smj As Double, smo As Double, smom As Double, ob_8 As bodje_p_8
+        Dim jam_kol As Double, jam_jari As Double, jam_omrani As Double, ob_8 As bodje_p_8
 
         Dim sql As String = "", sum_daramad As Decimal
 
@@ -35,14 +35,14 @@ Partial Public Class Frm_GozareshTajmi
                 ' code_hm, program code_hm.
                 rp.Tables("tafrig").Rows.Add(Trim(dt.Rows(j).Item(0).ToString), Val(dt.Rows(j).Item(1).ToString), _
                                              Val(dt.Rows(j).Item(2).ToString), Val(dt.Rows(j).Item(3).ToString), "", 0, 0, 0, radif_t, Trim(dt.Rows(j).Item(4).ToString), "")
-                smj = smj + Val(dt.Rows(j).Item(1).ToString)
-                smo = smo + Val(dt.Rows(j).Item(2).ToString)
-                smom = smom + Val(dt.Rows(j).Item(3).ToString)
+                jam_kol = jam_kol + Val(dt.Rows(j).Item(1).ToString)
+                jam_jari = jam_jari + Val(dt.Rows(j).Item(2).ToString)
+                jam_omrani = jam_omrani + Val(dt.Rows(j).Item(3).ToString)
                 radif_t = radif_t + 1
                 sum_daramad = sum_daramad + Val(dt.Rows(j).Item(1).ToString)
             Next
 
-            rp.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", smj, smo, smom, "", 0, 0, 0, radif_t, "", "")
+            rp.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", jam_kol, jam_jari, jam_omrani, "", 0, 0, 0, radif_t, "", "")
             radif_t = radif_t + 1
             dt = objDbfunctions.FunQry("select sum (mab_mosavab) from budje_pishnahadi_hazinejari_show where   salmali=" & Val(set_data.id_salmali) & " " & ClsFunction.SetSelectDeh("budje_pishnahadi_hazinejari_show"), ClsFunction.DataType.DataTable)
             Dim mab_oml As Double = 0
