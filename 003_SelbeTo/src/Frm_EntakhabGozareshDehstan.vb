@@ -24,25 +24,25 @@ Public Class Frm_EntakhabGozareshDehstan
             Exit Sub
         End Try
 
-        Dim W As String = ""
+        Dim s_where As String = ""
         ' A level-4 district is listed only when its parent (same code_a, code_sh, code_b) has a
         ' level-3 pick for IdDeh and the district itself has no level-4 pick yet.
-        W = " where code_a not in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da  and Id='" & SqlText(IdDeh) & "'  and Sath='4'  ) and code_a  in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b   and Id='" & SqlText(IdDeh) & "'  and Sath='3'  )"
+        s_where = " where code_a not in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da  and Id='" & SqlText(IdDeh) & "'  and Sath='4'  ) and code_a  in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b   and Id='" & SqlText(IdDeh) & "'  and Sath='3'  )"
         If IdO <> "" Then
-            W = W & "and code_a='" & SqlText(IdO) & "' "
+            s_where = s_where & "and code_a='" & SqlText(IdO) & "' "
         End If
         If IdSh <> "" Then
-            W = W & "and code_sh='" & SqlText(IdSh) & "' "
+            s_where = s_where & "and code_sh='" & SqlText(IdSh) & "' "
         End If
         If IdB <> "" Then
-            W = W & "and code_b='" & SqlText(IdB) & "' "
+            s_where = s_where & "and code_b='" & SqlText(IdB) & "' "
         End If
 
         ' If the user has level-4 rows in UserD under that parent, only those districts show; if
         ' the user has none there, every district under it shows.
-        W = W & " and  ( ( code_da  in  (select code_da from UserD where  Id='" & SqlText(user_Id) & "'   and Sath=4 and a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b ) or ( not EXISTS (select code_da from UserD where  Id='" & SqlText(user_Id) & "'   and Sath=4 and a.code_a=code_a and a.code_sh=code_sh  and a.code_b=code_b ))))  "
+        s_where = s_where & " and  ( ( code_da  in  (select code_da from UserD where  Id='" & SqlText(user_Id) & "'   and Sath=4 and a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b ) or ( not EXISTS (select code_da from UserD where  Id='" & SqlText(user_Id) & "'   and Sath=4 and a.code_a=code_a and a.code_sh=code_sh  and a.code_b=code_b ))))  "
         ' DbShow2 reassigns dt as well, so after both refreshes it holds the picked list.
-        dt = objDbfunctions.FunQry_Sys("select * from dahastanshow as a " & W & " order by code_a,code_sh,code_b,code_da ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_Sys("select * from dahastanshow as a " & s_where & " order by code_a,code_sh,code_b,code_da ", ClsFunction.DataType.DataTable)
         GridEX1.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.True
         GridEX1.DataSource = dt
         ' The buttons read cells 6, 4, 2 and 8 as code_a, code_sh, code_b and code_da, so this
@@ -69,10 +69,10 @@ Public Class Frm_EntakhabGozareshDehstan
             Exit Sub
         End Try
         GridEX2.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.True
-        Dim W As String = ""
-        W = ""
-        W = " where code_a  in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da  and Id='" & SqlText(IdDeh) & "'  and Sath='4'  )"
-        dt = objDbfunctions.FunQry_Sys("select * from dahastanshow as a " & W & " order by code_a,code_sh,code_b,code_da ", ClsFunction.DataType.DataTable)
+        Dim s_where As String = ""
+        s_where = ""
+        s_where = " where code_a  in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da  and Id='" & SqlText(IdDeh) & "'  and Sath='4'  )"
+        dt = objDbfunctions.FunQry_Sys("select * from dahastanshow as a " & s_where & " order by code_a,code_sh,code_b,code_da ", ClsFunction.DataType.DataTable)
         GridEX2.DataSource = dt
         GridEX2.RootTable.Columns(0).DataMember = "Id"
         GridEX2.RootTable.Columns(1).DataMember = "name_da"
