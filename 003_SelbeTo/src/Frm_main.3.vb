@@ -106,7 +106,7 @@ Partial Public Class Frm_main
 
                 ' Val reads the leading number and skips spaces. "07" and " 7" both give 7, and a
                 ' blank cell gives 0 and is skipped. Only group 6 and 7 rows enter the batch.
-                If Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili2.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili2.Rows(i)("code_g").ToString()) = 6 Then
 
                     ' Level 4 row. CodeA, CodeSh, CodeB, CodeDa and CodeDy are fixed literals, and
                     ' the first four carry trailing spaces to a width of ten characters. Each code
@@ -125,7 +125,7 @@ Partial Public Class Frm_main
         cmdTafsili.Fill(dtTafsili)
         If dtTafsili.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili.Rows.Count - 1
-                If Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili.Rows(i)("code_g").ToString()) = 6 Then
                     ' Level 3 row. CodeT2 is fixed at '0', and CodeH comes from code_boje, as at
                     ' level 4.
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1399 Salmali, '" & Val(dtTafsili.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili.Rows(i)("code_t").ToString()) & "' as CodeT1, '0' as CodeT2, '" & Val(dtTafsili.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili.Rows(i)("name_t").ToString()).Replace("'", "''") & "' as Name, 3 as Sath, 1 as Sabt    "
@@ -140,7 +140,7 @@ Partial Public Class Frm_main
         If dtmoein_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtmoein_hasab.Rows.Count - 1
 
-                If Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     ' Level 2 row. CodeT1 and CodeT2 are '0', and CodeH comes from code_h rather
                     ' than code_boje.
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1399 Salmali, '" & Val(dtmoein_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtmoein_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtmoein_hasab.Rows(i)("code_m").ToString()) & "' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtmoein_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtmoein_hasab.Rows(i)("name_m").ToString()).Replace("'", "''") & "' as Name, 2 as Sath, 1 as Sabt    "
@@ -155,7 +155,7 @@ Partial Public Class Frm_main
         If dtkol_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtkol_hasab.Rows.Count - 1
 
-                If Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     ' Level 1 row. CodeM, CodeT1 and CodeT2 are '0'.
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1399 Salmali, '" & Val(dtkol_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtkol_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtkol_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtkol_hasab.Rows(i)("name_k").ToString()).Replace("'", "''") & "' as Name, 1 as Sath, 1 as Sabt    "
                 End If
@@ -169,7 +169,7 @@ Partial Public Class Frm_main
         If dtgoroh_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtgoroh_hasab.Rows.Count - 1
 
-                If Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     ' Level 0 row. Only CodeG, CodeH and the name come from the sheet; every other
                     ' account code is '0'.
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1399 Salmali, '" & Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '0' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtgoroh_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtgoroh_hasab.Rows(i)("name_g").ToString()).Replace("'", "''") & "' as Name, 0 as Sath, 1 as Sabt    "
@@ -202,7 +202,7 @@ Partial Public Class Frm_main
         If dtTafsili2.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili2.Rows.Count - 1
 
-                If Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili2.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili2.Rows(i)("code_g").ToString()) = 6 Then
 
 
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1400 Salmali, '" & Val(dtTafsili2.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili2.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili2.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili2.Rows(i)("code_t").ToString()) & "' as CodeT1, '" & Val(dtTafsili2.Rows(i)("code_t2").ToString()) & "' as CodeT2, '" & Val(dtTafsili2.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili2.Rows(i)("name_t2").ToString()).Replace("'", "''") & "' as Name, 4 as Sath, 1 as Sabt  "
@@ -216,7 +216,7 @@ Partial Public Class Frm_main
         cmdTafsili_1400.Fill(dtTafsili)
         If dtTafsili.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili.Rows.Count - 1
-                If Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1400 Salmali, '" & Val(dtTafsili.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili.Rows(i)("code_t").ToString()) & "' as CodeT1, '0' as CodeT2, '" & Val(dtTafsili.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili.Rows(i)("name_t").ToString()).Replace("'", "''") & "' as Name, 3 as Sath, 1 as Sabt    "
 
                 End If
@@ -229,7 +229,7 @@ Partial Public Class Frm_main
         If dtmoein_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtmoein_hasab.Rows.Count - 1
 
-                If Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1400 Salmali, '" & Val(dtmoein_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtmoein_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtmoein_hasab.Rows(i)("code_m").ToString()) & "' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtmoein_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtmoein_hasab.Rows(i)("name_m").ToString()).Replace("'", "''") & "' as Name, 2 as Sath, 1 as Sabt    "
                 End If
             Next
@@ -241,7 +241,7 @@ Partial Public Class Frm_main
         If dtkol_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtkol_hasab.Rows.Count - 1
 
-                If Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1400 Salmali, '" & Val(dtkol_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtkol_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtkol_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtkol_hasab.Rows(i)("name_k").ToString()).Replace("'", "''") & "' as Name, 1 as Sath, 1 as Sabt    "
                 End If
             Next
@@ -254,7 +254,7 @@ Partial Public Class Frm_main
         If dtgoroh_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtgoroh_hasab.Rows.Count - 1
 
-                If Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1400 Salmali, '" & Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '0' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtgoroh_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtgoroh_hasab.Rows(i)("name_g").ToString()).Replace("'", "''") & "' as Name, 0 as Sath, 1 as Sabt    "
                 End If
             Next
@@ -278,7 +278,7 @@ Partial Public Class Frm_main
         If dtTafsili2.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili2.Rows.Count - 1
 
-                If Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili2.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili2.Rows(i)("code_g").ToString()) = 6 Then
 
 
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1401 Salmali, '" & Val(dtTafsili2.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili2.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili2.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili2.Rows(i)("code_t").ToString()) & "' as CodeT1, '" & Val(dtTafsili2.Rows(i)("code_t2").ToString()) & "' as CodeT2, '" & Val(dtTafsili2.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili2.Rows(i)("name_t2").ToString()).Replace("'", "''") & "' as Name, 4 as Sath, 1 as Sabt  "
@@ -292,7 +292,7 @@ Partial Public Class Frm_main
         cmdTafsili_1401.Fill(dtTafsili)
         If dtTafsili.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili.Rows.Count - 1
-                If Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1401 Salmali, '" & Val(dtTafsili.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili.Rows(i)("code_t").ToString()) & "' as CodeT1, '0' as CodeT2, '" & Val(dtTafsili.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili.Rows(i)("name_t").ToString()).Replace("'", "''") & "' as Name, 3 as Sath, 1 as Sabt    "
 
                 End If
@@ -305,7 +305,7 @@ Partial Public Class Frm_main
         If dtmoein_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtmoein_hasab.Rows.Count - 1
 
-                If Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 6 Then
 
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1401 Salmali, '" & Val(dtmoein_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtmoein_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtmoein_hasab.Rows(i)("code_m").ToString()) & "' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtmoein_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtmoein_hasab.Rows(i)("name_m").ToString()).Replace("'", "''") & "' as Name, 2 as Sath, 1 as Sabt    "
                 End If
@@ -318,7 +318,7 @@ Partial Public Class Frm_main
         If dtkol_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtkol_hasab.Rows.Count - 1
 
-                If Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1401 Salmali, '" & Val(dtkol_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtkol_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtkol_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtkol_hasab.Rows(i)("name_k").ToString()).Replace("'", "''") & "' as Name, 1 as Sath, 1 as Sabt    "
                 End If
             Next
@@ -331,7 +331,7 @@ Partial Public Class Frm_main
         If dtgoroh_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtgoroh_hasab.Rows.Count - 1
 
-                If Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1401 Salmali, '" & Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '0' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtgoroh_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtgoroh_hasab.Rows(i)("name_g").ToString()).Replace("'", "''") & "' as Name, 0 as Sath, 1 as Sabt    "
                 End If
             Next
@@ -353,7 +353,7 @@ Partial Public Class Frm_main
         If dtTafsili2.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili2.Rows.Count - 1
 
-                If Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili2.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili2.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili2.Rows(i)("code_g").ToString()) = 6 Then
 
 
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1402 Salmali, '" & Val(dtTafsili2.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili2.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili2.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili2.Rows(i)("code_t").ToString()) & "' as CodeT1, '" & Val(dtTafsili2.Rows(i)("code_t2").ToString()) & "' as CodeT2, '" & Val(dtTafsili2.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili2.Rows(i)("name_t2").ToString()).Replace("'", "''") & "' as Name, 4 as Sath, 1 as Sabt  "
@@ -367,7 +367,7 @@ Partial Public Class Frm_main
         cmdTafsili_1402.Fill(dtTafsili)
         If dtTafsili.Rows.Count > 0 Then
             For i As Integer = 0 To dtTafsili.Rows.Count - 1
-                If Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtTafsili.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtTafsili.Rows(i)("code_g").ToString()) = 7 Or Val(dtTafsili.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1402 Salmali, '" & Val(dtTafsili.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtTafsili.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtTafsili.Rows(i)("code_m").ToString()) & "' as CodeM, '" & Val(dtTafsili.Rows(i)("code_t").ToString()) & "' as CodeT1, '0' as CodeT2, '" & Val(dtTafsili.Rows(i)("code_boje").ToString()) & "' as CodeH, '" & Trim(dtTafsili.Rows(i)("name_t").ToString()).Replace("'", "''") & "' as Name, 3 as Sath, 1 as Sabt    "
 
                 End If
@@ -380,7 +380,7 @@ Partial Public Class Frm_main
         If dtmoein_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtmoein_hasab.Rows.Count - 1
 
-                If Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtmoein_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtmoein_hasab.Rows(i)("code_g").ToString()) = 6 Then
 
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1402 Salmali, '" & Val(dtmoein_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtmoein_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '" & Val(dtmoein_hasab.Rows(i)("code_m").ToString()) & "' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtmoein_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtmoein_hasab.Rows(i)("name_m").ToString()).Replace("'", "''") & "' as Name, 2 as Sath, 1 as Sabt    "
                 End If
@@ -393,7 +393,7 @@ Partial Public Class Frm_main
         If dtkol_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtkol_hasab.Rows.Count - 1
 
-                If Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtkol_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtkol_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1402 Salmali, '" & Val(dtkol_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '" & Val(dtkol_hasab.Rows(i)("code_k").ToString()) & "' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtkol_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtkol_hasab.Rows(i)("name_k").ToString()).Replace("'", "''") & "' as Name, 1 as Sath, 1 as Sabt    "
                 End If
             Next
@@ -406,7 +406,7 @@ Partial Public Class Frm_main
         If dtgoroh_hasab.Rows.Count > 0 Then
             For i As Integer = 0 To dtgoroh_hasab.Rows.Count - 1
 
-                If Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 7 Or Val(CStr(dtgoroh_hasab.Rows(i)("code_g").ToString())) = 6 Then
+                If Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 7 Or Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) = 6 Then
                     SQlCodeTafsili2 = SQlCodeTafsili2 & " insert  into Coding  select  '03        ' as CodeA, '02        ' as CodeSh, '02        ' as CodeB, '0001      ' as CodeDa, '00' as CodeDy,1402 Salmali, '" & Val(dtgoroh_hasab.Rows(i)("code_g").ToString()) & "' as  CodeG, '0' as CodeK, '0' as CodeM, '0' as CodeT1, '0' as CodeT2, '" & Val(dtgoroh_hasab.Rows(i)("code_h").ToString()) & "' as CodeH, '" & Trim(dtgoroh_hasab.Rows(i)("name_g").ToString()).Replace("'", "''") & "' as Name, 0 as Sath, 1 as Sabt    "
                 End If
             Next
