@@ -256,7 +256,7 @@ Partial Public Class Frm_EP_Company1
 
             If edit_mode = False Then
 
-                t0.Text = CType(Val(DataGridView1.CurrentRow.Cells(0).Value.ToString), String)
+                t0.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
             End If
         Catch ex As Exception
@@ -285,7 +285,7 @@ Partial Public Class Frm_EP_Company1
 
             If edit_mode = False Then
 
-                t0.Text = CType(Val(DataGridView1.CurrentRow.Cells(0).Value.ToString), String)
+                t0.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
             End If
         Catch ex As Exception
