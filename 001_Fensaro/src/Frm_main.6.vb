@@ -200,9 +200,9 @@ Partial Public Class Frm_main
             Exit Sub
         End If
 
-        Dim d1 As New DataTable
-        d1 = objDbfunctions.FunQry_Sys(" select database_name from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
-        If d1.Rows.Count < 1 Then
+        Dim dt_sh As New DataTable
+        dt_sh = objDbfunctions.FunQry_Sys(" select database_name from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
+        If dt_sh.Rows.Count < 1 Then
             ShowMessage(1, "شرکت مورد نظر موجود نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
