@@ -117,12 +117,12 @@ Partial Public Class Frm_jadavele_paye_sazman
             Dim d As New SqlCommand("delete from " & table & " where code_sh=@code_sh", set_data.con, tr)
             d.Parameters.AddWithValue("@code_sh", code)
             d.ExecuteNonQuery()
-            Dim i As New SqlCommand("insert into " & table & " (code_sh, " & String.Join(", ", cols) & ") values (@code_sh, @" & String.Join(", @", cols) & ")", set_data.con, tr)
-            i.Parameters.AddWithValue("@code_sh", code)
+            Dim cmdInsert As New SqlCommand("insert into " & table & " (code_sh, " & String.Join(", ", cols) & ") values (@code_sh, @" & String.Join(", @", cols) & ")", set_data.con, tr)
+            cmdInsert.Parameters.AddWithValue("@code_sh", code)
             For k As Integer = 0 To cols.Length - 1
-                i.Parameters.AddWithValue("@" & cols(k), values(k))
+                cmdInsert.Parameters.AddWithValue("@" & cols(k), values(k))
             Next
-            i.ExecuteNonQuery()
+            cmdInsert.ExecuteNonQuery()
             tr.Commit()
         Catch ex As Exception
             tr.Rollback()
