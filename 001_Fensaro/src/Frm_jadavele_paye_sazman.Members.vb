@@ -114,9 +114,9 @@ Partial Public Class Frm_jadavele_paye_sazman
         If set_data.con.State = ConnectionState.Closed Then set_data.con.Open()
         Dim tr As SqlTransaction = set_data.con.BeginTransaction
         Try
-            Dim d As New SqlCommand("delete from " & table & " where code_sh=@code_sh", set_data.con, tr)
-            d.Parameters.AddWithValue("@code_sh", code)
-            d.ExecuteNonQuery()
+            Dim cmdDelete As New SqlCommand("delete from " & table & " where code_sh=@code_sh", set_data.con, tr)
+            cmdDelete.Parameters.AddWithValue("@code_sh", code)
+            cmdDelete.ExecuteNonQuery()
             Dim cmdInsert As New SqlCommand("insert into " & table & " (code_sh, " & String.Join(", ", cols) & ") values (@code_sh, @" & String.Join(", @", cols) & ")", set_data.con, tr)
             cmdInsert.Parameters.AddWithValue("@code_sh", code)
             For k As Integer = 0 To cols.Length - 1
