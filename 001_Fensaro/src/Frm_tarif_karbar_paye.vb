@@ -79,9 +79,9 @@ Public Class Frm_tarif_karbar_paye
         Open()
         Dim tr As SqlTransaction = Connection.BeginTransaction
         Try
-            Dim d As New SqlCommand("delete from " & TableName & " where code=@code", Connection, tr)
-            d.Parameters.AddWithValue("@code", Val(TextBox1.Text))
-            d.ExecuteNonQuery()
+            Dim cmdDelete As New SqlCommand("delete from " & TableName & " where code=@code", Connection, tr)
+            cmdDelete.Parameters.AddWithValue("@code", Val(TextBox1.Text))
+            cmdDelete.ExecuteNonQuery()
             Dim cmdInsert As New SqlCommand("insert into " & TableName & " (code, " & If(NameColumn = "", "", NameColumn & ", ") & PasColumn & ") values (@code, " & If(NameColumn = "", "", "@name, ") & "@pas)", Connection, tr)
             cmdInsert.Parameters.AddWithValue("@code", Val(TextBox1.Text))
             If NameColumn <> "" Then cmdInsert.Parameters.AddWithValue("@name", Trim(TextBox2.Text))
