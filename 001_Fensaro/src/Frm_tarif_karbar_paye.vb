@@ -98,9 +98,9 @@ Public Class Frm_tarif_karbar_paye
     Public Sub del()
         If Trim(TextBox1.Text) = "" Then Exit Sub
         Open()
-        Dim d As New SqlCommand("delete from " & TableName & " where code=@code", Connection)
-        d.Parameters.AddWithValue("@code", Val(TextBox1.Text))
-        d.ExecuteNonQuery()
+        Dim cmd As New SqlCommand("delete from " & TableName & " where code=@code", Connection)
+        cmd.Parameters.AddWithValue("@code", Val(TextBox1.Text))
+        cmd.ExecuteNonQuery()
     End Sub
 
     Private Sub ButtonSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSave.Click
