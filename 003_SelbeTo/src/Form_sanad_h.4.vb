@@ -116,15 +116,15 @@ Partial Public Class Form_sanad_h
         Try
 
             If DataGridView1.CurrentCell.ColumnIndex = 4 Or DataGridView1.CurrentCell.ColumnIndex = 5 Then
-                Dim sum1 As New Decimal
-                Dim sum0 As New Decimal
+                Dim jam_bad As New Decimal
+                Dim jam_bas As New Decimal
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                    sum1 += CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
-                    sum0 += CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                    jam_bad += CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
+                    jam_bas += CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
                 Next
-                TextBox5.Text = sum1
-                TextBox4.Text = sum0
-                TextBox11.Text = sum1 - sum0
+                TextBox5.Text = jam_bad
+                TextBox4.Text = jam_bas
+                TextBox11.Text = jam_bad - jam_bas
 
             End If
         Catch ex As Exception
