@@ -46,9 +46,9 @@ Partial Public Class Frm_EP_Company1
             End If
             ' This id is computed before the existence check, but only the insert branch uses it.
             Dim max_id As Integer = max_code()
-            Dim asc As New DataTable
+            Dim dt_mojod As New DataTable
             ' The insert or update choice depends on whether a row with the id in t0 exists.
-            asc = objDbfunctions.FunQry_Sys("select name from shercat  where id= '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt_mojod = objDbfunctions.FunQry_Sys("select name from shercat  where id= '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
 
             Dim sabt_listbox As New SqlClient.SqlCommand
 
@@ -56,7 +56,7 @@ Partial Public Class Frm_EP_Company1
 
             ' For a new company, a database is built from the empty template files. It is attached
             ' under a fixed temporary name and then renamed to the text in t2.
-            If asc.Rows.Count < 1 Then
+            If dt_mojod.Rows.Count < 1 Then
                 Dim maxeshkhas As New DataTable
                 maxeshkhas = objDbfunctions.FunQry_Sys("select name from shercat  ", ClsFunction.DataType.DataTable)
 
@@ -197,11 +197,11 @@ Partial Public Class Frm_EP_Company1
             modPublic.id_shercat = 0
             Frm_main.ToolStripStatusLabel19.Text = ""
             'sabt jadval address
-            asc = objDbfunctions.FunQry_Sys("select ostan from Address_shercat  where id_shercat= '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt_mojod = objDbfunctions.FunQry_Sys("select ostan from Address_shercat  where id_shercat= '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
 
             ' sabt_listbox is reused for the address row. The parameters added earlier stay
             ' attached and the address ones are added on top.
-            If asc.Rows.Count < 1 Then
+            If dt_mojod.Rows.Count < 1 Then
                 sabt_listbox.CommandText = " insert into Address_shercat( id_shercat, ostan, shahr, code_posti, tel, email, fax, veb_site, address)values( @id_shercat, @ostan, @shahr, @code_posti, @tel, @email, @fax, @veb_site, @address)"
                 sabt_listbox.Parameters.AddWithValue("@id_shercat", Val(t0.Text))
 
@@ -239,16 +239,16 @@ Partial Public Class Frm_EP_Company1
             ' ShowArm records whether a logo exists, since arm is written even when it is empty.
             Dim arm_show As Integer = 1
             If PictureBox1.Image Is Nothing Then arm_show = 0
-            asc = New DataTable
+            dt_mojod = New DataTable
             ' In the main data, the dehyari row with every code set to '0' holds the logo. It goes
             ' through set_data.con, not con_Sys.
-            asc = objDbfunctions.FunQry("select * from dehyari where code_a='0' and code_sh='0' and code_da='0' and code_b='0' and code_dy='0' ", ClsFunction.DataType.DataTable)
+            dt_mojod = objDbfunctions.FunQry("select * from dehyari where code_a='0' and code_sh='0' and code_da='0' and code_b='0' and code_dy='0' ", ClsFunction.DataType.DataTable)
 
             Dim sabt_listbox_asam As New SqlClient.SqlCommand
 
             sabt_listbox_asam.Connection = set_data.con
 
-            If asc.Rows.Count < 1 Then
+            If dt_mojod.Rows.Count < 1 Then
                 sabt_listbox_asam.CommandText = " insert into dehyari(  code_a, code_sh, code_b, code_da, code_dy, name_dy, code_posty, tel, fax, adress, arm, codeing_p, sabt,ShowArm)values( '0', '0', '0', '0', '0', '', '', '', '', '', @arm, '', '0', '" & arm_show & "')"
             Else
                 sabt_listbox_asam.CommandText = " update dehyari set arm=@arm,ShowArm='" & arm_show & "' where code_a='0' and code_sh='0' and code_da='0' and code_b='0' and code_dy='0'   "
