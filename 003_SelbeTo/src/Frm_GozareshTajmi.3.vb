@@ -17,7 +17,6 @@ Partial Public Class Frm_GozareshTajmi
         IdD = ""
 
         Dim r1, r2, r3, r4, r5 As DataTable
-        Dim Rsh(5)() As String
         r1 = New DataTable : r2 = New DataTable : r3 = New DataTable : r4 = New DataTable : r5 = New DataTable
         r1 = objDbfunctions.FunQrychekad_Sys(" select code_a from UserD where  Id='" & Replace(set_data.user_Id, "'", "''") & "'   and Sath=1  ", ClsFunction.DataType.DataTable)
 
