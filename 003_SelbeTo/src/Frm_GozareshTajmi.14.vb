@@ -9,9 +9,6 @@ Partial Public Class Frm_GozareshTajmi
         Dim cdy_count3 As DataTable
         Dim having_mandeh As String
         Dim filter_ghalam1 As String
-        Dim filter_ghalam2 As String
-        Dim filter_ghalam3 As String
-        Dim filter_ghalam4 As String
 
 
         Dim filter_where_satrC1_c2_m_t2_1 As String = ""
