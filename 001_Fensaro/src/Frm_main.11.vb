@@ -24,7 +24,6 @@ Partial Public Class Frm_main
         Dim i As Double = 0
         Dim max_r As Double
         Dim k As Double = 0
-        Dim n As Double
         For i = 0 To dtsetup.Rows.Count - 1
 
             ' Val reads only the leading number, so a blank or non-numeric sh_sh or sh_pa becomes
