@@ -5,8 +5,6 @@ Public Class Frm_Emza
 
     Dim h_wide As Integer
     Dim mg As Image
-    '***************Twain Object***************
-    Dim TW As Twain
     Dim dt As New DataTable
     Dim tempCnt As Boolean
     Dim bm_dest As Bitmap
