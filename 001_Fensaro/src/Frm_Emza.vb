@@ -6,9 +6,6 @@ Public Class Frm_Emza
     Dim h_wide As Integer
     Dim mg As Image
     Dim dt As New DataTable
-    Dim tempCnt As Boolean
-    Dim bm_dest As Bitmap
-    Dim bm_source As Bitmap
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
@@ -514,7 +511,6 @@ Public Class Frm_Emza
     Dim cropX As Integer, cropY As Integer, cropWidth As Integer, cropHeight As Integer
     Dim oCropX As Integer, oCropY As Integer
     Dim cropBitmap As Bitmap
-    Dim tmppoint As Point
     Private Sub crobPictureBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles crobPictureBox.MouseUp
         Try
             Me.Cursor = Cursors.Default
