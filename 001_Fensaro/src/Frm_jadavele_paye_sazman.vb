@@ -61,10 +61,6 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' </summary>
     Dim code_p As String
     ''' <summary>
-    ''' Starts at 0 until assigned, so anything derived from it before a load sees zero.
-    ''' </summary>
-    Dim max_code As Integer
-    ''' <summary>
     ''' Public, unlike the other fields, so code outside the form can read or set it, for example
     ''' before the form is shown.
     ''' </summary>
