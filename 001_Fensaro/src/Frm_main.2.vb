@@ -12,8 +12,6 @@ Partial Public Class Frm_main
     Dim frm_mali_anbardari As New Form()
 
 
-    Dim k As String = ""
-    Dim k1 As String = ""
     Public dtch As New System.Data.DataTable
 
     Public Sub New()
