@@ -3,7 +3,6 @@ Imports DevComponents.DotNetBar.Controls
 ''' The five level fields are read-only, so the user cannot type a value into them.
 ''' </summary>
 Public Class Frm_RepT_Bodje
-    Dim sal As Integer
     Dim table As New DataTable()
     Private Sub BtnHesabDeh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Frm_EntakhabGozareshOstan.Text = "انتخاب استان"

@@ -5,7 +5,6 @@
 Public Class Frm_RepT_Deh
 
 #Region "Declare"
-    Dim sal As Integer
     Dim table As New DataTable
 #End Region
 

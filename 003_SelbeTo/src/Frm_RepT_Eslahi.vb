@@ -3,7 +3,6 @@
 ''' selection dialog modally.
 ''' </summary>
 Public Class Frm_RepT_Eslahi
-    Dim sal As Integer
     Dim table As New DataTable
     Private Sub BtnHesabDeh_Click(sender As Object, e As EventArgs)
         Frm_EntakhabGozareshOstan.Text = "انتخاب استان"

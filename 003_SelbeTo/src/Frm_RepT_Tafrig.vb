@@ -3,7 +3,6 @@
 ''' the chooser's titles and opens it as a modal dialog.
 ''' </summary>
 Public Class Frm_RepT_Tafrig
-    Dim sal As Integer
     Private Sub BtnHesabDeh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Only the province chooser gets a Noe value, set before ShowDialog so it is already in
         ' place while the dialog runs.
