@@ -197,7 +197,6 @@ Partial Public Class Frm_ListMostariyan
                 sda4 = New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id <= '199999'  ", cone)
                 sda4.Fill(dtMaxId)
             Else
-                Dim TedadGerua As Integer = 0
                 If tt1.Text = "مالی سازمان" Then
                     Dim sda4a As New SqlDataAdapter("select Max(Id) from Table_Moshtariyan where Id > '199999' and Id <= '299999'  ", cone)
                     sda4a.Fill(dtMaxId)
