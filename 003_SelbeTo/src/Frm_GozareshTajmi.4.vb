@@ -46,7 +46,6 @@ Partial Public Class Frm_GozareshTajmi
         If dtpp.Rows.Count < 1 Then
             objDbfunctions.FunQry("update Coding set Sabt='1' where ( ((codeg=6  or (codeg=7 and codek<>3) ) and codet2>0) or ( codeg=7 and codek=3 and codet1>0 and codet2=0))  ", ClsFunction.DataType.DataTable)
         End If
-        Dim headname As String = ""
         ' The columns are read by position (0-5) below, so this select order must not change.
         dt_ax = objDbfunctions.FunQrychekad(" select distinct  code_a, code_sh, code_b, code_da, code_dy, name_dy from dehyari  where sabt=1   ", ClsFunction.DataType.DataTable)
         Dim OstanName As String = ""
