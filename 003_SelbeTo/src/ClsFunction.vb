@@ -136,7 +136,6 @@ Public Class ClsFunction
     Function funNonQry(ByVal StrQry As String) As Boolean
 
         Dim cmdLocal As New SqlClient.SqlCommand
-        Dim resault As Object = Nothing
         Dim Res As Boolean = False
         Try
             tr = set_data.con.BeginTransaction
