@@ -50,7 +50,6 @@ Partial Public Class Frm_GozareshTajmi
             objDbfunctions.FunQry("update Coding set Sabt='1' where ( ((codeg=6  or (codeg=7 and codek<>3) ) and codet2>0) or ( codeg=7 and codek=3 and codet1>0 and codet2=0))  ", ClsFunction.DataType.DataTable)
         End If
 
-        Dim msg As String = ""
         ' Later code reads these columns by position (0 province through 5 name_dy), so the select
         ' list order must not change.
         dtk = objDbfunctions.FunQrychekad(" select distinct  code_a, code_sh, code_b, code_da, code_dy, name_dy from dehyari  where sabt=1   ", ClsFunction.DataType.DataTable)
