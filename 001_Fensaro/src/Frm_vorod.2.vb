@@ -164,7 +164,6 @@ Partial Public Class Frm_vorod
 
 
             'ersale sanad1
-            Dim QrysanadSh As String = ""
 
             If Ersal = False Then
                 dt_Ersal = objDbfunctions.FunQryErsal("select (select top(1) substring(payan, 1, 4)   from sal_mali  where  code=a.salmali and  code_a=a.code_a and code_sh=a.code_sh and code_b=a.code_b and code_da=a.code_da and  code_dy=a.code_dy ) as salmali,code_s, date_s, sharh, taraz, sabt_m, sabt_g, sum_bad, sum_bas, ekhtalaf, id, noe, code_sal, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & codeB & "' as code_b, '" & codeDA & "' as code_da,'" & code_dy & "' as code_dy ,DateSabt,Code_SSazman,ErsalOmraniSaman,ErsalFensaro,EditeSanad,Code_sAsli from sanad1  as a where   salmali in(select code   from sal_mali  where (substring(payan, 1, 4)>='1401' or  substring(payan, 1, 4)='1399'  or  substring(payan, 1, 4)='1400') and  code_a=a.code_a and code_sh=a.code_sh and code_b=a.code_b and code_da=a.code_da and  code_dy=a.code_dy ) and    code_a='" & dt_Sharekat_forErsal.Rows(0)("code_a").ToString.Trim & "' and code_sh='" & dt_Sharekat_forErsal.Rows(0)("code_sh").ToString.Trim & "'  " & where1401 & order_id & whereErsal, DataType.DataTable)
