@@ -36,7 +36,6 @@ Public Class Frm_EntakhabHesab
         End Try
         Dim wherDa2 As String = ""
         Dim wherKol1 As String = ""
-        Dim wherMoen As String = ""
         Dim wherDa As String = ""
         Dim wherDa22 As String = ""
         Dim wherMoentaf As String = ""
