@@ -476,7 +476,6 @@ Public Class Frm_Emza
     Public cropPenSize As Integer = 1
     Public cropDashStyle As Drawing2D.DashStyle = Drawing2D.DashStyle.Solid
     Public cropPenColor As Color = Color.Red
-    Dim i As Short = 0
     Private Sub crobPictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles crobPictureBox.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
