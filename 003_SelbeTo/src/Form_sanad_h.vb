@@ -73,10 +73,6 @@ Partial Public Class Form_sanad_h
     Public FrmName As String = ""
     Public k, m As Integer
     Dim Encryptor As New Encrypt
-    ''' <summary>
-    ''' These Boolean flags start as False, the default value, until code sets them.
-    ''' </summary>
-    Dim sh, sh_phish As Boolean
     Public CopySharhKoli, CopyNameHesab As Boolean
     ''' <summary>
     ''' With As New, VB gives each listed variable its own DataTable, so dtab_k and dtab_d never
