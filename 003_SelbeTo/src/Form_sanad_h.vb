@@ -99,10 +99,6 @@ Partial Public Class Form_sanad_h
     Dim NameHesab As String
     Public s3 As String
 
-    ''' <summary>
-    ''' This matches the Boolean default. The False is stated only to make it explicit.
-    ''' </summary>
-    Dim edite_vabste As Boolean = False
     Public tager_shomare As Integer
     Public chek As Boolean
 End Class
