@@ -9,7 +9,7 @@ Partial Public Class A_Frm_sal_mali
 #Region "& delete_t_chek"
 
     Private Function delete_t_chek() As Boolean
-        Dim k As Boolean = False
+        Dim hazf_mojaz As Boolean = False
         Dim dt As New DataTable
         Dim str As String = ""
         Dim salmaliText As String = Trim(TextBoxX1.Text).Replace("'", "''")
@@ -95,9 +95,9 @@ Partial Public Class A_Frm_sal_mali
             End If
         End If
 
-        k = True
+        hazf_mojaz = True
 
-        Return k
+        Return hazf_mojaz
     End Function
 
 #End Region
