@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Partial Public Class Form_Kh_Pardakht1
     Inherits System.Windows.Forms.Form
 
-    Dim s As Boolean
+    Dim dasta_chek_darad As Boolean
 
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
 
@@ -198,13 +198,13 @@ Partial Public Class Form_Kh_Pardakht1
             ' Only rows whose column 11 is 1, whose column 12 matches code_k_bank, whose chek is
             ' true and whose column 14 is nonzero are checked. All others pass.
             If (Val(DataGridView1.CurrentRow.Cells.Item(11).Value.ToString) <> 1) Or (Val(DataGridView1.CurrentRow.Cells.Item(12).Value.ToString) <> code_k_bank) Or chek = False Or Val(DataGridView1.CurrentRow.Cells.Item(14).Value.ToString) = 0 Then Exit Function
-            s = False
+            dasta_chek_darad = False
             Dim dt1 As DataTable
             ' First asks whether any cheque-book entries exist for this account under the current
             ' office keys and fiscal year. If none exist, the number is not checked at all.
             dt1 = objDbfunctions.FunQry(" SELECT sh_chek  FROM moror_dasta_chek where  code_gb ='" & Val(DataGridView1.CurrentRow.Cells.Item(11).Value.ToString) & "'and code_a='" & Fensaro.set_data.code_a & "'  and code_sh='" & Fensaro.set_data.code_sh & "' and code_b='" & Fensaro.set_data.code_b & "' and code_da='" & Fensaro.set_data.code_da & "' and code_dy='" & Fensaro.set_data.code_dy & "'  and  code_kb ='" & Val(DataGridView1.CurrentRow.Cells.Item(12).Value.ToString) & "'and code_mb ='" & Val(DataGridView1.CurrentRow.Cells.Item(13).Value.ToString) & "' and  code_tb ='" & Val(DataGridView1.CurrentRow.Cells.Item(14).Value.ToString) & "'  and  code_t2b ='" & Val(DataGridView1.CurrentRow.Cells.Item(15).Value.ToString) & "'  and   salmali='" & Fensaro.set_data.id_salmali & "' ", ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
-                s = True
+                dasta_chek_darad = True
                 ' Zero or negative amounts skip the cheque-number check.
                 If CDec(DataGridView1.CurrentRow.Cells.Item(3).Value.ToString) > 0 Then
                     ' The entered number in column 4 must exist in the cheque book with vazeat
