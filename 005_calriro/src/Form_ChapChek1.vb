@@ -184,7 +184,7 @@ Partial Public Class Form_ChapChek1
     ''' the month and 9-10 for the day. It returns the day, month name and year in that order.
     ''' </summary>
     Function h_date() As String
-        Dim mm As Double
+        Dim shomare_mah As Double
         Dim sal As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 1, 4)
         Dim mah As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 6, 2)
         Dim rooz As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 9, 2)
@@ -205,30 +205,30 @@ Partial Public Class Form_ChapChek1
         s2 = Three(Trim(Val(rooz)))
 
         ' Months 1 to 12 map to the names of the solar months.
-        mm = Val(mah)
-        If mm = 1 Then
+        shomare_mah = Val(mah)
+        If shomare_mah = 1 Then
             s3 = "فروردین"
-        ElseIf mm = 2 Then
+        ElseIf shomare_mah = 2 Then
             s3 = "اردیبهشت"
-        ElseIf mm = 3 Then
+        ElseIf shomare_mah = 3 Then
             s3 = "خرداد"
-        ElseIf mm = 4 Then
+        ElseIf shomare_mah = 4 Then
             s3 = "تیر"
-        ElseIf mm = 5 Then
+        ElseIf shomare_mah = 5 Then
             s3 = "مرداد"
-        ElseIf mm = 6 Then
+        ElseIf shomare_mah = 6 Then
             s3 = "شهریور"
-        ElseIf mm = 7 Then
+        ElseIf shomare_mah = 7 Then
             s3 = "مهر"
-        ElseIf mm = 8 Then
+        ElseIf shomare_mah = 8 Then
             s3 = "آبان"
-        ElseIf mm = 9 Then
+        ElseIf shomare_mah = 9 Then
             s3 = "آذر"
-        ElseIf mm = 10 Then
+        ElseIf shomare_mah = 10 Then
             s3 = "دی"
-        ElseIf mm = 11 Then
+        ElseIf shomare_mah = 11 Then
             s3 = "بهمن"
-        ElseIf mm = 12 Then
+        ElseIf shomare_mah = 12 Then
             s3 = "اسفند"
 
 
