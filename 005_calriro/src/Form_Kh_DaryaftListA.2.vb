@@ -143,7 +143,7 @@ Partial Public Class Form_Kh_DaryaftListA
                 End Try
 
                 Dim a As Integer = 0
-                Dim jam As Boolean = False
+                Dim chap_shode As Boolean = False
                 For a = 0 To GridEX1.RowCount - 1
                     ' Any exception inside the loop ends it through the outer catch, which shows
                     ' the error. Rows already sent to the printer stay printed.
@@ -166,14 +166,14 @@ Partial Public Class Form_Kh_DaryaftListA
                             Report_A.PrintToPrinter(2, True, 1, 1000)
                             Report_A.Close()
                             Report_A.Dispose()
-                            ' jam becomes True only when at least one row was printed. If every
+                            ' chap_shode becomes True only when at least one row was printed. If every
                             ' ticked row was blocked, the closing message asks the user to select
                             ' a row.
-                            jam = True
+                            chap_shode = True
                         End If
                     End If
                 Next
-                If jam = True Then
+                If chap_shode = True Then
 
                     Pmsgbox.ShowMessage(1, "چاپ به اتمام رسید", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
@@ -207,7 +207,7 @@ Partial Public Class Form_Kh_DaryaftListA
                 End Try
 
                 Dim a As Integer = 0
-                Dim jam As Boolean = False
+                Dim chap_shode As Boolean = False
                 For a = 0 To GridEX1.RowCount - 1
                     If GridEX1.GetRow(a).Cells(13).Value = True Then
 
@@ -225,11 +225,11 @@ Partial Public Class Form_Kh_DaryaftListA
                             Report_A.PrintToPrinter(2, True, 1, 1000)
                             Report_A.Close()
                             Report_A.Dispose()
-                            jam = True
+                            chap_shode = True
                         End If
                     End If
                 Next
-                If jam = True Then
+                If chap_shode = True Then
 
                     Pmsgbox.ShowMessage(1, "چاپ به اتمام رسید", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
