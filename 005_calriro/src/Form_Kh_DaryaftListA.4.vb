@@ -116,8 +116,7 @@ Partial Public Class Form_Kh_DaryaftListA
                     Form_Kh_Tarif_Agsatjarayem1.dta.Rows.Clear()
                     Form_Kh_Tarif_Agsatjarayem1.Mohasebe(code_gvd, code_zvd)
                     If Form_Kh_Tarif_Agsatjarayem1.dta.Rows.Count > 0 Then
-                        Dim nn As Integer = 0
-                        For n = nn To Form_Kh_Tarif_Agsatjarayem1.dta.Rows.Count - 1
+                        For n = 0 To Form_Kh_Tarif_Agsatjarayem1.dta.Rows.Count - 1
                             ms2 = ms2 + Val(Form_Kh_Tarif_Agsatjarayem1.dta.Rows(n).Item(10).ToString)
                         Next
                     End If
@@ -135,8 +134,7 @@ Partial Public Class Form_Kh_DaryaftListA
                     Form_Kh_Tarif_Agsatjarayem.dta.Rows.Clear()
                     Form_Kh_Tarif_Agsatjarayem.Mohasebe(code_gvd, code_zvd)
                     If Form_Kh_Tarif_Agsatjarayem.dta.Rows.Count > 0 Then
-                        Dim nn As Integer = 0
-                        For n = nn To Form_Kh_Tarif_Agsatjarayem.dta.Rows.Count - 1
+                        For n = 0 To Form_Kh_Tarif_Agsatjarayem.dta.Rows.Count - 1
                             ms2 = ms2 + Val(Form_Kh_Tarif_Agsatjarayem.dta.Rows(n).Item(10).ToString)
                         Next
                     End If
