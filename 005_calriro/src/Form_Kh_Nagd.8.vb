@@ -23,7 +23,7 @@ Partial Public Class Form_Kh_Nagd
         End If
         Dim count As Integer = 1
         Dim si As Integer = dt_show_print.Rows.Count
-        Dim zi As Integer
+        Dim tedad_barg As Integer
         While count <= si
             ' The bank row is chosen by the first cheque of the current slip, so all six cheques
             ' on one slip go to that cheque's bank account. Rows(0) is read below outside any Try,
@@ -126,7 +126,7 @@ Partial Public Class Form_Kh_Nagd
 
                 ' If any parameter of a cheque fails, the rest of that cheque is skipped,
                 ' first_loop does not advance and its amount is not added, so the next cheque
-                ' takes its slot and zi counts only the cheques that were filled.
+                ' takes its slot and tedad_barg counts only the cheques that were filled.
                 Try
 
                     report_chek_melat1.SetParameterValue("date" & (first_loop + 1).ToString, Trim(dt_show_print.Rows(i).Item("date_chek").ToString))
@@ -176,9 +176,9 @@ Partial Public Class Form_Kh_Nagd
             report_chek_melat2.SetParameterValue("mabh", DateFunction.mablaghorofi(Trim(Masobboghal.ToString)))
             report_chek_melat3.SetParameterValue("mabh", DateFunction.mablaghorofi(Trim(Masobboghal.ToString)))
             report_chek_melat6.SetParameterValue("mabh", DateFunction.mablaghorofi(Trim(Masobboghal.ToString)))
-            ' zi is the number of real cheques on this slip. It is taken before the blank fill
+            ' tedad_barg is the number of real cheques on this slip. It is taken before the blank fill
             ' moves first_loop on, and it is the count shown in the tadavagh text.
-            zi = first_loop
+            tedad_barg = first_loop
 
             ' Slots left empty on a short slip get blank text and a zero amount, so every
             ' date1..date6 style parameter has a value before the report is shown or printed. With
@@ -217,10 +217,10 @@ Partial Public Class Form_Kh_Nagd
                 Next
             End If
             Try
-                report_chek_melat1.SetParameterValue("tadavagh", " : وجه" & zi.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
-                report_chek_melat2.SetParameterValue("tadavagh", " : وجه" & zi.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
-                report_chek_melat3.SetParameterValue("tadavagh", " : وجه" & zi.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
-                report_chek_melat6.SetParameterValue("tadavagh", " : وجه" & zi.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
+                report_chek_melat1.SetParameterValue("tadavagh", " : وجه" & tedad_barg.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
+                report_chek_melat2.SetParameterValue("tadavagh", " : وجه" & tedad_barg.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
+                report_chek_melat3.SetParameterValue("tadavagh", " : وجه" & tedad_barg.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
+                report_chek_melat6.SetParameterValue("tadavagh", " : وجه" & tedad_barg.ToString & " برگ چک/چکهای مشروحه زیر را پس از وصول به حساب تعین شده ذیل منظور فرمائید ")
 
             Catch ex As Exception
 
