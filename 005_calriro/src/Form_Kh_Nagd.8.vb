@@ -22,9 +22,9 @@ Partial Public Class Form_Kh_Nagd
             melicode = dt_melish.Rows(0).Item(0).ToString.Trim
         End If
         Dim count As Integer = 1
-        Dim si As Integer = dt_show_print.Rows.Count
+        Dim tedad_satr As Integer = dt_show_print.Rows.Count
         Dim tedad_barg As Integer
-        While count <= si
+        While count <= tedad_satr
             ' The bank row is chosen by the first cheque of the current slip, so all six cheques
             ' on one slip go to that cheque's bank account. Rows(0) is read below outside any Try,
             ' so an empty result stops the whole run with an exception.
