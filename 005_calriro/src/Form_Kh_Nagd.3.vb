@@ -6,7 +6,7 @@ Partial Public Class Form_Kh_Nagd
     Private Function date1() As Boolean
         'sabt tarikh
         Dim tarikh_sahih As Boolean
-        Dim far, my1 As Integer
+        Dim dif1, dif2 As Integer
 
         If Not IsDate(tabdil(t2.Text)) Then
             ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -20,8 +20,8 @@ Partial Public Class Form_Kh_Nagd
             DA.Fill(DS, "sal_mali1")
 
             Try
-                far = DateDiff("d", tabdil(t2.Text), tabdil(DS.Tables("sal_mali1").Rows(0).Item(2).ToString))
-                my1 = DateDiff("d", tabdil(t2.Text), tabdil(DS.Tables("sal_mali1").Rows(0).Item(3).ToString))
+                dif1 = DateDiff("d", tabdil(t2.Text), tabdil(DS.Tables("sal_mali1").Rows(0).Item(2).ToString))
+                dif2 = DateDiff("d", tabdil(t2.Text), tabdil(DS.Tables("sal_mali1").Rows(0).Item(3).ToString))
             Catch ex As Exception
             End Try
 
