@@ -86,11 +86,11 @@ Partial Public Class Form_Kh_Odat
                 ' Val turns non-numeric text into 0, so such a t3 looks up voucher 0.
                 da1.SelectCommand.Parameters.AddWithValue("@code", Val(t3.Text))
                 da1.SelectCommand.Parameters.AddWithValue("@salmali", Val(id_salmali))
-                da1.SelectCommand.Parameters.AddWithValue("@code_a", CStr(code_a))
-                da1.SelectCommand.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                da1.SelectCommand.Parameters.AddWithValue("@code_b", CStr(code_b))
-                da1.SelectCommand.Parameters.AddWithValue("@code_da", CStr(code_da))
-                da1.SelectCommand.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                da1.SelectCommand.Parameters.AddWithValue("@code_a", code_a)
+                da1.SelectCommand.Parameters.AddWithValue("@code_sh", code_sh)
+                da1.SelectCommand.Parameters.AddWithValue("@code_b", code_b)
+                da1.SelectCommand.Parameters.AddWithValue("@code_da", code_da)
+                da1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 ' If Fill throws, the sanad1 table is never created. The row check below then
                 ' throws into the outer Catch, so nothing is deleted.
                 Try
@@ -127,11 +127,11 @@ Partial Public Class Form_Kh_Odat
                         sqlcomm.Parameters.AddWithValue("@code_s", Val(t3.Text))
                         sqlcomm.Parameters.AddWithValue("@sh_atf", t1.Text)
                         sqlcomm.Parameters.AddWithValue("@salmali", CStr(id_salmali))
-                        sqlcomm.Parameters.AddWithValue("@code_a", CStr(code_a))
-                        sqlcomm.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                        sqlcomm.Parameters.AddWithValue("@code_b", CStr(code_b))
-                        sqlcomm.Parameters.AddWithValue("@code_da", CStr(code_da))
-                        sqlcomm.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                        sqlcomm.Parameters.AddWithValue("@code_a", code_a)
+                        sqlcomm.Parameters.AddWithValue("@code_sh", code_sh)
+                        sqlcomm.Parameters.AddWithValue("@code_b", code_b)
+                        sqlcomm.Parameters.AddWithValue("@code_da", code_da)
+                        sqlcomm.Parameters.AddWithValue("@code_dy", code_dy)
                         sqlcomm.ExecuteNonQuery()
 
                         ' This runs after the delete. Setting code_s to 0 unlinks the form from
@@ -143,11 +143,11 @@ Partial Public Class Form_Kh_Odat
                         sqlnew.Parameters.AddWithValue("@code_s", 0)
                         sqlnew.Parameters.AddWithValue("@code", t1.Text)
                         sqlnew.Parameters.AddWithValue("@salmali", CStr(id_salmali))
-                        sqlnew.Parameters.AddWithValue("@code_a", CStr(code_a))
-                        sqlnew.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                        sqlnew.Parameters.AddWithValue("@code_b", CStr(code_b))
-                        sqlnew.Parameters.AddWithValue("@code_da", CStr(code_da))
-                        sqlnew.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                        sqlnew.Parameters.AddWithValue("@code_a", code_a)
+                        sqlnew.Parameters.AddWithValue("@code_sh", code_sh)
+                        sqlnew.Parameters.AddWithValue("@code_b", code_b)
+                        sqlnew.Parameters.AddWithValue("@code_da", code_da)
+                        sqlnew.Parameters.AddWithValue("@code_dy", code_dy)
                         sqlnew.ExecuteNonQuery()
                         t3.Text = ""
                         set_sabt()
