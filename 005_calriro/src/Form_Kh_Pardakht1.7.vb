@@ -83,11 +83,11 @@ Partial Public Class Form_Kh_Pardakht1
                         cmdT.Parameters.AddWithValue("@code_d", Trim(t1.Text))
                         cmdT.Parameters.AddWithValue("@r_d_old", CStr(i))
                         cmdT.Parameters.AddWithValue("@noe", CStr(noepay))
-                        cmdT.Parameters.AddWithValue("@code_a", CStr(code_a))
-                        cmdT.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                        cmdT.Parameters.AddWithValue("@code_b", CStr(code_b))
-                        cmdT.Parameters.AddWithValue("@code_da", CStr(code_da))
-                        cmdT.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                        cmdT.Parameters.AddWithValue("@code_a", code_a)
+                        cmdT.Parameters.AddWithValue("@code_sh", code_sh)
+                        cmdT.Parameters.AddWithValue("@code_b", code_b)
+                        cmdT.Parameters.AddWithValue("@code_da", code_da)
+                        cmdT.Parameters.AddWithValue("@code_dy", code_dy)
                         cmdT.ExecuteNonQuery()
                     Next
 
@@ -253,11 +253,11 @@ Partial Public Class Form_Kh_Pardakht1
                     cmdD.CommandText = "delete from  pardakht_daramad  where  id=@id  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy    and salmali=@salmali "
                     cmdD.CommandType = CommandType.Text
                     cmdD.Parameters.AddWithValue("@id", CStr(Val(DataGridView1.CurrentRow.Cells(42).Value.ToString)))
-                    cmdD.Parameters.AddWithValue("@code_a", CStr(code_a))
-                    cmdD.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                    cmdD.Parameters.AddWithValue("@code_b", CStr(code_b))
-                    cmdD.Parameters.AddWithValue("@code_da", CStr(code_da))
-                    cmdD.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                    cmdD.Parameters.AddWithValue("@code_a", code_a)
+                    cmdD.Parameters.AddWithValue("@code_sh", code_sh)
+                    cmdD.Parameters.AddWithValue("@code_b", code_b)
+                    cmdD.Parameters.AddWithValue("@code_da", code_da)
+                    cmdD.Parameters.AddWithValue("@code_dy", code_dy)
                     cmdD.Parameters.AddWithValue("@salmali", CStr(id_salmali))
                     cmdD.ExecuteNonQuery()
 
@@ -286,11 +286,11 @@ Partial Public Class Form_Kh_Pardakht1
                     cmdT.CommandText = " delete from pardakht2tarikhtagir where    salmali =@salmali  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and code_d =@code_d and  noe=@noe  and r_d =@r_d    "
                     cmdT.CommandType = CommandType.Text
                     cmdT.Parameters.AddWithValue("@salmali", Val(id_salmali))
-                    cmdT.Parameters.AddWithValue("@code_a", CStr(code_a))
-                    cmdT.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                    cmdT.Parameters.AddWithValue("@code_b", CStr(code_b))
-                    cmdT.Parameters.AddWithValue("@code_da", CStr(code_da))
-                    cmdT.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                    cmdT.Parameters.AddWithValue("@code_a", code_a)
+                    cmdT.Parameters.AddWithValue("@code_sh", code_sh)
+                    cmdT.Parameters.AddWithValue("@code_b", code_b)
+                    cmdT.Parameters.AddWithValue("@code_da", code_da)
+                    cmdT.Parameters.AddWithValue("@code_dy", code_dy)
                     cmdT.Parameters.AddWithValue("@code_d", Trim(t1.Text))
                     cmdT.Parameters.AddWithValue("@noe", CStr(noepay))
                     cmdT.Parameters.AddWithValue("@r_d", Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString))
@@ -334,11 +334,11 @@ Partial Public Class Form_Kh_Pardakht1
                         cmd3.Parameters.AddWithValue("@code_d", Trim(t1.Text))
                         cmd3.Parameters.AddWithValue("@noe", CStr(noepay))
                         cmd3.Parameters.AddWithValue("@r_d_old", CStr(i))
-                        cmd3.Parameters.AddWithValue("@code_a", CStr(code_a))
-                        cmd3.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-                        cmd3.Parameters.AddWithValue("@code_b", CStr(code_b))
-                        cmd3.Parameters.AddWithValue("@code_da", CStr(code_da))
-                        cmd3.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+                        cmd3.Parameters.AddWithValue("@code_a", code_a)
+                        cmd3.Parameters.AddWithValue("@code_sh", code_sh)
+                        cmd3.Parameters.AddWithValue("@code_b", code_b)
+                        cmd3.Parameters.AddWithValue("@code_da", code_da)
+                        cmd3.Parameters.AddWithValue("@code_dy", code_dy)
                         cmd3.ExecuteNonQuery()
                     Next i
 
