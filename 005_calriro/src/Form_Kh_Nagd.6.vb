@@ -277,11 +277,11 @@ Partial Public Class Form_Kh_Nagd
             ' The key values are passed as strings, so the server converts them to the column
             ' types when comparing.
             cmd.Parameters.AddWithValue("@salmali", CStr(id_salmali))
-            cmd.Parameters.AddWithValue("@code_a", CStr(code_a))
-            cmd.Parameters.AddWithValue("@code_sh", CStr(code_sh))
-            cmd.Parameters.AddWithValue("@code_b", CStr(code_b))
-            cmd.Parameters.AddWithValue("@code_da", CStr(code_da))
-            cmd.Parameters.AddWithValue("@code_dy", CStr(code_dy))
+            cmd.Parameters.AddWithValue("@code_a", code_a)
+            cmd.Parameters.AddWithValue("@code_sh", code_sh)
+            cmd.Parameters.AddWithValue("@code_b", code_b)
+            cmd.Parameters.AddWithValue("@code_da", code_da)
+            cmd.Parameters.AddWithValue("@code_dy", code_dy)
 
             ' The affected-row count is discarded, so updating zero rows looks the same as a
             ' successful save.
