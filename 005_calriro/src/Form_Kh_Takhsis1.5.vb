@@ -334,11 +334,11 @@ Into_tabe:
         ' Every query passed here gets the same seven parameters, so it may use any of them and no
         ' others. code_d is bound through Val, so non-numeric text becomes 0.
         cmd.Parameters.AddWithValue("@code_d", Val(TextBox22.Text))
-        cmd.Parameters.AddWithValue("@code_a", CStr(set_data.code_a))
-        cmd.Parameters.AddWithValue("@code_sh", CStr(set_data.code_sh))
-        cmd.Parameters.AddWithValue("@code_b", CStr(set_data.code_b))
-        cmd.Parameters.AddWithValue("@code_da", CStr(set_data.code_da))
-        cmd.Parameters.AddWithValue("@code_dy", CStr(set_data.code_dy))
+        cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
+        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+        cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
+        cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
+        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
         cmd.Parameters.AddWithValue("@salmali", CStr(set_data.id_salmali))
         Dim dt As New DataTable
         Dim da As New SqlDataAdapter(cmd)
