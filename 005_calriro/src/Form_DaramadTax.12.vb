@@ -158,9 +158,9 @@ Partial Public Class Form_DaramadTax
 
         Dim i, n As Integer
         i = 0
-        Dim m As Double
+        Dim jam_mablag As Double
         n = 0
-        m = 0
+        jam_mablag = 0
         Dim chek As Integer
         chek = 0
 
@@ -169,7 +169,7 @@ Partial Public Class Form_DaramadTax
             If DataGridView1.Rows(i).Cells(1).Value = True Then
                 sql = " select  * from  DaramadTax2  where Entekhab='1' and   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & id_salmali & "'  and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
                 n = n + 1
-                m = m + Val(DataGridView1.Rows(i).Cells(9).Value.ToString)
+                jam_mablag = jam_mablag + Val(DataGridView1.Rows(i).Cells(9).Value.ToString)
                 chek = 1
             End If
 
@@ -208,7 +208,7 @@ Partial Public Class Form_DaramadTax
                 Form_goahikar.SetParameterValue("mablag", Val(TextboxX_chekad4.Text.Replace(",", "")))
             Else
                 Form_goahikar.SetParameterValue("tadad", n)
-                Form_goahikar.SetParameterValue("mablag", m)
+                Form_goahikar.SetParameterValue("mablag", jam_mablag)
             End If
 
 
