@@ -156,10 +156,10 @@ Partial Public Class Form_DaramadTax
         End Try
         Dim sql As String = " select  * from  DaramadTax2  where   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & id_salmali & "'  and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
 
-        Dim i, n As Integer
+        Dim i, tedad_tik As Integer
         i = 0
         Dim jam_mablag As Double
-        n = 0
+        tedad_tik = 0
         jam_mablag = 0
         Dim chek As Integer
         chek = 0
@@ -168,7 +168,7 @@ Partial Public Class Form_DaramadTax
 
             If DataGridView1.Rows(i).Cells(1).Value = True Then
                 sql = " select  * from  DaramadTax2  where Entekhab='1' and   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & id_salmali & "'  and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
-                n = n + 1
+                tedad_tik = tedad_tik + 1
                 jam_mablag = jam_mablag + Val(DataGridView1.Rows(i).Cells(9).Value.ToString)
                 chek = 1
             End If
@@ -207,7 +207,7 @@ Partial Public Class Form_DaramadTax
                 Form_goahikar.SetParameterValue("tadad", Val(TextboxX_chekad6.Text.Replace(",", "")))
                 Form_goahikar.SetParameterValue("mablag", Val(TextboxX_chekad4.Text.Replace(",", "")))
             Else
-                Form_goahikar.SetParameterValue("tadad", n)
+                Form_goahikar.SetParameterValue("tadad", tedad_tik)
                 Form_goahikar.SetParameterValue("mablag", jam_mablag)
             End If
 
