@@ -110,9 +110,9 @@ Partial Public Class Form_Kh_AsnadVosola
             DataGridView1.RootTable.Columns(0).EditType = EditType.NoEdit
         End If
         dt_show = objDbfunctions.FunQry(shart3, ClsFunction.DataType.DataTable)
-        Dim jm As Double
+        Dim jam_mablag As Double
         Dim tedad As Double
-        jm = 0
+        jam_mablag = 0
         tedad = 0
 
 
@@ -125,7 +125,7 @@ Partial Public Class Form_Kh_AsnadVosola
                 ' the total t1. Val reads mablag_chek only up to the first character it cannot
                 ' parse.
                 If dt_show.Rows(i).Item(0) = True Then
-                    jm = jm + Val(dt_show.Rows(i).Item("mablag_chek").ToString)
+                    jam_mablag = jam_mablag + Val(dt_show.Rows(i).Item("mablag_chek").ToString)
                     tedad = tedad + 1
                 End If
             Next
@@ -216,7 +216,7 @@ Partial Public Class Form_Kh_AsnadVosola
         t2.Text = tedad
         ' N0 rounds to whole units and groups digits. For example, 1234567.4 shows as "1,234,567"
         ' under a culture that groups with commas.
-        t1.Text = jm.ToString("N0")
+        t1.Text = jam_mablag.ToString("N0")
     End Sub
     ''' <summary>
     ''' Fills the name boxes for the grid's current row. ListBox1 gets the hasab_kol name of the
