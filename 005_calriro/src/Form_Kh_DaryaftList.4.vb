@@ -103,10 +103,10 @@ Partial Public Class Form_Kh_DaryaftList
                     Mobile = dtashkhas.Rows(0)("Mobile").ToString.Trim
                     Email = dtashkhas.Rows(0)("Email").ToString.Trim
                 End If
-                Dim mab_gr, gra As Double
+                Dim mab_gr, DaraGoroh As Double
                 mab_gr = 0
-                ' gra starts at this fixed amount. It is changed only by the halving below.
-                gra = 580000000
+                ' DaraGoroh starts at this fixed amount. It is changed only by the halving below.
+                DaraGoroh = 580000000
                 dt = objDbfunctions.FunQry("SELECT        GimatGathe.IdGa, GimatGathe.GimatGA,ertabat_zirgroh_vabaste.DarsadMoharekat  FROM            ertabat_zirgroh_vabaste INNER JOIN    GimatGathe ON ertabat_zirgroh_vabaste.ShomareGroh " _
 & "= GimatGathe.IdGo where  ertabat_zirgroh_vabaste.salmali=" & Val(id_salmali) & "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gv_daramad & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zv_daramad & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_g_daramad & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_k_daramad & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_m_daramad & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t_daramad & "'" _
 & "  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2_daramad & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable)
@@ -115,10 +115,10 @@ Partial Public Class Form_Kh_DaryaftList
                     mab_gr = Val(Replace(dt.Rows(0)("GimatGA").ToString.Trim, ",", ""))
                     If Val(dt.Rows(0)(2).ToString) = 50 Then
                         ' Math.Round uses banker's rounding by default. So 7 / 2 = 3.5 rounds to
-                        ' 4, but 5 / 2 = 2.5 rounds to 2. mab_gr and gra are halved together, and
+                        ' 4, but 5 / 2 = 2.5 rounds to 2. mab_gr and DaraGoroh are halved together, and
                         ' Darsad is replaced, only when the share is exactly 50.
                         mab_gr = Round(mab_gr / 2)
-                        gra = Round(gra / 2)
+                        DaraGoroh = Round(DaraGoroh / 2)
                         Darsad = "نیم"
                     End If
 
@@ -218,7 +218,7 @@ Partial Public Class Form_Kh_DaryaftList
                 End If
                 RP1.SetParameterValue("msbj", mab_qest)
                 RP1.SetParameterValue("mab1", mab_gr)
-                RP1.SetParameterValue("GimatKh", gra)
+                RP1.SetParameterValue("GimatKh", DaraGoroh)
                 RP1.SetParameterValue("ShMeli", ShMeli)
                 RP1.SetParameterValue("name_shahr", name_shahr)
                 RP1.SetParameterValue("Address", Address)
