@@ -38,7 +38,7 @@ Partial Public Class Form_Kh_Daryaft2
 
                 '=======================================================================================
                 Dim msb As Double
-                Dim mb As Double = 0
+                Dim mab2 As Double = 0
                 dta = objDbfunctions.FunQry("select   sum(mab_bad) from sanad where  salmali=" & Val(id_salmali) & "    and  code_dy='0'  and   code_goroh='" & code_gv_daramad & "' and code_zirgoroh='" & code_zv_daramad & "'  ", ClsFunction.DataType.DataTable)
 
                 If dta.Rows.Count > 0 Then msb = Val(dta.Rows(0).Item(0).ToString)
@@ -46,13 +46,13 @@ Partial Public Class Form_Kh_Daryaft2
                 Dim str As String = "   and   a.code_g_daramad='" & code_g_daramad & "'  and  a.code_k_daramad='" & code_k_daramad & "'  and  a.code_m_daramad='" & code_m_daramad & "'  and  a.code_t_daramad='" & code_t_daramad & "'  and  a.code_t2_daramad='" & code_t2_daramad & "'  and     a.code_gv_daramad='" & code_gv_daramad & "'  and   a.code_zv_daramad='" & code_zv_daramad & "' "
 
                 dta = objDbfunctions.FunQry("SELECT SUM(case when a.noe<>3 then mablag_chek else 0 end ) AS mabphish, SUM(case when a.noe=3 and a.code_d<>'0'     then mablag_chek else 0 end) AS mabChek,code_gv_daramad,code_zv_daramad    FROM            daryaftmaliprint As a   where     a.code_a='" & code_a & "'  and a.code_sh='" & code_sh & "' and a.code_b='" & code_b & "' and a.code_da='" & code_da & "' and a.code_dy='" & code_dy & "' " & str & " group by code_gv_daramad,code_zv_daramad  ", ClsFunction.DataType.DataTable)
-                If dta.Rows.Count > 0 Then mb = Val(dta.Rows(0).Item(0).ToString) + Val(dta.Rows(0).Item(1).ToString)
+                If dta.Rows.Count > 0 Then mab2 = Val(dta.Rows(0).Item(0).ToString) + Val(dta.Rows(0).Item(1).ToString)
 
 
                 dta = objDbfunctions.FunQry("select sum(mablag_chek) from  daryaftmaliprint where noe=3 and  salmali=" & Val(id_salmali) & "    and mablag_chek>0 and code_d=" & Val(t1.Text) & " and code_a='" & code_a & "'  ", ClsFunction.DataType.DataTable)
-                If dta.Rows.Count > 0 Then mb -= Val(dta.Rows(0).Item(0).ToString)
+                If dta.Rows.Count > 0 Then mab2 -= Val(dta.Rows(0).Item(0).ToString)
 
-                mosharekatC22.SetParameterValue("mab2", mb)
+                mosharekatC22.SetParameterValue("mab2", mab2)
                 '=======================================================================================
                 Dim shMeli, Address, name_shahr, CodePOsti, Tel, Mobile, Email As String
                 Dim str2 As String
