@@ -104,7 +104,7 @@ Partial Public Class Form_Kh_DaryaftListA
                         tadaddaftar = "نیم"
                     End If
                 End If
-                Dim ms2 As Double = 0
+                Dim mab_qest As Double = 0
                 Try
                     Form_Kh_Tarif_Agsatjarayem1.t2.Text = Me.TextboxX_fensaro2.Text.Trim
                     Form_Kh_Tarif_Agsatjarayem1.code_g_daramad = code_gD
@@ -117,7 +117,7 @@ Partial Public Class Form_Kh_DaryaftListA
                     Form_Kh_Tarif_Agsatjarayem1.Mohasebe(code_gvd, code_zvd)
                     If Form_Kh_Tarif_Agsatjarayem1.dta.Rows.Count > 0 Then
                         For n = 0 To Form_Kh_Tarif_Agsatjarayem1.dta.Rows.Count - 1
-                            ms2 = ms2 + Val(Form_Kh_Tarif_Agsatjarayem1.dta.Rows(n).Item(10).ToString)
+                            mab_qest = mab_qest + Val(Form_Kh_Tarif_Agsatjarayem1.dta.Rows(n).Item(10).ToString)
                         Next
                     End If
                 Catch ex As Exception
@@ -135,7 +135,7 @@ Partial Public Class Form_Kh_DaryaftListA
                     Form_Kh_Tarif_Agsatjarayem.Mohasebe(code_gvd, code_zvd)
                     If Form_Kh_Tarif_Agsatjarayem.dta.Rows.Count > 0 Then
                         For n = 0 To Form_Kh_Tarif_Agsatjarayem.dta.Rows.Count - 1
-                            ms2 = ms2 + Val(Form_Kh_Tarif_Agsatjarayem.dta.Rows(n).Item(10).ToString)
+                            mab_qest = mab_qest + Val(Form_Kh_Tarif_Agsatjarayem.dta.Rows(n).Item(10).ToString)
                         Next
                     End If
                 Catch ex As Exception
@@ -163,7 +163,7 @@ Partial Public Class Form_Kh_DaryaftListA
                 Else
                     Crpt.SetParameterValue("mabdj", "")
                 End If
-                Crpt.SetParameterValue("msbj", ms2)
+                Crpt.SetParameterValue("msbj", mab_qest)
                 Crpt.SetParameterValue("mab1", GimatGA)
                 Crpt.SetParameterValue("GimatKh", DaraGoroh)
 
