@@ -187,7 +187,6 @@ Partial Public Class Form_Kh_Vosol1
         da.SelectCommand.Connection = setcon()
 
 
-        Dim cc As String = ""
         Dim cc1 As String = ""
         Dim code_t1 As String = Replace(t1.Text, "'", "''")
         If c1.SelectedIndex = 1 Then
@@ -216,7 +215,7 @@ Partial Public Class Form_Kh_Vosol1
             End If
         End If
 
-        Dim s As String = " select *, (select top(1) saheb_chek  from daryaft2  where dg_vosol_bargashti_show.id=id ) as namehv FROM  dg_vosol_bargashti_show where mablag_chek>'0' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   " & Form_Kh_Vosol_Filter.shart & cc & cc1 & "  order by date_chek"
+        Dim s As String = " select *, (select top(1) saheb_chek  from daryaft2  where dg_vosol_bargashti_show.id=id ) as namehv FROM  dg_vosol_bargashti_show where mablag_chek>'0' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   " & Form_Kh_Vosol_Filter.shart & cc1 & "  order by date_chek"
         dt_show = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = dt_show
