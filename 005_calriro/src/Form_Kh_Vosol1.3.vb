@@ -187,35 +187,35 @@ Partial Public Class Form_Kh_Vosol1
         da.SelectCommand.Connection = setcon()
 
 
-        Dim cc1 As String = ""
+        Dim where1 As String = ""
         Dim code_t1 As String = Replace(t1.Text, "'", "''")
         If c1.SelectedIndex = 1 Then
-            cc1 = " and code='" & code_t1 & "' and   noe_nomayesh='3'"
+            where1 = " and code='" & code_t1 & "' and   noe_nomayesh='3'"
         End If
         If c1.SelectedIndex = 2 Then
             If r1.Checked = True Then
 
-                cc1 = " and (code='" & code_t1 & "' or code='0') and  noe_nomayesh='1' and date_chek<='" & set_data.date_roze & "' "
+                where1 = " and (code='" & code_t1 & "' or code='0') and  noe_nomayesh='1' and date_chek<='" & set_data.date_roze & "' "
             Else
-                cc1 = " and (code='" & code_t1 & "' or code='0') and  noe_nomayesh='2' and date_chek<='" & set_data.date_roze & "'"
+                where1 = " and (code='" & code_t1 & "' or code='0') and  noe_nomayesh='2' and date_chek<='" & set_data.date_roze & "'"
             End If
             If r3.Checked = True Then
-                cc1 = " and (code='" & code_t1 & "' or code='0') and  noe_nomayesh='4' "
+                where1 = " and (code='" & code_t1 & "' or code='0') and  noe_nomayesh='4' "
             End If
         End If
         If c1.SelectedIndex = 0 Then
             If r1.Checked = True Then
 
-                cc1 = " and (code='" & code_t1 & "' or code='0') and  (noe_nomayesh='1' or noe_nomayesh='3') and date_chek<='" & set_data.date_roze & "' "
+                where1 = " and (code='" & code_t1 & "' or code='0') and  (noe_nomayesh='1' or noe_nomayesh='3') and date_chek<='" & set_data.date_roze & "' "
             Else
-                cc1 = " and (code='" & code_t1 & "' or code='0') and  (noe_nomayesh='2' or noe_nomayesh='3') and date_chek<='" & set_data.date_roze & "' "
+                where1 = " and (code='" & code_t1 & "' or code='0') and  (noe_nomayesh='2' or noe_nomayesh='3') and date_chek<='" & set_data.date_roze & "' "
             End If
             If r3.Checked = True Then
-                cc1 = " and (code='" & code_t1 & "' or code='0') and ( noe_nomayesh='4'  or noe_nomayesh='3')"
+                where1 = " and (code='" & code_t1 & "' or code='0') and ( noe_nomayesh='4'  or noe_nomayesh='3')"
             End If
         End If
 
-        Dim s As String = " select *, (select top(1) saheb_chek  from daryaft2  where dg_vosol_bargashti_show.id=id ) as namehv FROM  dg_vosol_bargashti_show where mablag_chek>'0' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   " & Form_Kh_Vosol_Filter.shart & cc1 & "  order by date_chek"
+        Dim s As String = " select *, (select top(1) saheb_chek  from daryaft2  where dg_vosol_bargashti_show.id=id ) as namehv FROM  dg_vosol_bargashti_show where mablag_chek>'0' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   " & Form_Kh_Vosol_Filter.shart & where1 & "  order by date_chek"
         dt_show = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = dt_show
