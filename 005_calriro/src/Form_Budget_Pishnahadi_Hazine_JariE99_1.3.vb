@@ -16,7 +16,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
             s = ""
             Dim dt As New DataTable
 
-            Dim q As String = ""
+            Dim sql As String = ""
 
             Dim f As Integer = 0
 
@@ -57,18 +57,18 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
             ' rows (code_m3 > 0) are listed.
             If f = 0 Then
 
-                q = q & "  SELECT        zirgroh_vabaste.code_boje as code_h, zirgroh_vabaste.name_m  as name_t2, zirgroh_vabaste.code_groh, zirgroh_vabaste.code_m, zirgroh_vabaste.code_m1, zirgroh_vabaste.code_m2, zirgroh_vabaste.code_m3, "
-                q = q & "      budje_pishnahadi_hazinejariE.mab_g_salmagabl, budje_pishnahadi_hazinejariE.mab_mosavab_salgabl, budje_pishnahadi_hazinejariE.mab_pishnadi, budje_pishnahadi_hazinejariE.mab_mosavab, "
-                q = q & "   budje_pishnahadi_hazinejariE.mab_motamem_p, budje_pishnahadi_hazinejariE.mab_motamem"
+                sql = sql & "  SELECT        zirgroh_vabaste.code_boje as code_h, zirgroh_vabaste.name_m  as name_t2, zirgroh_vabaste.code_groh, zirgroh_vabaste.code_m, zirgroh_vabaste.code_m1, zirgroh_vabaste.code_m2, zirgroh_vabaste.code_m3, "
+                sql = sql & "      budje_pishnahadi_hazinejariE.mab_g_salmagabl, budje_pishnahadi_hazinejariE.mab_mosavab_salgabl, budje_pishnahadi_hazinejariE.mab_pishnadi, budje_pishnahadi_hazinejariE.mab_mosavab, "
+                sql = sql & "   budje_pishnahadi_hazinejariE.mab_motamem_p, budje_pishnahadi_hazinejariE.mab_motamem"
                 ' TOP(1) returns one matching row when several share the key. name2 and name3 come
                 ' back NULL when the row's code_m1 or code_m2 is 0.
-                q = q & ", (SELECT top(1)  name_m FROM  zirgroh_vabaste as a1 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m )  as name1  "
-                q = q & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a2 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m    and  zirgroh_vabaste.code_m1=code_m1  and  code_m1>0   )  as name2  "
-                q = q & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a3 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m and     zirgroh_vabaste.code_m1=code_m1     and  zirgroh_vabaste.code_m2=code_m2  and  code_m2>0   )  as name3  "
+                sql = sql & ", (SELECT top(1)  name_m FROM  zirgroh_vabaste as a1 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m )  as name1  "
+                sql = sql & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a2 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m    and  zirgroh_vabaste.code_m1=code_m1  and  code_m1>0   )  as name2  "
+                sql = sql & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a3 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m and     zirgroh_vabaste.code_m1=code_m1     and  zirgroh_vabaste.code_m2=code_m2  and  code_m2>0   )  as name3  "
                 ' The line codes sit in the ON clause, not in WHERE. Sub-groups with no proposal
                 ' row for this line therefore still appear, with NULL amounts. Moving them to
                 ' WHERE would drop those rows.
-                q = q & " FROM            zirgroh_vabaste LEFT OUTER JOIN" & _
+                sql = sql & " FROM            zirgroh_vabaste LEFT OUTER JOIN" & _
            "    budje_pishnahadi_hazinejariE ON zirgroh_vabaste.salmali = budje_pishnahadi_hazinejariE.salmali AND zirgroh_vabaste.code_a = budje_pishnahadi_hazinejariE.code_a AND " & _
            "    zirgroh_vabaste.code_sh = budje_pishnahadi_hazinejariE.code_sh AND zirgroh_vabaste.code_b = budje_pishnahadi_hazinejariE.code_b AND " & _
            "    zirgroh_vabaste.code_da = budje_pishnahadi_hazinejariE.code_da AND zirgroh_vabaste.code_dy = budje_pishnahadi_hazinejariE.code_dy AND " & _
@@ -81,19 +81,19 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
             "' and budje_pishnahadi_hazinejariE.code_t2='" & sqlStr(Form_Budget_Pishnahadi_Hazine_Jari99.DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  "
                 ' s1 and s2 are the form-level filter strings. s comes last because it may begin
                 ' with an OR group that is wrapped in its own parentheses.
-                q = q & "   WHERE    zirgroh_vabaste.code_a='" & sqlStr(set_data.code_a) & "'  and zirgroh_vabaste.code_sh='" & sqlStr(set_data.code_sh) & "' and zirgroh_vabaste.code_b='" & sqlStr(set_data.code_b) & "' " & _
+                sql = sql & "   WHERE    zirgroh_vabaste.code_a='" & sqlStr(set_data.code_a) & "'  and zirgroh_vabaste.code_sh='" & sqlStr(set_data.code_sh) & "' and zirgroh_vabaste.code_b='" & sqlStr(set_data.code_b) & "' " & _
                                  "and zirgroh_vabaste.code_da='" & sqlStr(set_data.code_da) & "' and zirgroh_vabaste.code_dy='" & sqlStr(set_data.code_dy) & "'" & _
                                  " and zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & _
                                  "  and         (zirgroh_vabaste.code_groh = 8) AND (zirgroh_vabaste.code_m2 > 0)AND (zirgroh_vabaste.code_m3 = 0)" & s1 & s2 & s
             Else
 
-                q = q & "  SELECT        zirgroh_vabaste.code_boje as code_h, zirgroh_vabaste.name_m  as name_t2, zirgroh_vabaste.code_groh, zirgroh_vabaste.code_m, zirgroh_vabaste.code_m1, zirgroh_vabaste.code_m2, zirgroh_vabaste.code_m3, "
-                q = q & "      budje_pishnahadi_hazinejariE.mab_g_salmagabl, budje_pishnahadi_hazinejariE.mab_mosavab_salgabl, budje_pishnahadi_hazinejariE.mab_pishnadi, budje_pishnahadi_hazinejariE.mab_mosavab, "
-                q = q & "   budje_pishnahadi_hazinejariE.mab_motamem_p, budje_pishnahadi_hazinejariE.mab_motamem"
-                q = q & " ,(SELECT top(1)  name_m FROM  zirgroh_vabaste as a1 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m )  as name1  "
-                q = q & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a2 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m    and  zirgroh_vabaste.code_m1=code_m1  and  code_m1>0   )  as name2  "
-                q = q & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a3 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m     and  zirgroh_vabaste.code_m1=code_m1   and  zirgroh_vabaste.code_m2=code_m2  and  code_m2>0   )  as name3  "
-                q = q & " FROM            zirgroh_vabaste LEFT OUTER JOIN" & _
+                sql = sql & "  SELECT        zirgroh_vabaste.code_boje as code_h, zirgroh_vabaste.name_m  as name_t2, zirgroh_vabaste.code_groh, zirgroh_vabaste.code_m, zirgroh_vabaste.code_m1, zirgroh_vabaste.code_m2, zirgroh_vabaste.code_m3, "
+                sql = sql & "      budje_pishnahadi_hazinejariE.mab_g_salmagabl, budje_pishnahadi_hazinejariE.mab_mosavab_salgabl, budje_pishnahadi_hazinejariE.mab_pishnadi, budje_pishnahadi_hazinejariE.mab_mosavab, "
+                sql = sql & "   budje_pishnahadi_hazinejariE.mab_motamem_p, budje_pishnahadi_hazinejariE.mab_motamem"
+                sql = sql & " ,(SELECT top(1)  name_m FROM  zirgroh_vabaste as a1 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m )  as name1  "
+                sql = sql & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a2 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m    and  zirgroh_vabaste.code_m1=code_m1  and  code_m1>0   )  as name2  "
+                sql = sql & " ,(SELECT  top(1)  name_m FROM zirgroh_vabaste as a3 where zirgroh_vabaste.salmali=salmali and  zirgroh_vabaste.code_dy=code_dy   and  zirgroh_vabaste.code_da=code_da   and  zirgroh_vabaste.code_groh=code_groh     and  zirgroh_vabaste.code_m=code_m     and  zirgroh_vabaste.code_m1=code_m1   and  zirgroh_vabaste.code_m2=code_m2  and  code_m2>0   )  as name3  "
+                sql = sql & " FROM            zirgroh_vabaste LEFT OUTER JOIN" & _
            "    budje_pishnahadi_hazinejariE ON zirgroh_vabaste.salmali = budje_pishnahadi_hazinejariE.salmali AND zirgroh_vabaste.code_a = budje_pishnahadi_hazinejariE.code_a AND " & _
            "    zirgroh_vabaste.code_sh = budje_pishnahadi_hazinejariE.code_sh AND zirgroh_vabaste.code_b = budje_pishnahadi_hazinejariE.code_b AND " & _
            "    zirgroh_vabaste.code_da = budje_pishnahadi_hazinejariE.code_da AND zirgroh_vabaste.code_dy = budje_pishnahadi_hazinejariE.code_dy AND " & _
@@ -104,13 +104,13 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
             "' and budje_pishnahadi_hazinejariE.code_m='" & sqlStr(Form_Budget_Pishnahadi_Hazine_Jari99.DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & _
             "' and budje_pishnahadi_hazinejariE.code_t='" & sqlStr(Form_Budget_Pishnahadi_Hazine_Jari99.DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & _
             "' and budje_pishnahadi_hazinejariE.code_t2='" & sqlStr(Form_Budget_Pishnahadi_Hazine_Jari99.DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "' "
-                q = q & "  WHERE    zirgroh_vabaste.code_a='" & sqlStr(set_data.code_a) & "'  and zirgroh_vabaste.code_sh='" & sqlStr(set_data.code_sh) & "' and zirgroh_vabaste.code_b='" & sqlStr(set_data.code_b) & "' " & _
+                sql = sql & "  WHERE    zirgroh_vabaste.code_a='" & sqlStr(set_data.code_a) & "'  and zirgroh_vabaste.code_sh='" & sqlStr(set_data.code_sh) & "' and zirgroh_vabaste.code_b='" & sqlStr(set_data.code_b) & "' " & _
                   "and zirgroh_vabaste.code_da='" & sqlStr(set_data.code_da) & "' and zirgroh_vabaste.code_dy='" & sqlStr(set_data.code_dy) & "'" & _
                                  " and zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & _
                                  "  and    (zirgroh_vabaste.code_groh = 8) AND (zirgroh_vabaste.code_m3 > 0)" & s1 & s2 & s
             End If
 
-            dt = objDbfunctions.FunQry(q, ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
 
             DataGridView1.DataSource = Nothing
             ' The grid keeps its designer columns, so the column indexes used below are designer
