@@ -189,7 +189,7 @@ Partial Public Class Form_Kh_DaryaftList
                     Email = dt3.Rows(0).Item("Email").ToString.Trim
                 End If
 
-                Dim shd2 As String = ""
+                Dim IdGa As String = ""
                 Dim gimatGa As Double
                 gimatGa = 0
                 ' 500000000 * 1.16 = 580,000,000. At a 50 share it is halved to 290,000,000.
@@ -197,7 +197,7 @@ Partial Public Class Form_Kh_DaryaftList
                 dt3 = objDbfunctions.FunQry("SELECT        GimatGathe.IdGa, GimatGathe.GimatGA,ertabat_zirgroh_vabaste.DarsadMoharekat  FROM            ertabat_zirgroh_vabaste INNER JOIN    GimatGathe ON ertabat_zirgroh_vabaste.ShomareGroh = GimatGathe.IdGo where  ertabat_zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & _
                             "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gv & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zv & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_g & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_k & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_m & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2 & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", DataType.DataTable)
                 If dt3.Rows.Count > 0 Then
-                    shd2 = dt3.Rows(0).Item("IdGa").ToString.Trim
+                    IdGa = dt3.Rows(0).Item("IdGa").ToString.Trim
                     gimatGa = Val(Replace(dt3.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
                     If Val(dt3.Rows(0).Item(2).ToString) = 50 Then
                         ' Math.Round rounds halves to even, so a GimatGA of 1,000,001 halves to
@@ -280,7 +280,7 @@ Partial Public Class Form_Kh_DaryaftList
                 frp2.SetParameterValue("CodePOsti", CodePOsti)
                 frp2.SetParameterValue("Tel", Tel1)
                 frp2.SetParameterValue("Mobile", Mobile)
-                frp2.SetParameterValue("Email", shd2)
+                frp2.SetParameterValue("Email", IdGa)
 
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = frp2
