@@ -114,8 +114,8 @@ Partial Public Class Form_Kh_DaryaftListA
                 ' case.
                 Dim MohamadDakhliModi As String = "1"
                 crd.RecordSelectionFormula = " {daryaftmaliprint.noe}=3 and  {daryaftmaliprint.salmali}=" & Val(set_data.id_salmali) & "    and {daryaftmaliprint.mablag_chek}>0 and {daryaftmaliprint.code_d}=" & code_d & " and {daryaftmaliprint.code_a}='" & set_data.code_a & "'   "
-                Dim nogo As String = GridEX1.CurrentRow.Cells(1).Value.ToString.Trim
-                crd.SetParameterValue("noenoma", nogo)
+                Dim noenoma As String = GridEX1.CurrentRow.Cells(1).Value.ToString.Trim
+                crd.SetParameterValue("noenoma", noenoma)
                 dta = DirectCast(objDbfunctions.FunQry("select * from zirgroh_vabasteashgas where  code_m=" & code_zv_daramad & " and  code_groh=" & code_gv_daramad & " and salmali=" & Trim(set_data.id_salmali.ToString) & " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by R ", ClsFunction.DataType.DataTable), DataTable)
                 ' The count is the number of people rows for this group and subgroup, followed by
                 ' " _ ".
