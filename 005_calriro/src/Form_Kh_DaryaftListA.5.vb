@@ -126,11 +126,11 @@ Partial Public Class Form_Kh_DaryaftListA
                 If dta.Rows.Count > 0 Then
                     msbj1 = Val(dta.Rows(0).Item(0).ToString)
                 End If
-                Dim reef As String = "   and   a.code_g_daramad='" & code_g_daramad & "'  and  a.code_k_daramad='" & code_k_daramad & "'  and  a.code_m_daramad='" & code_m_daramad & "'  and  a.code_t_daramad='" & code_t_daramad & "'  and  a.code_t2_daramad='" & code_t2_daramad & "'  and     a.code_gv_daramad='" & code_gv_daramad & "'  and   a.code_zv_daramad='" & code_zv_daramad & "' "
+                Dim where1 As String = "   and   a.code_g_daramad='" & code_g_daramad & "'  and  a.code_k_daramad='" & code_k_daramad & "'  and  a.code_m_daramad='" & code_m_daramad & "'  and  a.code_t_daramad='" & code_t_daramad & "'  and  a.code_t2_daramad='" & code_t2_daramad & "'  and     a.code_gv_daramad='" & code_gv_daramad & "'  and   a.code_zv_daramad='" & code_zv_daramad & "' "
                 ' msbj2 adds the non-check amounts (noe<>3) to the check amounts that belong to a
-                ' receipt (code_d<>'0'). reef already fixes the group and subgroup, so the GROUP
+                ' receipt (code_d<>'0'). where1 already fixes the group and subgroup, so the GROUP
                 ' BY gives at most one row.
-                dta = DirectCast(objDbfunctions.FunQry("SELECT SUM(case when a.noe<>3 then mablag_chek else 0 end ) AS mabphish, SUM(case when a.noe=3 and a.code_d<>'0'  then mablag_chek else 0 end) AS mabChek,code_gv_daramad,code_zv_daramad    FROM            daryaftmaliprint As a   where     a.code_a='" & set_data.code_a & "'  and a.code_sh='" & set_data.code_sh & "' and a.code_b='" & set_data.code_b & "' and a.code_da='" & set_data.code_da & "' and a.code_dy='" & set_data.code_dy & "' " & reef & " group by code_gv_daramad,code_zv_daramad  ", ClsFunction.DataType.DataTable), DataTable)
+                dta = DirectCast(objDbfunctions.FunQry("SELECT SUM(case when a.noe<>3 then mablag_chek else 0 end ) AS mabphish, SUM(case when a.noe=3 and a.code_d<>'0'  then mablag_chek else 0 end) AS mabChek,code_gv_daramad,code_zv_daramad    FROM            daryaftmaliprint As a   where     a.code_a='" & set_data.code_a & "'  and a.code_sh='" & set_data.code_sh & "' and a.code_b='" & set_data.code_b & "' and a.code_da='" & set_data.code_da & "' and a.code_dy='" & set_data.code_dy & "' " & where1 & " group by code_gv_daramad,code_zv_daramad  ", ClsFunction.DataType.DataTable), DataTable)
                 If dta.Rows.Count > 0 Then
                     msbj2 = Val(dta.Rows(0).Item(0).ToString) + Val(dta.Rows(0).Item(1).ToString)
                 End If
