@@ -29,26 +29,26 @@ Partial Public Class Form_Kh_Pardakht1
 
         Dim i As Decimal = 0
         Try
-            Dim mystr As String
+            Dim sql As String
             Dim chek_fensaro_q As New DataTable
             ' Only the first row's PishnahadChek is used. A value other than 0, 1 or 2 leaves i at
             ' 0, and the updates below still run.
-            mystr = "select PishnahadChek from dasta_chek  where  code_g ='" & code_g & "'  and  code_k ='" & code_k & "'and code_m ='" & code_m & "' and  code_t ='" & code_t & "'  and  code_t2 ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
-            chek_fensaro_q = modPublic.objDbfunctions.FunQry(mystr, ClsFunction.DataType.DataTable)
+            sql = "select PishnahadChek from dasta_chek  where  code_g ='" & code_g & "'  and  code_k ='" & code_k & "'and code_m ='" & code_m & "' and  code_t ='" & code_t & "'  and  code_t2 ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
+            chek_fensaro_q = modPublic.objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
             If chek_fensaro_q.Rows.Count > 0 Then
                 ' Rule 0: the lowest free number (vazeat 0 or null) across all of the account's
                 ' books.
                 If chek_fensaro_q.Rows(0).Item(0) = 0 Then
-                    mystr = " SELECT min(sh_chek)  FROM moror_dasta_chek where  code_gb ='" & code_g & "'  and  code_kb ='" & code_k & "' and code_mb ='" & code_m & "' and  code_tb ='" & code_t & "'  and  code_t2b ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (vazeat=0 or vazeat is null)"
+                    sql = " SELECT min(sh_chek)  FROM moror_dasta_chek where  code_gb ='" & code_g & "'  and  code_kb ='" & code_k & "' and code_mb ='" & code_m & "' and  code_tb ='" & code_t & "'  and  code_t2b ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (vazeat=0 or vazeat is null)"
                     ' Val turns an empty or non-numeric result into 0.
-                    i = Val(modPublic.objDbfunctions.FunQry(mystr, ClsFunction.DataType.Int64).ToString)
+                    i = Val(modPublic.objDbfunctions.FunQry(sql, ClsFunction.DataType.Int64).ToString)
                 End If
                 If chek_fensaro_q.Rows(0).Item(0) = 1 Then
 
                     ' Rule 1: the lowest free number within the lowest code_d that still has a
                     ' free cheque. A full earlier book is skipped, not chosen.
-                    mystr = " SELECT min(sh_chek)  FROM moror_dasta_chek where  code_gb ='" & code_g & "'  and  code_kb ='" & code_k & "' and code_mb ='" & code_m & "' and  code_tb ='" & code_t & "'  and  code_t2b ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (vazeat=0 or vazeat is null) and code_d=(SELECT MIN(code_d) FROM moror_dasta_chek where code_gb ='" & code_g & "'  and  code_kb ='" & code_k & "' and code_mb ='" & code_m & "' and  code_tb ='" & code_t & "'  and  code_t2b ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (vazeat=0 or vazeat is null))"
-                    i = Val(modPublic.objDbfunctions.FunQry(mystr, ClsFunction.DataType.Int64).ToString)
+                    sql = " SELECT min(sh_chek)  FROM moror_dasta_chek where  code_gb ='" & code_g & "'  and  code_kb ='" & code_k & "' and code_mb ='" & code_m & "' and  code_tb ='" & code_t & "'  and  code_t2b ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (vazeat=0 or vazeat is null) and code_d=(SELECT MIN(code_d) FROM moror_dasta_chek where code_gb ='" & code_g & "'  and  code_kb ='" & code_k & "' and code_mb ='" & code_m & "' and  code_tb ='" & code_t & "'  and  code_t2b ='" & code_t2 & "'  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (vazeat=0 or vazeat is null))"
+                    i = Val(modPublic.objDbfunctions.FunQry(sql, ClsFunction.DataType.Int64).ToString)
                 End If
                 ' Rule 2: the first free cheque after the one used in the newest cheque voucher
                 ' line.
