@@ -99,14 +99,14 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora1401
         Else
             s = " and (code_g='" & CodeGHazine & "'  and code_k='2' ) "
         End If
-        Dim TTb As New DataTable
+        Dim dt As New DataTable
         Dim sql As String = ""
         sql = " select code_h,name_t2,tadad_g_salmagabl,mab_g_salmagabl,tadad_mosavab_salgab,mab_mosavab_salgabl,tadad_pishnadi,mab_pishnadi,code_g,code_k,code_m,code_t,code_t2,'1' as noe from budje_pishnahadi_hazinejari_f_showShora(" & code_sal_gabl & "," & code_sal_magabl & "," & sal - 1 & "," & sal - 2 & "," & TagsimArgam & ")  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & s1 & s2 & s & "  "
         sql = sql & " union select '','جمع' as a,'0',sum(mab_g_salmagabl),'0',sum(mab_mosavab_salgabl),'0',sum(mab_pishnadi),'0','0','0','0','0','2' as noe from budje_pishnahadi_hazinejari_f_showShora(" & code_sal_gabl & "," & code_sal_magabl & "," & sal - 1 & "," & sal - 2 & "," & TagsimArgam & ")  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & s1 & s2 & s & "  order by noe,code_h"
-        TTb = objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
         DataGridView1.DataSource = Nothing
         Me.DataGridView1.AutoGenerateColumns = False
-        DataGridView1.DataSource = TTb
+        DataGridView1.DataSource = dt
         DataGridView1.Columns(0).DataPropertyName = "code_h"
         DataGridView1.Columns(1).DataPropertyName = "name_t2"
         DataGridView1.Columns(2).DataPropertyName = "tadad_g_salmagabl"
@@ -121,7 +121,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora1401
         DataGridView1.Columns(11).DataPropertyName = "code_t"
         DataGridView1.Columns(12).DataPropertyName = "code_t2"
 
-        If TTb.Rows.Count > 0 Then
+        If dt.Rows.Count > 0 Then
             DataGridView1.Rows(DataGridView1.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightYellow
         End If
         Try
