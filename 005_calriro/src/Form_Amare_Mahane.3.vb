@@ -454,9 +454,6 @@ Partial Public Class Form_Amare_Mahane
 
             rpt1.SetParameterValue("jamiat", Val(jam_dd))
 
-            Dim f11, f22 As Double
-            f11 = 0
-            f22 = 0
             'pm1
             Try
                 Dim moa_p1, moa_p2, moa_p3, moa_p4, moa_p5, moa_p6, moa_p7, moa_p8, moa_p9, moa_p10, moa_p11, moa_p12 As String
