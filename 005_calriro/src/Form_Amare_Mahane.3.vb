@@ -634,8 +634,6 @@ Partial Public Class Form_Amare_Mahane
 
             Dim dt_mas_it As New DataTable
             date_s()
-            Dim kj As Integer
-            kj = 0
 
 
             Dim dt_sanad As DataTable
