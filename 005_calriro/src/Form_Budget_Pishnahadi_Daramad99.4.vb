@@ -28,7 +28,6 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
         Try
             Dim mokhraj1, mokhraj As Integer
 
-            Dim tkh As Integer
 
             Dim mab_noe As String
             mab_noe = "mab_boje_p"
@@ -164,10 +163,6 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                         ' account's amounts as they were and the loop goes on.
                         For i As Integer = 0 To pishnahadi.Rows.Count - 1
                             Try
-                                Dim cod1 As Integer
-                                Dim cod11 As Integer
-                                Dim forcount As Integer = 0
-                                Dim forcount1 As Integer = 0
                                 Dim tbl11 As New DataTable
                                 ' This assigns the same DataTable object, not a copy. Filters set
                                 ' on tbl11 change tbl1's default view, so the filter must be
@@ -749,7 +744,6 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
 
 
             ''''''''''''''''''''''''''''''''''''''''''''''
-            Dim sum1, sum2, sum3, sum4, sum5, sum6 As Double
 
 
         Catch ex As Exception
