@@ -157,7 +157,6 @@ Partial Public Class Form_Amare_Mahane
         End If
 
                 Dim daramade_amal_tahsil_ghabli As Decimal
-                Dim ekhtelaf_Sanavi As Double
                 'view dar maghale in/out
                 daramade_amal_tahsil_ghabli = 0
 
@@ -218,7 +217,6 @@ Partial Public Class Form_Amare_Mahane
                 End If
 
 
-                ekhtelaf_Sanavi = 0
 
                 If dt11.Rows.Count > 0 Then
                     rpt1.SetParameterValue("mab20", Math.Round(Val(dt11.Rows(0).Item(0).ToString)) + daramade_amal_tahsil_ghabli)
