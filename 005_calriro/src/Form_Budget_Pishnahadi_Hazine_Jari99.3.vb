@@ -47,7 +47,6 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
 
 
             Dim dt As New DataTable
-            Dim row As DataRow
             If NoeMali = 3 And salmali = 1399 Then
                 If dts.Rows.Count > 0 Then
                     For i = 0 To dts.Rows.Count - 1
