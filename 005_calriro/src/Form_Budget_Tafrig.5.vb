@@ -488,7 +488,6 @@ Partial Public Class Form_Budget_Tafrig
                 ' set; MazadInBodjeM above only picks the source table.
                 jameMazadMosavb_k = Math.Round(Val(dtmazad.Rows(0).Item(0).ToString) / Val(TagsimArgamTafrig.ToString))
             End If
-            Dim mazad_z As Decimal = 0
             Dim mazad_a As Decimal = 0
             Dim mazad_o As Decimal = 0
             ' NoeMali 3 reads the share from the code_g 6 / code_m 6 row, and other values read it
