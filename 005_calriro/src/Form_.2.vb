@@ -316,7 +316,6 @@ Partial Public Class Form_ٍErsal
 
             End If
 
-            Dim string_where As String = ""
             If MaxDate <> "" Then
             End If
 
