@@ -61,7 +61,6 @@ Partial Public Class Form_DaramadTax
         End Try
         Dim sel As String
         sel = " select  * from  DaramadTax2  where   code_s=@code_s  and  salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
-        Dim k As Integer = 0
         For i = 0 To DataGridView1.RowCount - 1
             ' Any single ticked row in column 1 switches the line-item query to rows stored with
             ' Entekhab='1'. With no ticks, every line of the receipt loads, so one hit is enough
