@@ -18,7 +18,6 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
         ' An empty grid does nothing and shows no message.
         If Me.DataGridView1.Rows.Count > 0 Then
             Try
-                Dim idd As Integer
 
                 Dim tedad As Integer
                 Dim i As Integer
