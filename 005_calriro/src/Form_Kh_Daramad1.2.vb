@@ -3,7 +3,6 @@ Partial Public Class Form_Kh_Daramad1
 
     Private Function test_code_hasab_1(ByVal c_edite As Boolean) As Boolean
         'كنترل كد حساب
-        Dim tc_hesab As Boolean = False
         Try
             Dim ts As New DataTable
             If NoeMali = 1 And salmali > 1398 Then
@@ -105,7 +104,6 @@ Partial Public Class Form_Kh_Daramad1
     End Function
 
     Private Function test_code_hasab_2() As Boolean
-        Dim tc_hesab As Boolean = False
         Try
             Dim ts As New DataTable
             ts = objDbfunctions.FunQry(" select code_h,code_g,code_k,code_m,code_t,code_t2 from hasab_kol where  code_g='1' and code_k=" & code_k_bank & " and salmali=" & Trim(id_salmali.ToString) & " and code_h='" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
