@@ -109,7 +109,6 @@ Partial Public Class Form_Kh_Daryaft2
                     cmd.ExecuteNonQuery()
 
 
-                    Dim ID_pay As Integer = 0
                     Dim dt_daramad As New DataTable
 
 
