@@ -55,7 +55,6 @@ Partial Public Class Form_Kh_Daryaft2
                 mosharekatC22.SetParameterValue("mab2", mab2)
                 '=======================================================================================
                 Dim shMeli, Address, name_shahr, CodePOsti, Tel, Mobile, Email As String
-                Dim str2 As String
                 shMeli = ""
                 Address = ""
                 name_shahr = ""
