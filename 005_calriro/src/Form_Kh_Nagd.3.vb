@@ -208,7 +208,6 @@ Partial Public Class Form_Kh_Nagd
             DA.SelectCommand = New SqlClient.SqlCommand
             DA.SelectCommand.Connection = setcon()
 
-            Dim str3 As String = ""
             str_show = ""
 
             If c1.SelectedIndex = 1 Then
