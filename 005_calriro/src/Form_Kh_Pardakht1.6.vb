@@ -151,7 +151,6 @@ Partial Public Class Form_Kh_Pardakht1
                         End If
                         cmd.ExecuteNonQuery()
 
-                        Dim id_pardakht2 As Integer = 0
 
                         Dim dtchek As New DataTable
                         dtchek = objDbfunctions.FunQry(" select Id from pardakht2 where code_d='" & Replace(t1.Text, "'", "''") & "'  and  r='" & DataGridView1.Rows.Count + 1 & "' and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
