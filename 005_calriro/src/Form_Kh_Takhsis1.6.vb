@@ -184,7 +184,6 @@ Partial Public Class Form_Kh_Takhsis1
             End If
         End If
 
-        Dim SumAllArgam As Double = 0
         Dim ds As New DataSetDaryaft
         Dim noe_field As String
 
