@@ -554,7 +554,6 @@ Partial Public Class DateFunction
         ' This holds one row whose columns are 0 ceiling, 1 reserve, 2 used and 3 remaining, all
         ' in minutes.
         Dim time_array(0, 3) As Double
-        Dim y, m, r As Integer
         Dim jam As Integer = 0
         shoro = ""
         payan = ""
