@@ -6,18 +6,18 @@ Partial Public Class Form_Kh_Daryaft2
 #Region "chape bedoon senad"
 #Region "chape bedoon senad"
     Private Sub print1()
-        Dim f As Integer
+        Dim satr_akhar As Integer
         noe_chap = 1
         Dim rpt As New daryaft1
         ' chap_samat is True only for the seting call and is set back to False right after it.
         chap_samat = True
         seting(rpt)
         chap_samat = False
-        ' The first page has six cheque slots, indexes 0 to 5. An empty grid gives f = -1 and the
+        ' The first page has six cheque slots, indexes 0 to 5. An empty grid gives satr_akhar = -1 and the
         ' loop is skipped.
-        f = DataGridView1.Rows.Count - 1
-        If f > 5 Then
-            f = 5
+        satr_akhar = DataGridView1.Rows.Count - 1
+        If satr_akhar > 5 Then
+            satr_akhar = 5
         End If
         ' tadad is the full row count, even when only six rows appear on this page.
         rpt.SetParameterValue("tadad", DataGridView1.Rows.Count.ToString)
@@ -27,7 +27,7 @@ Partial Public Class Form_Kh_Daryaft2
         Dim max As Double
         Dim nomre As Integer
         max = 0
-        For i = 0 To f
+        For i = 0 To satr_akhar
             If Val(DataGridView1.Rows(i).Cells(2).Value.ToString) > max Then
                 max = Val(DataGridView1.Rows(i).Cells(2).Value.ToString)
                 nomre = i
