@@ -224,18 +224,18 @@ Partial Public Class Form_Kh_AsnadNekol
                 ' Unticking clears IdNe for the daryaft2 row whose Id is in cell 35.
                 objDbfunctions.FunQry("update  daryaft2 set  IdNe='0'  where Id='" + Val(DataGridView1.CurrentRow.Cells(35).Value.ToString).ToString + "'  ", ClsFunction.DataType.DataTable)
                 Dim sum As Double = 0
-                Dim c As Double = 0
+                Dim tedad_tik As Double = 0
                 ' Totals are rebuilt from every ticked row rather than adjusted, so t1 and t2
                 ' always match the grid's ticks.
                 If DataGridView1.RowCount > 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.GetRow(i).Cells(0).Value = True Then
                             sum = sum + Val(DataGridView1.GetRow(i).Cells(4).Value.ToString)
-                            c = c + 1
+                            tedad_tik = tedad_tik + 1
                         End If
                     Next
                 End If
-                t2.Text = c
+                t2.Text = tedad_tik
                 t1.Text = sum.ToString("N0")
             End If
 
@@ -321,16 +321,16 @@ Partial Public Class Form_Kh_AsnadNekol
 
                 Dim i1 As Integer
                 Dim sum As Double = 0
-                Dim c As Double = 0
+                Dim tedad_tik As Double = 0
                 If DataGridView1.RowCount > 0 Then
                     For i1 = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.GetRow(i1).Cells(0).Value = True Then
                             sum = sum + Val(DataGridView1.GetRow(i1).Cells(4).Value.ToString)
-                            c = c + 1
+                            tedad_tik = tedad_tik + 1
                         End If
                     Next
                 End If
-                t2.Text = c
+                t2.Text = tedad_tik
                 t1.Text = sum.ToString("N0")
             End If
 
