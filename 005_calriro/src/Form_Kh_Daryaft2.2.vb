@@ -92,17 +92,17 @@ Partial Public Class Form_Kh_Daryaft2
                 End If
                 objDbfunctions.FunQry(" update daryaft1 set falag='1' where code_d='" & Replace(TextBox22.Text, "'", "''") & "' and salmali='" & id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")
 
-                Dim shp2 As New DataTable
-                shp2 = objDbfunctions.FunQry("SELECT        code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad, code_t2_daramad,(select code_h from code_hasab where a.code_dy=code_dy and a.salmali=salmali and a.code_g_daramad=code_g  and a.code_k_daramad=code_k  and a.code_m_daramad=code_m   and a.code_t_daramad=code_t   and a.code_t2_daramad=code_t2 ) as code_h_daramad_r,(select name_m from code_hasab where a.code_dy=code_dy and a.salmali=salmali and a.code_g_daramad=code_g  and a.code_k_daramad=code_k  and a.code_m_daramad=code_m   and a.code_t_daramad=code_t   and a.code_t2_daramad=code_t2 ) as name_h_daramad_r  FROM  daryaft_daramad as a  where id='-" & Val(t1.Text) & "'  and salmali='" & id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ")
+                Dim dt_daramad As New DataTable
+                dt_daramad = objDbfunctions.FunQry("SELECT        code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad, code_t2_daramad,(select code_h from code_hasab where a.code_dy=code_dy and a.salmali=salmali and a.code_g_daramad=code_g  and a.code_k_daramad=code_k  and a.code_m_daramad=code_m   and a.code_t_daramad=code_t   and a.code_t2_daramad=code_t2 ) as code_h_daramad_r,(select name_m from code_hasab where a.code_dy=code_dy and a.salmali=salmali and a.code_g_daramad=code_g  and a.code_k_daramad=code_k  and a.code_m_daramad=code_m   and a.code_t_daramad=code_t   and a.code_t2_daramad=code_t2 ) as name_h_daramad_r  FROM  daryaft_daramad as a  where id='-" & Val(t1.Text) & "'  and salmali='" & id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ")
 
-                If shp2.Rows.Count > 0 Then
-                    code_g_daramad = Val(shp2.Rows(0)(0).ToString)
-                    code_k_daramad = Val(shp2.Rows(0)(1).ToString)
-                    code_m_daramad = Val(shp2.Rows(0)(2).ToString)
-                    code_t_daramad = Val(shp2.Rows(0)(3).ToString)
-                    code_t2_daramad = Val(shp2.Rows(0)(4).ToString)
-                    t9.Text = Trim(shp2.Rows(0)(5).ToString).Replace(" ", "")
-                    t10.Text = Trim(shp2.Rows(0)(6).ToString)
+                If dt_daramad.Rows.Count > 0 Then
+                    code_g_daramad = Val(dt_daramad.Rows(0)(0).ToString)
+                    code_k_daramad = Val(dt_daramad.Rows(0)(1).ToString)
+                    code_m_daramad = Val(dt_daramad.Rows(0)(2).ToString)
+                    code_t_daramad = Val(dt_daramad.Rows(0)(3).ToString)
+                    code_t2_daramad = Val(dt_daramad.Rows(0)(4).ToString)
+                    t9.Text = Trim(dt_daramad.Rows(0)(5).ToString).Replace(" ", "")
+                    t10.Text = Trim(dt_daramad.Rows(0)(6).ToString)
                 End If
                 peyda = True
             End If
