@@ -201,10 +201,10 @@ Partial Public Class Form_Kh_Fish
                 ' that Id. If the text is not a whole number, the Integer assignment throws and
                 ' the Catch below ignores it.
                 If TId.Enabled = True Then
-                    Dim a As Integer
-                    a = TId.Text
+                    Dim id As Integer
+                    id = TId.Text
                     TId.Clear()
-                    TId.Text = a
+                    TId.Text = id
                 End If
 
             End If
