@@ -53,7 +53,7 @@ Partial Public Class Form_DaramadTax
             Dim da = New SqlDataAdapter()
             da.SelectCommand = New SqlCommand With {.Connection = ClsFunction.setcon()}
             da.SelectCommand.CommandText = "select NameKala,UnitName  from tafsili_hasabKala  where salmali=@salmali and code_g=@code_g and code_k=@code_k and code_m=@code_m and code_t=@code_t and code_t2=@code_t2 and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
-            da.SelectCommand.Parameters.AddWithValue("@salmali", If(CStr(Trim(id_salmali)), ""))
+            da.SelectCommand.Parameters.AddWithValue("@salmali", If(Trim(id_salmali), ""))
             da.SelectCommand.Parameters.AddWithValue("@code_g", Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString))
             da.SelectCommand.Parameters.AddWithValue("@code_k", Trim(DataGridView1.CurrentRow.Cells(15).Value.ToString))
             da.SelectCommand.Parameters.AddWithValue("@code_m", Trim(DataGridView1.CurrentRow.Cells(16).Value.ToString))
