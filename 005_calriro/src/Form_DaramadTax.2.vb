@@ -224,10 +224,10 @@ Partial Public Class Form_DaramadTax
             If ax = False Then
 
             Else
-                Dim ot1 As Boolean = False
-                ot1 = objDbfunctions.FunQry("select kotrol_sh_chek from samat where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" &
+                Dim kotrol_sh_chek As Boolean = False
+                kotrol_sh_chek = objDbfunctions.FunQry("select kotrol_sh_chek from samat where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" &
                                code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.Byte)
-                If ot1 = False Then 'کنترل گردش شماره چک ممنوع باشد
+                If kotrol_sh_chek = False Then 'کنترل گردش شماره چک ممنوع باشد
                 End If
             End If
             ' With ComboBox1 index 2 or CheckBoxX3 checked, no voucher form opens. The receipt is
