@@ -211,17 +211,17 @@ Partial Public Class Form_DaramadTax
             t2 = t2pay
 
 
-            Dim ax As Boolean = False
+            Dim hesab_banki As Boolean = False
             ' When a bank code_m is set, it must match as well. Otherwise group and code_k are
             ' enough.
             If code_m_bank > 0 Then
                 If g1 = 1 And k1 = code_k_bank And m1 = code_m_bank Then
-                    ax = True
+                    hesab_banki = True
                 End If
             ElseIf g1 = 1 And k1 = code_k_bank Then
-                ax = True
+                hesab_banki = True
             End If
-            If ax = False Then
+            If hesab_banki = False Then
 
             Else
                 Dim kotrol_sh_chek As Boolean = False
