@@ -240,7 +240,7 @@ Partial Public Class Form_Kh_Pardakht1
     ''' NameKarbar is stored for the message. An empty t1 always passes.
     ''' </summary>
     Private Function test_shabake() As Boolean
-        Dim k As Boolean = True
+        Dim res As Boolean = True
         If Not Trim(t1.Text) = "" Then
             Dim utab As New DataTable
             utab = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "' " & _
@@ -251,12 +251,12 @@ Partial Public Class Form_Kh_Pardakht1
             If utab.Rows.Count > 0 Then
                 If Not Trim(t1.Text) = Trim(TextBox22.Text) Then
                     namekarbar = Trim(utab.Rows(0).Item("NameKarbar").ToString)
-                    k = False
+                    res = False
                 End If
             End If
 
         End If
-        Return k
+        Return res
     End Function
     Private Sub t1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t1.Leave
         If Not test_shabake() Then
