@@ -284,12 +284,12 @@ Partial Public Class Form_Kh_Takhsis1
     ''' </summary>
     ''' <remarks></remarks>
     Private Function sabt_ereor() As Boolean
-        Dim re As Boolean
+        Dim etelaat_sahih As Boolean
         Try
             DataGridView1.EndEdit()
         Catch ex As Exception
         End Try
-        re = False
+        etelaat_sahih = False
         Dim dt0 As New DataTable
         Dim dt1 As New DataTable
         Dim dt2 As New DataTable
@@ -317,13 +317,13 @@ Partial Public Class Form_Kh_Takhsis1
         ElseIf Val(Replace(t5.Text, ",", "")) = 0 And Val(Replace(t6.Text, ",", "")) = 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات کامل وارد نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Else
-            re = True
+            etelaat_sahih = True
         End If
 
-' The label is reached both after the No answer and after the normal checks. re starts False, so
+' The label is reached both after the No answer and after the normal checks. etelaat_sahih starts False, so
 ' only the final Else sets True.
 Into_tabe:
-        Return re
+        Return etelaat_sahih
     End Function
 
     Private Function Takhsis2_qry(ByVal qry As String) As DataTable
