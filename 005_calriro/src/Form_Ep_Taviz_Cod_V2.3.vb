@@ -22,7 +22,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
     ''' returns False.
     ''' </summary>
     Private Function erorr() As Boolean
-        Dim f As Boolean = False
+        Dim etelaat_sahih As Boolean = False
         ' Val turns an empty or non-numeric box into 0, so a blank level code reads as 0 in every
         ' check below.
         g1 = Val(t1.Text)
@@ -53,7 +53,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
         End If
 
         ' The target needs names in both n8 and n13. These ElseIf checks run in order, so only the
-        ' first failure is reported; they then fall through to Return f with f still False.
+        ' first failure is reported; they then fall through to Return etelaat_sahih with etelaat_sahih still False.
         If Trim(n8.Text) = "" Or Trim(n13.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا حساب مقصد را در سطح گروه وابسته انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t8.Focus()
@@ -161,10 +161,10 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
                 Pmsgbox.ShowMessage(1, "تعویض کد در این حالت امکان پذیر  نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 t1.Focus()
             Else
-                f = True
+                etelaat_sahih = True
             End If
         End If
-        Return f
+        Return etelaat_sahih
     End Function
 
 End Class
