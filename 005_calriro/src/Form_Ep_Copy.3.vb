@@ -11,7 +11,7 @@ Partial Public Class Form_Ep_Copy
     ''' Exit Function, so the result stays at its default of False.
     ''' </summary>
     Private Function B_groh_kol() As Boolean
-        Dim con As Boolean = False
+        Dim ret As Boolean = False
         ' This is set before any check, so it is "B" even when the copy is rejected.
         noe_taviz_copy = "B"
         ' Val reads only the leading number, so an empty or non-numeric box counts as 0, meaning
@@ -92,8 +92,8 @@ Partial Public Class Form_Ep_Copy
         End If
         ' number_halat is not cleared at the start, so if no case matched it keeps its earlier
         ' value while this still returns True.
-        con = True
-        Return con
+        ret = True
+        Return ret
     End Function
 
 End Class
