@@ -95,7 +95,7 @@ Partial Public Class Form_Daftare_Moen
         If ShowMessage(1, "آیا می خواهید چاپ انجام شود؟", "پیغام" _
                               , Windows.Forms.MessageBoxButtons.YesNo, Windows.Forms.MessageBoxIcon.Question _
                            , Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
-        Dim ch As Boolean = False
+        Dim chap_shode As Boolean = False
         For i As Integer = 0 To Form_entakhab_hasab_moein.DataGridView1.RowCount - 1
             ' Cell 7 is the tick box. Cells 4 to 6 carry g, k and m, and cells 0 and 1 carry what
             ' goes into TextBox5 and TextBox6. Val turns a non-numeric cell into 0.
@@ -121,10 +121,10 @@ Partial Public Class Form_Daftare_Moen
                 TextBox5.Text = Trim(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(0).Value.ToString)
                 TextBox6.Text = Trim(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(1).Value.ToString)
                 Form_Show_Dafater.print(True, False, "")
-                ch = True
+                chap_shode = True
             End If
         Next
-        If ch = False Then
+        If chap_shode = False Then
             ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا" _
                         , Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error _
                      , Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
