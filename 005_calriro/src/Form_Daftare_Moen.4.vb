@@ -142,7 +142,7 @@ Partial Public Class Form_Daftare_Moen
         SaveFileDialog1.Filter = "xls files (*.xls)|*.xls|All files (*.*)|*.*"
         SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.Title = "ارسال به اکسل"
-        Dim ch As Boolean = False
+        Dim anjam_shode As Boolean = False
 
         ' Any failure while moving the grid position is ignored, and the export still runs.
         Try
@@ -181,7 +181,7 @@ Partial Public Class Form_Daftare_Moen
                     Form_Show_Dafater.db_show()
                     ClsFunction.ExportToExceDaftar(dtxeil, "", Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(1).Value.ToString.Trim, Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(0).Value.ToString.Trim)
 
-                    ch = True
+                    anjam_shode = True
                 End If
             Next
         Catch ex As Exception
@@ -192,12 +192,12 @@ Partial Public Class Form_Daftare_Moen
         End Try
         ' If no row was ticked, the account already on the form is exported instead. This needs a
         ' name in TextBox5 and a g above 0 from an earlier pick.
-        If ch = False And TextBox5.Text <> "" And g > 0 Then
+        If anjam_shode = False And TextBox5.Text <> "" And g > 0 Then
             Form_Show_Dafater.db_show()
             ClsFunction.ExportToExceDaftar(dtxeil, "", TextBox6.Text.Trim, TextBox5.Text.Trim)
-            ch = True
+            anjam_shode = True
         End If
-        If ch = False Then
+        If anjam_shode = False Then
             ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا" _
                         , Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error _
                      , Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
