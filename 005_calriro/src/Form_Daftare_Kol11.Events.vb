@@ -8,7 +8,7 @@ Partial Public Class Form_Daftare_Kol11
     ''' the account on the form) to Excel, as Form_Daftare_Moen.ErsalExcil does for ledgers.
     ''' </summary>
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
-        Dim ch As Boolean = False
+        Dim anjam_shode As Boolean = False
         For i As Integer = 0 To Form_entakhab_hasab_kol.DataGridView1.RowCount - 1
             If Form_entakhab_hasab_kol.DataGridView1.GetRow(i).Cells(6).Value = True Then
                 g = Val(Form_entakhab_hasab_kol.DataGridView1.GetRow(i).Cells(4).Value.ToString)
@@ -18,16 +18,16 @@ Partial Public Class Form_Daftare_Kol11
                 TextBox6.Text = Trim(Form_entakhab_hasab_kol.DataGridView1.GetRow(i).Cells(1).Value.ToString)
                 Form_Show_Dafater.db_show()
                 ClsFunction.ExportToExceDaftar(dtxeil, "", TextBox6.Text.Trim, TextBox5.Text.Trim)
-                ch = True
+                anjam_shode = True
             End If
         Next
-        If ch = False And Trim(TextBox6.Text) <> "" And g > 0 Then
+        If anjam_shode = False And Trim(TextBox6.Text) <> "" And g > 0 Then
             If Not KolAccess() Then Exit Sub
             Form_Show_Dafater.db_show()
             ClsFunction.ExportToExceDaftar(dtxeil, "", TextBox6.Text.Trim, TextBox5.Text.Trim)
-            ch = True
+            anjam_shode = True
         End If
-        If ch = False Then
+        If anjam_shode = False Then
             Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         Else
             Pmsgbox.ShowMessage(1, "ارسال به اکسل به اتمام رسید", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
