@@ -74,25 +74,25 @@ Partial Public Class Form_ChapChek1
                 Dim name_da As String = cr.ReportDefinition.Sections(0).ReportObjects(4).Name
                 Dim name_vat As String = cr.ReportDefinition.Sections(0).ReportObjects(2).Name
 
-                Dim a_ch As Integer = Int(((21 - Val(h_ch)) * 566.82572) / 2)
+                Dim leftMargin As Integer = Int(((21 - Val(h_ch)) * 566.82572) / 2)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = a_ch
-                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = a_ch + Int(Val(h_mab_nagde) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin
+                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin + Int(Val(h_mab_nagde) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(5).Top = Int(Val(v_ch - v_mab_nagde - 5) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(4).Left = a_ch + Int(Val(h_date_a) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(4).Left = leftMargin + Int(Val(h_date_a) * 566.82572)
 
                 cr.ReportDefinition.Sections(0).ReportObjects(4).Top = Int(Val(v_ch - v_date_a) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(3).Left = a_ch + Int(Val(h_mab_h) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(3).Left = leftMargin + Int(Val(h_mab_h) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(3).Top = Int(Val(v_ch - v_mab_h) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(0).Left = a_ch + Int(Val(h_vagh) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(0).Left = leftMargin + Int(Val(h_vagh) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(0).Top = Int(Val(v_ch - v_vagh) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(1).Left = a_ch + Int(Val(h_date_h) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(1).Left = leftMargin + Int(Val(h_date_h) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(1).Top = Int(Val(v_ch - v_date_h) * 566.82572)
-                Dim r As Integer = a_ch + Int(Val(h_date_h) * 566.82572)
+                Dim r As Integer = leftMargin + Int(Val(h_date_h) * 566.82572)
 
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = cr
@@ -175,25 +175,25 @@ Partial Public Class Form_ChapChek1
                 Dim name_da As String = cr.ReportDefinition.Sections(0).ReportObjects(4).Name
                 Dim name_vat As String = cr.ReportDefinition.Sections(0).ReportObjects(2).Name
 
-                Dim a_ch As Integer = Int(((21 - Val(h_ch)) * 566.82572) / 2)
+                Dim leftMargin As Integer = Int(((21 - Val(h_ch)) * 566.82572) / 2)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = a_ch
-                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = a_ch + Int(Val(h_mab_nagde) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin
+                cr.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin + Int(Val(h_mab_nagde) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(5).Top = Int(Val(v_ch - v_mab_nagde - 5) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(4).Left = a_ch + Int(Val(h_date_a) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(4).Left = leftMargin + Int(Val(h_date_a) * 566.82572)
 
                 cr.ReportDefinition.Sections(0).ReportObjects(4).Top = Int(Val(v_ch - v_date_a) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(3).Left = a_ch + Int(Val(h_mab_h) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(3).Left = leftMargin + Int(Val(h_mab_h) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(3).Top = Int(Val(v_ch - v_mab_h) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(0).Left = a_ch + Int(Val(h_vagh) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(0).Left = leftMargin + Int(Val(h_vagh) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(0).Top = Int(Val(v_ch - v_vagh) * 566.82572)
 
-                cr.ReportDefinition.Sections(0).ReportObjects(1).Left = a_ch + Int(Val(h_date_h) * 566.82572)
+                cr.ReportDefinition.Sections(0).ReportObjects(1).Left = leftMargin + Int(Val(h_date_h) * 566.82572)
                 cr.ReportDefinition.Sections(0).ReportObjects(1).Top = Int(Val(v_ch - v_date_h) * 566.82572)
-                Dim r As Integer = a_ch + Int(Val(h_date_h) * 566.82572)
+                Dim r As Integer = leftMargin + Int(Val(h_date_h) * 566.82572)
 
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = cr
