@@ -321,131 +321,131 @@ Partial Public Class Form_Kh_Nagd
             ' truncated. With the default y1 = 17: (21 - 17) * 566.82572 = 2267.30288, halved to
             ' 1133.65144, and Int gives 1133. y1 = 21 gives no shift, and y1 above 21 gives a
             ' negative shift.
-            Dim sh1 As Integer = (Int(((CDec(21 - y1)) * 566.82572) / 2))
+            Dim leftMargin As Integer = (Int(((CDec(21 - y1)) * 566.82572) / 2))
             ' One Try covers every move. The first object that throws stops all later moves, and
             ' those objects keep their designer positions.
             Try
-                ' Each Left is sh1 plus Int((v value - constant) * 566.82572), and each Top is
+                ' Each Left is leftMargin plus Int((v value - constant) * 566.82572), and each Top is
                 ' Int(h value * 566.82572) - 170. With the defaults y2 = 15 and x2 = 1: Left =
                 ' 1133 + Int(13 * 566.82572) = 1133 + 7368 = 8501, and Top = 566 - 170 = 396.
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(2).Left = (sh1 + (Int((CDec((y2 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(2).Left = (leftMargin + (Int((CDec((y2 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(2).Top = ((Int((CDec(x2)) * 566.82572)) - 170)
 
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(1).Left = (sh1 + (Int((CDec((y3 - 4))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(1).Left = (leftMargin + (Int((CDec((y3 - 4))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(1).Top = ((Int((CDec(x3)) * 566.82572)) - 170)
 
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(3).Left = (sh1 + (Int((CDec((y4 - 2.5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(3).Left = (leftMargin + (Int((CDec((y4 - 2.5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(3).Top = ((Int((CDec(x4)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(4).Left = (sh1 + (Int((CDec((y5 - 5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(4).Left = (leftMargin + (Int((CDec((y5 - 5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(4).Top = ((Int((CDec(x5)) * 566.82572)) - 170)
                 ' Object 26 has its own Try, so its failure does not cancel the moves that follow.
                 Try
-                    cryRpt.ReportDefinition.Sections(0).ReportObjects(26).Left = (sh1 + (Int((CDec((y6 - 5))) * 566.82572)))
+                    cryRpt.ReportDefinition.Sections(0).ReportObjects(26).Left = (leftMargin + (Int((CDec((y6 - 5))) * 566.82572)))
                     cryRpt.ReportDefinition.Sections(0).ReportObjects(26).Top = ((Int((CDec(x6)) * 566.82572)) - 170)
                 Catch ex As Exception
 
                 End Try
 
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(5).Left = (sh1 + (Int((CDec((y7 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(5).Left = (leftMargin + (Int((CDec((y7 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(5).Top = ((Int((CDec(x7)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(28).Left = (sh1 + (Int((CDec((y8 - 9))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(28).Left = (leftMargin + (Int((CDec((y8 - 9))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(28).Top = ((Int((CDec(x8)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(6).Left = (sh1 + (Int((CDec((y9 - 1.7))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(6).Left = (leftMargin + (Int((CDec((y9 - 1.7))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(6).Top = ((Int((CDec(x9)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(7).Left = (sh1 + (Int((CDec((y10 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(7).Left = (leftMargin + (Int((CDec((y10 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(7).Top = ((Int((CDec(x10)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(13).Left = (sh1 + (Int((CDec((y11 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(13).Left = (leftMargin + (Int((CDec((y11 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(13).Top = ((Int((CDec(x11)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(20).Left = (sh1 + (Int((CDec((y13 - 4))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(20).Left = (leftMargin + (Int((CDec((y13 - 4))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(20).Top = ((Int((CDec(x13)) * 566.82572)) - 170)
 
                 ' Objects 8 to 11 share the Left taken from y14 - 2 and step down by 0.6 from x14.
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(8).Left = (sh1 + (Int((CDec((y14 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(8).Left = (leftMargin + (Int((CDec((y14 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(8).Top = ((Int((CDec(x14)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(9).Left = (sh1 + (Int((CDec((y14 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(9).Left = (leftMargin + (Int((CDec((y14 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(9).Top = ((Int((CDec((x14 + 0.6))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(10).Left = (sh1 + (Int((CDec((y14 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(10).Left = (leftMargin + (Int((CDec((y14 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(10).Top = ((Int((CDec((x14 + 1.2))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(11).Left = (sh1 + (Int((CDec((y14 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(11).Left = (leftMargin + (Int((CDec((y14 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(11).Top = ((Int((CDec((x14 + 1.8))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(12).Left = (sh1 + (Int((CDec((y14 - 2))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(12).Left = (leftMargin + (Int((CDec((y14 - 2))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(12).Top = ((Int((CDec((x14 + 2.4))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(14).Left = (sh1 + (Int((CDec((y12 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(14).Left = (leftMargin + (Int((CDec((y12 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(14).Top = ((Int((CDec(x12)) * 566.82572)) - 170)
 
                 ' Objects 15 to 19 form a column at y14 - 10, which is 8 units left of the y14 - 2
                 ' column, on the same row steps from x14.
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(15).Left = (sh1 + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(15).Left = (leftMargin + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(15).Top = ((Int((CDec(x14)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(16).Left = (sh1 + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(16).Left = (leftMargin + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(16).Top = ((Int((CDec((x14 + 0.6))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(17).Left = (sh1 + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(17).Left = (leftMargin + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(17).Top = ((Int((CDec((x14 + 1.2))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(18).Left = (sh1 + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(18).Left = (leftMargin + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(18).Top = ((Int((CDec((x14 + 1.8))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(19).Left = (sh1 + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(19).Left = (leftMargin + (Int((CDec((y14 - 2 - 3 - 5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(19).Top = ((Int((CDec((x14 + 2.4))) * 566.82572)) - 170)
 
                 ' Objects 21 to 25 form a column at y14 - 5, between the other two columns.
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(21).Left = (sh1 + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(21).Left = (leftMargin + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(21).Top = ((Int((CDec(x14)) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(22).Left = (sh1 + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(22).Left = (leftMargin + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(22).Top = ((Int((CDec((x14 + 0.6))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(23).Left = (sh1 + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(23).Left = (leftMargin + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(23).Top = ((Int((CDec((x14 + 1.8))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(24).Left = (sh1 + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(24).Left = (leftMargin + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(24).Top = ((Int((CDec((x14 + 1.2))) * 566.82572)) - 170)
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(25).Left = (sh1 + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(25).Left = (leftMargin + (Int((CDec((y14 - 2 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(25).Top = ((Int((CDec((x14 + 2.4))) * 566.82572)) - 170)
 
                 ' Object 27 is moved only for formats 1 and 3, and its Top has no 170 subtracted.
                 ' Every other format leaves it where the designer put it.
                 If format_chap_chek = 1 Then
-                    cryRpt.ReportDefinition.Sections(0).ReportObjects(27).Left = (sh1 + (Int((CDec((y13 - 4))) * 566.82572)))
+                    cryRpt.ReportDefinition.Sections(0).ReportObjects(27).Left = (leftMargin + (Int((CDec((y13 - 4))) * 566.82572)))
                     cryRpt.ReportDefinition.Sections(0).ReportObjects(27).Top = ((Int((CDec((x13 + 3.3))) * 566.82572)))
 
                 End If
                 If format_chap_chek = 3 Then
-                    cryRpt.ReportDefinition.Sections(0).ReportObjects(27).Left = (sh1 + (Int((CDec((y13 - 4))) * 566.82572)))
+                    cryRpt.ReportDefinition.Sections(0).ReportObjects(27).Left = (leftMargin + (Int((CDec((y13 - 4))) * 566.82572)))
                     cryRpt.ReportDefinition.Sections(0).ReportObjects(27).Top = ((Int((CDec((x13 + 2.3))) * 566.82572)))
 
                 End If
 
                 ' Objects 29 to 31 are placed with a 7.5 offset, and objects 32 and 33 with a 4
                 ' offset.
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(29).Left = (sh1 + (Int((CDec((y18 - 7.5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(29).Left = (leftMargin + (Int((CDec((y18 - 7.5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(29).Top = ((Int((CDec(x18)) * 566.82572)) - 170)
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(30).Left = (sh1 + (Int((CDec((y17 - 7.5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(30).Left = (leftMargin + (Int((CDec((y17 - 7.5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(30).Top = ((Int((CDec(x17)) * 566.82572)) - 170)
 
 
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(31).Left = (sh1 + (Int((CDec((y15 - 7.5))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(31).Left = (leftMargin + (Int((CDec((y15 - 7.5))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(31).Top = ((Int((CDec(x15)) * 566.82572)) - 170)
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(32).Left = (sh1 + (Int((CDec((y16 - 4))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(32).Left = (leftMargin + (Int((CDec((y16 - 4))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(32).Top = ((Int((CDec(x16)) * 566.82572)) - 170)
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(33).Left = (sh1 + (Int((CDec((y19 - 4))) * 566.82572)))
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(33).Left = (leftMargin + (Int((CDec((y19 - 4))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(33).Top = ((Int((CDec(x19)) * 566.82572)) - 170)
             Catch ex As Exception
 
