@@ -31,11 +31,11 @@ Public Class Form_Kh_AsnadSarrsidShodeh1
     Protected Overrides Sub Entekhab()
         Try
             Try
-                Dim txt As Integer = DataGridView1.Row
+                Dim satr As Integer = DataGridView1.Row
                 ' Moving off the current row and back ends the cell edit, so the tick value read
                 ' below is the one just set.
                 DataGridView1.Row = -3
-                DataGridView1.Row = txt
+                DataGridView1.Row = satr
 
                 DataGridView1.CurrentColumn = DataGridView1.RootTable.Columns(0)
 
