@@ -90,9 +90,9 @@ Partial Public Class Form_Kh_AsnadVosola
             Try
                 ' The grid leaves the current row and returns to it before its cells are read. Any
                 ' error in this block is ignored, and the checks below still run.
-                Dim t As Integer = DataGridView1.Row
+                Dim satr As Integer = DataGridView1.Row
                 DataGridView1.Row = -3
-                DataGridView1.Row = t
+                DataGridView1.Row = satr
 
                 DataGridView1.CurrentColumn = DataGridView1.RootTable.Columns(0)
             Catch ex As Exception
