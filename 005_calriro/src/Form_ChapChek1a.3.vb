@@ -11,10 +11,10 @@ Partial Public Class Form_ChapChek1a
         ' saved font.
         objDbfunctions.FunQry_sys("ALTER TABLE [dbo].[User_Sys] ADD [FontChek] [nvarchar] (50) NOT NULL  DEFAULT ((''))", ClsFunction.DataType.DataTable)
 
-        Dim cmd As String
+        Dim sql As String
         Dim dt1 As New DataTable
-        cmd = " select FontChek from User_Sys where code=" & set_data.code & " "
-        dt1 = objDbfunctions.FunQry_sys(cmd, ClsFunction.DataType.DataTable)
+        sql = " select FontChek from User_Sys where code=" & set_data.code & " "
+        dt1 = objDbfunctions.FunQry_sys(sql, ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             ' Restores this user's saved cheque font; cc1_SelectedIndexChanged writes it back
             ' whenever the choice changes.
