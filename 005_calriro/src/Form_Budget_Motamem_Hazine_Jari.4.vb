@@ -103,18 +103,18 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari
         If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق بارگذاری شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
-        Dim alt As String
-        alt = ""
+        Dim where1 As String
+        where1 = ""
         ' Index 0 selects code_k '1'. Any other index selects '2'.
         If ComboBoxEx1.SelectedIndex = 0 Then
-            alt = " code_k='1' and  "
+            where1 = " code_k='1' and  "
 
         Else
-            alt = " code_k='2' and  "
+            where1 = " code_k='2' and  "
 
         End If
 
-        objDbfunctions.FunQry("  update   budje_pishnahadi_hazinejari set tadad_motamem=tadad_motamem_p,mab_motamem=mab_motamem_p where  " & alt & " code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(set_data.id_salmali) & " ", DataType.DataTable)
+        objDbfunctions.FunQry("  update   budje_pishnahadi_hazinejari set tadad_motamem=tadad_motamem_p,mab_motamem=mab_motamem_p where  " & where1 & " code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(set_data.id_salmali) & " ", DataType.DataTable)
         ' The grid and totals are reloaded so they show the reset values.
         dg_show()
         set_jammablag()
