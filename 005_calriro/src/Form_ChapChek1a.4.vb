@@ -30,16 +30,16 @@ Partial Public Class Form_ChapChek1a
             End If
         Next
         dt = objDbfunctions.FunQry("select mab_bas,dae_ch,vagh,ShomareSheba,Nazadebank,sharh_articl from sanad2 where salmali=" & set_data.id_salmali.ToString & " and code_s= " & Val(Form_sanad_ha1a.TextBox1.Text) & " and r=" & Val(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(18).Value.ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-        Dim adad3 As String
+        Dim mab_horofi As String
         If Len(Trim(dt.Rows(0).Item(0).ToString)) > 3 Then
             If Trim(Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3)))) = "" Then
-                adad3 = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " ریال"
+                mab_horofi = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " ریال"
             Else
-                adad3 = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " و " & Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3))) & " ریال"
+                mab_horofi = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " و " & Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3))) & " ریال"
             End If
 
         Else
-            adad3 = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
+            mab_horofi = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
 
         End If
         Dim d_a As String
@@ -50,7 +50,7 @@ Partial Public Class Form_ChapChek1a
         mablag = Val(Trim(dt.Rows(0).Item(0).ToString)).ToString()
         Report2.SetParameterValue("mab_a", "#" & Val(mablag).ToString("N0") & "#")
         Report2.SetParameterValue("date_h", h_date)
-        Report2.SetParameterValue("mab_h", "#" & adad3)
+        Report2.SetParameterValue("mab_h", "#" & mab_horofi)
         Dim s_23 As String
         s_23 = ""
         s_23 = Trim(dt.Rows(0).Item(2).ToString) & "#"
@@ -135,22 +135,22 @@ Partial Public Class Form_ChapChek1a
         ' The voucher row number comes from grid column 18 of the current row. At least one
         ' matching row is needed, since Rows(0) throws on an empty result before the Try.
         dt = objDbfunctions.FunQry("select mab_bas,dae_ch,vagh,ShomareSheba,Nazadebank,sharh_articl from sanad2 where salmali=" & set_data.id_salmali.ToString & " and code_s= " & Val(Form_sanad_ha1a.TextBox1.Text) & " and r=" & Val(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(18).Value.ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-        Dim adad3 As String
+        Dim mab_horofi As String
         ' Amounts longer than three digits are spoken in two parts. All but the last three digits
         ' are padded with "000" and passed to Adad. The last three digits go to Three. Example:
         ' 1250300 gives Adad("1250000") & " و " & Three(300). When the last three digits yield no
         ' words, as in 1250000, the " و " joiner is dropped.
         If Len(Trim(dt.Rows(0).Item(0).ToString)) > 3 Then
             If Trim(Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3)))) = "" Then
-                adad3 = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " ریال"
+                mab_horofi = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " ریال"
             Else
-                adad3 = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " و " & Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3))) & " ریال"
+                mab_horofi = Adad(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000") & " و " & Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3))) & " ریال"
             End If
 
         Else
             ' Up to three digits are spoken by Three alone. CInt throws on a non-numeric value,
             ' and this runs outside the Try.
-            adad3 = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
+            mab_horofi = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
 
         End If
         Dim d_a As String
@@ -163,7 +163,7 @@ Partial Public Class Form_ChapChek1a
         ' a comma separator.
         Report2.SetParameterValue("mab_a", "#" & Val(mablag).ToString("N0") & "#")
         Report2.SetParameterValue("date_h", h_date)
-        Report2.SetParameterValue("mab_h", "#" & adad3)
+        Report2.SetParameterValue("mab_h", "#" & mab_horofi)
         Dim s_23 As String
         s_23 = ""
         ' By default the vagh parameter holds just the payee. The transfer wording replaces it
