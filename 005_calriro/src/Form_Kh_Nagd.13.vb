@@ -70,14 +70,14 @@ Partial Public Class Form_Kh_Nagd
                 chap_samat = True
                 seting(rpt1)
                 Try
-                    Dim moa As String
+                    Dim mah_sal As String
                     ' If either the month box or the year box is blank, both parts come from t2.
                     ' For a date in yyyy/mm/dd form, Mid(t2, 6, 2) gives the month digits, which
                     ' set_name_mah turns into a name, and Mid(t2, 1, 4) gives the year.
                     If Trim(TSal.Text) = "" Or Trim(TMah.Text) = "" Then
-                        moa = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
+                        mah_sal = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
                     Else
-                        moa = Trim(TMah.Text) & " سال " & TSal.Text
+                        mah_sal = Trim(TMah.Text) & " سال " & TSal.Text
                     End If
 
 
@@ -102,7 +102,7 @@ Partial Public Class Form_Kh_Nagd
 
 
                     rpt1.SetParameterValue("Tedad", t8.Text.Trim)
-                    rpt1.SetParameterValue("tarikh", moa)
+                    rpt1.SetParameterValue("tarikh", mah_sal)
                     rpt1.SetParameterValue("name_sh", set_data.name_shercat)
                     rpt1.RecordSelectionFormula = "{nagde_vagozari_daryafty1.salmali}=" & Val(set_data.id_salmali) & " and {nagde_vagozari_daryafty1.code}=" & Val(t1.Text) & " and {nagde_vagozari_daryafty1.code_a}='" & set_data.code_a & "'  and {nagde_vagozari_daryafty1.code_sh}='" & set_data.code_sh & "' and {nagde_vagozari_daryafty1.code_b}='" & set_data.code_b & "' and {nagde_vagozari_daryafty1.code_da}='" & set_data.code_da & "' and {nagde_vagozari_daryafty1.code_dy}='" & set_data.code_dy & "' "
 
@@ -117,14 +117,14 @@ Partial Public Class Form_Kh_Nagd
                 chap_samat = True
                 seting(rpt1)
                 Try
-                    Dim moa As String
+                    Dim mah_sal As String
                     If Trim(TSal.Text) = "" Or Trim(TMah.Text) = "" Then
-                        moa = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
+                        mah_sal = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
                     Else
-                        moa = Trim(TMah.Text) & " سال " & TSal.Text
+                        mah_sal = Trim(TMah.Text) & " سال " & TSal.Text
                     End If
 
-                    rpt1.SetParameterValue("tarikh", moa)
+                    rpt1.SetParameterValue("tarikh", mah_sal)
                     rpt1.SetParameterValue("name_sh", set_data.name_shercat)
                     rpt1.RecordSelectionFormula = "{nagde_vagozari_daryafty1.salmali}=" & Val(set_data.id_salmali) & " and {nagde_vagozari_daryafty1.code}=" & Val(t1.Text) & " and {nagde_vagozari_daryafty1.code_a}='" & set_data.code_a & "'  and {nagde_vagozari_daryafty1.code_sh}='" & set_data.code_sh & "' and {nagde_vagozari_daryafty1.code_b}='" & set_data.code_b & "' and {nagde_vagozari_daryafty1.code_da}='" & set_data.code_da & "' and {nagde_vagozari_daryafty1.code_dy}='" & set_data.code_dy & "' "
 
@@ -170,14 +170,14 @@ Partial Public Class Form_Kh_Nagd
             chap_samat = True
             seting(rpt1)
             Try
-                Dim moa As String
+                Dim mah_sal As String
                 If Trim(TSal.Text) = "" Or Trim(TMah.Text) = "" Then
-                    moa = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
+                    mah_sal = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
                 Else
-                    moa = Trim(TMah.Text) & " سال " & TSal.Text
+                    mah_sal = Trim(TMah.Text) & " سال " & TSal.Text
                 End If
 
-                rpt1.SetParameterValue("tarikh", moa)
+                rpt1.SetParameterValue("tarikh", mah_sal)
                 rpt1.SetParameterValue("name_sh", set_data.name_shercat)
                 rpt1.RecordSelectionFormula = "{nagde_vagozari_daryafty1.salmali}=" & Val(set_data.id_salmali) & " and {nagde_vagozari_daryafty1.code}=" & Val(t1.Text) & " and {nagde_vagozari_daryafty1.code_a}='" & set_data.code_a & "'  and {nagde_vagozari_daryafty1.code_sh}='" & set_data.code_sh & "' and {nagde_vagozari_daryafty1.code_b}='" & set_data.code_b & "' and {nagde_vagozari_daryafty1.code_da}='" & set_data.code_da & "' and {nagde_vagozari_daryafty1.code_dy}='" & set_data.code_dy & "' "
 
