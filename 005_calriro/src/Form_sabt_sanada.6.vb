@@ -166,17 +166,17 @@ Partial Public Class Form_sabt_sanada
                         sharh_r = sharh_r & " - " & Trim(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(5).Value.ToString)
                     End If
 
-                    Dim qqq As String
-                    qqq = ""
-                    qqq = "  SELECT        code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h, daryaft2.mablag_chek "
-                    qqq += " FROM            daryaft1kh INNER JOIN"
-                    qqq += "         code_hasab ON daryaft1kh.salmali = code_hasab.salmali AND daryaft1kh.code_g_daryaftkonande = code_hasab.code_g AND daryaft1kh.code_k_daryaftkonande = code_hasab.code_k AND "
-                    qqq += "   daryaft1kh.code_m_daryaftkonande = code_hasab.code_m AND daryaft1kh.code_t_daryaftkonande = code_hasab.code_t AND daryaft1kh.code_t2_daryaftkonande = code_hasab.code_t2 AND "
-                    qqq += "   daryaft1kh.code_dy = code_hasab.code_dy AND daryaft1kh.code_da = code_hasab.code_da INNER JOIN"
-                    qqq += "   daryaft2 ON daryaft1kh.salmali = daryaft2.salmali AND daryaft1kh.code_d = daryaft2.IdDa"
+                    Dim qry_daryaft As String
+                    qry_daryaft = ""
+                    qry_daryaft = "  SELECT        code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h, daryaft2.mablag_chek "
+                    qry_daryaft += " FROM            daryaft1kh INNER JOIN"
+                    qry_daryaft += "         code_hasab ON daryaft1kh.salmali = code_hasab.salmali AND daryaft1kh.code_g_daryaftkonande = code_hasab.code_g AND daryaft1kh.code_k_daryaftkonande = code_hasab.code_k AND "
+                    qry_daryaft += "   daryaft1kh.code_m_daryaftkonande = code_hasab.code_m AND daryaft1kh.code_t_daryaftkonande = code_hasab.code_t AND daryaft1kh.code_t2_daryaftkonande = code_hasab.code_t2 AND "
+                    qry_daryaft += "   daryaft1kh.code_dy = code_hasab.code_dy AND daryaft1kh.code_da = code_hasab.code_da INNER JOIN"
+                    qry_daryaft += "   daryaft2 ON daryaft1kh.salmali = daryaft2.salmali AND daryaft1kh.code_d = daryaft2.IdDa"
                     ' Looks up the receiving account in code_hasab for this cheque's id (cell 35),
                     ' limited to daryaft1kh rows with code_dy '1'.
-                    qqq = qqq & " WHERE        (daryaft2.salmali = daryaft1kh.salmali) AND (daryaft2.IdDa = daryaft1kh.code_d) AND (daryaft1kh.code_dy = '1') and id ='" & Val(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(35).Value.ToString) & "'  "
+                    qry_daryaft = qry_daryaft & " WHERE        (daryaft2.salmali = daryaft1kh.salmali) AND (daryaft2.IdDa = daryaft1kh.code_d) AND (daryaft1kh.code_dy = '1') and id ='" & Val(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(35).Value.ToString) & "'  "
 
                     Dim tr1 As New DataTable
                     ' When samat has SabtTDAsnadV = 1 for this branch, the account line is built
@@ -185,21 +185,21 @@ Partial Public Class Form_sabt_sanada
                     ' run only while handling the first ticked grid row.
                     tr1 = QueryVosolTable(" select SabtTDAsnadV from samat where SabtTDAsnadV =1  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", New SqlParameter("@code_a", If(code_a, "")), New SqlParameter("@code_sh", If(code_sh, "")), New SqlParameter("@code_b", If(code_b, "")), New SqlParameter("@code_da", If(code_da, "")), New SqlParameter("@code_dy", If(code_dy, "")))
                     If tr1.Rows.Count > 0 And Not sumDone Then
-                        qqq = "  SELECT        code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h, sum(daryaft2.mablag_chek) as mablag_chek  "
-                        qqq += " FROM            daryaft1kh INNER JOIN"
-                        qqq += "         code_hasab ON daryaft1kh.salmali = code_hasab.salmali AND daryaft1kh.code_g_daryaftkonande = code_hasab.code_g AND daryaft1kh.code_k_daryaftkonande = code_hasab.code_k AND "
-                        qqq += "   daryaft1kh.code_m_daryaftkonande = code_hasab.code_m AND daryaft1kh.code_t_daryaftkonande = code_hasab.code_t AND daryaft1kh.code_t2_daryaftkonande = code_hasab.code_t2 AND "
-                        qqq += "   daryaft1kh.code_dy = code_hasab.code_dy AND daryaft1kh.code_da = code_hasab.code_da INNER JOIN"
-                        qqq += "   daryaft2 ON daryaft1kh.salmali = daryaft2.salmali AND daryaft1kh.code_d = daryaft2.IdDa"
-                        qqq = qqq & " WHERE        (daryaft2.salmali = daryaft1kh.salmali) AND (daryaft2.IdDa = daryaft1kh.code_d) AND (daryaft1kh.code_dy = '1') and daryaft2.IdVo ='" & Val(Form_Kh_AsnadVosola.TextBoxX1.Text) & "' and daryaft2.salmali=@salmali group by     code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h  "
+                        qry_daryaft = "  SELECT        code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h, sum(daryaft2.mablag_chek) as mablag_chek  "
+                        qry_daryaft += " FROM            daryaft1kh INNER JOIN"
+                        qry_daryaft += "         code_hasab ON daryaft1kh.salmali = code_hasab.salmali AND daryaft1kh.code_g_daryaftkonande = code_hasab.code_g AND daryaft1kh.code_k_daryaftkonande = code_hasab.code_k AND "
+                        qry_daryaft += "   daryaft1kh.code_m_daryaftkonande = code_hasab.code_m AND daryaft1kh.code_t_daryaftkonande = code_hasab.code_t AND daryaft1kh.code_t2_daryaftkonande = code_hasab.code_t2 AND "
+                        qry_daryaft += "   daryaft1kh.code_dy = code_hasab.code_dy AND daryaft1kh.code_da = code_hasab.code_da INNER JOIN"
+                        qry_daryaft += "   daryaft2 ON daryaft1kh.salmali = daryaft2.salmali AND daryaft1kh.code_d = daryaft2.IdDa"
+                        qry_daryaft = qry_daryaft & " WHERE        (daryaft2.salmali = daryaft1kh.salmali) AND (daryaft2.IdDa = daryaft1kh.code_d) AND (daryaft1kh.code_dy = '1') and daryaft2.IdVo ='" & Val(Form_Kh_AsnadVosola.TextBoxX1.Text) & "' and daryaft2.salmali=@salmali group by     code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h  "
 
                     End If
                     Dim datable_daryaf As New DataTable
                     If tr1.Rows.Count = 0 Then
-                        datable_daryaf = QueryVosolTable(qqq, New SqlParameter("@salmali", CStr(id_salmali)))
+                        datable_daryaf = QueryVosolTable(qry_daryaft, New SqlParameter("@salmali", CStr(id_salmali)))
                     Else
                         If Not sumDone Then
-                            datable_daryaf = QueryVosolTable(qqq, New SqlParameter("@salmali", CStr(id_salmali)))
+                            datable_daryaf = QueryVosolTable(qry_daryaft, New SqlParameter("@salmali", CStr(id_salmali)))
                         End If
                     End If
                     Dim ttnk = New DataTable
