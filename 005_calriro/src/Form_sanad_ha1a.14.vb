@@ -69,7 +69,7 @@ Partial Public Class Form_sanad_ha1a
         Dim shomare_chek3 As String = ""
         ' Number of slots filled so far, from 1 to 3. It is reset to 0 when the third slot is
         ' filled and before each new pass.
-        Dim aa As Integer = 0
+        Dim slot As Integer = 0
 
         Dim I9 As Integer
 
@@ -87,20 +87,20 @@ Partial Public Class Form_sanad_ha1a
                     ' every row. Column 6 must hold a number on each row or CDec throws.
                     shart = CDec(DataGridView1.Rows(i9).Cells(6).Value.ToString) > 0 And TestShartBankR(i9) = True And DataGridView1.Rows(i9).Cells(13).Value = True
                     If shart Then
-                        aa += 1
+                        slot += 1
 
                         ' Val turns each code cell into a number, so an empty or non-numeric cell
                         ' is queried as 0. When no name_hv row is found, the slot's account name
                         ' keeps its previous value.
                         Dt2 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i9).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i9).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i9).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i9).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i9).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i9).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i9).Cells(15).Value.ToString) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt2.Rows.Count > 0 Then
-                            If aa = 1 Then
+                            If slot = 1 Then
                                 name_b = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 2 Then
+                            If slot = 2 Then
                                 name_b2 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 3 Then
+                            If slot = 3 Then
                                 name_b3 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
                         End If
@@ -114,7 +114,7 @@ Partial Public Class Form_sanad_ha1a
                             ' record.
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
-                        If aa = 1 Then
+                        If slot = 1 Then
                             ' The cheque number is kept as text: a cell "00123" gives "00123",
                             ' and an empty cell gives "".
                             shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
@@ -129,7 +129,7 @@ Partial Public Class Form_sanad_ha1a
                             End If
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
-                        If aa = 2 Then
+                        If slot = 2 Then
                             shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -142,7 +142,7 @@ Partial Public Class Form_sanad_ha1a
 
                         End If
 
-                        If aa = 3 Then
+                        If slot = 3 Then
                             shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -160,9 +160,9 @@ Partial Public Class Form_sanad_ha1a
 
                         ' After the third slot the rest of this pass is skipped; further matching
                         ' rows get no slot.
-                        If aa = 3 Then
+                        If slot = 3 Then
 
-                            aa = 0
+                            slot = 0
                             GoTo bb
 
                         End If
@@ -177,17 +177,17 @@ Partial Public Class Form_sanad_ha1a
                     If IsDBNull(DataGridView1.Rows(i9).Cells(13).Value) Then DataGridView1.Rows(i9).Cells(13).Value = False
                     shart = DataGridView1.Rows(i9).Cells(19).Value = True And CDec(DataGridView1.Rows(i9).Cells(6).Value.ToString) > 0 And TestShartBankR(i9) = True And DataGridView1.Rows(i9).Cells(13).Value = True
                     If shart Then
-                        aa += 1
+                        slot += 1
 
                         Dt2 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i9).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i9).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i9).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i9).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i9).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i9).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i9).Cells(15).Value.ToString) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt2.Rows.Count > 0 Then
-                            If aa = 1 Then
+                            If slot = 1 Then
                                 name_b = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 2 Then
+                            If slot = 2 Then
                                 name_b2 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 3 Then
+                            If slot = 3 Then
                                 name_b3 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
                         End If
@@ -196,7 +196,7 @@ Partial Public Class Form_sanad_ha1a
                         If Dt.Rows.Count < 1 Then
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
-                        If aa = 1 Then
+                        If slot = 1 Then
                             shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -207,7 +207,7 @@ Partial Public Class Form_sanad_ha1a
                             End If
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
-                        If aa = 2 Then
+                        If slot = 2 Then
                             shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -220,7 +220,7 @@ Partial Public Class Form_sanad_ha1a
 
                         End If
 
-                        If aa = 3 Then
+                        If slot = 3 Then
                             shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -236,9 +236,9 @@ Partial Public Class Form_sanad_ha1a
                         Flage_Qbank = True
 
 
-                        If aa = 3 Then
+                        If slot = 3 Then
 
-                            aa = 0
+                            slot = 0
                             GoTo bb
 
                         End If
@@ -251,10 +251,10 @@ Partial Public Class Form_sanad_ha1a
             Next
 
 bb:
-            ' The pass below restarts aa at 0, so slots 1 to 3 (cheque numbers, amounts and names)
+            ' The pass below restarts slot at 0, so slots 1 to 3 (cheque numbers, amounts and names)
             ' are filled again from the first row it matches. Its test is wider: TestShartBankR,
             ' TestShartTankhah or TestShartPhishPardakht, with no column 13 condition.
-            aa = 0
+            slot = 0
 
             For i9 = 0 To DataGridView1.Rows.Count - 1
                 If Rtotal = 0 Then
@@ -265,17 +265,17 @@ bb:
                     ' the three tests qualifies a row.
                     shart = CDec(DataGridView1.Rows(i9).Cells(6).Value.ToString) > 0 And (TestShartBankR(i9) = True Or TestShartTankhah(i9) = True Or TestShartPhishPardakht(i9) = True)
                     If shart Then
-                        aa += 1
+                        slot += 1
 
                         Dt2 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i9).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i9).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i9).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i9).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i9).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i9).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i9).Cells(15).Value.ToString) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt2.Rows.Count > 0 Then
-                            If aa = 1 Then
+                            If slot = 1 Then
                                 name_b = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 2 Then
+                            If slot = 2 Then
                                 name_b2 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 3 Then
+                            If slot = 3 Then
                                 name_b3 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
                         End If
@@ -284,7 +284,7 @@ bb:
                         If Dt.Rows.Count < 1 Then
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
-                        If aa = 1 Then
+                        If slot = 1 Then
                             shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -295,7 +295,7 @@ bb:
                             End If
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
-                        If aa = 2 Then
+                        If slot = 2 Then
                             shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -308,7 +308,7 @@ bb:
 
                         End If
 
-                        If aa = 3 Then
+                        If slot = 3 Then
                             shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -324,9 +324,9 @@ bb:
                         Flage_Qbank = True
 
                         ' Three slots are filled; later matching rows are left out of the voucher.
-                        If aa = 3 Then
+                        If slot = 3 Then
 
-                            aa = 0
+                            slot = 0
                             Exit For
 
                         End If
@@ -338,17 +338,17 @@ bb:
                 If Rtotal = 1 Then
                     shart = DataGridView1.Rows(i9).Cells(19).Value = True And CDec(DataGridView1.Rows(i9).Cells(6).Value.ToString) > 0 And (TestShartBankR(i9) = True Or TestShartTankhah(i9) = True Or TestShartPhishPardakht(i9) = True)
                     If shart Then
-                        aa += 1
+                        slot += 1
 
                         Dt2 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i9).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i9).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i9).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i9).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i9).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i9).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i9).Cells(15).Value.ToString) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt2.Rows.Count > 0 Then
-                            If aa = 1 Then
+                            If slot = 1 Then
                                 name_b = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 2 Then
+                            If slot = 2 Then
                                 name_b2 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
-                            If aa = 3 Then
+                            If slot = 3 Then
                                 name_b3 = Trim(Dt2.Rows(0)(0).ToString)
                             End If
                         End If
@@ -357,7 +357,7 @@ bb:
                         If Dt.Rows.Count < 1 Then
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
-                        If aa = 1 Then
+                        If slot = 1 Then
                             shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -368,7 +368,7 @@ bb:
                             End If
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
-                        If aa = 2 Then
+                        If slot = 2 Then
                             shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -381,7 +381,7 @@ bb:
 
                         End If
 
-                        If aa = 3 Then
+                        If slot = 3 Then
                             shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
@@ -396,9 +396,9 @@ bb:
 
                         Flage_Qbank = True
 
-                        If aa = 3 Then
+                        If slot = 3 Then
 
-                            aa = 0
+                            slot = 0
                             Exit For
 
                         End If
@@ -416,7 +416,7 @@ bb:
         ' leaves Dt holding a name_hv lookup instead of a moshakashat_chek_k row.
         If Flage_Qbank = False Then
             If DataGridView1.Rows.Count > 0 Then
-                aa = 0
+                slot = 0
 
                 For i9 = 0 To DataGridView1.Rows.Count - 1
                     If Rtotal = 0 Then
@@ -429,23 +429,23 @@ bb:
 
                             Dt = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i9).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i9).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i9).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i9).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i9).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i9).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i9).Cells(15).Value.ToString) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
 
-                            aa = aa + 1
+                            slot = slot + 1
 
 
-                            If aa = 1 Then
+                            If slot = 1 Then
                                 shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 ' The name comes from grid column 4, not from a database lookup.
                                 name_m = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
-                            If aa = 2 Then
+                            If slot = 2 Then
                                 shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m2 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
-                            If aa = 3 Then
+                            If slot = 3 Then
                                 shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m3 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
@@ -453,9 +453,9 @@ bb:
                             ' Kept False so the second certificate wording is chosen further down.
                             Flage_Qbank = False
 
-                            If aa = 3 Then
+                            If slot = 3 Then
 
-                                aa = 0
+                                slot = 0
                                 GoTo b1
 
                             End If
@@ -471,31 +471,31 @@ bb:
 
                             Dt = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i9).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i9).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i9).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i9).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i9).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i9).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i9).Cells(15).Value.ToString) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
 
-                            aa = aa + 1
+                            slot = slot + 1
 
 
-                            If aa = 1 Then
+                            If slot = 1 Then
                                 shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
-                            If aa = 2 Then
+                            If slot = 2 Then
                                 shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m2 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
-                            If aa = 3 Then
+                            If slot = 3 Then
                                 shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m3 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
                             Flage_Qbank = False
 
-                            If aa = 3 Then
+                            If slot = 3 Then
 
-                                aa = 0
+                                slot = 0
                                 GoTo b1
 
                             End If
@@ -857,7 +857,7 @@ b1:
 
                 ' Attachment descriptions for this document, in order of r.
                 Dt4 = objDbfunctions.FunQry(" select  Sharh  from sanadmadarekpayvast where code_s =" & Val(TextBox1.Text) & " and salmali=" & Val(set_data.id_salmali) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by r ", ClsFunction.DataType.DataTable)
-                aa = 0
+                slot = 0
                 If Dt4.Rows.Count > 0 Then
                     Dim ss1 As String = ""
                     Dim ss2 As String = ""
