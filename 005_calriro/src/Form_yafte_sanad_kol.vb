@@ -222,13 +222,13 @@ Partial Class Form_yafte_sanad_kol
                 s14 = ""
 
             End If
-            Dim sss As String = ""
+            Dim shart_salmali As String = ""
 
             ' With RadioButton1 checked, results are limited to the current fiscal year. Otherwise
             ' every year is searched, which is why the ordering starts with salmali.
             Try
                 If (Form_search_sanad_kol.RadioButton1.Checked) Then
-                    sss = " and  sanad1.salmali='" & set_data.id_salmali & "' "
+                    shart_salmali = " and  sanad1.salmali='" & set_data.id_salmali & "' "
                 End If
             Catch ex As Exception
             End Try
@@ -260,7 +260,7 @@ Partial Class Form_yafte_sanad_kol
    "ON sanad1.salmali = sanad2.salmali AND sanad1.code_s = sanad2.code_s AND sanad1.code_dy = " + _
    "sanad2.code_dy AND sanad1.code_da = sanad2.code_da AND   sanad1.code_b = sanad2.code_b AND " + _
    "sanad1.code_sh = sanad2.code_sh AND sanad1.code_a = sanad2.code_a  " + _
-   "where  sanad1.code_a='" & set_data.code_a & "' " & sss & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
+   "where  sanad1.code_a='" & set_data.code_a & "' " & shart_salmali & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
     "and sanad1.code_da='" & set_data.code_da & "' and sanad1.code_dy='" & set_data.code_dy & "' order by sanad1.salmali,sanad1.code_s,sanad2.r", ClsFunction.DataType.DataTable)
 
                 End If
@@ -285,7 +285,7 @@ Partial Class Form_yafte_sanad_kol
                    "  sanad2show as  sanad2 ON sanad1.salmali = sanad2.salmali AND sanad1.code_s = sanad2.code_s AND sanad1.code_dy = " + _
                     "sanad2.code_dy AND sanad1.code_da = sanad2.code_da AND   sanad1.code_b = sanad2.code_b AND sanad1.code_sh = sanad2.code_sh AND " + _
                      "sanad1.code_a = sanad2.code_a  " + _
-                      "where  sanad1.code_a='" & set_data.code_a & "' " & sss & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
+                      "where  sanad1.code_a='" & set_data.code_a & "' " & shart_salmali & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
     "and sanad1.code_da='" & set_data.code_da & "' and sanad1.code_dy='" & set_data.code_dy & "' order by sanad1.salmali,sanad1.code_s,sanad2.r", ClsFunction.DataType.DataTable)
                 End If
             Else
@@ -310,7 +310,7 @@ Partial Class Form_yafte_sanad_kol
                     "  as  name_h_m,sanad1.sharh,sanad2.sharh_articl,sanad2.mab_bad," + _
                     "sanad2.mab_bas,sanad1.taraz,case when sanad2.chek='1' then cast(sanad2.shomare as nvarchar(50)) " + _
     "else sanad2.sh_fish end as shomareA,sanad2.salmali   FROM   sanad1 INNER JOIN  sanad2show as  sanad2 ON sanad1.salmali = sanad2.salmali AND sanad1.code_s = sanad2.code_s " + _
-    "AND sanad1.code_dy = sanad2.code_dy AND sanad1.code_da = sanad2.code_da AND   sanad1.code_b = sanad2.code_b AND sanad1.code_sh = sanad2.code_sh AND sanad1.code_a = sanad2.code_a  where  sanad1.code_a='" & set_data.code_a & "' " & sss & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
+    "AND sanad1.code_dy = sanad2.code_dy AND sanad1.code_da = sanad2.code_da AND   sanad1.code_b = sanad2.code_b AND sanad1.code_sh = sanad2.code_sh AND sanad1.code_a = sanad2.code_a  where  sanad1.code_a='" & set_data.code_a & "' " & shart_salmali & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
     "and sanad1.code_da='" & set_data.code_da & "' and sanad1.code_dy='" & set_data.code_dy & "' order by sanad1.salmali,sanad1.code_s,sanad2.r"
                     .CommandType = CommandType.Text
                     ' CommandTimeout is in seconds, and 10,000,000 s / 86,400 ≈ 115.7 days, so in
@@ -325,7 +325,7 @@ Partial Class Form_yafte_sanad_kol
                     ' totals match the listed lines. It has no ORDER BY because it returns one
                     ' aggregate row.
                     .CommandText = " SELECT sum(mab_bad),sum(mab_bas)    FROM   sanad1 INNER JOIN  sanad2show as  sanad2 ON sanad1.salmali = sanad2.salmali AND sanad1.code_s = sanad2.code_s " + _
-                    "AND sanad1.code_dy = sanad2.code_dy AND sanad1.code_da = sanad2.code_da AND   sanad1.code_b = sanad2.code_b AND sanad1.code_sh = sanad2.code_sh AND sanad1.code_a = sanad2.code_a  where  sanad1.code_a='" & set_data.code_a & "' " & sss & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
+                    "AND sanad1.code_dy = sanad2.code_dy AND sanad1.code_da = sanad2.code_da AND   sanad1.code_b = sanad2.code_b AND sanad1.code_sh = sanad2.code_sh AND sanad1.code_a = sanad2.code_a  where  sanad1.code_a='" & set_data.code_a & "' " & shart_salmali & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s_vabaste1 & s_vabaste2 & "   and sanad1.code_sh='" & set_data.code_sh & "' and sanad1.code_b='" & set_data.code_b & "' " + _
     "and sanad1.code_da='" & set_data.code_da & "' and sanad1.code_dy='" & set_data.code_dy & "' "
                     .CommandType = CommandType.Text
                 End With
