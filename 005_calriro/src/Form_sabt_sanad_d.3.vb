@@ -69,20 +69,20 @@ Partial Public Class Form_sabt_sanad_d
             da.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali='" & id_salmali.ToString & "'"
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(dt, "sanad11")
-            Dim ss1 As Integer
+            Dim code_s_jadid As Integer
             ' MAX always returns exactly one row, even on an empty table. NULL becomes "" and Val
             ' gives 0, so the first voucher gets code 1. If the largest code_s is 41, the new
             ' voucher is 42.
             If dt.Tables("sanad11").Rows.Count > 0 Then
-                ss1 = Val(dt.Tables("sanad11").Rows(0).Item(0).ToString) + 1
+                code_s_jadid = Val(dt.Tables("sanad11").Rows(0).Item(0).ToString) + 1
             Else
-                ss1 = 1
+                code_s_jadid = 1
             End If
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = setcon()
             cmd.CommandText = "insert into sanad1(salmali,code_s,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@code_s,@date_s,@sharh,@taraz,@sabt_m,@sabt_g,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
             cmd.Parameters.AddWithValue("@salmali", id_salmali.ToString)
-            cmd.Parameters.AddWithValue("@code_s", ss1)
+            cmd.Parameters.AddWithValue("@code_s", code_s_jadid)
             cmd.Parameters.AddWithValue("@date_s", Form_Kh_Nagd.t2.Text)
             cmd.Parameters.AddWithValue("@sharh", "")
             cmd.Parameters.AddWithValue("@taraz", True)
@@ -96,8 +96,8 @@ Partial Public Class Form_sabt_sanad_d
             cmd.ExecuteNonQuery()
             ' Atf is set to the same number as code_s on the header just inserted. That row is
             ' matched by code_s, salmali and the five code_* values.
-            objDbfunctions.FunQry("update sanad1 set Atf='" & ss1 & "'  where code_s='" & ss1 & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", DataType.DataTable)
-            i = ss1
+            objDbfunctions.FunQry("update sanad1 set Atf='" & code_s_jadid & "'  where code_s='" & code_s_jadid & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", DataType.DataTable)
+            i = code_s_jadid
             ' A new voucher starts its line numbering at r = 1.
             j = 1
         End If
