@@ -47,14 +47,14 @@ Public Class Form_moshakhasat_chek1a
         dt1 = objDbfunctions.FunQry(" select NoeDarvaghChek from samat where   code_a='" & code_a & "'  and code_sh='" & code_sh & "'" & _
                        " and code_b='" & code_b & "' and code_da='" & code_da & "'" & _
                        " and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
-        Dim ttt As String
-        ttt = ""
+        Dim name_darvagh As String
+        name_darvagh = ""
         If dt1.Rows.Count > 0 Then
             If Val(dt1.Rows(0).Item(0).ToString) = 1 Then
-                ttt = s
+                name_darvagh = s
             End If
             If Val(dt1.Rows(0).Item(0).ToString) = 2 Then
-                ttt = Trim(Form_sanad_ha1a.DataGridView1.Rows(Form_sanad_ha1a.DataGridView1.CurrentCell.RowIndex).Cells(4).Value.ToString)
+                name_darvagh = Trim(Form_sanad_ha1a.DataGridView1.Rows(Form_sanad_ha1a.DataGridView1.CurrentCell.RowIndex).Cells(4).Value.ToString)
             End If
             If Val(dt1.Rows(0).Item(0).ToString) = 3 Then
                 Dim dtmn As New DataTable
@@ -67,11 +67,11 @@ Public Class Form_moshakhasat_chek1a
                                  " and code_dy='" & code_dy & "' ORDER BY code DESC", ClsFunction.DataType.DataTable)
                 ' ORDER BY code DESC makes this the matching row with the highest code.
                 If dtmn.Rows.Count > 0 Then
-                    ttt = dtmn.Rows(0).Item(0).ToString.Trim
+                    name_darvagh = dtmn.Rows(0).Item(0).ToString.Trim
                 End If
             End If
         End If
-        Return ttt
+        Return name_darvagh
     End Function
     ''' <summary>
     ''' Fills the form for the current grid line. It loads from the saved moshakashat_chek_k row
