@@ -390,8 +390,7 @@ Public Class Form_bastan_hasabKhB
             DataGridView1.Rows.Clear()
         Catch ex As Exception
         End Try
-        Dim ttt As String = "select * from sanad_kol where salmali=" & Trim(set_data.id_salmali.ToString) & " and noe=-1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
-        dt1 = objDbfunctions.FunQry(ttt, ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQry("select * from sanad_kol where salmali=" & Trim(set_data.id_salmali.ToString) & " and noe=-1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count < 1 Then
             ' MAX gives a NULL when the year has no vouchers, and the date then falls back to
             ' set_data.date_roze.
