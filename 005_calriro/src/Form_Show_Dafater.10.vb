@@ -22,7 +22,7 @@ Partial Public Class Form_Show_Dafater
             ' An empty grid leaves without any message.
             If Form_entakhab_hasab_kol.DataGridView1.RowCount < 1 Then Exit Sub
             Dim dt_name1 As New DataTable
-            Dim iii As Integer
+            Dim shoro_radif As Integer
             Dim d_iii As Boolean = False
             For i = 0 To Form_entakhab_hasab_kol.DataGridView1.RowCount - 1
                 ' Cells(6) is the tick. Cells(4) and Cells(5) go through Val, so a non-numeric
@@ -90,10 +90,10 @@ Partial Public Class Form_Show_Dafater
                             End Try
                         Next
                     End If
-                    ' iii is the row offset where this account's lines start in dt_name1. For
+                    ' shoro_radif is the row offset where this account's lines start in dt_name1. For
                     ' example, if the first account gave 3 rows and the second gives 2, the second
                     ' pass writes to rows 3 and 4.
-                    iii = dt_name1.Rows.Count
+                    shoro_radif = dt_name1.Rows.Count
                     If table.Columns.Count > 0 Then
                         ' Columns a table has beyond those already in dt_name1 are appended, and
                         ' values are copied by position. Every later table must therefore keep
@@ -112,7 +112,7 @@ Partial Public Class Form_Show_Dafater
                             ' when jj is 0.
                             dt_name1.Rows.Add(1)
                             For jj = 0 To table.Columns.Count - 1
-                                dt_name1.Rows(j + iii)(jj) = table.Rows(j)(jj)
+                                dt_name1.Rows(j + shoro_radif)(jj) = table.Rows(j)(jj)
                             Next
 
 
