@@ -23,7 +23,7 @@ Partial Public Class Form_Show_Dafater
             If Form_entakhab_hasab_kol.DataGridView1.RowCount < 1 Then Exit Sub
             Dim dt_name1 As New DataTable
             Dim shoro_radif As Integer
-            Dim d_iii As Boolean = False
+            Dim hesab_entekhabi As Boolean = False
             For i = 0 To Form_entakhab_hasab_kol.DataGridView1.RowCount - 1
                 ' Cells(6) is the tick. Cells(4) and Cells(5) go through Val, so a non-numeric
                 ' cell becomes 0.
@@ -120,11 +120,11 @@ Partial Public Class Form_Show_Dafater
                     End If
                     ' Set for any ticked account that passed the check, even one with no lines.
                     ' This keeps "nothing ticked" apart from "no data" below.
-                    d_iii = True
+                    hesab_entekhabi = True
                 End If
             Next
             ' Nothing was ticked at all.
-            If d_iii = False Then
+            If hesab_entekhabi = False Then
                 Call Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
