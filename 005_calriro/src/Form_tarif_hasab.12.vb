@@ -271,12 +271,12 @@ Partial Public Class Form_tarif_hasab
         If ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> DialogResult.Yes Then Exit Sub
         sabt_mode = 255
         code_t = Val(TextBoxX1.Text)
-        For i As Integer = 0 To dtُُSal.Rows.Count - 1
-            If (((code_g = 7 Or code_g = 8) And set_data.id_salmali = Val(dtُُSal.Rows.Item(i).Item(0).ToString)) Or (code_g <> 7 And code_g <> 8)) And (set_data.DatabaseName <> "FENSAROAll_BELROTRA" Or (set_data.DatabaseName = "FENSAROAll_BELROTRA" And Val(dtُُSal.Rows.Item(i).Item(0).ToString) > 10)) Then
+        For i As Integer = 0 To dtSal.Rows.Count - 1
+            If (((code_g = 7 Or code_g = 8) And set_data.id_salmali = Val(dtSal.Rows.Item(i).Item(0).ToString)) Or (code_g <> 7 And code_g <> 8)) And (set_data.DatabaseName <> "FENSAROAll_BELROTRA" Or (set_data.DatabaseName = "FENSAROAll_BELROTRA" And Val(dtSal.Rows.Item(i).Item(0).ToString) > 10)) Then
                 Dim com0 As New SqlCommand
                 com0.Connection = ClsFunction.setcon()
                 com0.CommandText = "insert into tafsili_hasab(salmali,code_g,code_k,code_m,code_t,name_t,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje)values" & "(@salmali,@code_g,@code_k,@code_m,@code_t,@name_t,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje)"
-                com0.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows.Item(i).Item(0).ToString))
+                com0.Parameters.AddWithValue("@salmali", Val(dtSal.Rows.Item(i).Item(0).ToString))
                 com0.Parameters.AddWithValue("@code_g", code_g)
                 com0.Parameters.AddWithValue("@code_k", code_k)
                 com0.Parameters.AddWithValue("@code_m", code_m)
@@ -310,7 +310,7 @@ Partial Public Class Form_tarif_hasab
                 Catch ex As Exception
                     Dim com2 As New SqlCommand
                     com2.Connection = ClsFunction.setcon()
-                    com2.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                    com2.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                     com2.CommandType = CommandType.Text
                     com2.Parameters.AddWithValue("@name_t", Trim(TextBoxX2.Text).Replace("ي", "ی"))
                     com2.Parameters.AddWithValue("@sharh", Trim(TextBoxX13.Text))
@@ -338,7 +338,7 @@ Partial Public Class Form_tarif_hasab
                     If (code_g = 7 Or code_g = 8) And set_narmafzar.NoeMali <> 4 And set_narmafzar.NoeVorod <> 1 And set_narmafzar.NoeMali <> -1 And set_narmafzar.NoeMali <> 3 Then
                         Dim com3 As SqlCommand
                         com3 = com2
-                        com3.CommandText = " update boje set fahal=@fahal where salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                        com3.CommandText = " update boje set fahal=@fahal where salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         com3.CommandType = CommandType.Text
                         If CheckBoxX7.Checked = True Then
                             com2.Parameters.AddWithValue("@fahal", 1)
@@ -360,9 +360,9 @@ Partial Public Class Form_tarif_hasab
                     Dim com3 As New SqlCommand
                     com3.Connection = ClsFunction.setcon()
                     Dim dtbank As New DataTable
-                    com3.CommandText = "BEGIN TRY BEGIN TRAN; delete from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & " ; insert into moshakhasat_bank(ShSheba,salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek)values" & "(@ShSheba,@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek); COMMIT TRAN; END TRY BEGIN CATCH IF @@TRANCOUNT > 0 ROLLBACK TRAN; DECLARE @msg nvarchar(2048); SET @msg = ERROR_MESSAGE(); RAISERROR(@msg, 16, 1); END CATCH"
+                    com3.CommandText = "BEGIN TRY BEGIN TRAN; delete from moshakhasat_bank where salmali=" & Val(dtSal.Rows.Item(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & " ; insert into moshakhasat_bank(ShSheba,salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek)values" & "(@ShSheba,@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek); COMMIT TRAN; END TRY BEGIN CATCH IF @@TRANCOUNT > 0 ROLLBACK TRAN; DECLARE @msg nvarchar(2048); SET @msg = ERROR_MESSAGE(); RAISERROR(@msg, 16, 1); END CATCH"
                     com3.Parameters.AddWithValue("@ShSheba", Trim(Form_tarif_hasab_Bank1.TShSheba.Text))
-                    com3.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows.Item(i).Item(0).ToString))
+                    com3.Parameters.AddWithValue("@salmali", Val(dtSal.Rows.Item(i).Item(0).ToString))
                     com3.Parameters.AddWithValue("@code_g", code_g)
                     com3.Parameters.AddWithValue("@code_k", code_k)
                     com3.Parameters.AddWithValue("@code_m", code_m)
@@ -388,15 +388,15 @@ Partial Public Class Form_tarif_hasab
                 End If
             End If
             If CheckBox1.Checked = False Then
-                objDbfunctions.FunQry(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
-                objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
             Else
-                objDbfunctions.FunQry(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", ClsFunction.DataType.DataTable)
-                objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", ClsFunction.DataType.DataTable)
 
             End If
-            objDbfunctions.FunQry(" update tafsili_hasab set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" update tafsili_hasab set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtSal.Rows.Item(i).Item(0).ToString) & "'  and code_t='" & TextBoxX1.Text.Replace("'", "''") & "' and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         Next
         sabt_Kala()
         db_tafsli_show()

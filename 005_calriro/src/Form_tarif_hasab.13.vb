@@ -9,7 +9,7 @@ Partial Public Class Form_tarif_hasab
     ''' Validates a second-level account under the parent chosen through code_g, code_k, code_m and
     ''' code_t, then saves it. Every failed check shows a message and returns before any write. On
     ''' confirmation the account, its budget row and its bank details are written once per
-    ''' qualifying year in dtُُSal.
+    ''' qualifying year in dtSal.
     ''' </summary>
     Private Sub sabt_t2Sh()
         If TabControl1.SelectedTab.Name = "TabItem22" And code_g = 1 And code_k = 11 And code_m = 2 Then
@@ -470,9 +470,9 @@ Partial Public Class Form_tarif_hasab
                                     ' "007".
                                     code_t2 = Val(TextBoxX1.Text)
 
-                                    For k As Integer = 0 To dtُُSal.Rows.Count - 1
+                                    For k As Integer = 0 To dtSal.Rows.Count - 1
 
-                                        ' A dtُُSal row qualifies in two ways. For groups 7 and 8
+                                        ' A dtSal row qualifies in two ways. For groups 7 and 8
                                         ' it must be the current id_salmali, so those accounts are
                                         ' written for one year only. Every other group is written
                                         ' for every listed year. VB's And binds tighter than Or,
@@ -480,12 +480,12 @@ Partial Public Class Form_tarif_hasab
                                         ' set_data.DatabaseName is FENSAROAll_BELROTRA, a year
                                         ' also needs DatabaseName to equal that name and its own
                                         ' value to be above 10.
-                                        If ((code_g = 7 Or code_g = 8) And id_salmali = Val(dtُُSal.Rows(k).Item(0).ToString) Or (code_g <> 7 And code_g <> 8)) And (Not (set_data.DatabaseName = "FENSAROAll_BELROTRA") Or (DatabaseName = "FENSAROAll_BELROTRA") And Val(dtُُSal.Rows(k).Item(0).ToString) > 10) Then
+                                        If ((code_g = 7 Or code_g = 8) And id_salmali = Val(dtSal.Rows(k).Item(0).ToString) Or (code_g <> 7 And code_g <> 8)) And (Not (set_data.DatabaseName = "FENSAROAll_BELROTRA") Or (DatabaseName = "FENSAROAll_BELROTRA") And Val(dtSal.Rows(k).Item(0).ToString) > 10) Then
 
                                             ' Each qualifying year gets an insert when the account
                                             ' is missing for that year, or an update when it is
                                             ' present.
-                                            dtab = objDbfunctions.FunQry("SELECT code_boje from tafsili_hasab2  where code_g ='" & code_g & "' and code_m ='" & code_m & "' and code_k ='" & code_k & "' and code_t ='" & code_t & "' and code_t2 ='" & Val(TextBoxX1.Text) & "'  and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                                            dtab = objDbfunctions.FunQry("SELECT code_boje from tafsili_hasab2  where code_g ='" & code_g & "' and code_m ='" & code_m & "' and code_k ='" & code_k & "' and code_t ='" & code_t & "' and code_t2 ='" & Val(TextBoxX1.Text) & "'  and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                                             If dtab.Rows.Count < 1 Then
 
                                                 Dim cmd As New SqlClient.SqlCommand
@@ -493,7 +493,7 @@ Partial Public Class Form_tarif_hasab
                                                 cmd.CommandText = "insert into tafsili_hasab2(salmali,code_g,code_k,code_m,code_t,code_t2,name_t2,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje)" _
                              & "values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@name_t2,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje)"
 
-                                                cmd.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(k).Item(0).ToString))
+                                                cmd.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(k).Item(0).ToString))
                                                 cmd.Parameters.AddWithValue("@code_g", code_g)
                                                 cmd.Parameters.AddWithValue("@code_k", code_k)
                                                 cmd.Parameters.AddWithValue("@code_m", code_m)
@@ -544,7 +544,7 @@ Partial Public Class Form_tarif_hasab
                                                     cmd1.CommandText = "insert into boje(salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy)" _
                              & "values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@mab_m,@mab_af,@mab_ka,@code_h,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
 
-                                                    cmd1.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(k).Item(0).ToString))
+                                                    cmd1.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(k).Item(0).ToString))
                                                     cmd1.Parameters.AddWithValue("@code_g", code_g)
                                                     cmd1.Parameters.AddWithValue("@code_k", code_k)
                                                     cmd1.Parameters.AddWithValue("@code_m", code_m)
@@ -571,7 +571,7 @@ Partial Public Class Form_tarif_hasab
 
                                                 If (code_g = 7 Or code_g = 8) Then
                                                     Dim dtab_boje As New DataTable
-                                                    dtab_boje = objDbfunctions.FunQry(" select * from boje where salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+                                                    dtab_boje = objDbfunctions.FunQry(" select * from boje where salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
 
                                                     ' If an existing account has no boje row for this
                                                     ' year, one is created with zero amounts before the
@@ -582,7 +582,7 @@ Partial Public Class Form_tarif_hasab
                                                         cmd_boje.CommandText = "insert into boje(salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy)" _
                                                          & "values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@mab_m,@mab_af,@mab_ka,@code_h,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
 
-                                                        cmd_boje.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(k).Item(0).ToString))
+                                                        cmd_boje.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(k).Item(0).ToString))
                                                         cmd_boje.Parameters.AddWithValue("@code_g", code_g)
                                                         cmd_boje.Parameters.AddWithValue("@code_k", code_k)
                                                         cmd_boje.Parameters.AddWithValue("@code_m", code_m)
@@ -611,7 +611,7 @@ Partial Public Class Form_tarif_hasab
                                                 ' An existing row is updated in place. code_t2 is
                                                 ' matched through a parameter holding the trimmed
                                                 ' text.
-                                                cmdd.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2_where and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                                                cmdd.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2_where and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                                                 cmdd.CommandType = CommandType.Text
 
                                                 cmdd.Parameters.AddWithValue("@code_t2_where", Trim(TextBoxX1.Text))
@@ -639,10 +639,10 @@ Partial Public Class Form_tarif_hasab
                                                 ' This runs only when the account already existed.
                                                 If (code_g = 7 Or code_g = 8) Then
 
-                                                    objDbfunctions.FunQry("update boje_kol set code_h ='" & SqlText(Trim(TextBoxX14.Text)) & "'  where salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "'  and code_t2='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and sum_mande <> 0 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                                                    objDbfunctions.FunQry("update boje_kol set code_h ='" & SqlText(Trim(TextBoxX14.Text)) & "'  where salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "'  and code_t2='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and sum_mande <> 0 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
-                                                    objDbfunctions.FunQry("update sanad2 set code_h ='" & SqlText(Trim(TextBoxX14.Text)) & "',code_h_m ='" & SqlText(Trim(TextBoxX14.Text)) & "'  where salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "'  and  code_t2='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
-                                                    objDbfunctions.FunQry("update sanad2 set code_hd ='" & SqlText(Trim(TextBoxX14.Text)) & "' where salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "' and code_kd='" & code_k & "' and code_gd='" & code_g & "' and code_md='" & code_m & "' and code_td ='" & code_t & "'  and  code_t2d='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                                                    objDbfunctions.FunQry("update sanad2 set code_h ='" & SqlText(Trim(TextBoxX14.Text)) & "',code_h_m ='" & SqlText(Trim(TextBoxX14.Text)) & "'  where salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "' and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "'  and  code_t2='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                                                    objDbfunctions.FunQry("update sanad2 set code_hd ='" & SqlText(Trim(TextBoxX14.Text)) & "' where salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "' and code_kd='" & code_k & "' and code_gd='" & code_g & "' and code_md='" & code_m & "' and code_td ='" & code_t & "'  and  code_t2d='" & SqlText(Trim(TextBoxX1.Text)) & "' and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                                                 End If
                                                 ' The boje row's fahal is set to 1 or 0 from
                                                 ' CheckBoxX7. Its code_h is set to the budget code,
@@ -653,7 +653,7 @@ Partial Public Class Form_tarif_hasab
 
                                                     Dim cmd2 As New SqlClient.SqlCommand
                                                     cmd2.Connection = ClsFunction.setcon()
-                                                    cmd2.CommandText = " update boje set fahal=@fahal,code_h=@code_h where code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "'  and code_t2=@code_t2_where and salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                                                    cmd2.CommandText = " update boje set fahal=@fahal,code_h=@code_h where code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "'  and code_t2=@code_t2_where and salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                                                     cmd2.CommandType = CommandType.Text
                                                     cmd2.Parameters.AddWithValue("@code_t2_where", Trim(TextBoxX1.Text))
                                                     If CheckBoxX7.Checked Then
@@ -689,7 +689,7 @@ Partial Public Class Form_tarif_hasab
                                                 cmd_mosha.Connection = ClsFunction.setcon()
                                                 Dim dtab_mosh As New DataTable
 
-                                                dtab_mosh = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows(k).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+                                                dtab_mosh = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtSal.Rows(k).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
                                                 ' The key columns are bound as parameters only for
                                                 ' the insert. The update carries them in its WHERE
                                                 ' text. The bank fields below are bound after the
@@ -698,7 +698,7 @@ Partial Public Class Form_tarif_hasab
                                                 If dtab_mosh.Rows.Count < 1 Then
                                                     cmd_mosha.CommandText = "insert into moshakhasat_bank(salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek ,  code_a, code_sh, code_b, code_da, code_dy,ShSheba)" _
                                           & "values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek ,  @code_a, @code_sh, @code_b, @code_da, @code_dy,@ShSheba)"
-                                                    cmd_mosha.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(k).Item(0).ToString))
+                                                    cmd_mosha.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(k).Item(0).ToString))
                                                     cmd_mosha.Parameters.AddWithValue("@code_g", code_g)
                                                     cmd_mosha.Parameters.AddWithValue("@code_k", code_k)
                                                     cmd_mosha.Parameters.AddWithValue("@code_m", code_m)
@@ -712,7 +712,7 @@ Partial Public Class Form_tarif_hasab
                                                     cmd_mosha.Parameters.AddWithValue("@code_dy", code_dy)
 
                                                 Else
-                                                    cmd_mosha.CommandText = "update moshakhasat_bank set  code_shobe=@code_shobe, shomare_hesab=@shomare_hesab, name_hesab=@name_hesab, noe_hasab=@noe_hasab, format_chap_chek=@format_chap_chek, chek=@chek,ShSheba=@ShSheba where   salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "'  and   code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & " " _
+                                                    cmd_mosha.CommandText = "update moshakhasat_bank set  code_shobe=@code_shobe, shomare_hesab=@shomare_hesab, name_hesab=@name_hesab, noe_hasab=@noe_hasab, format_chap_chek=@format_chap_chek, chek=@chek,ShSheba=@ShSheba where   salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "'  and   code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & " " _
                                                         & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
                                                 End If
                                                 cmd_mosha.Parameters.AddWithValue("@code_shobe", Val(Form_tarif_hasab_Bank1.t3.Text))
@@ -749,20 +749,20 @@ Partial Public Class Form_tarif_hasab
                                         ' pass for id_salmali changes a row. This update sits
                                         ' outside the year filter above and runs on every pass.
                                         If CheckBox1.Checked = False Then
-                                            objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "'  and code_t2='" & SqlText(TextBoxX1.Text) & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+                                            objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "'  and code_t2='" & SqlText(TextBoxX1.Text) & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
                                         Else
                                             ' With CheckBox1 checked, the code_a to code_dy
                                             ' filters are left out. Sagf is then set on every row
                                             ' with this code path and year, whatever those columns
                                             ' hold.
-                                            objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "'  and code_t2='" & SqlText(TextBoxX1.Text) & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & id_salmali & "'  ", ClsFunction.DataType.DataTable)
+                                            objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "'  and code_t2='" & SqlText(TextBoxX1.Text) & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & id_salmali & "'  ", ClsFunction.DataType.DataTable)
                                         End If
 
 
                                         ' SelectedIndex is -1 when nothing is picked, and that -1
                                         ' is stored as is. The same both-years condition as the
                                         ' Sagf update applies.
-                                        objDbfunctions.FunQry(" update tafsili_hasab2 set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtُُSal.Rows(k).Item(0).ToString) & "'  and  code_t2='" & SqlText(TextBoxX1.Text) & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+                                        objDbfunctions.FunQry(" update tafsili_hasab2 set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtSal.Rows(k).Item(0).ToString) & "'  and  code_t2='" & SqlText(TextBoxX1.Text) & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
 
                                     Next
 

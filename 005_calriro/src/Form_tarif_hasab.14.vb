@@ -290,15 +290,15 @@ countmJ:
                     Next
                 End If
             End If
-            For counts = 0 To dtُُSal.Rows.Count - 1
+            For counts = 0 To dtSal.Rows.Count - 1
                 ' For groups 6 and 7, whose budget code was checked only against the current
                 ' fiscal year, only that year's row is written. Every other group gets a row for
-                ' each year in dtُُSal.
-                If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(counts).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
+                ' each year in dtSal.
+                If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(counts).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
                     Dim cmdtl2 As New SqlCommand
                     cmdtl2.Connection = ClsFunction.setcon()
                     cmdtl2.CommandText = "insert into tafsili_hasab2(salmali,code_g,code_k,code_m,code_t,code_t2,name_t2,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje,DateSabt)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@name_t2,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje,@DateSabt)"
-                    cmdtl2.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(counts).Item(0).ToString))
+                    cmdtl2.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(counts).Item(0).ToString))
                     cmdtl2.Parameters.AddWithValue("@code_g", code_g)
                     cmdtl2.Parameters.AddWithValue("@code_k", code_k)
                     cmdtl2.Parameters.AddWithValue("@code_m", code_m)
@@ -331,9 +331,9 @@ countmJ:
                         Dim cmdtl1 As New SqlCommand
                         cmdtl1.Connection = ClsFunction.setcon()
                         If CheckBox1.Checked = True Then
-                            cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "' and  code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                            cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtSal.Rows(counts).Item(0).ToString) & "' and  code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         Else
-                            cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "' and  code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                            cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtSal.Rows(counts).Item(0).ToString) & "' and  code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         End If
                         cmdtl1.CommandType = CommandType.Text
                         cmdtl1.Parameters.AddWithValue("@name_t2", Trim(TextBoxX2.Text).Replace("ي", "ی"))
@@ -353,30 +353,30 @@ countmJ:
                         End If
                     End Try
                 End If
-                ' Runs for every year in dtُُSal, for this village only (also with CheckBox1 checked: the
+                ' Runs for every year in dtSal, for this village only (also with CheckBox1 checked: the
                 ' copies in other villages carry codes of their own). For groups 6 and 7 it
                 ' only changes years that already hold a row. The combo SelectedIndex is stored,
                 ' so the order of ComboBoxEx4 and ComboBoxEx5 items gives saved values their
                 ' meaning; -1 is stored when nothing is selected.
-                objDbfunctions.FunQry(" update tafsili_hasab2 set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and  code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" update tafsili_hasab2 set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtSal.Rows(counts).Item(0).ToString) & "'  and  code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
             Next
             ' Bank details are written only when an account name is entered in
             ' Form_tarif_hasab_Bank1.t8. Each year gets an insert when no moshakhasat_bank row
             ' exists, else an update.
             If Trim(Form_tarif_hasab_Bank1.t8.Text) <> "" Then
-                For counts = 0 To dtُُSal.Rows.Count - 1
+                For counts = 0 To dtSal.Rows.Count - 1
                     ' And binds tighter than Or in Visual Basic, so this is the same test as the
                     ' parenthesized one in the year loop above.
-                    If (code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(counts).Item(0).ToString) Or (code_g <> 6 And code_g <> 7) Then
+                    If (code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(counts).Item(0).ToString) Or (code_g <> 6 And code_g <> 7) Then
                         Dim cmdBank As New SqlClient.SqlCommand
                         cmdBank.Connection = ClsFunction.setcon()
                         Dim dtwhere As New DataTable
                         ' The lookup compares code_t2 numerically through Val, so "07" and "7"
                         ' find the same row.
-                        dtwhere = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows(counts).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+                        dtwhere = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtSal.Rows(counts).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
                         If dtwhere.Rows.Count < 1 Then
                             cmdBank.CommandText = "insert into moshakhasat_bank(salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek ,  code_a, code_sh, code_b, code_da, code_dy,ShSheba)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek ,  @code_a, @code_sh, @code_b, @code_da, @code_dy,@ShSheba)"
-                            cmdBank.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(counts).Item(0).ToString))
+                            cmdBank.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(counts).Item(0).ToString))
                             cmdBank.Parameters.AddWithValue("@code_g", code_g)
                             cmdBank.Parameters.AddWithValue("@code_k", code_k)
                             cmdBank.Parameters.AddWithValue("@code_m", code_m)
@@ -388,7 +388,7 @@ countmJ:
                             cmdBank.Parameters.AddWithValue("@code_da", set_data.code_da)
                             cmdBank.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                         Else
-                            cmdBank.CommandText = "update moshakhasat_bank set  code_shobe=@code_shobe, shomare_hesab=@shomare_hesab, name_hesab=@name_hesab, noe_hasab=@noe_hasab, format_chap_chek=@format_chap_chek, chek=@chek,ShSheba=@ShSheba where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and   code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+                            cmdBank.CommandText = "update moshakhasat_bank set  code_shobe=@code_shobe, shomare_hesab=@shomare_hesab, name_hesab=@name_hesab, noe_hasab=@noe_hasab, format_chap_chek=@format_chap_chek, chek=@chek,ShSheba=@ShSheba where   salmali='" & Val(dtSal.Rows(counts).Item(0).ToString) & "'  and   code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
                         End If
                         cmdBank.Parameters.AddWithValue("@code_shobe", Val(Form_tarif_hasab_Bank1.t3.Text))
                         cmdBank.Parameters.AddWithValue("@shomare_hesab", Trim(Form_tarif_hasab_Bank1.t7.Text))
@@ -414,11 +414,11 @@ countmJ:
                         ' set_data.id_salmali, so the ceiling lands only on the current year's row
                         ' even though this runs once per year. The separators "," and "،" are
                         ' removed before Val, e.g. "1,250,000" becomes 1250000.
-                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                     Else
                         ' With CheckBox1 checked the ceiling still goes to this village only: the
                         ' copies in other villages carry codes of their own.
-                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                     End If
                 Next
             End If

@@ -75,7 +75,7 @@ Partial Public Class Form_tarif_hasab
             If dtt.Rows.Count > 0 Then
                 s_sal = " and code in  (select code from sal_mali where shoro>='" & set_data.salmali & "/01/01'  and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ) "
             End If
-            dtُُSal = objDbfunctions.FunQry("select code from sal_mali where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s4 & s_sal, ClsFunction.DataType.DataTable)
+            dtSal = objDbfunctions.FunQry("select code from sal_mali where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s4 & s_sal, ClsFunction.DataType.DataTable)
             ' Codes typed at each level are limited to two digits.
             TextBoxX1.MaxLength = 2
             TextBoxX6.MaxLength = 2

@@ -288,15 +288,15 @@ Partial Public Class Form_tarif_hasab
             End If
             'ــــــــــــــــــ سرفصل حسابهای جاری _ــــــــــــــــــــــــ
             'ـــــــــــــــــ ثبت اطلاعات به صورت خودکار ــــــــــــــــــ
-            For i As Integer = 0 To dtُُSal.Rows.Count - 1
+            For i As Integer = 0 To dtSal.Rows.Count - 1
                 ' And binds tighter than Or, so groups 6 and 7 are saved only for the current
                 ' fiscal year and every other group for each year in the list.
-                If (code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(i).Item(0).ToString) Or (code_g <> 6 And code_g <> 7) Then
+                If (code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(i).Item(0).ToString) Or (code_g <> 6 And code_g <> 7) Then
                     Dim cmd2 As New SqlCommand
                     cmd2.Connection = ClsFunction.setcon()
                     cmd2.CommandText = "insert into tafsili_hasab(salmali,code_g,code_k,code_m,code_t,name_t,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje,DateSabt)values(@salmali,@code_g,@code_k,@code_m,@code_t,@name_t,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje,@DateSabt)"
 
-                    cmd2.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                    cmd2.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                     cmd2.Parameters.AddWithValue("@code_g", code_g)
                     cmd2.Parameters.AddWithValue("@code_k", code_k)
                     cmd2.Parameters.AddWithValue("@code_m", code_m)
@@ -331,9 +331,9 @@ Partial Public Class Form_tarif_hasab
                         ' With copying on, this update is still limited to this organisation: the
                         ' copies elsewhere carry codes of their own.
                         If CheckBox1.Checked = True Then
-                            cmd222.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                            cmd222.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         Else
-                            cmd222.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                            cmd222.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         End If
 
                         cmd222.CommandType = CommandType.Text
@@ -362,15 +362,15 @@ Partial Public Class Form_tarif_hasab
                 ' Removes this account's bank rows for the current organisation in all years
                 ' before re-inserting, so bank details are replaced rather than merged.
                 objDbfunctions.FunQry("delete from moshakhasat_bank where   code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
-                For i As Integer = 0 To dtُُSal.Rows.Count - 1
+                For i As Integer = 0 To dtSal.Rows.Count - 1
                     ' Same year rule as the account insert above.
-                    If (code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(i).Item(0).ToString) Or (code_g <> 6 And code_g <> 7) Then
+                    If (code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(i).Item(0).ToString) Or (code_g <> 6 And code_g <> 7) Then
                         Dim cmd_bm As New SqlCommand
                         cmd_bm.Connection = ClsFunction.setcon()
                         cmd_bm.CommandText = "insert into moshakhasat_bank(ShSheba,salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek ,  code_a, code_sh, code_b, code_da, code_dy)values(@ShSheba,@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
 
                         cmd_bm.Parameters.AddWithValue("@ShSheba", Trim(Form_tarif_hasab_Bank1.TShSheba.Text))
-                        cmd_bm.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                        cmd_bm.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                         cmd_bm.Parameters.AddWithValue("@code_g", code_g)
                         cmd_bm.Parameters.AddWithValue("@code_k", code_k)
                         cmd_bm.Parameters.AddWithValue("@code_m", code_m)
@@ -409,13 +409,13 @@ Partial Public Class Form_tarif_hasab
                         ' has text. The where clause ties salmali to both the loop year and
                         ' set_data.id_salmali, so only the current-year pass changes anything.
                         ' Latin and Arabic commas are stripped first: "1,250,000" gives 1250000.
-                        QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
-                        QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
+                        QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
+                        QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
                     Else
                         ' Same as the normal case: the copies in other organisations carry codes
                         ' of their own.
-                        QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
-                        QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
+                        QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
+                        QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
                     End If
                 Next
 

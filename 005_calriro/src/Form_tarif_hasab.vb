@@ -86,7 +86,7 @@ Partial Public Class Form_tarif_hasab
     ''' The name holds two combining marks between "dt" and "Sal". Any reference must contain them
     ''' exactly, or it names a different, undeclared identifier.
     ''' </summary>
-    Public dtُُSal As New DataTable
+    Public dtSal As New DataTable
     ''' <summary>
     ''' As a Byte, sabt_mode holds only 0 to 255. Assigning a value outside that range, such as 255
     ''' + 1 or 0 - 1, raises an OverflowException under default checked arithmetic.

@@ -211,12 +211,12 @@ Partial Public Class Form_tarif_hasab
             Dim dt_ertebat_groh_vabaste As New DataTable
             dt_ertebat_groh_vabaste = objDbfunctions.FunQry("select salmali, code_groh, code_g, code_k, code_m, code_t, code_t2, ertabat, code_h, code_a, code_sh, code_b, code_da, code_dy from  ertabat_groh_vabaste where salmali='-1000'", ClsFunction.DataType.DataTable)
 
-            For i = 0 To dtُُSal.Rows.Count - 1
+            For i = 0 To dtSal.Rows.Count - 1
                 Dim dtr_ert_z_mo_v As New DataTable
-                dtr_ert_z_mo_v = objDbfunctions.FunQry(" select distinct code_m from groh_vabaste where code_m not in (select code_groh from ertabat_groh_vabaste  where code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & code_t2 & "' and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable)
+                dtr_ert_z_mo_v = objDbfunctions.FunQry(" select distinct code_m from groh_vabaste where code_m not in (select code_groh from ertabat_groh_vabaste  where code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & code_t2 & "' and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable)
                 If dtr_ert_z_mo_v.Rows.Count > 0 Then
                     For ij = 0 To dtr_ert_z_mo_v.Rows.Count - 1
-                        dt_ertebat_groh_vabaste.Rows.Add(Val(dtُُSal.Rows(i).Item(0).ToString), Val(dtr_ert_z_mo_v.Rows(ij).Item(0).ToString), code_g, code_k, code_m, code_t, code_t2, 0, Trim(code_hasab(code_g, code_k, code_m, code_t, code_t2)), set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy)
+                        dt_ertebat_groh_vabaste.Rows.Add(Val(dtSal.Rows(i).Item(0).ToString), Val(dtr_ert_z_mo_v.Rows(ij).Item(0).ToString), code_g, code_k, code_m, code_t, code_t2, 0, Trim(code_hasab(code_g, code_k, code_m, code_t, code_t2)), set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy)
                     Next
                 End If
             Next
