@@ -215,20 +215,20 @@ Partial Public Class Form_Tanzimat1
         Dim cmd1 As New SqlCommand
         cmd1.Connection = ClsFunction.setcon()
         cmd1.CommandText = " update samat set kontrol_boje=@kontrol_boje "
-        Dim ss As String
+        Dim matn_kontrol_boje As String
         Dim chk1 As Integer
         ' Unlike the SelectedIndex columns, kontrol_boje is stored 1-based by matching the combo
         ' text against the first three items. The comparison is trimmed and, under Option Compare
         ' Text, case-insensitive. Text matching none of them is stored as 0. The combo must hold
         ' at least three items when the first two don't match, or Items(n) throws.
-        ss = Trim(ComboBox1.Text)
-        If ss = Trim(CStr(ComboBox1.Items(0))) Then
+        matn_kontrol_boje = Trim(ComboBox1.Text)
+        If matn_kontrol_boje = Trim(CStr(ComboBox1.Items(0))) Then
             chk1 = 1
         Else
-            If ss = Trim(CStr(ComboBox1.Items(1))) Then
+            If matn_kontrol_boje = Trim(CStr(ComboBox1.Items(1))) Then
                 chk1 = 2
             Else
-                If ss = Trim(CStr(ComboBox1.Items(2))) Then
+                If matn_kontrol_boje = Trim(CStr(ComboBox1.Items(2))) Then
                     chk1 = 3
 
                 Else
