@@ -243,18 +243,18 @@ Partial Public Class Form_Tanzimat1
         Dim cmd2 As New SqlCommand
         cmd2.Connection = ClsFunction.setcon()
         cmd2.CommandText = " update samat set kotrol_sh_fish=@kotrol_sh_fish  "
-        Dim ss1 As String
+        Dim matn_sh_fish As String
         Dim chk2 As Integer
         ' Same 1-based mapping as kontrol_boje: items 0..2 become 1..3, and anything else becomes
         ' 0.
-        ss1 = Trim(ComboBox2.Text)
-        If ss1 = Trim(CStr(ComboBox2.Items(0))) Then
+        matn_sh_fish = Trim(ComboBox2.Text)
+        If matn_sh_fish = Trim(CStr(ComboBox2.Items(0))) Then
             chk2 = 1
         Else
-            If ss1 = Trim(CStr(ComboBox2.Items(1))) Then
+            If matn_sh_fish = Trim(CStr(ComboBox2.Items(1))) Then
                 chk2 = 2
             Else
-                If ss1 = Trim(CStr(ComboBox2.Items(2))) Then
+                If matn_sh_fish = Trim(CStr(ComboBox2.Items(2))) Then
                     chk2 = 3
 
                 Else
