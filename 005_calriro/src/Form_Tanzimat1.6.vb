@@ -292,17 +292,17 @@ Partial Public Class Form_Tanzimat1
         Dim cmd6 As New SqlCommand
         cmd6.Connection = ClsFunction.setcon()
         cmd6.CommandText = " update samat set chap=@chap "
-        Dim ss2 As String
+        Dim matn_chap As String
         Dim chk4 As Integer
         ' Same 1-based text mapping again, for the print option.
-        ss2 = Trim(ComboBox13.Text)
-        If ss2 = Trim(CStr(ComboBox13.Items(0))) Then
+        matn_chap = Trim(ComboBox13.Text)
+        If matn_chap = Trim(CStr(ComboBox13.Items(0))) Then
             chk4 = 1
         Else
-            If ss2 = Trim(CStr(ComboBox13.Items(1))) Then
+            If matn_chap = Trim(CStr(ComboBox13.Items(1))) Then
                 chk4 = 2
             Else
-                If ss2 = Trim(CStr(ComboBox13.Items(2))) Then
+                If matn_chap = Trim(CStr(ComboBox13.Items(2))) Then
                     chk4 = 3
 
                 Else
