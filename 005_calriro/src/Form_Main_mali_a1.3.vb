@@ -177,10 +177,6 @@ Partial Public Class Form_Main_mali_a1
                                 End If
                                 TestSabt = True
 
-                            Else
-
-                                Dim xx As Integer = 0
-
                             End If
 
 
@@ -193,8 +189,6 @@ Partial Public Class Form_Main_mali_a1
 ingoto:
                     Next
 
-                Else
-                    Dim xx As Integer = 0
                 End If
 
 
