@@ -13,7 +13,7 @@ Partial Public Class Form_Tarif_Deh
     ''' </summary>
     Private Sub sabt()
 
-        Dim x As Integer
+        Dim show_arm As Integer
         '==================================
         If Trim(TextBox1.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا استان مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -45,11 +45,11 @@ Partial Public Class Form_Tarif_Deh
                                 Pmsgbox.ShowMessage(1, "لطفا نام دهیاری را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                                 TextBox10.Focus()
                             Else
-                                ' x is stored as ShowArm: 1 when an emblem image is loaded, 0 when
+                                ' show_arm is stored as ShowArm: 1 when an emblem image is loaded, 0 when
                                 ' PictureBox1 is empty.
-                                x = 1
+                                show_arm = 1
                                 If PictureBox1.Image Is Nothing Then
-                                    x = 0
+                                    show_arm = 0
                                 End If
 
                                 If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
@@ -82,7 +82,7 @@ Partial Public Class Form_Tarif_Deh
 
                                         ' With no image loaded, Save throws on Nothing and the
                                         ' exception is swallowed. The stream stays empty, so arm
-                                        ' receives an empty byte array and ShowArm (x) is 0.
+                                        ' receives an empty byte array and ShowArm (show_arm) is 0.
                                         Dim fs As MemoryStream = New MemoryStream()
                                         Try
                                             PictureBox1.Image.Save(fs, PictureBox1.Image.RawFormat)
@@ -107,7 +107,7 @@ Partial Public Class Form_Tarif_Deh
                                         ' takes the update path and does not insert another samat
                                         ' row.
                                         Cmd.Parameters.AddWithValue("@sabt", 1)
-                                        Cmd.Parameters.AddWithValue("@ShowArm", x)
+                                        Cmd.Parameters.AddWithValue("@ShowArm", show_arm)
                                         ' SelectedIndex is shifted by one, so the first item is
                                         ' stored as 1 and no selection (-1) as 0. Groh below
                                         ' stores the raw index, so no selection there gives -1.
@@ -348,7 +348,7 @@ Partial Public Class Form_Tarif_Deh
                                         End If
 
                                         Cmd.Parameters.AddWithValue("@sabt", 1)
-                                        Cmd.Parameters.AddWithValue("@ShowArm", x)
+                                        Cmd.Parameters.AddWithValue("@ShowArm", show_arm)
                                         Cmd.Parameters.AddWithValue("@Daraje", ComboBox1.SelectedIndex + 1)
                                         ' Update errors are shown to the user and stop the save
                                         ' before the payroll calls and reset().
