@@ -121,7 +121,7 @@ Partial Public Class Form_Tarife_Gharardad
     Private Function max_code() As Integer
         Dim cmd As New SqlDataAdapter
         Dim ds As New DataSet()
-        Dim A As Integer
+        Dim code_jadid As Integer
         cmd.SelectCommand = New SqlCommand
         cmd.SelectCommand.Connection = ClsFunction.setcon()
         cmd.SelectCommand.CommandText = " SELECT max(Id) as [max]  FROM Gharadad   where salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
@@ -140,14 +140,14 @@ Partial Public Class Form_Tarife_Gharardad
             If Not (IsDBNull(ds.Tables("Gharadad").Rows(0).Item(0))) Then
                 ' Val reads the leading numeric part of the text, so a stored Id of 12 becomes 13
                 ' here.
-                A = Val(ds.Tables("Gharadad").Rows(0).Item(0).ToString) + 1
+                code_jadid = Val(ds.Tables("Gharadad").Rows(0).Item(0).ToString) + 1
             Else
-                A = 1
+                code_jadid = 1
             End If
         Catch ex As Exception
         End Try
         ds = Nothing
-        Return A
+        Return code_jadid
     End Function
     Public Function chek_date(ByVal date_s As String) As Boolean
         chek_date = False
