@@ -167,7 +167,7 @@ Partial Public Class Form_Tarife_Gharardad
     Private Function max_code1() As Integer
         Dim cmd As New SqlDataAdapter
         Dim ds As New DataSet()
-        Dim A As Integer
+        Dim r_jadid As Integer
         cmd.SelectCommand = New SqlCommand
         cmd.SelectCommand.Connection = ClsFunction.setcon()
         cmd.SelectCommand.CommandText = " SELECT max(r) as [max]  FROM Gharadad_sorat   where salmali=@salmali and id = @id and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
@@ -187,14 +187,14 @@ Partial Public Class Form_Tarife_Gharardad
         End Try
         Try
             If Not (IsDBNull(ds.Tables("Gharadad_sorat").Rows(0).Item(0))) Then
-                A = Val(ds.Tables("Gharadad_sorat").Rows(0).Item(0).ToString) + 1
+                r_jadid = Val(ds.Tables("Gharadad_sorat").Rows(0).Item(0).ToString) + 1
             Else
-                A = 1
+                r_jadid = 1
             End If
         Catch ex As Exception
         End Try
         ds = Nothing
-        Return A
+        Return r_jadid
     End Function
     Private Sub sabt_k(ByVal id_salmali As Integer)
 
