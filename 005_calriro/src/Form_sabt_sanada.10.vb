@@ -47,7 +47,7 @@ Partial Public Class Form_sabt_sanada
         ds = New DataSet
         da.SelectCommand = New SqlClient.SqlCommand
         da.SelectCommand.Connection = ClsFunction.setcon
-        Dim a As Integer = 0, b As Integer = 0
+        Dim code_sanad As Integer = 0, radif As Integer = 0
 
 
         If sabt_new = False Then
@@ -72,10 +72,10 @@ Partial Public Class Form_sabt_sanada
                 dg_show()
                 Exit Function
             End If
-            a = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString())
+            code_sanad = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString())
             ' If the voucher has no lines yet, max(r) is NULL, Val("") gives 0, and numbering
             ' starts at 1.
-            b = Val(ds.Tables("sanad2").Rows(0).Item(0).ToString()) + 1
+            radif = Val(ds.Tables("sanad2").Rows(0).Item(0).ToString()) + 1
         End If
 
         If sabt_new = True Then
@@ -126,8 +126,8 @@ Partial Public Class Form_sabt_sanada
 
 
             ' A new voucher always starts its lines at row 1.
-            a = tum
-            b = 1
+            code_sanad = tum
+            radif = 1
         Else
             ' When appending, posting stops if test_sand returns False for the selected voucher.
             If test_sand(Val(DataGridView2.CurrentRow.Cells(0).Value.ToString()), "") = False Then Exit Function
@@ -154,8 +154,8 @@ Partial Public Class Form_sabt_sanada
             cmd_ADD.Connection = ClsFunction.setcon
             cmd_ADD.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
             cmd_ADD.Parameters.AddWithValue("@salmali", id_salmali)
-            cmd_ADD.Parameters.AddWithValue("@code_s", a)
-            cmd_ADD.Parameters.AddWithValue("@r", b)
+            cmd_ADD.Parameters.AddWithValue("@code_s", code_sanad)
+            cmd_ADD.Parameters.AddWithValue("@r", radif)
             cmd_ADD.Parameters.AddWithValue("@code_h", "601001")
             cmd_ADD.Parameters.AddWithValue("@code_g", 6)
             cmd_ADD.Parameters.AddWithValue("@code_k", 1)
@@ -181,7 +181,7 @@ Partial Public Class Form_sabt_sanada
             cmd_ADD.ExecuteNonQuery()
             ' b only advances when the insert succeeds, so the credit line takes the next row
             ' number.
-            b = b + 1
+            radif = radif + 1
         Catch ex As Exception
             Exit Function
         End Try
@@ -194,8 +194,8 @@ Partial Public Class Form_sabt_sanada
             cmd_ADD.Connection = ClsFunction.setcon
             cmd_ADD.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
             cmd_ADD.Parameters.AddWithValue("@salmali", id_salmali)
-            cmd_ADD.Parameters.AddWithValue("@code_s", a)
-            cmd_ADD.Parameters.AddWithValue("@r", b)
+            cmd_ADD.Parameters.AddWithValue("@code_s", code_sanad)
+            cmd_ADD.Parameters.AddWithValue("@r", radif)
             cmd_ADD.Parameters.AddWithValue("@code_h", "602001")
             cmd_ADD.Parameters.AddWithValue("@code_g", 6)
             cmd_ADD.Parameters.AddWithValue("@code_k", 2)
@@ -220,14 +220,14 @@ Partial Public Class Form_sabt_sanada
             cmd_ADD.Parameters.AddWithValue("@sh_atf", 0)
             cmd_ADD.Parameters.AddWithValue("@noe_atf", "ثبت بودجه مصوب")
             cmd_ADD.ExecuteNonQuery()
-            b = b + 1
+            radif = radif + 1
         Catch ex As Exception
             Dim cmd_DEL As New SqlClient.SqlCommand
             cmd_DEL.Connection = ClsFunction.setcon
             cmd_DEL.CommandText = "delete from sanad2 where code_s=@code_s and r=@r and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
             SetSanadFilter(cmd_DEL)
-            cmd_DEL.Parameters.AddWithValue("@code_s", a)
-            cmd_DEL.Parameters.AddWithValue("@r", b - 1)
+            cmd_DEL.Parameters.AddWithValue("@code_s", code_sanad)
+            cmd_DEL.Parameters.AddWithValue("@r", radif - 1)
             cmd_DEL.ExecuteNonQuery()
             Exit Function
         End Try
