@@ -66,7 +66,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         End If
 
         ' Matches only the group, code_m and fiscal year sal. The deeper levels are narrowed later
-        ' by t in the deletes.
+        ' by shart_sath in the deletes.
         dtab = objDbfunctions.FunQry("SELECT code_m  from zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m ='" & code_m & "' and salmali=" & sal & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
         If dtab.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, "کد گروه " & TextBox1.Text & " موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -109,29 +109,29 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
         ' Nothing is deleted unless the user answers Yes.
         If Pmsgbox.ShowMessage(1, "آیا می خواهید کد " & TextBox1.Text & " حذف شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
-            ' t stays empty at the first level, so the deletes match every row under code_m. The
+            ' shart_sath stays empty at the first level, so the deletes match every row under code_m. The
             ' child check above has already refused deletion if deeper rows exist.
-            Dim t As String = ""
+            Dim shart_sath As String = ""
             ' Group 8 subgroups are saved in the current fiscal year only (sabt2), so they are deleted there only.
-            Dim y As String = ""
-            If Val(TextBoxX8.Text) = 8 Then y = " and salmali=" & Val(set_data.id_salmali)
+            Dim shart_salmali As String = ""
+            If Val(TextBoxX8.Text) = 8 Then shart_salmali = " and salmali=" & Val(set_data.id_salmali)
             If TabControl1.SelectedTab.Name = "TabItem2" Then code_m = Trim(TextBox1.Text)
             If TabControl1.SelectedTab.Name = "TabItem3" Then
-                t = "  and code_m ='" & code_m & "'  and code_m1 ='" & SqlText(TextBox1.Text) & "'   "
+                shart_sath = "  and code_m ='" & code_m & "'  and code_m1 ='" & SqlText(TextBox1.Text) & "'   "
             End If
             If TabControl1.SelectedTab.Name = "TabItem4" Then
-                t = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'  and code_m2 ='" & SqlText(TextBox1.Text) & "' "
+                shart_sath = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'  and code_m2 ='" & SqlText(TextBox1.Text) & "' "
             End If
             If TabControl1.SelectedTab.Name = "TabItem5" Then
-                t = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "' and code_m3 ='" & SqlText(TextBox1.Text) & "' "
+                shart_sath = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "' and code_m3 ='" & SqlText(TextBox1.Text) & "' "
             End If
-            ' The same group, company and t filters are applied to all four tables, so related
+            ' The same group, company and shart_sath filters are applied to all four tables, so related
             ' rows for the code are removed together.
-            objDbfunctions.FunQry(" delete from zirgroh_vabaste where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t & y, ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry(" delete from ertabat_zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_zirgroh='" & code_m & "' and  ertabat =1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t & y, ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry(" delete from AddressAll where   v1 ='" & SqlText(TextBoxX8.Text) & "' and v2='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t, ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete from zirgroh_vabaste where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shart_sath & shart_salmali, ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete from ertabat_zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_zirgroh='" & code_m & "' and  ertabat =1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shart_sath & shart_salmali, ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete from AddressAll where   v1 ='" & SqlText(TextBoxX8.Text) & "' and v2='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shart_sath, ClsFunction.DataType.DataTable)
 
-            objDbfunctions.FunQry(" delete from  zirgroh_vabasteashgas where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t, ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete from  zirgroh_vabasteashgas where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shart_sath, ClsFunction.DataType.DataTable)
             ' Clears the entry fields after a delete.
             reset()
         End If
