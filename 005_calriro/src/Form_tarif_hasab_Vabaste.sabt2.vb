@@ -183,26 +183,26 @@ Partial Public Class Form_tarif_hasab_Vabaste
                         cm.ExecuteNonQuery()
 
                         Dim dt2 As New DataTable
-                        Dim dd1 As String = "ertabat_groh_vabaste"
+                        Dim jadval_ertabat As String = "ertabat_groh_vabaste"
                         Dim w1 As String = ""
                         Dim v1 As String = Trim(TextBoxX8.Text & TextBox1.Text)
                         If TabControl1.SelectedTab.Name = "TabItem3" Then
-                            dd1 = "ertabat_zirgroh_vabaste"
+                            jadval_ertabat = "ertabat_zirgroh_vabaste"
                             w1 = "  and code_zirgroh ='" & code_m & "'  "
                             v1 = Trim(TextBoxX8.Text & code_m.ToString & TextBox1.Text)
                         End If
                         If TabControl1.SelectedTab.Name = "TabItem4" Then
-                            dd1 = "ertabat_zirgroh_vabaste"
+                            jadval_ertabat = "ertabat_zirgroh_vabaste"
                             w1 = "  and code_zirgroh ='" & code_m & "'  and code_m1 ='" & code_m1 & "'  "
                             v1 = Trim(TextBoxX8.Text & code_m.ToString & code_m1.ToString & TextBox1.Text)
                         End If
                         If TabControl1.SelectedTab.Name = "TabItem5" Then
-                            dd1 = "ertabat_zirgroh_vabaste"
+                            jadval_ertabat = "ertabat_zirgroh_vabaste"
                             w1 = "  and code_zirgroh ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "'  "
                             v1 = Trim(TextBoxX8.Text & code_m.ToString & code_m1.ToString & code_m2.ToString & TextBox1.Text)
                         End If
 
-                        Dim dt1ertabat As DataTable = objDbfunctions.FunQry(" SELECT  code_g,code_k,code_m,code_t,code_t2,code_h,code_a,code_sh,code_b,code_da,code_dy from " & dd1 & "  where ertabat='1' and code_groh ='" & Trim(TextBoxX8.Text).Replace("'", "''") & "'  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & w1, ClsFunction.DataType.DataTable)
+                        Dim dt1ertabat As DataTable = objDbfunctions.FunQry(" SELECT  code_g,code_k,code_m,code_t,code_t2,code_h,code_a,code_sh,code_b,code_da,code_dy from " & jadval_ertabat & "  where ertabat='1' and code_groh ='" & Trim(TextBoxX8.Text).Replace("'", "''") & "'  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & w1, ClsFunction.DataType.DataTable)
                         If dt1ertabat.Rows.Count > 0 Then
                             For taf_dt2ertabat As Integer = 0 To dt1ertabat.Rows.Count - 1
 
@@ -268,12 +268,12 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
                     End If
                     Dim dtrsmall_sal As New DataTable
-                    Dim aa As String = ""
+                    Dim shart_sath As String = ""
 
 
-                    If TabControl1.SelectedTab.Name <> "TabItem2" Then aa = "  and code_m1 ='" & code_m1 & "'  and code_m2 ='" & code_m2 & "'  and code_m3 ='" & code_m3 & "'  "
+                    If TabControl1.SelectedTab.Name <> "TabItem2" Then shart_sath = "  and code_m1 ='" & code_m1 & "'  and code_m2 ='" & code_m2 & "'  and code_m3 ='" & code_m3 & "'  "
 
-                    dtrsmall_sal = objDbfunctions.FunQry("SELECT * FROM zirgroh_vabaste_Address  where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & code_m & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & aa, ClsFunction.DataType.DataTable)
+                    dtrsmall_sal = objDbfunctions.FunQry("SELECT * FROM zirgroh_vabaste_Address  where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & code_m & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & shart_sath, ClsFunction.DataType.DataTable)
                     If dtrsmall_sal.Rows.Count < 1 Then
 
                         cmd.CommandText = " insert into zirgroh_vabaste_Address(code_m1,code_m2,code_m3, salmali, code_groh, code_m, ostan, shahr, code_posti, tel, email, fax, shomaretamas, address, code_a, code_sh, code_b, code_da, code_dy)values( @code_m1,@code_m2,@code_m3,@salmali, @code_groh, @code_m, @ostan, @shahr, @code_posti, @tel, @email, @fax, @shomaretamas, @address, @code_a, @code_sh, @code_b, @code_da, @code_dy)"
@@ -291,7 +291,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
                     Else
 
-                        cmd.CommandText = " update  zirgroh_vabaste_Address set  ostan=@ostan, shahr=@shahr, code_posti=@code_posti, tel=@tel, email=@email, fax=@fax, shomaretamas=@shomaretamas, address=@address where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & code_m & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & aa
+                        cmd.CommandText = " update  zirgroh_vabaste_Address set  ostan=@ostan, shahr=@shahr, code_posti=@code_posti, tel=@tel, email=@email, fax=@fax, shomaretamas=@shomaretamas, address=@address where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & code_m & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shart_sath
 
                     End If
 
