@@ -165,7 +165,7 @@ Partial Public Class Form_Tarife_Gharardad
                                            ",code_groh=@code_groh" & _
                                            ",code_zirgroh=@code_zirgroh" & _
                                            ",sabt=@sabt" & _
-                                           ",jari_pemankar=@jari_pemankar where salmali=" & Val(set_data.id_salmali.ToString) & " and id = " & Val(cod.Text.ToString) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
+                                           ",jari_pemankar=@jari_pemankar where salmali=" & Val(set_data.id_salmali.ToString) & " and id = " & Val(cod.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
 
                         cmd3.CommandType = CommandType.Text
                         cmd3.Parameters.AddWithValue("@shomareh_G", Trim(TextboxX1.Text))
