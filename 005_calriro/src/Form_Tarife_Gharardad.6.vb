@@ -289,8 +289,8 @@ Partial Public Class Form_Tarife_Gharardad
                                 .CommandText = " update Gharadad_sorat set sanad=@sanad,date_sanad=@date_sanad,mab_sorat=@mab_sorat,tadil=@tadil,zararzeyan=@zararzeyan,pishpardakht=@pishpardakht,alalhesab=@alalhesab,maliat=@maliat,mafasa=@mafasa,bimeh=@bimeh,hosneanjam=@hosneanjam,arzeshafzodeh=@arzeshafzodeh,kosorat=@kosorat,hesabpardakhti=@hesabpardakhti,mab_khales=@mab_khales,sharh=@sharh where salmali=@w_salmali and id = @w_id and r =@w_r  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
                                 .CommandType = CommandType.Text
                                 .Parameters.AddWithValue("@w_salmali", Val(set_data.id_salmali.ToString))
-                                .Parameters.AddWithValue("@w_id", Val(TextBoxX19.Text.ToString))
-                                .Parameters.AddWithValue("@w_r", Val(TextBoxX20.Text.ToString))
+                                .Parameters.AddWithValue("@w_id", Val(TextBoxX19.Text))
+                                .Parameters.AddWithValue("@w_r", Val(TextBoxX20.Text))
                                 .Parameters.AddWithValue("@code_a", set_data.code_a)
                                 .Parameters.AddWithValue("@code_sh", set_data.code_sh)
                                 .Parameters.AddWithValue("@code_b", set_data.code_b)
