@@ -273,7 +273,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
                 ' group "12" and row code 3 give "123". Val drops leading zeros, so a cell "05"
                 ' adds "5".
                 TextboxX_fensaro1.Text = TextBoxX8.Text & Val(DataGridView2.CurrentRow.Cells(0).Value.ToString).ToString
-                TextboxX_fensaro2.Text = DataGridView2.CurrentRow.Cells(1).Value.ToString.ToString
+                TextboxX_fensaro2.Text = DataGridView2.CurrentRow.Cells(1).Value.ToString
                 code_m = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
                 entakhab_groh1 = True
                 TabControl1.SelectedTab = TabItem3
@@ -289,7 +289,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
         Try
             TextboxX_fensaro3.Text = TextboxX_fensaro1.Text & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString).ToString
-            TextboxX_fensaro4.Text = DataGridView3.CurrentRow.Cells(1).Value.ToString.ToString
+            TextboxX_fensaro4.Text = DataGridView3.CurrentRow.Cells(1).Value.ToString
             code_m1 = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
             entakhab_groh2 = True
             TabControl1.SelectedTab = TabItem4
@@ -311,7 +311,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
                 End If
             End If
             TextboxX_fensaro5.Text = TextboxX_fensaro3.Text & Val(DataGridView4.CurrentRow.Cells(0).Value.ToString).ToString
-            TextboxX_fensaro6.Text = DataGridView4.CurrentRow.Cells(1).Value.ToString.ToString
+            TextboxX_fensaro6.Text = DataGridView4.CurrentRow.Cells(1).Value.ToString
             code_m2 = Val(DataGridView4.CurrentRow.Cells(0).Value.ToString)
             entakhab_groh3 = True
             TabControl1.SelectedTab = TabItem5
