@@ -86,7 +86,7 @@ Partial Public Class Form_sabt_sanada
                 Try
 
                     command404.ExecuteNonQuery()
-                    objDbfunctions.FunQry("update sanad1 set Atf='" & CType(CodeSNew, String) & "'  where code_s='" & CType(CodeSNew, String) & "' and salmali='" & CType(id_salmali, String) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry("update sanad1 set Atf='" & CodeSNew & "'  where code_s='" & CodeSNew & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
                 Catch ex As Exception
                     Throw
                 End Try
@@ -469,10 +469,10 @@ Partial Public Class Form_sabt_sanada
             Form_DaramadTax.t4.Text = CType(CodeS_, String)
             Form_DaramadTax.RSanad = j
 
-            FillByCodeS("update  DaramadTax2 set RSanad='" & R_ & "',code_ssanad='" & CType(CodeS_, String) & "' ,Entekhab='0' where     code_s=@code_s and salmali='" & CType(id_salmali, String) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", Trim(Form_DaramadTax.TextBox1.Text))
+            FillByCodeS("update  DaramadTax2 set RSanad='" & R_ & "',code_ssanad='" & CodeS_ & "' ,Entekhab='0' where     code_s=@code_s and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", Trim(Form_DaramadTax.TextBox1.Text))
 
 
-            FillByCodeS("update  DaramadTax1 set NumberEdit=NumberEdit+1, IdSanad='" & CodeS_ & "' where     code_s=@code_s and salmali='" & CType(id_salmali, String) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", Trim(Form_DaramadTax.TextBox1.Text))
+            FillByCodeS("update  DaramadTax1 set NumberEdit=NumberEdit+1, IdSanad='" & CodeS_ & "' where     code_s=@code_s and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", Trim(Form_DaramadTax.TextBox1.Text))
 
             Form_DaramadTax.db_show()
             dataset2 = Nothing
