@@ -59,7 +59,7 @@ Partial Public Class Form_sabt_sanada
                 Exit Function
             End If
             v = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
-            yy = CDbl(Val((ds.Tables("sanad2").Rows(0).Item(0).ToString))) + 1
+            yy = Val((ds.Tables("sanad2").Rows(0).Item(0).ToString)) + 1
         End If
         If sabt_new = True Then
             sdr.SelectCommand.Parameters.Clear()
@@ -89,7 +89,7 @@ Partial Public Class Form_sabt_sanada
             ' yet, the value is NULL and SanadN becomes 0 + 1 = 1. If the highest number is 41,
             ' the new voucher is 42.
             If ds.Tables("sanad11").Rows.Count > 0 Then
-                SanadN = CDbl(Val((ds.Tables("sanad11").Rows(0).Item(0).ToString))) + 1
+                SanadN = Val((ds.Tables("sanad11").Rows(0).Item(0).ToString)) + 1
             Else
                 SanadN = 1
             End If
@@ -119,7 +119,7 @@ Partial Public Class Form_sabt_sanada
         Else
             ' For an existing voucher, test_sand must accept the selected voucher number before
             ' any line is appended.
-            If test_sand(CDbl(Val((DataGridView2.CurrentRow.Cells(0).Value.ToString))), "") = False Then
+            If test_sand(Val((DataGridView2.CurrentRow.Cells(0).Value.ToString)), "") = False Then
                 Exit Function
             End If
         End If
