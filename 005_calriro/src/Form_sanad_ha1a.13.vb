@@ -545,7 +545,7 @@ Partial Public Class Form_sanad_ha1a
                 CType(P, CrystalDecisions.CrystalReports.Engine.ReportDocument).SetParameterValue("shhesab2", tush2)
                 CType(P, CrystalDecisions.CrystalReports.Engine.ReportDocument).SetParameterValue("shhesab3", tush3)
                 Dim dtsh111 As New DataTable
-                dtsh111 = objDbfunctions.FunQry(" select  Sharh  from sanadmadarekpayvast where code_s =" & CDbl(Val(TextBox1.Text)) & " and salmali=" & CDbl(Val(id_salmali)) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by r ", ClsFunction.DataType.DataTable)
+                dtsh111 = objDbfunctions.FunQry(" select  Sharh  from sanadmadarekpayvast where code_s =" & Val(TextBox1.Text) & " and salmali=" & CDbl(Val(id_salmali)) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by r ", ClsFunction.DataType.DataTable)
                 CodTaf = 0
                 If dtsh111.Rows.Count > 0 Then
                     Dim sh1s, sh2s, sh3s, sh4s, sh5s, sh6s, sh7s, sh8s As String
