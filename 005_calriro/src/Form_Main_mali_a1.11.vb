@@ -10,11 +10,11 @@ Partial Public Class Form_Main_mali_a1
    
     Private Sub عودتاسناددریافتیToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles عودتاسناددریافتیToolStripMenuItem.Click
 
-        Dim p As Boolean
+        Dim dastresi As Boolean
         ' Access is checked first, then the fiscal year, then TestDaryaft. Each failed step ends
         ' the handler with no dialog opened, and the handlers below repeat this order.
-        p = set_data.TestShow("دریافت", "عودت و حقوقی کردن اسناد دریافتنی")
-        If p = False Then
+        dastresi = set_data.TestShow("دریافت", "عودت و حقوقی کردن اسناد دریافتنی")
+        If dastresi = False Then
             Exit Sub
         End If
 
@@ -42,9 +42,9 @@ Partial Public Class Form_Main_mali_a1
     ''' This handler checks access with TestShow before the fiscal year check.
     ''' </summary>
     Private Sub ButtonItem24_Click(sender As Object, e As EventArgs) Handles ButtonItem24.Click
-        Dim p As Boolean
-        p = set_data.TestShow("دریافت", "دفتر اسناد دریافتنی")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("دریافت", "دفتر اسناد دریافتنی")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -60,9 +60,9 @@ Partial Public Class Form_Main_mali_a1
 
     End Sub
     Private Sub ButtonItem28_Click(sender As Object, e As EventArgs) Handles ButtonItem28.Click
-        Dim p As Boolean
-        p = set_data.TestShow("دریافت", "گزارش سررسید اسناد دریافتنی")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("دریافت", "گزارش سررسید اسناد دریافتنی")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -76,9 +76,9 @@ Partial Public Class Form_Main_mali_a1
         Form_Kh_Sarresid.Dispose()
     End Sub
     Private Sub ButtonItem33_Click(sender As Object, e As EventArgs) Handles ButtonItem33.Click
-        Dim p As Boolean
-        p = set_data.TestShow("دریافت", "گزارش شورا")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("دریافت", "گزارش شورا")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -92,9 +92,9 @@ Partial Public Class Form_Main_mali_a1
         Form_Kh_Rep_Shora.Dispose()
     End Sub
     Private Sub ButtonItem34_Click(sender As Object, e As EventArgs)
-        Dim p As Boolean
-        p = set_data.TestShow("دریافت", "دفتر اسناد دریافتنی")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("دریافت", "دفتر اسناد دریافتنی")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -111,9 +111,9 @@ Partial Public Class Form_Main_mali_a1
 #Region "menu_daramad_vaam"
 
     Private Sub ثبتدرآمدToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ثبتدرآمدToolStripMenuItem.Click
-        Dim p As Boolean
-        p = set_data.TestShow("درآمد", "ثبت درآمد")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("درآمد", "ثبت درآمد")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -127,9 +127,9 @@ Partial Public Class Form_Main_mali_a1
         Form_Kh_Daramad1.Dispose()
     End Sub
     Private Sub مروردرآمدToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مروردرآمدToolStripMenuItem.Click
-        Dim p As Boolean
-        p = set_data.TestShow("درآمد", "مرور درآمد")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("درآمد", "مرور درآمد")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -143,9 +143,9 @@ Partial Public Class Form_Main_mali_a1
         Form_Kh_moro_Daramad1.Dispose()
     End Sub
     Private Sub مروردرآمدریزToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles مروردرآمدریزToolStripMenuItem.Click
-        Dim p As Boolean
-        p = set_data.TestShow("درآمد", "ریز درآمد")
-        If p = False Then
+        Dim dastresi As Boolean
+        dastresi = set_data.TestShow("درآمد", "ریز درآمد")
+        If dastresi = False Then
             Exit Sub
         End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
