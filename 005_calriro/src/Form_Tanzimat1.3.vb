@@ -114,125 +114,125 @@ Partial Public Class Form_Tanzimat1
 
 
     Private Sub CheckBox8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c1.Click
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
         ' No WHERE clause, so the flag is written to every row of samat. The settings below that
         ' filter on the set_data codes apply only to the matching row. By the time Click runs,
         ' Checked already holds the new state.
-        hrm2.CommandText = " update samat set h_v=@h_v "
-        hrm2.Parameters.AddWithValue("@h_v", c1.Checked)
-        hrm2.CommandType = CommandType.Text
-        hrm2.ExecuteNonQuery()
+        cmd2.CommandText = " update samat set h_v=@h_v "
+        cmd2.Parameters.AddWithValue("@h_v", c1.Checked)
+        cmd2.CommandType = CommandType.Text
+        cmd2.ExecuteNonQuery()
     End Sub
     Private Sub CheckBox8_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c1.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm2 As New SqlCommand
-            hrm2.Connection = ClsFunction.setcon()
-            hrm2.CommandText = " update samat set h_v=@h_v "
-            hrm2.Parameters.AddWithValue("@h_v", c1.Checked)
-            hrm2.CommandType = CommandType.Text
-            hrm2.ExecuteNonQuery()
+            Dim cmd2 As New SqlCommand
+            cmd2.Connection = ClsFunction.setcon()
+            cmd2.CommandText = " update samat set h_v=@h_v "
+            cmd2.Parameters.AddWithValue("@h_v", c1.Checked)
+            cmd2.CommandType = CommandType.Text
+            cmd2.ExecuteNonQuery()
         End If
 
     End Sub
 
     Private Sub CheckBox12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c2.Click
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
-        hrm2.CommandText = " update samat set h_m=@h_m "
-        hrm2.Parameters.AddWithValue("@h_m", c2.Checked)
-        hrm2.CommandType = CommandType.Text
-        hrm2.ExecuteNonQuery()
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
+        cmd2.CommandText = " update samat set h_m=@h_m "
+        cmd2.Parameters.AddWithValue("@h_m", c2.Checked)
+        cmd2.CommandType = CommandType.Text
+        cmd2.ExecuteNonQuery()
 
 
     End Sub
 
     Private Sub CheckBox12_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c2.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm2 As New SqlCommand
-            hrm2.Connection = ClsFunction.setcon()
-            hrm2.CommandText = " update samat set h_m=@h_m "
-            hrm2.Parameters.AddWithValue("@h_m", c2.Checked)
-            hrm2.CommandType = CommandType.Text
-            hrm2.ExecuteNonQuery()
+            Dim cmd2 As New SqlCommand
+            cmd2.Connection = ClsFunction.setcon()
+            cmd2.CommandText = " update samat set h_m=@h_m "
+            cmd2.Parameters.AddWithValue("@h_m", c2.Checked)
+            cmd2.CommandType = CommandType.Text
+            cmd2.ExecuteNonQuery()
         End If
 
     End Sub
 
     Private Sub CheckBox11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c3.Click
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
-        hrm2.CommandText = " update samat set h_p=@h_p "
-        hrm2.Parameters.AddWithValue("@h_p", c3.Checked)
-        hrm2.CommandType = CommandType.Text
-        hrm2.ExecuteNonQuery()
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
+        cmd2.CommandText = " update samat set h_p=@h_p "
+        cmd2.Parameters.AddWithValue("@h_p", c3.Checked)
+        cmd2.CommandType = CommandType.Text
+        cmd2.ExecuteNonQuery()
 
     End Sub
 
     Private Sub CheckBox11_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c3.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm2 As New SqlCommand
-            hrm2.Connection = ClsFunction.setcon()
-            hrm2.CommandText = " update samat set h_p=@h_p "
-            hrm2.Parameters.AddWithValue("@h_p", c3.Checked)
-            hrm2.CommandType = CommandType.Text
-            hrm2.ExecuteNonQuery()
+            Dim cmd2 As New SqlCommand
+            cmd2.Connection = ClsFunction.setcon()
+            cmd2.CommandText = " update samat set h_p=@h_p "
+            cmd2.Parameters.AddWithValue("@h_p", c3.Checked)
+            cmd2.CommandType = CommandType.Text
+            cmd2.ExecuteNonQuery()
         End If
 
     End Sub
 
     Private Sub CheckBox10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c4.Click
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
-        hrm2.CommandText = " update samat set h_b=@h_b "
-        hrm2.Parameters.AddWithValue("@h_b", c4.Checked)
-        hrm2.CommandType = CommandType.Text
-        hrm2.ExecuteNonQuery()
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
+        cmd2.CommandText = " update samat set h_b=@h_b "
+        cmd2.Parameters.AddWithValue("@h_b", c4.Checked)
+        cmd2.CommandType = CommandType.Text
+        cmd2.ExecuteNonQuery()
 
     End Sub
 
     Private Sub CheckBox10_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c4.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm2 As New SqlCommand
-            hrm2.Connection = ClsFunction.setcon()
-            hrm2.CommandText = " update samat set h_b=@h_b "
-            hrm2.Parameters.AddWithValue("@h_b", c4.Checked)
-            hrm2.CommandType = CommandType.Text
-            hrm2.ExecuteNonQuery()
+            Dim cmd2 As New SqlCommand
+            cmd2.Connection = ClsFunction.setcon()
+            cmd2.CommandText = " update samat set h_b=@h_b "
+            cmd2.Parameters.AddWithValue("@h_b", c4.Checked)
+            cmd2.CommandType = CommandType.Text
+            cmd2.ExecuteNonQuery()
         End If
 
     End Sub
 
     Private Sub CheckBox9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c5.Click
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
-        hrm2.CommandText = " update samat set h_ch=@h_ch "
-        hrm2.Parameters.AddWithValue("@h_ch", c5.Checked)
-        hrm2.CommandType = CommandType.Text
-        hrm2.ExecuteNonQuery()
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
+        cmd2.CommandText = " update samat set h_ch=@h_ch "
+        cmd2.Parameters.AddWithValue("@h_ch", c5.Checked)
+        cmd2.CommandType = CommandType.Text
+        cmd2.ExecuteNonQuery()
     End Sub
 
     Private Sub CheckBox9_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c5.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm2 As New SqlCommand
-            hrm2.Connection = ClsFunction.setcon()
-            hrm2.CommandText = " update samat set h_ch=@h_ch "
-            hrm2.Parameters.AddWithValue("@h_ch", c5.Checked)
-            hrm2.CommandType = CommandType.Text
-            hrm2.ExecuteNonQuery()
+            Dim cmd2 As New SqlCommand
+            cmd2.Connection = ClsFunction.setcon()
+            cmd2.CommandText = " update samat set h_ch=@h_ch "
+            cmd2.Parameters.AddWithValue("@h_ch", c5.Checked)
+            cmd2.CommandType = CommandType.Text
+            cmd2.ExecuteNonQuery()
         End If
 
     End Sub
 
     Private Sub t11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t11.TextChanged
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
-        hrm2.CommandText = " update samat set h_c=@h_c "
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
+        cmd2.CommandText = " update samat set h_c=@h_c "
         ' Val keeps the leading number, for example "12abc" gives 12, and empty text gives 0. Like
         ' h_v, this is written to every row of samat.
-        hrm2.Parameters.AddWithValue("@h_c", Val(t11.Text))
-        hrm2.CommandType = CommandType.Text
-        hrm2.ExecuteNonQuery()
+        cmd2.Parameters.AddWithValue("@h_c", Val(t11.Text))
+        cmd2.CommandType = CommandType.Text
+        cmd2.ExecuteNonQuery()
         ' Clearing raises TextChanged again, and that pass stores 0 too. Zero is kept in the
         ' database but shown as an empty box.
         If Trim(t11.Text) = "0" Then
@@ -386,40 +386,40 @@ Partial Public Class Form_Tanzimat1
 
         TextboxX_fensaro2.Text = ""
         Dim dt As New DataTable
-        Dim hrm As New SqlCommand
-        hrm.Connection = ClsFunction.setcon()
-        hrm.CommandText = " select name_a  from astan  where code_a=@code_a "
-        hrm.Parameters.AddWithValue("@code_a", Trim(TextboxX_fensaro1.Text))
-        Dim da As New SqlDataAdapter(hrm)
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = " select name_a  from astan  where code_a=@code_a "
+        cmd.Parameters.AddWithValue("@code_a", Trim(TextboxX_fensaro1.Text))
+        Dim da As New SqlDataAdapter(cmd)
         da.Fill(dt)
         If dt.Rows.Count > 0 Then
             TextboxX_fensaro2.Text = Trim(dt.Rows(0).Item(0).ToString)
         End If
-        Dim hrm2 As New SqlCommand
-        hrm2.Connection = ClsFunction.setcon()
-        hrm2.CommandText = "update Soft_Version set ostan_phishfarz=@ostan_phishfarz"
-        hrm2.Parameters.AddWithValue("@ostan_phishfarz", Trim(TextboxX_fensaro1.Text))
-        hrm2.ExecuteNonQuery()
+        Dim cmd2 As New SqlCommand
+        cmd2.Connection = ClsFunction.setcon()
+        cmd2.CommandText = "update Soft_Version set ostan_phishfarz=@ostan_phishfarz"
+        cmd2.Parameters.AddWithValue("@ostan_phishfarz", Trim(TextboxX_fensaro1.Text))
+        cmd2.ExecuteNonQuery()
     End Sub
 
 
     Private Sub CheckBox3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.Click
-        Dim hrm As New SqlCommand
-        hrm.Connection = ClsFunction.setcon()
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
         ' Scoped to the samat row of the current set_data codes. If no row matches, nothing
         ' changes and no error is raised.
-        hrm.CommandText = " update samat set tadad_chap_barge_chek=@tadad_chap_barge_chek where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
-        hrm.Parameters.AddWithValue("@tadad_chap_barge_chek", CheckBox3.Checked)
+        cmd.CommandText = " update samat set tadad_chap_barge_chek=@tadad_chap_barge_chek where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        cmd.Parameters.AddWithValue("@tadad_chap_barge_chek", CheckBox3.Checked)
         ' A parameter whose value is Nothing is not sent and the command fails. An empty string is
         ' sent instead, which matches only rows whose code is empty.
-        hrm.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-        hrm.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-        hrm.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-        hrm.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-        hrm.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-        hrm.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.CommandType = CommandType.Text
         Try
-            hrm.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
@@ -428,17 +428,17 @@ Partial Public Class Form_Tanzimat1
 
     Private Sub CheckBox3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox3.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm As New SqlCommand
-            hrm.Connection = ClsFunction.setcon()
-            hrm.CommandText = " update samat set tadad_chap_barge_chek=@tadad_chap_barge_chek where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
-            hrm.Parameters.AddWithValue("@tadad_chap_barge_chek", CheckBox3.Checked)
-            hrm.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-            hrm.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-            hrm.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-            hrm.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-            hrm.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-            hrm.CommandType = CommandType.Text
-            hrm.ExecuteNonQuery()
+            Dim cmd As New SqlCommand
+            cmd.Connection = ClsFunction.setcon()
+            cmd.CommandText = " update samat set tadad_chap_barge_chek=@tadad_chap_barge_chek where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+            cmd.Parameters.AddWithValue("@tadad_chap_barge_chek", CheckBox3.Checked)
+            cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+            cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+            cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+            cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+            cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+            cmd.CommandType = CommandType.Text
+            cmd.ExecuteNonQuery()
         End If
 
     End Sub
@@ -452,35 +452,35 @@ Partial Public Class Form_Tanzimat1
     End Sub
 
     Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
-        Dim hrm As New SqlCommand
-        hrm.Connection = ClsFunction.setcon()
-        hrm.CommandText = " update samat set SheklChapDaryaft=@SheklChapDaryaft where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = " update samat set SheklChapDaryaft=@SheklChapDaryaft where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
         ' The stored value is the item position, so reordering the combo items changes what saved
         ' numbers mean. It is -1 when nothing is selected.
-        hrm.Parameters.AddWithValue("@SheklChapDaryaft", ComboBox4.SelectedIndex)
-        hrm.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-        hrm.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-        hrm.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-        hrm.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-        hrm.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-        hrm.CommandType = CommandType.Text
-        hrm.ExecuteNonQuery()
+        cmd.Parameters.AddWithValue("@SheklChapDaryaft", ComboBox4.SelectedIndex)
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.CommandType = CommandType.Text
+        cmd.ExecuteNonQuery()
 
     End Sub
 
     Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox5.SelectedIndexChanged
-        Dim hrm As New SqlCommand
-        hrm.Connection = ClsFunction.setcon()
-        hrm.CommandText = " update samat set SheklChapListbank=@SheklChapListbank where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
-        hrm.Parameters.AddWithValue("@SheklChapListbank", ComboBox5.SelectedIndex)
-        hrm.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-        hrm.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-        hrm.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-        hrm.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-        hrm.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-        hrm.CommandType = CommandType.Text
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = " update samat set SheklChapListbank=@SheklChapListbank where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        cmd.Parameters.AddWithValue("@SheklChapListbank", ComboBox5.SelectedIndex)
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.CommandType = CommandType.Text
         Try
-            hrm.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -500,41 +500,41 @@ Partial Public Class Form_Tanzimat1
         If TextBox9.Text = "0" Then
             TextBox9.Clear()
         End If
-        Dim hrm As New SqlCommand
-        hrm.Connection = ClsFunction.setcon()
-        hrm.CommandText = " update samat set sarrasid_chek_daryafti=@sarrasid_chek_daryafti "
-        hrm.CommandType = CommandType.Text
-        hrm.Parameters.AddWithValue("@sarrasid_chek_daryafti", Val(TextBox9.Text))
-        hrm.ExecuteNonQuery()
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = " update samat set sarrasid_chek_daryafti=@sarrasid_chek_daryafti "
+        cmd.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@sarrasid_chek_daryafti", Val(TextBox9.Text))
+        cmd.ExecuteNonQuery()
     End Sub
 
     Private Sub Ch5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ch5.Click
-        Dim hrm As New SqlCommand
-        hrm.Connection = ClsFunction.setcon()
-        hrm.CommandText = " update samat set EmzaSanad=@EmzaSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
-        hrm.Parameters.AddWithValue("@EmzaSanad", ch5.Checked)
-        hrm.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-        hrm.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-        hrm.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-        hrm.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-        hrm.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-        hrm.CommandType = CommandType.Text
-        hrm.ExecuteNonQuery()
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = " update samat set EmzaSanad=@EmzaSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        cmd.Parameters.AddWithValue("@EmzaSanad", ch5.Checked)
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.CommandType = CommandType.Text
+        cmd.ExecuteNonQuery()
     End Sub
 
     Private Sub Ch5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Ch5.KeyUp
         If e.KeyCode = Keys.Space Then
-            Dim hrm As New SqlCommand
-            hrm.Connection = ClsFunction.setcon()
-            hrm.CommandText = " update samat set EmzaSanad=@EmzaSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
-            hrm.Parameters.AddWithValue("@EmzaSanad", ch5.Checked)
-            hrm.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-            hrm.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-            hrm.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-            hrm.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-            hrm.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-            hrm.CommandType = CommandType.Text
-            hrm.ExecuteNonQuery()
+            Dim cmd As New SqlCommand
+            cmd.Connection = ClsFunction.setcon()
+            cmd.CommandText = " update samat set EmzaSanad=@EmzaSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+            cmd.Parameters.AddWithValue("@EmzaSanad", ch5.Checked)
+            cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+            cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+            cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+            cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+            cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+            cmd.CommandType = CommandType.Text
+            cmd.ExecuteNonQuery()
         End If
 
     End Sub
