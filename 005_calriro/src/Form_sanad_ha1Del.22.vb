@@ -52,7 +52,7 @@ Partial Public Class Form_sanad_ha1Del
         Dim namedarvog3 As String = ""
         Dim nameh3 As String = ""
 
-        Dim x As Integer = 0
+        Dim slot As Integer = 0
 
         Dim mbalag As Decimal = 0
         Dim mbalag2 As Decimal = 0
@@ -71,7 +71,7 @@ Partial Public Class Form_sanad_ha1Del
                     ' row even when another condition is already False. An empty column 5 cell
                     ' makes CDec throw here. This pass takes only bank rows with column 12 set.
                     If CDec(DataGridView1.Rows(ii).Cells(5).Value.ToString) > 0 And TestShartBankR(ii) = True And DataGridView1.Rows(ii).Cells(12).Value = True Then
-                        x = x + 1
+                        slot = slot + 1
 
                         ' The name for this slot comes from serch_hasab_vabaste, looked up by the
                         ' row's account codes (cells 7, 8, 9, 10, 15, 13, 14) within the fiscal
@@ -88,13 +88,13 @@ Partial Public Class Form_sanad_ha1Del
                                                         "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
                         If dt_ch1.Rows.Count > 0 Then
-                            If x = 1 Then
+                            If slot = 1 Then
                                 namedarvog = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 2 Then
+                            If slot = 2 Then
                                 namedarvog2 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 3 Then
+                            If slot = 3 Then
                                 namedarvog3 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
                         End If
@@ -108,9 +108,9 @@ Partial Public Class Form_sanad_ha1Del
                             dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
-                        ' x counts matched rows, and each count owns one slot: 1 fills the
+                        ' slot counts matched rows, and each count owns one slot: 1 fills the
                         ' unsuffixed variables, 2 the "2" ones, 3 the "3" ones.
-                        If x = 1 Then
+                        If slot = 1 Then
                             ' The cheque number cell is kept as text. For example, "00123" stays
                             ' "00123", and an empty cell becomes "", which prints as blank.
                             mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
@@ -129,7 +129,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
 
-                        If x = 2 Then
+                        If slot = 2 Then
                             sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -140,7 +140,7 @@ Partial Public Class Form_sanad_ha1Del
                             nameh2 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
 
-                        If x = 3 Then
+                        If slot = 3 Then
                             Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -155,8 +155,8 @@ Partial Public Class Form_sanad_ha1Del
                         chek = True
                         ' After the third slot is filled the loop stops, so further matching rows
                         ' are not printed.
-                        If x = 3 Then
-                            x = 0
+                        If slot = 3 Then
+                            slot = 0
                             Exit For
                         End If
 
@@ -167,7 +167,7 @@ Partial Public Class Form_sanad_ha1Del
 
                     ' Same rules as the pass above, but limited to rows ticked in column 18.
                     If DataGridView1.Rows(ii).Cells(18).Value = True And CDec(DataGridView1.Rows(ii).Cells(5).Value.ToString) > 0 And TestShartBankR(ii) = True And DataGridView1.Rows(ii).Cells(12).Value = True Then
-                        x = x + 1
+                        slot = slot + 1
 
                         dt_ch1 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali &
                                             " and code_g=" & Val(DataGridView1.Rows(ii).Cells(7).Value.ToString) & "  and code_k=" &
@@ -180,13 +180,13 @@ Partial Public Class Form_sanad_ha1Del
                                                         "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
                         If dt_ch1.Rows.Count > 0 Then
-                            If x = 1 Then
+                            If slot = 1 Then
                                 namedarvog = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 2 Then
+                            If slot = 2 Then
                                 namedarvog2 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 3 Then
+                            If slot = 3 Then
                                 namedarvog3 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
                         End If
@@ -197,7 +197,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
-                        If x = 1 Then
+                        If slot = 1 Then
                             mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -209,7 +209,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
 
-                        If x = 2 Then
+                        If slot = 2 Then
                             sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -220,7 +220,7 @@ Partial Public Class Form_sanad_ha1Del
                             nameh2 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
 
-                        If x = 3 Then
+                        If slot = 3 Then
                             Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -231,8 +231,8 @@ Partial Public Class Form_sanad_ha1Del
                             nameh3 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
                         chek = True
-                        If x = 3 Then
-                            x = 0
+                        If slot = 3 Then
+                            slot = 0
                             Exit For
                         End If
 
@@ -242,7 +242,7 @@ Partial Public Class Form_sanad_ha1Del
             Next
 
             ' The second pass refills the slots from slot 1.
-            x = 0
+            slot = 0
 
             For ii As Integer = 0 To DataGridView1.Rows.Count - 1
 
@@ -253,7 +253,7 @@ Partial Public Class Form_sanad_ha1Del
                     ' column 12 is not required. Every row accepted by the first pass is accepted
                     ' here too.
                     If CDec(DataGridView1.Rows(ii).Cells(5).Value.ToString) > 0 And (TestShartBankR(ii) = True Or TestShartTankhah(ii) = True Or TestShartPhishPardakht(ii) = True) Then
-                        x = x + 1
+                        slot = slot + 1
 
 
                         dt_ch1 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali &
@@ -267,13 +267,13 @@ Partial Public Class Form_sanad_ha1Del
                                                     "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
                         If dt_ch1.Rows.Count > 0 Then
-                            If x = 1 Then
+                            If slot = 1 Then
                                 namedarvog = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 2 Then
+                            If slot = 2 Then
                                 namedarvog2 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 3 Then
+                            If slot = 3 Then
                                 namedarvog3 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
                         End If
@@ -287,7 +287,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
-                        If x = 1 Then
+                        If slot = 1 Then
                             mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -299,7 +299,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
 
-                        If x = 2 Then
+                        If slot = 2 Then
                             sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -311,7 +311,7 @@ Partial Public Class Form_sanad_ha1Del
                             nameh2 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
 
-                        If x = 3 Then
+                        If slot = 3 Then
                             Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -323,8 +323,8 @@ Partial Public Class Form_sanad_ha1Del
                             nameh3 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
                         chek = True
-                        If x = 3 Then
-                            x = 0
+                        If slot = 3 Then
+                            slot = 0
                             Exit For
                         End If
 
@@ -334,7 +334,7 @@ Partial Public Class Form_sanad_ha1Del
                 If RowChekShode = 1 Then
                     ' Same rules as the pass above, but limited to rows ticked in column 18.
                     If DataGridView1.Rows(ii).Cells(18).Value = True And CDec(DataGridView1.Rows(ii).Cells(5).Value.ToString) > 0 And (TestShartBankR(ii) = True Or TestShartTankhah(ii) = True Or TestShartPhishPardakht(ii) = True) Then
-                        x = x + 1
+                        slot = slot + 1
 
 
                         dt_ch1 = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali &
@@ -348,13 +348,13 @@ Partial Public Class Form_sanad_ha1Del
                                                     "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
                         If dt_ch1.Rows.Count > 0 Then
-                            If x = 1 Then
+                            If slot = 1 Then
                                 namedarvog = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 2 Then
+                            If slot = 2 Then
                                 namedarvog2 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
-                            If x = 3 Then
+                            If slot = 3 Then
                                 namedarvog3 = Trim(dt_ch1.Rows(0).Item(0).ToString)
                             End If
                         End If
@@ -366,7 +366,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
-                        If x = 1 Then
+                        If slot = 1 Then
                             mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -379,7 +379,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
 
-                        If x = 2 Then
+                        If slot = 2 Then
                             sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -391,7 +391,7 @@ Partial Public Class Form_sanad_ha1Del
                             nameh2 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
 
-                        If x = 3 Then
+                        If slot = 3 Then
                             Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
@@ -403,8 +403,8 @@ Partial Public Class Form_sanad_ha1Del
                             nameh3 = Trim(dt_darvagh.Rows(0).Item(0).ToString)
                         End If
                         chek = True
-                        If x = 3 Then
-                            x = 0
+                        If slot = 3 Then
+                            slot = 0
                             Exit For
                         End If
 
@@ -419,7 +419,7 @@ Partial Public Class Form_sanad_ha1Del
         ' names taken from grid column 3 and no positive-amount test.
         If chek = False Then
             If DataGridView1.Rows.Count > 0 Then
-                x = 0
+                slot = 0
                 For ii As Integer = 0 To DataGridView1.Rows.Count - 1
 
                     If RowChekShode = 0 Then
@@ -437,28 +437,28 @@ Partial Public Class Form_sanad_ha1Del
                                             Val(DataGridView1.Rows(ii).Cells(13).Value.ToString) & "  and code_zirgroh=" &
                                             Val(DataGridView1.Rows(ii).Cells(14).Value.ToString) & "     and code_a='" & code_a &
                                                         "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
-                            x = x + 1
+                            slot = slot + 1
 
-                            If x = 1 Then
+                            If slot = 1 Then
                                 mabtanbl = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                                 mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                                 nameh = Trim(DataGridView1.Rows(ii).Cells(3).Value.ToString)
                             End If
 
-                            If x = 2 Then
+                            If slot = 2 Then
                                 sharh = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                                 mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                                 nameh2 = Trim(DataGridView1.Rows(ii).Cells(3).Value.ToString)
                             End If
 
-                            If x = 3 Then
+                            If slot = 3 Then
                                 Sharh3 = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                                 mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                                 nameh3 = Trim(DataGridView1.Rows(ii).Cells(3).Value.ToString)
                             End If
                             chek = False
-                            If x = 3 Then
-                                x = 0
+                            If slot = 3 Then
+                                slot = 0
                                 Exit For
                             End If
 
@@ -479,28 +479,28 @@ Partial Public Class Form_sanad_ha1Del
                                             Val(DataGridView1.Rows(ii).Cells(13).Value.ToString) & "  and code_zirgroh=" &
                                             Val(DataGridView1.Rows(ii).Cells(14).Value.ToString) & "     and code_a='" & code_a &
                                                         "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
-                            x = x + 1
+                            slot = slot + 1
 
-                            If x = 1 Then
+                            If slot = 1 Then
                                 mabtanbl = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                                 mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                                 nameh = Trim(DataGridView1.Rows(ii).Cells(3).Value.ToString)
                             End If
 
-                            If x = 2 Then
+                            If slot = 2 Then
                                 sharh = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                                 mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                                 nameh2 = Trim(DataGridView1.Rows(ii).Cells(3).Value.ToString)
                             End If
 
-                            If x = 3 Then
+                            If slot = 3 Then
                                 Sharh3 = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                                 mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                                 nameh3 = Trim(DataGridView1.Rows(ii).Cells(3).Value.ToString)
                             End If
                             chek = False
-                            If x = 3 Then
-                                x = 0
+                            If slot = 3 Then
+                                slot = 0
                                 Exit For
                             End If
 
@@ -918,7 +918,7 @@ Partial Public Class Form_sanad_ha1Del
                 ' Attachment notes for this voucher, in r order.
                 dt_shrh = objDbfunctions.FunQry(" select  Sharh  from sanadmadarekpayvast where code_s =" & Val(TextBox1.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by r ", ClsFunction.DataType.DataTable)
 
-                x = 0
+                slot = 0
 
 
                 If dt_shrh.Rows.Count > 0 Then
