@@ -25,7 +25,7 @@ Partial Public Class Form_sabt_sanada
         da1.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
         Dim code_s_new As Integer
         Dim x1 As Integer = 0
-        Dim x As Integer = 0
+        Dim radif As Integer = 0
 
         ' In append mode the target voucher is the one in DataGridView2's current row, read from
         ' cell 0. A voucher code with no sanad1 header makes Rows(0) throw at the date check.
@@ -52,10 +52,10 @@ Partial Public Class Form_sabt_sanada
                         MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return False
             Else
-                ' x1 is the voucher code and x is the next free row number. Every line inserted
+                ' x1 is the voucher code and radif is the next free row number. Every line inserted
                 ' below uses both.
                 x1 = Val(ds1.Tables("sanad1").Rows(0).Item(1).ToString())
-                x = Val(ds1.Tables("sanad2").Rows(0).Item(0).ToString()) + 1
+                radif = Val(ds1.Tables("sanad2").Rows(0).Item(0).ToString()) + 1
             End If
 
         End If
@@ -106,7 +106,7 @@ Partial Public Class Form_sabt_sanada
 
             ' A new header starts its lines at row 1.
             x1 = code_s_new
-            x = 1
+            radif = 1
 
             '''sabt sanad
         Else
@@ -144,7 +144,7 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bed1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
                 soratvazyat_bed1.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString)
                 soratvazyat_bed1.Parameters.AddWithValue("@code_s", x1)
-                soratvazyat_bed1.Parameters.AddWithValue("@r", x)
+                soratvazyat_bed1.Parameters.AddWithValue("@r", radif)
 
 
                 soratvazyat_bed1.Parameters.AddWithValue("@code_h", dt1.Rows(i).Item("code_h").ToString.Trim)
@@ -180,7 +180,7 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bed1.Parameters.AddWithValue("@noe_atf", "صورت وضعيت")
 
                 soratvazyat_bed1.ExecuteNonQuery()
-                x = x + 1
+                radif = radif + 1
 
                 Dim soratvazyat_bes1 As SqlClient.SqlCommand
                 soratvazyat_bes1 = New SqlCommand
@@ -188,7 +188,7 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bes1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
                 soratvazyat_bes1.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString)
                 soratvazyat_bes1.Parameters.AddWithValue("@code_s", x1)
-                soratvazyat_bes1.Parameters.AddWithValue("@r", x)
+                soratvazyat_bes1.Parameters.AddWithValue("@r", radif)
 
 
                 soratvazyat_bes1.Parameters.AddWithValue("@code_h", dt1.Rows(i).Item("code_h").ToString.Trim)
@@ -218,7 +218,7 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bes1.Parameters.AddWithValue("@noe_atf", "صورت وضعيت")
 
                 soratvazyat_bes1.ExecuteNonQuery()
-                x = x + 1
+                radif = radif + 1
             Else
                 Dim soratvazyat_bes1 As SqlClient.SqlCommand
                 soratvazyat_bes1 = New SqlCommand
@@ -226,7 +226,7 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bes1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
                 soratvazyat_bes1.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString)
                 soratvazyat_bes1.Parameters.AddWithValue("@code_s", x1)
-                soratvazyat_bes1.Parameters.AddWithValue("@r", x)
+                soratvazyat_bes1.Parameters.AddWithValue("@r", radif)
 
 
                 soratvazyat_bes1.Parameters.AddWithValue("@code_h", dt1.Rows(i).Item("code_h").ToString.Trim)
@@ -256,20 +256,20 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bes1.Parameters.AddWithValue("@noe_atf", "صورت وضعيت")
 
                 soratvazyat_bes1.ExecuteNonQuery()
-                x = x + 1
+                radif = radif + 1
             End If
         Next
 
-        ' After the loop, x is one past the last row written. If rows 8, 9 and 10 were written, x
+        ' After the loop, radif is one past the last row written. If rows 8, 9 and 10 were written, radif
         ' is 11. This value goes to soratvazyat1.RSanad, soratvazyat2.RSanad and the form.
-        Dim sabt_r As Integer = x
+        Dim sabt_r As Integer = radif
         Dim soratvazyat_update1 As SqlClient.SqlCommand
         soratvazyat_update1 = New SqlCommand
         soratvazyat_update1.Connection = Fensaro.set_data.con
         soratvazyat_update1.CommandText = " update  soratvazyat1 set IdSanad=@IdSanad,RSanad=@RSanad where code_s=@code_s and salmali=@salmali  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
         soratvazyat_update1.CommandType = CommandType.Text
         soratvazyat_update1.Parameters.AddWithValue("@IdSanad", x1)
-        soratvazyat_update1.Parameters.AddWithValue("@RSanad", x)
+        soratvazyat_update1.Parameters.AddWithValue("@RSanad", radif)
         ' Here code_s is the statement number from TextBox1, not the voucher code. The voucher
         ' code goes into IdSanad.
         soratvazyat_update1.Parameters.AddWithValue("@code_s", Trim(Form_soratvazyat.TextBox1.Text))
@@ -288,7 +288,7 @@ Partial Public Class Form_sabt_sanada
         soratvazyat_update2.CommandType = CommandType.Text
         ' The row and voucher code are passed here as strings, while soratvazyat1 receives them as
         ' integers.
-        soratvazyat_update2.Parameters.AddWithValue("@RSanad", CStr(x))
+        soratvazyat_update2.Parameters.AddWithValue("@RSanad", CStr(radif))
         soratvazyat_update2.Parameters.AddWithValue("@code_ssanad", CStr(x1))
         AddSoratvazyat2Keys(soratvazyat_update2)
         soratvazyat_update2.ExecuteNonQuery()
