@@ -28,7 +28,7 @@ Partial Public Class Form_sabt_sanada
 
         Dim mycom, command As SqlCommand
 
-        Dim s As Integer
+        Dim code_sanad As Integer
         Dim sharh As String
         Dim r, rr As Integer
         Dim Adp As SqlDataAdapter
@@ -40,7 +40,7 @@ Partial Public Class Form_sabt_sanada
         set_ds = New DataSet
         Adp.SelectCommand = New SqlCommand
         Adp.SelectCommand.Connection = ClsFunction.setcon
-        s = 0
+        code_sanad = 0
         r = 0
 
 
@@ -86,7 +86,7 @@ Partial Public Class Form_sabt_sanada
 
             ' Val of the selected grid cell gives the voucher number, so the cell must hold the
             ' bare number.
-            s = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
+            code_sanad = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
 
             r = Val(set_ds.Tables("sanad2").Rows(0).Item(0).ToString) + 1
         End If
@@ -161,9 +161,9 @@ Partial Public Class Form_sabt_sanada
                                & " and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
 
-            ' s is the voucher number every line below is written under. r starts at 1 because a
+            ' code_sanad is the voucher number every line below is written under. r starts at 1 because a
             ' new voucher has no lines.
-            s = f_namber
+            code_sanad = f_namber
 
             r = 1
 
@@ -174,7 +174,7 @@ Partial Public Class Form_sabt_sanada
         End If
 
         ' Each grid row is one cheque. All lines for every ticked cheque go into the same voucher
-        ' s, numbered on from r.
+        ' code_sanad, numbered on from r.
         For kh_v = 0 To Form_Kh_Vosol1.DataGridView1.Rows.Count - 1
 
             ' A row whose check cell is DBNull is skipped before the comparison with True is made.
@@ -241,7 +241,7 @@ Partial Public Class Form_sabt_sanada
                                 command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                                 command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                                command.Parameters.AddWithValue("@code_s", s)
+                                command.Parameters.AddWithValue("@code_s", code_sanad)
                                 command.Parameters.AddWithValue("@r", r)
                                 command.Parameters.AddWithValue("@code_h", Trim(tabel1.Rows(sa).Item("code_h").ToString))
                                 command.Parameters.AddWithValue("@code_g", Val(tabel1.Rows(sa).Item("code_g_bankr").ToString))
@@ -265,7 +265,7 @@ Partial Public Class Form_sabt_sanada
                                 command.Parameters.AddWithValue("@sh_atf", Val(Form_Kh_Vosol1.t1.Text))
                                 command.Parameters.AddWithValue("@noe_atf", "وصول چک")
                                 command.ExecuteNonQuery()
-                                ' r numbers the lines inside voucher s one after another. Every
+                                ' r numbers the lines inside voucher code_sanad one after another. Every
                                 ' insert into sanad2 in this method must be followed by r = r + 1,
                                 ' or two lines get the same row number.
                                 r = r + 1
@@ -296,7 +296,7 @@ Partial Public Class Form_sabt_sanada
                                 command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                                 command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                                command.Parameters.AddWithValue("@code_s", s)
+                                command.Parameters.AddWithValue("@code_s", code_sanad)
                                 command.Parameters.AddWithValue("@r", r)
 
                                 Table = objDbfunctions.FunQry("select code_h from  serch_hasab_vabaste where salmali='" & set_data.id_salmali & "' and  code_g=" & Val(TabelYes.Rows(y).Item(0).ToString) & " and code_k=" & Val(TabelYes.Rows(y).Item(1).ToString) & " and code_m=" & Val(TabelYes.Rows(y).Item(2).ToString) & " and code_t=" & Val(TabelYes.Rows(y).Item(3).ToString) & " and  code_t2=" & Val(TabelYes.Rows(y).Item(4).ToString) & "  ", ClsFunction.DataType.DataTable)
@@ -368,7 +368,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             command.Parameters.AddWithValue("@code_h", Trim(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(8).Value.ToString))
                             command.Parameters.AddWithValue("@code_g", Val(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(17).Value.ToString))
@@ -415,7 +415,7 @@ Partial Public Class Form_sabt_sanada
                         command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                         command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                        command.Parameters.AddWithValue("@code_s", s)
+                        command.Parameters.AddWithValue("@code_s", code_sanad)
                         command.Parameters.AddWithValue("@r", r)
                         command.Parameters.AddWithValue("@code_h", Trim(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(10).Value.ToString))
                         command.Parameters.AddWithValue("@code_g", Val(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(24).Value.ToString))
@@ -476,7 +476,7 @@ Partial Public Class Form_sabt_sanada
                             command1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command1.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command1.Parameters.AddWithValue("@code_s", s)
+                            command1.Parameters.AddWithValue("@code_s", code_sanad)
                             command1.Parameters.AddWithValue("@r", r)
                             command1.Parameters.AddWithValue("@code_h", Trim(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(8).Value.ToString))
                             command1.Parameters.AddWithValue("@code_g", Val(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(17).Value.ToString))
@@ -521,7 +521,7 @@ Partial Public Class Form_sabt_sanada
                             command1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command1.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command1.Parameters.AddWithValue("@code_s", s)
+                            command1.Parameters.AddWithValue("@code_s", code_sanad)
                             command1.Parameters.AddWithValue("@r", r)
                             command1.Parameters.AddWithValue("@code_h", Trim(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(10).Value.ToString))
                             command1.Parameters.AddWithValue("@code_g", Val(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(24).Value.ToString))
@@ -569,7 +569,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             ' code_h is built by form_tarif_hasab.code_hasab from the five level
                             ' values of the pish_farz row. code_h_m below repeats that call and
@@ -626,7 +626,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             command.Parameters.AddWithValue("@code_h", Trim(form_tarif_hasab.code_hasab(Val(rech.Rows(0).Item(0).ToString), Val(rech.Rows(0).Item(1).ToString), Val(rech.Rows(0).Item(2).ToString), Val(rech.Rows(0).Item(3).ToString), Val(rech.Rows(0).Item(4).ToString))))
                             command.Parameters.AddWithValue("@code_g", Val(rech.Rows(0).Item(0).ToString))
@@ -685,7 +685,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             command.Parameters.AddWithValue("@code_h", Trim(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(8).Value.ToString))
                             command.Parameters.AddWithValue("@code_g", Val(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(17).Value.ToString))
@@ -725,7 +725,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             command.Parameters.AddWithValue("@code_h", Trim(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(10).Value.ToString))
                             command.Parameters.AddWithValue("@code_g", Val(Form_Kh_Vosol1.DataGridView1.Rows(kh_v).Cells(24).Value.ToString))
@@ -772,7 +772,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             command.Parameters.AddWithValue("@code_h", Trim(form_tarif_hasab.code_hasab(Val(rech.Rows(0).Item(0).ToString), Val(rech.Rows(0).Item(1).ToString), Val(rech.Rows(0).Item(2).ToString), Val(rech.Rows(0).Item(3).ToString), Val(rech.Rows(0).Item(4).ToString))))
                             command.Parameters.AddWithValue("@code_g", Val(rech.Rows(0).Item(0).ToString))
@@ -817,7 +817,7 @@ Partial Public Class Form_sabt_sanada
                             command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                             command.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-                            command.Parameters.AddWithValue("@code_s", s)
+                            command.Parameters.AddWithValue("@code_s", code_sanad)
                             command.Parameters.AddWithValue("@r", r)
                             command.Parameters.AddWithValue("@code_h", Trim(form_tarif_hasab.code_hasab(Val(rech.Rows(0).Item(0).ToString), Val(rech.Rows(0).Item(1).ToString), Val(rech.Rows(0).Item(2).ToString), Val(rech.Rows(0).Item(3).ToString), Val(rech.Rows(0).Item(4).ToString))))
                             command.Parameters.AddWithValue("@code_g", Val(rech.Rows(0).Item(0).ToString))
@@ -864,7 +864,7 @@ Partial Public Class Form_sabt_sanada
         command.CommandText = " update vosol_bargashti1 set code_s=@code_s where code=@code and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh" _
                               & " and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
         command.CommandType = CommandType.Text
-        command.Parameters.AddWithValue("@code_s", s)
+        command.Parameters.AddWithValue("@code_s", code_sanad)
         ' t1 is matched here as trimmed text, while every line stores it through Val as sh_atf.
         ' The settlement code must therefore be numeric for the two to agree.
         command.Parameters.AddWithValue("@code", Trim(Form_Kh_Vosol1.t1.Text))
@@ -873,7 +873,7 @@ Partial Public Class Form_sabt_sanada
 
         ' The voucher number is shown on the settlement form, and the grid is reloaded with the
         ' second entry of c1 selected.
-        Form_Kh_Vosol1.t3.Text = s
+        Form_Kh_Vosol1.t3.Text = code_sanad
 
         Form_Kh_Vosol1.c1.SelectedIndex = 1
         Form_Kh_Vosol1.db_show()
