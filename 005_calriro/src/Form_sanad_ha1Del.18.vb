@@ -239,7 +239,7 @@ Partial Public Class Form_sanad_ha1Del
             ' or the amount is not positive.
             If dttmp.Rows.Count > 0 And nums > 0D Then
                 Me.TextBoxX2.Text = nums
-                Dim t As String = ""
+                Dim MabHorofi As String = ""
                 Dim tahod As String = ""
                 ' Amount in words: the last three digits go through Three, and the rest, padded
                 ' with 000, goes through Adad. For example, 1250300 is written as Adad(1250000) &
@@ -248,23 +248,23 @@ Partial Public Class Form_sanad_ha1Del
                 ' with no decimal point.
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
                     If Trim(Three(CInt(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)))) = "" Then
-                        t = Adad(CDbl(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & ("000"))) & " ریال"
+                        MabHorofi = Adad(CDbl(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & ("000"))) & " ریال"
                     Else
-                        t = Adad(CDbl(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & ("000"))) & " و " & Three(CInt(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) & " ریال"
+                        MabHorofi = Adad(CDbl(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & ("000"))) & " و " & Three(CInt(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) & " ریال"
                     End If
 
                 Else
                     ' Amounts of up to three digits use Three alone.
-                    t = Three(CInt(Trim(Val(TextBoxX2.Text)))) & (" ریال")
+                    MabHorofi = Three(CInt(Trim(Val(TextBoxX2.Text)))) & (" ریال")
                 End If
                 ' f True means a cheque payee was found, so the text is the recipient's receipt
                 ' with the cheque number. Otherwise it is the petty-cash holder's statement of
                 ' spending. In the fallback case dttmp holds the linked-account name, which can
                 ' differ from DarvaghTmp taken from column 3.
                 If f = True Then
-                    tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dttmp.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(t) & " بموجب چک شماره " & NUM_Cheque & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                    tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dttmp.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & NUM_Cheque & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
                 Else
-                    tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dttmp.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(t) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                    tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dttmp.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
                 End If
 
@@ -354,7 +354,7 @@ Partial Public Class Form_sanad_ha1Del
                             r_p.SetParameterValue("tahod", tahod)
                             ' Unlike format 0, these layouts take the amount in words, cheque
                             ' number, payee, address and print flag as separate parameters.
-                            r_p.SetParameterValue("MabHorofi", t)
+                            r_p.SetParameterValue("MabHorofi", MabHorofi)
                             r_p.SetParameterValue("ShomareChek", NUM_Cheque.ToString.Trim)
                             r_p.SetParameterValue("Darvagh", DarvaghTmp)
                             r_p.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
@@ -389,7 +389,7 @@ Partial Public Class Form_sanad_ha1Del
 
                             r_p.SetParameterValue("name_shahrdari", set_data.name_shercat)
                             r_p.SetParameterValue("tahod", tahod)
-                            r_p.SetParameterValue("MabHorofi", t)
+                            r_p.SetParameterValue("MabHorofi", MabHorofi)
                             r_p.SetParameterValue("ShomareChek", NUM_Cheque.ToString.Trim)
                             r_p.SetParameterValue("Darvagh", DarvaghTmp)
                             r_p.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
@@ -450,7 +450,7 @@ Partial Public Class Form_sanad_ha1Del
 
                             r_p.SetParameterValue("name_shahrdari", set_data.name_shercat)
                             r_p.SetParameterValue("tahod", tahod)
-                            r_p.SetParameterValue("MabHorofi", t)
+                            r_p.SetParameterValue("MabHorofi", MabHorofi)
                             r_p.SetParameterValue("ShomareChek", NUM_Cheque.ToString.Trim)
                             r_p.SetParameterValue("Darvagh", DarvaghTmp)
                             r_p.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
