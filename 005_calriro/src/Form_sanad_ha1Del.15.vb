@@ -256,17 +256,17 @@ Partial Public Class Form_sanad_ha1Del
     End Function
 
     Public Function tabdel_harf() As String
-        Dim t As String = ""
+        Dim MabHorofi As String = ""
         If Len(Trim(TextBox5.Text)) > 3 Then
             If Trim(Three(Mid(Trim(TextBox5.Text), CInt(Len(Trim(TextBox5.Text))) - 2, 3))) = "" Then
-                t = Adad(Mid(Trim(TextBox5.Text), 1, Len(Trim(TextBox5.Text)) - 3) & "000") & " " & "ریال"
+                MabHorofi = Adad(Mid(Trim(TextBox5.Text), 1, Len(Trim(TextBox5.Text)) - 3) & "000") & " " & "ریال"
             Else
-                t = Adad(Mid(Trim(TextBox5.Text), 1, Len(Trim(TextBox5.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBox5.Text), Len(Trim(TextBox5.Text)) - 2, 3)) & " ریال"
+                MabHorofi = Adad(Mid(Trim(TextBox5.Text), 1, Len(Trim(TextBox5.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBox5.Text), Len(Trim(TextBox5.Text)) - 2, 3)) & " ریال"
             End If
         Else
-            t = Three(Trim(Val(TextBox5.Text))) & " ریال"
+            MabHorofi = Three(Trim(Val(TextBox5.Text))) & " ریال"
         End If
-        tabdel_harf = t
+        tabdel_harf = MabHorofi
     End Function
 
 End Class
