@@ -537,10 +537,10 @@ Partial Public Class Form_sanad_ha1Del
             ' TextBoxX2 serves as the number-to-text scratch for all four amounts. It still shows
             ' the last amount converted when the method ends.
             TextBoxX2.Text = r
-            Dim blab33 As String = ""
-            Dim blab22 As String = ""
-            Dim blab55 As String = ""
-            Dim blab66 As String = ""
+            Dim MabHorofi As String = ""
+            Dim MabHorofi2 As String = ""
+            Dim MabHorofi3 As String = ""
+            Dim MabHorofi4 As String = ""
 
             Dim blab11 As String = ""
             ' An amount over three digits is split in two. The leading digits, padded with "000",
@@ -551,12 +551,12 @@ Partial Public Class Form_sanad_ha1Del
             If Len(Trim(TextBoxX2.Text)) > 3 Then
 
                 If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                    blab33 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                 Else
-                    blab33 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                 End If
             Else
-                blab33 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                MabHorofi = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
             End If
 
             ' Slots 2 to 4 are converted only when their amount is positive; an unused slot keeps
@@ -566,12 +566,12 @@ Partial Public Class Form_sanad_ha1Del
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
 
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        blab22 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        blab22 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                     End If
                 Else
-                    blab22 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi2 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
             If u > 0 Then
@@ -579,12 +579,12 @@ Partial Public Class Form_sanad_ha1Del
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
 
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        blab55 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        blab55 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                     End If
                 Else
-                    blab55 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi3 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
             If v > 0 Then
@@ -592,12 +592,12 @@ Partial Public Class Form_sanad_ha1Del
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
 
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        blab66 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi4 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        blab66 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi4 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                     End If
                 Else
-                    blab66 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi4 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
 
@@ -606,9 +606,9 @@ Partial Public Class Form_sanad_ha1Del
                 ' In the cheque case the payee, the amount in words and the cheque number are all
                 ' slot 1's. In the petty-cash case dt4HK holds the result of the last lookup run
                 ' above, the account name of the last petty-cash row.
-                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(blab33) & " بموجب چک شماره " & blab & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & blab & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
-                blab11 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(blab33) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                blab11 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
             End If
 
             ' Only the cheque case, with SW2T True, reaches the report below.
@@ -624,12 +624,12 @@ Partial Public Class Form_sanad_ha1Del
                 rpt.SetParameterValue("tahod", blab11)
 
 
-                ' Slot order for the four amount-in-words parameters is blab33, blab22, blab55,
-                ' blab66.
-                rpt.SetParameterValue("MabHorofi", blab33)
-                rpt.SetParameterValue("MabHorofi2", blab22)
-                rpt.SetParameterValue("MabHorofi3", blab55)
-                rpt.SetParameterValue("MabHorofi4", blab66)
+                ' Slot order for the four amount-in-words parameters is MabHorofi, MabHorofi2, MabHorofi3,
+                ' MabHorofi4.
+                rpt.SetParameterValue("MabHorofi", MabHorofi)
+                rpt.SetParameterValue("MabHorofi2", MabHorofi2)
+                rpt.SetParameterValue("MabHorofi3", MabHorofi3)
+                rpt.SetParameterValue("MabHorofi4", MabHorofi4)
                 rpt.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
                 ' Cheque numbers of "0" print blank.
                 If blab = "0" Then blab = ""

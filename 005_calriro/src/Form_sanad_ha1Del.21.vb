@@ -12,7 +12,7 @@ Partial Public Class Form_sanad_ha1Del
     ''' ChapMostagim is True and otherwise shows the report in Form_gozaresh.
     ''' </summary>
     Private Sub SanadHazine3Deh(ByVal ChapMostagim As Boolean)
-        Dim sha, adress As String
+        Dim MabHorofi, adress As String
         Dim tah_daryaft, esm_m As String
         Dim sum_bed As Decimal
         Dim i As Integer
@@ -237,7 +237,7 @@ Partial Public Class Form_sanad_ha1Del
                 End If
             Next
 
-            sha = ""
+            MabHorofi = ""
             Dim Esmvagh As String = ""
             Dim adress_Girande As String = ""
             Dim sharh As String = ""
@@ -251,20 +251,20 @@ Partial Public Class Form_sanad_ha1Del
             ' left out. Totals of up to three digits go to Three alone.
             If Len(Trim(TextBoxX2.Text)) > 3 Then
                 If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                    sha = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                 Else
-                    sha = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                 End If
             Else
-                sha = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                MabHorofi = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
             End If
             ' The payee wording cites the check number. The petty-cash wording has no check and
             ' states that the amount was spent.
             If IMADRS = True Then
-                sharh = "  گواهی گیرنده وجه: اینجانب " & Trim(dt_VaghForAdres.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(sha) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام"
+                sharh = "  گواهی گیرنده وجه: اینجانب " & Trim(dt_VaghForAdres.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام"
                 sharh = Trim(sharh)
             Else
-                sharh = "  گواهی تنخواه گردان : اینجانب " & Trim(dt_VaghForAdres.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(sha) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام"
+                sharh = "  گواهی تنخواه گردان : اینجانب " & Trim(dt_VaghForAdres.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام"
                 sharh = Trim(sharh)
             End If
             ' Only the check-payee case builds and outputs the report.
@@ -348,7 +348,7 @@ Partial Public Class Form_sanad_ha1Del
                 rr_hazineh.SetParameterValue("name_shahrdari", name_shercat)
 
                 rr_hazineh.SetParameterValue("tahod", sharh)
-                rr_hazineh.SetParameterValue("MabHorofi", sha)
+                rr_hazineh.SetParameterValue("MabHorofi", MabHorofi)
                 rr_hazineh.SetParameterValue("ShomareChek", ShomareChek.ToString.Trim)
                 rr_hazineh.SetParameterValue("Darvagh", esm_m)
                 rr_hazineh.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)

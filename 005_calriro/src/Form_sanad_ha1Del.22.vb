@@ -735,9 +735,9 @@ Partial Public Class Form_sanad_ha1Del
             ' shows the last amount converted, which is not necessarily the first.
             TextBoxX2.Text = mbalag
 
-            Dim sbm As String = ""
-            Dim sbm2 As String = ""
-            Dim sbm3 As String = ""
+            Dim MabHorofi As String = ""
+            Dim MabHorofi2 As String = ""
+            Dim MabHorofi3 As String = ""
             Dim tahod As String = ""
 
 
@@ -747,30 +747,30 @@ Partial Public Class Form_sanad_ha1Del
             ' three digits go to Three alone.
             If Len(Trim(TextBoxX2.Text)) > 3 Then
                 If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                    sbm = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                 Else
-                    sbm = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                 End If
 
 
             Else
-                sbm = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                MabHorofi = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
             End If
 
-            ' The second and third amounts are converted only when positive; otherwise sbm2 and
-            ' sbm3 stay empty.
+            ' The second and third amounts are converted only when positive; otherwise MabHorofi2 and
+            ' MabHorofi3 stay empty.
             If mbalag2 > 0 Then
                 TextBoxX2.Text = mbalag2
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        sbm2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        sbm2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                     End If
 
 
                 Else
-                    sbm2 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi2 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
 
@@ -778,14 +778,14 @@ Partial Public Class Form_sanad_ha1Del
                 TextBoxX2.Text = mbalag3
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        sbm3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        sbm3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                     End If
 
 
                 Else
-                    sbm3 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi3 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
 
@@ -794,10 +794,10 @@ Partial Public Class Form_sanad_ha1Del
             ' In the petty-cash case the name comes from dt_darvagh, which holds the result of the
             ' last lookup in the loops above.
             If chek = True Then
-                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(nameh) & " گواهی مینمایم مبلغ بحروف " & Trim(sbm) & " بموجب چک شماره " & mabtanbl & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(nameh) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & mabtanbl & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
 
             Else
-                tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt_darvagh.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(sbm) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt_darvagh.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
             End If
 
@@ -811,10 +811,10 @@ Partial Public Class Form_sanad_ha1Del
                 chap_samat = False
                 crp.SetParameterValue("name_shahrdari", name_shercat)
                 crp.SetParameterValue("tahod", tahod)
-                crp.SetParameterValue("MabHorofi", sbm)
+                crp.SetParameterValue("MabHorofi", MabHorofi)
 
-                crp.SetParameterValue("MabHorofi2", sbm2)
-                crp.SetParameterValue("MabHorofi3", sbm3)
+                crp.SetParameterValue("MabHorofi2", MabHorofi2)
+                crp.SetParameterValue("MabHorofi3", MabHorofi3)
                 crp.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
 
 

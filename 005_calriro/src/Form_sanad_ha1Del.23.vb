@@ -598,21 +598,21 @@ Partial Public Class Form_sanad_ha1Del
             ' content changes as a side effect.
             TextBoxX2.Text = Adresjm
 
-            Dim Adresjm1 As String = "" : Dim Adresjm2 As String = "" : Dim Adresjm3 As String = "" : Dim VagheZekr As String : VagheZekr = ""
+            Dim MabHorofi As String = "" : Dim MabHorofi2 As String = "" : Dim MabHorofi3 As String = "" : Dim VagheZekr As String : VagheZekr = ""
             ' The amount is split by character count. The last three digits go to Three, and the
             ' rest, padded with "000", goes to Adad. For example, 1250300 becomes Adad("1250000")
             ' plus " و " plus Three("300"). When the last three digits are "000", Three returns
             ' blank and the " و " part is left out.
             If Len(Trim(TextBoxX2.Text)) > 3 Then
                 If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                    Adresjm1 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                 Else
-                    Adresjm1 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
 
                 End If
             Else
                 ' Amounts of up to three characters, such as 750, go to Three alone.
-                Adresjm1 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                MabHorofi = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
             End If
 
             ' The second and third amounts are written in words only when they are positive.
@@ -621,13 +621,13 @@ Partial Public Class Form_sanad_ha1Del
                 TextBoxX2.Text = Adres1
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        Adresjm2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        Adresjm2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi2 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
 
                     End If
                 Else
-                    Adresjm2 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi2 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
 
@@ -635,22 +635,22 @@ Partial Public Class Form_sanad_ha1Del
                 TextBoxX2.Text = Adres2
                 If Len(Trim(TextBoxX2.Text)) > 3 Then
                     If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                        Adresjm3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                        MabHorofi3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                     Else
-                        Adresjm3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                        MabHorofi3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
 
                     End If
                 Else
-                    Adresjm3 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
+                    MabHorofi3 = Three(Trim(Val(TextBoxX2.Text))) & " ریال"
                 End If
             End If
 
             If FlagSanadH Then
                 ' The name, the amount in words and the cheque number all come from slot 1.
-                VagheZekr = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(Nametarafhesab1) & " گواهی مینمایم مبلغ بحروف " & Trim(Adresjm1) & " بموجب چک شماره " & NumberChek1a & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                VagheZekr = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(Nametarafhesab1) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & NumberChek1a & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
 
             Else
-                VagheZekr = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(DtSerch.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(Adresjm1) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                VagheZekr = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(DtSerch.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
             End If
 
@@ -665,9 +665,9 @@ Partial Public Class Form_sanad_ha1Del
 
                 rp.SetParameterValue("name_shahrdari", name_shercat)
                 rp.SetParameterValue("tahod", VagheZekr)
-                rp.SetParameterValue("MabHorofi", Adresjm1)
-                rp.SetParameterValue("MabHorofi2", Adresjm2)
-                rp.SetParameterValue("MabHorofi3", Adresjm3)
+                rp.SetParameterValue("MabHorofi", MabHorofi)
+                rp.SetParameterValue("MabHorofi2", MabHorofi2)
+                rp.SetParameterValue("MabHorofi3", MabHorofi3)
                 rp.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
 
                 ' A cheque number of "0" means there is none, and the voucher prints a blank.

@@ -44,7 +44,7 @@ Partial Public Class Form_sanad_ha1a
         Dim TedadRadif As Decimal
         Dim p As String = ""
         Dim dsS As DataSetSanad
-        Dim ee2, ee3, ee4, ee5, sherh2 As String
+        Dim ee2, MabHorofi, ee4, ee5, sherh2 As String
         Dim t1, t2, t3, t1m, t2m, t3m As Double
         Dim dt11a2 As DataTable
         Dim sha1, sha2, sha3, sha4, sha5, sha6, sh2, sh3, sh4, sh5, sh6, sh7, sh8 As String
@@ -292,7 +292,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
                 End If
             Next
-            ee3 = "" : ee4 = "" : ee5 = "" : ee2 = ""
+            MabHorofi = "" : ee4 = "" : ee5 = "" : ee2 = ""
 
             ' Amount in words. For more than three digits, the leading part padded with "000" goes
             ' to Adad, and the last three digits go to Three, joined by " و ". For example,
@@ -304,18 +304,18 @@ Partial Public Class Form_sanad_ha1a
                 ' Mid is 1-based, so starting at Len - 2 with length 3 takes the last three
                 ' characters.
                 If Trim(Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3))) = "" Then
-                    ee3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " ریال"
                 Else
-                    ee3 = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
+                    MabHorofi = Adad(Mid(Trim(TextBoxX2.Text), 1, Len(Trim(TextBoxX2.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBoxX2.Text), Len(Trim(TextBoxX2.Text)) - 2, 3)) & " ریال"
                 End If
             Else
-                ee3 = Three(CType(Trim(Val(TextBoxX2.Text)), Int32)) & " ریال"
+                MabHorofi = Three(CType(Trim(Val(TextBoxX2.Text)), Int32)) & " ریال"
             End If
 
             If alaghe = True Then
-                ee4 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(ee3) & " بموجب چک شماره " & p & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                ee4 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & p & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
-                ee4 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(ee3) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                ee4 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
             End If
             ' The report is filled and shown only when a payment line was found.
@@ -391,7 +391,7 @@ Partial Public Class Form_sanad_ha1a
 
                 repr.SetParameterValue("name_shahrdari", set_data.name_shercat)
                 repr.SetParameterValue("tahod", ee4)
-                repr.SetParameterValue("MabHorofi", ee3)
+                repr.SetParameterValue("MabHorofi", MabHorofi)
                 repr.SetParameterValue("ShomareChek", p.ToString.Trim)
                 repr.SetParameterValue("Darvagh", shBanksh)
                 repr.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)

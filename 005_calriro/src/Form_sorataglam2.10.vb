@@ -247,8 +247,8 @@ Partial Public Class Form_sorataglam2
 
     Private Sub فرمتنخواهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles فرمتنخواهToolStripMenuItem.Click
         Dim str As String
-        Dim ab As String
-        ab = ""
+        Dim MabHorofi As String
+        MabHorofi = ""
 
         ' Same splitting of the amount into words as in the price-inquiry form. For example,
         ' "1250350" becomes Adad("1250000") + " و " + Three("350") + " ریال".
@@ -257,13 +257,13 @@ Partial Public Class Form_sorataglam2
 
             If Trim(Three(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3))) = "" Then
 
-                ab = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000" & "") + " ریال"
+                MabHorofi = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000" & "") + " ریال"
             Else
-                ab = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000") + " و " + Three(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3)) + " ریال"
+                MabHorofi = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000") + " و " + Three(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3)) + " ریال"
 
             End If
         Else
-            ab = Three(Trim(Val(TextboxX_fensaro4.Text))) + " ریال"
+            MabHorofi = Three(Trim(Val(TextboxX_fensaro4.Text))) + " ریال"
         End If
 
 
@@ -356,7 +356,7 @@ Partial Public Class Form_sorataglam2
         ' chap_samat is True only while seting(fr) runs for this report.
         chap_samat = False
         fr.SetParameterValue("name_shahrdari", set_data.name_shercat)
-        fr.SetParameterValue("MabHorofi", ab)
+        fr.SetParameterValue("MabHorofi", MabHorofi)
 
         If NoeMali = 4 Then
             name_sh = set_data.name_shercat.Replace("فرمانداری", "")

@@ -54,7 +54,7 @@ Partial Public Class Form_soratvazyat
         End If
     End Sub
     Private Sub فرمتنخواهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles فرمتنخواهToolStripMenuItem.Click
-        Dim Dahr As String = ""
+        Dim MabHorofi As String = ""
         ' The amount is spelled in two parts. The last three digits go to Three, and everything
         ' before them goes to Adad with "000" appended. For example, "1250300" gives
         ' Adad("1250000") & " و " & Three("300") & " ریال".
@@ -62,15 +62,15 @@ Partial Public Class Form_soratvazyat
             ' When Three returns blank text for the last three digits, the conjunction and that
             ' part are left out.
             If Trim(Three(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3))) = "" Then
-                Dahr = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000") & " ریال"
+                MabHorofi = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000") & " ریال"
             Else
-                Dahr = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3)) & " ریال"
+                MabHorofi = Adad(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3)) & " ریال"
             End If
 
         Else
             ' Amounts of three characters or fewer are passed through Val first, so any non-digit
             ' text is dropped and Three receives a plain number.
-            Dahr = Three(Trim(Val(TextboxX_fensaro4.Text))) & " ریال"
+            MabHorofi = Three(Trim(Val(TextboxX_fensaro4.Text))) & " ریال"
 
         End If
         Dim repo As New SoratAglamTanlhah
@@ -147,7 +147,7 @@ Partial Public Class Form_soratvazyat
         rep_set.seting(repo)
         chap_samat = False
         repo.SetParameterValue("name_shahrdari", set_data.name_shercat)
-        repo.SetParameterValue("MabHorofi", Dahr)
+        repo.SetParameterValue("MabHorofi", MabHorofi)
         repo.SetParameterValue("namef", name_sh)
         ' The word "بخش" is removed from name_b before it is printed.
         repo.SetParameterValue("nameb", name_b.Replace("بخش", ""))
