@@ -342,9 +342,9 @@ Partial Public Class Form_Main_mali_a1
 
     ' "در باره ما": the suite's About window, as Fensaro's main window and Bravara's open it.
     Private Sub دربارهماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دربارهماToolStripMenuItem.Click
-        Dim A As New Fensaro.Frm_darbare
-        A.ShowDialog()
-        A.Dispose()
+        Dim darbare As New Fensaro.Frm_darbare
+        darbare.ShowDialog()
+        darbare.Dispose()
     End Sub
 
     ' "مدیریت سال مالی" and "انتخاب سال مالی": the fiscal years, shown as set_data.LodeSalmali shows them; no year need be chosen yet.
