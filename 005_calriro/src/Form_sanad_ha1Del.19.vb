@@ -6,9 +6,9 @@ Partial Public Class Form_sanad_ha1Del
     ''' <summary>
     ''' Builds the expense voucher for the document numbered in TextBox1 from the rows of
     ''' DataGridView1. ChapMostagim True sends it straight to the printer; False opens the preview
-    ''' dialog. Up to four paying rows fill numbered slots. Slot 1 uses r, blab, sh5, shh5, adres5.
-    ''' Slot 2 uses t, blab2, sh4, shh4, adres4. Slot 3 uses u, blab3, sh3, shh3, adres3. Slot 4
-    ''' uses v, blab4, sh2, shh2, adres2.
+    ''' dialog. Up to four paying rows fill numbered slots. Slot 1 uses r, ShomareChek, sh5, shh5, adres5.
+    ''' Slot 2 uses t, ShomareChek2, sh4, shh4, adres4. Slot 3 uses u, ShomareChek3, sh3, shh3, adres3. Slot 4
+    ''' uses v, ShomareChek4, sh2, shh2, adres2.
     ''' </summary>
     Private Sub SanadHazine5Deh(ByVal ChapMostagim As Boolean)
         ' Printing needs the document to be saved (CheckBox2 ticked). Otherwise a right-aligned
@@ -43,10 +43,10 @@ Partial Public Class Form_sanad_ha1Del
         Dim dt4HK As New DataTable
         Dim shh5 As String = ""
         Dim sh5 As String = ""
-        Dim blab As String = ""
-        Dim blab2 As String = ""
-        Dim blab3 As String = ""
-        Dim blab4 As String = ""
+        Dim ShomareChek As String = ""
+        Dim ShomareChek2 As String = ""
+        Dim ShomareChek3 As String = ""
+        Dim ShomareChek4 As String = ""
         Dim shh4 As String = ""
         Dim sh4 As String = ""
         Dim shh3 As String = ""
@@ -93,7 +93,7 @@ Partial Public Class Form_sanad_ha1Del
                         If K = 1 Then
                             ' The cheque number is kept as text, leading zeros included. An empty
                             ' cell gives "", and a "0" is blanked before it reaches the report.
-                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             ' With a blank phone only the address is kept. Otherwise the address
                             ' is followed by the phone label " - تلفن : " and the number.
@@ -105,7 +105,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -115,7 +115,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -125,7 +125,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -167,7 +167,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres5 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -177,7 +177,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -187,7 +187,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -197,7 +197,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -246,7 +246,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres5 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -256,7 +256,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -266,7 +266,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -276,7 +276,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -315,7 +315,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres5 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -325,7 +325,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -335,7 +335,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -345,7 +345,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ShomareChek4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -379,22 +379,22 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString()) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString()) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString()) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString()) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString()) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString()) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString()) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             K = K + 1
                             If K = 1 Then
-                                blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh5 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 2 Then
-                                blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh4 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 3 Then
-                                blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh3 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 4 Then
-                                blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh2 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
@@ -410,22 +410,22 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString()) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString()) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString()) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString()) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString()) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString()) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString()) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             K = K + 1
                             If K = 1 Then
-                                blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh5 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 2 Then
-                                blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh4 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 3 Then
-                                blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh3 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 4 Then
-                                blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                ShomareChek4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh2 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
@@ -606,7 +606,7 @@ Partial Public Class Form_sanad_ha1Del
                 ' In the cheque case the payee, the amount in words and the cheque number are all
                 ' slot 1's. In the petty-cash case dt4HK holds the result of the last lookup run
                 ' above, the account name of the last petty-cash row.
-                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & blab & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
                 blab11 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
             End If
@@ -632,14 +632,14 @@ Partial Public Class Form_sanad_ha1Del
                 rpt.SetParameterValue("MabHorofi4", MabHorofi4)
                 rpt.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
                 ' Cheque numbers of "0" print blank.
-                If blab = "0" Then blab = ""
-                If blab2 = "0" Then blab2 = ""
-                If blab3 = "0" Then blab3 = ""
-                If blab4 = "0" Then blab4 = ""
-                rpt.SetParameterValue("ShomareChek", blab.ToString().Trim())
-                rpt.SetParameterValue("ShomareChek2", blab2.ToString().Trim())
-                rpt.SetParameterValue("ShomareChek3", blab3.ToString().Trim())
-                rpt.SetParameterValue("ShomareChek4", blab4.ToString().Trim())
+                If ShomareChek = "0" Then ShomareChek = ""
+                If ShomareChek2 = "0" Then ShomareChek2 = ""
+                If ShomareChek3 = "0" Then ShomareChek3 = ""
+                If ShomareChek4 = "0" Then ShomareChek4 = ""
+                rpt.SetParameterValue("ShomareChek", ShomareChek.ToString().Trim())
+                rpt.SetParameterValue("ShomareChek2", ShomareChek2.ToString().Trim())
+                rpt.SetParameterValue("ShomareChek3", ShomareChek3.ToString().Trim())
+                rpt.SetParameterValue("ShomareChek4", ShomareChek4.ToString().Trim())
                 rpt.SetParameterValue("Darvagh", sh5)
                 rpt.SetParameterValue("Darvagh2", sh4)
                 rpt.SetParameterValue("Darvagh3", sh3)
