@@ -542,7 +542,7 @@ Partial Public Class Form_sanad_ha1Del
             Dim MabHorofi3 As String = ""
             Dim MabHorofi4 As String = ""
 
-            Dim blab11 As String = ""
+            Dim tahod As String = ""
             ' An amount over three digits is split in two. The leading digits, padded with "000",
             ' go to Adad; the last three digits go to Three; the parts are joined with " و ".
             ' Example: 1250500 gives Adad("1250000") and Three("500"). When Three returns blank
@@ -606,9 +606,9 @@ Partial Public Class Form_sanad_ha1Del
                 ' In the cheque case the payee, the amount in words and the cheque number are all
                 ' slot 1's. In the petty-cash case dt4HK holds the result of the last lookup run
                 ' above, the account name of the last petty-cash row.
-                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
-                blab11 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
             End If
 
             ' Only the cheque case, with SW2T True, reaches the report below.
@@ -621,7 +621,7 @@ Partial Public Class Form_sanad_ha1Del
                 Call rep_set.seting(rpt)
                 chap_samat = False
                 rpt.SetParameterValue("name_shahrdari", set_data.name_shercat)
-                rpt.SetParameterValue("tahod", blab11)
+                rpt.SetParameterValue("tahod", tahod)
 
 
                 ' Slot order for the four amount-in-words parameters is MabHorofi, MabHorofi2, MabHorofi3,
