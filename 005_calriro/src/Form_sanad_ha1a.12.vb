@@ -44,7 +44,7 @@ Partial Public Class Form_sanad_ha1a
         Dim TedadRadif As Decimal
         Dim p As String = ""
         Dim dsS As DataSetSanad
-        Dim ee2, MabHorofi, ee4, ee5, sherh2 As String
+        Dim ee2, MabHorofi, tahod, ee5, sherh2 As String
         Dim t1, t2, t3, t1m, t2m, t3m As Double
         Dim dt11a2 As DataTable
         Dim sha1, sha2, sha3, sha4, sha5, sha6, sh2, sh3, sh4, sh5, sh6, sh7, sh8 As String
@@ -292,7 +292,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
                 End If
             Next
-            MabHorofi = "" : ee4 = "" : ee5 = "" : ee2 = ""
+            MabHorofi = "" : tahod = "" : ee5 = "" : ee2 = ""
 
             ' Amount in words. For more than three digits, the leading part padded with "000" goes
             ' to Adad, and the last three digits go to Three, joined by " و ". For example,
@@ -313,9 +313,9 @@ Partial Public Class Form_sanad_ha1a
             End If
 
             If alaghe = True Then
-                ee4 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & p & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بموجب چک شماره " & p & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
-                ee4 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
+                tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
             End If
             ' The report is filled and shown only when a payment line was found.
@@ -390,7 +390,7 @@ Partial Public Class Form_sanad_ha1a
 
 
                 repr.SetParameterValue("name_shahrdari", set_data.name_shercat)
-                repr.SetParameterValue("tahod", ee4)
+                repr.SetParameterValue("tahod", tahod)
                 repr.SetParameterValue("MabHorofi", MabHorofi)
                 repr.SetParameterValue("ShomareChek", p.ToString.Trim)
                 repr.SetParameterValue("Darvagh", shBanksh)
