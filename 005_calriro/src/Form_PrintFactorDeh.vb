@@ -160,7 +160,7 @@ Public Class Form_PrintFactorDeh
     ''' </summary>
     Private Sub PrintToolStripButton_Click(sender As Object, e As EventArgs) Handles PrintToolStripButton.Click
 
-        Dim b As Boolean = False
+        Dim deh_entekhabi As Boolean = False
         Try
             DataGridView2.Focus()
             DataGridView2.Row = -2
@@ -175,13 +175,13 @@ Public Class Form_PrintFactorDeh
         End If
         For i1 As Integer = 0 To DataGridView2.RowCount - 1
             If DataGridView2.GetRow(i1).Cells(2).Value = True Then
-                b = True
+                deh_entekhabi = True
                 Exit For
             End If
 
         Next
 
-        If b = False Then
+        If deh_entekhabi = False Then
             Pmsgbox.ShowMessage(1, "دهیاری مورد نظر انتخاب نشده است", "پیغام")
             Exit Sub
         End If
@@ -507,7 +507,7 @@ Public Class Form_PrintFactorDeh
     ''' </summary>
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
 
-        Dim b As Boolean = False
+        Dim deh_entekhabi As Boolean = False
         Try
 
             DataGridView2.Focus()
@@ -523,13 +523,13 @@ Public Class Form_PrintFactorDeh
         End If
         For i1 As Integer = 0 To DataGridView2.RowCount - 1
             If DataGridView2.GetRow(i1).Cells(2).Value = True Then
-                b = True
+                deh_entekhabi = True
                 Exit For
             End If
 
         Next
 
-        If b = False Then
+        If deh_entekhabi = False Then
             Pmsgbox.ShowMessage(1, "دهیاری مورد نظر انتخاب نشده است", "پیغام")
             Exit Sub
         End If
@@ -605,7 +605,7 @@ Public Class Form_PrintFactorDeh
     ''' </summary>
     Private Sub ToolStripButton7_Click(sender As Object, e As EventArgs) Handles ToolStripButton7.Click
         Try
-            Dim b As Boolean = False
+            Dim deh_entekhabi As Boolean = False
             Try
                 DataGridView2.Focus()
                 DataGridView2.Row = -2
@@ -620,13 +620,13 @@ Public Class Form_PrintFactorDeh
             End If
             For i1 As Integer = 0 To DataGridView2.RowCount - 1
                 If DataGridView2.GetRow(i1).Cells(2).Value = True Then
-                    b = True
+                    deh_entekhabi = True
                     Exit For
                 End If
 
             Next
 
-            If b = False Then
+            If deh_entekhabi = False Then
                 Pmsgbox.ShowMessage(1, "دهیاری مورد نظر انتخاب نشده است", "پیغام")
                 Exit Sub
             End If
