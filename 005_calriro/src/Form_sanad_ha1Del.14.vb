@@ -136,7 +136,7 @@ Partial Public Class Form_sanad_ha1Del
 
 
         Dim dt1 As New DataTable
-        Dim ccc As Integer = DataGridView1.CurrentCell.RowIndex
+        Dim radif_jari As Integer = DataGridView1.CurrentCell.RowIndex
         dt1 = objDbfunctions.FunQry("SELECT * FROM  Sanad2Del where r='" & copy_r & "' and  code_s='" & copy_code_s & "' and salmali='" & id_salmali & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by r", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             Dim s As Integer = DataGridView1.Rows.Count
@@ -202,7 +202,7 @@ Partial Public Class Form_sanad_ha1Del
             db_show()
 
             Try
-                DataGridView1.CurrentCell = DataGridView1.Rows(ccc).Cells(0)
+                DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(0)
             Catch ex As Exception
 
             End Try
