@@ -156,11 +156,11 @@ Partial Public Class Form_sorataglam2
 
     Private Sub insert1()
         tager_shomare = 0
-        Dim gg As Double = 0
-        Dim kk As Double = 0
-        Dim mm As Double = 0
-        Dim tt As Double = 0
-        Dim tt2 As Double = 0
+        Dim code_g As Double = 0
+        Dim code_k As Double = 0
+        Dim code_m As Double = 0
+        Dim code_t As Double = 0
+        Dim code_t2 As Double = 0
         Dim goroh As Double = 0
         Dim zirgoroh As Double = 0
         Dim ch As String = ""
@@ -174,14 +174,14 @@ Partial Public Class Form_sorataglam2
         maxr.CommandText = " SELECT max(r) FROM  SoratAglam2  where code_s=@code_s and salmali='" & set_data.id_salmali.ToString & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
         maxr.CommandType = CommandType.Text
         maxr.Parameters.AddWithValue("@code_s", TextBox1.Text)
-        Dim rr As Integer = Val(Convert.ToString(maxr.ExecuteScalar())) + 1
+        Dim radif As Integer = Val(Convert.ToString(maxr.ExecuteScalar())) + 1
 
         Dim ins As New SqlClient.SqlCommand
         ins.Connection = ClsFunction.setcon()
         ins.CommandText = "insert into SoratAglam2(salmali,code_s,r,mab_bad,sharh_articl,code_a,code_sh,code_b,code_da,code_dy,code_g, code_k, code_m, code_t,code_t2, code_goroh, code_zirgoroh, code_h, code_mh, code_h_m, name_h_m,id_moshtari)values(@salmali,@code_s,@r,@mab_bad,@sharh_articl,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_g, @code_k, @code_m, @code_t,@code_t2, @code_goroh, @code_zirgoroh, @code_h, @code_mh, @code_h_m, @name_h_m, @id_moshtari)"
         ins.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString)
         ins.Parameters.AddWithValue("@code_s", TextBox1.Text)
-        ins.Parameters.AddWithValue("@r", rr)
+        ins.Parameters.AddWithValue("@r", radif)
         ins.Parameters.AddWithValue("@mab_bad", 0)
         If Not copysharhkoliSoratrize Then
             ins.Parameters.AddWithValue("@sharh_articl", "")
@@ -193,11 +193,11 @@ Partial Public Class Form_sorataglam2
         ins.Parameters.AddWithValue("@code_b", set_data.code_b)
         ins.Parameters.AddWithValue("@code_da", set_data.code_da)
         ins.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-        ins.Parameters.AddWithValue("@code_g", gg)
-        ins.Parameters.AddWithValue("@code_k", kk)
-        ins.Parameters.AddWithValue("@code_m", mm)
-        ins.Parameters.AddWithValue("@code_t", tt)
-        ins.Parameters.AddWithValue("@code_t2", tt2)
+        ins.Parameters.AddWithValue("@code_g", code_g)
+        ins.Parameters.AddWithValue("@code_k", code_k)
+        ins.Parameters.AddWithValue("@code_m", code_m)
+        ins.Parameters.AddWithValue("@code_t", code_t)
+        ins.Parameters.AddWithValue("@code_t2", code_t2)
         ins.Parameters.AddWithValue("@code_goroh", goroh)
         ins.Parameters.AddWithValue("@code_zirgoroh", zirgoroh)
         ins.Parameters.AddWithValue("@code_h", ch)
