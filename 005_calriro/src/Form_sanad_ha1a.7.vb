@@ -23,7 +23,7 @@ Partial Public Class Form_sanad_ha1a
             TextBoxX3.Text = ""
 
             NameHesab = ""
-            Dim yy1 As String = ""
+            Dim masir_hesab As String = ""
 
             ' The Item(n) reads below depend on this column order. Items 0 to 9 are code/name
             ' pairs per level, and name_h is read by name. Grid codes are trimmed and single
@@ -47,16 +47,16 @@ Partial Public Class Form_sanad_ha1a
                 ' names. A slash is added before every name after the first column, even when
                 ' column 3 was empty. Names "A", "", "C" give "A/C", while "", "B" gives "/B".
                 If Trim(dtab2.Rows(0).Item(3).ToString) <> "" Then
-                    yy1 = Trim(dtab2.Rows(0).Item(3).ToString)
+                    masir_hesab = Trim(dtab2.Rows(0).Item(3).ToString)
                 End If
                 If Trim(dtab2.Rows(0).Item(5).ToString) <> "" Then
-                    yy1 = yy1 & "/" & Trim(dtab2.Rows(0).Item(5).ToString)
+                    masir_hesab = masir_hesab & "/" & Trim(dtab2.Rows(0).Item(5).ToString)
                 End If
                 If Trim(dtab2.Rows(0).Item(7).ToString) <> "" Then
-                    yy1 = yy1 & "/" & Trim(dtab2.Rows(0).Item(7).ToString)
+                    masir_hesab = masir_hesab & "/" & Trim(dtab2.Rows(0).Item(7).ToString)
                 End If
                 If Trim(dtab2.Rows(0).Item(9).ToString) <> "" Then
-                    yy1 = yy1 & "/" & Trim(dtab2.Rows(0).Item(9).ToString)
+                    masir_hesab = masir_hesab & "/" & Trim(dtab2.Rows(0).Item(9).ToString)
                 End If
             Else
                 ListBox1.Items.Clear()
@@ -76,7 +76,7 @@ Partial Public Class Form_sanad_ha1a
                 If dtab3.Rows.Count > 0 Then
                     TextBoxX1.Text = "گروه :" & Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
                     If Trim(dtab3.Rows(0).Item(1).ToString) <> "" Then
-                        yy1 = yy1 & "/" & Trim(dtab3.Rows(0).Item(1).ToString)
+                        masir_hesab = masir_hesab & "/" & Trim(dtab3.Rows(0).Item(1).ToString)
                     End If
 
                 End If
@@ -117,7 +117,7 @@ Partial Public Class Form_sanad_ha1a
                     nmzirgroh = Trim(dtab3.Rows(0).Item("name_m").ToString)
                 End If
                 If nmzirgroh <> "" Then
-                    yy1 = yy1 & "/" & nmzirgroh
+                    masir_hesab = masir_hesab & "/" & nmzirgroh
                 End If
 
             Else
@@ -172,7 +172,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
 
                         If Trim(dtab3.Rows(0).Item(1).ToString) <> "" Then
-                            yy1 = yy1 & "/" & Trim(dtab3.Rows(0).Item(1).ToString)
+                            masir_hesab = masir_hesab & "/" & Trim(dtab3.Rows(0).Item(1).ToString)
                         End If
                     End If
 
@@ -217,7 +217,7 @@ Partial Public Class Form_sanad_ha1a
                         ' Inside the loop every cost-center row appends its group and deepest
                         ' level name. With two rows the path gains four segments, e.g.
                         ' "A/B/G1/L1/G2/L2".
-                        yy1 = yy1 & "/" & nmzirgroh
+                        masir_hesab = masir_hesab & "/" & nmzirgroh
                     End If
 
                     If take <> "" Then
@@ -243,7 +243,7 @@ Partial Public Class Form_sanad_ha1a
             End If
             ' The path is written back only when nothing above threw. Any exception jumps past
             ' this line and leaves column 3 unchanged.
-            DataGridView1.CurrentRow.Cells(3).Value = yy1
+            DataGridView1.CurrentRow.Cells(3).Value = masir_hesab
         Catch ex As Exception
             ListBox1.Items.Clear()
             TextBoxX1.Clear()
