@@ -125,7 +125,7 @@ Partial Public Class Form_sanad_ha1a
                 ' optional balance and budget lines, closed by a dashed separator.
                 For j As Integer = 0 To dt_m3.Rows.Count - 1
                     Dim take As String = ""
-                    Dim ss As String = ""
+                    Dim mande_bodje As String = ""
                     Dim me_bod As Double = 0
                     Dim me_bas As Double = 0
                     Dim dtk3 As New DataTable
@@ -225,17 +225,17 @@ Partial Public Class Form_sanad_ha1a
                     End If
                     ' A line is written when either figure is nonzero. The remainder is me_bas −
                     ' me_bod, e.g. 1,000,000 − 250,000 = 750,000, shown with the بد suffix. If the
-                    ' two are equal, ss stays empty and the label is shown with no amount.
+                    ' two are equal, mande_bodje stays empty and the label is shown with no amount.
                     If (me_bod <> 0 Or me_bas <> 0) Then
                         Dim tav1 As Double = 0
                         tav1 = me_bas - me_bod
                         If tav1 < 0 Then
-                            ss = Math.Abs(tav1).ToString("N0") & " بس "
+                            mande_bodje = Math.Abs(tav1).ToString("N0") & " بس "
                         End If
                         If tav1 > 0 Then
-                            ss = Math.Abs(tav1).ToString("N0") & " بد "
+                            mande_bodje = Math.Abs(tav1).ToString("N0") & " بد "
                         End If
-                        TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "مانده بودجه :" & ss
+                        TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "مانده بودجه :" & mande_bodje
                     End If
                     TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "-----------------------------------"
                 Next
