@@ -578,8 +578,8 @@ Partial Public Class Form_sanad_ha1a
                                 ' later does not change the voucher it checks. It runs off the UI
                                 ' thread and is not a background thread, so the process waits for
                                 ' it on exit.
-                                Dim ss As New System.Threading.Thread(AddressOf check_mostanadat_sanad)
-                                ss.Start(NewMyDetailSanad)
+                                Dim thread_mostanadat As New System.Threading.Thread(AddressOf check_mostanadat_sanad)
+                                thread_mostanadat.Start(NewMyDetailSanad)
 
 
                             End If
