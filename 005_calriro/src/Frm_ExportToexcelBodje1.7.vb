@@ -26,8 +26,8 @@ Partial Public Class Frm_ExportToexcelBodje1
         If dtt.Rows.Count < 1 Then
             Exit Sub
         End If
-        Dim a As CultureInfo
-        a = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim oldCI As CultureInfo
+        oldCI = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
 
         Dim objExcel As New Microsoft.Office.Interop.Excel.ApplicationClass
@@ -111,7 +111,7 @@ Partial Public Class Frm_ExportToexcelBodje1
             objExcel.Quit()
             objExcel = Nothing
         End If
-        System.Threading.Thread.CurrentThread.CurrentCulture = a
+        System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
 
     End Sub
 End Class
