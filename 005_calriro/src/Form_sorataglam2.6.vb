@@ -266,16 +266,16 @@ Partial Public Class Form_sorataglam2
 
                 End If
             Else
-                ' With rows ticked, q counts only ticked rows. The first four ticked rows fill p1
+                ' With rows ticked, tedad_tik counts only ticked rows. The first four ticked rows fill p1
                 ' to p4 in grid order. For example, ticks on rows 2, 5 and 7 give p1 from row 2,
                 ' p2 from row 5, p3 from row 7, and leave p4 empty. A fifth tick is counted but
                 ' adds no note.
-                Dim q As Integer = 0
+                Dim tedad_tik As Integer = 0
                 For i = 0 To DataGridView1.Rows.Count - 1
                     ' This uses the same column 1 test as the loop that set d2, so at least one
                     ' row passes here.
                     If DataGridView1.Rows(i).Cells(1).Value = True Then
-                        If q = 0 Then
+                        If tedad_tik = 0 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -283,7 +283,7 @@ Partial Public Class Form_sorataglam2
 
                             End If
                         End If
-                        If q = 1 Then
+                        If tedad_tik = 1 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -291,7 +291,7 @@ Partial Public Class Form_sorataglam2
                             End If
                         End If
 
-                        If q = 2 Then
+                        If tedad_tik = 2 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -299,7 +299,7 @@ Partial Public Class Form_sorataglam2
 
                             End If
                         End If
-                        If q = 3 Then
+                        If tedad_tik = 3 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -307,9 +307,9 @@ Partial Public Class Form_sorataglam2
 
                             End If
                         End If
-                        ' q advances only for ticked rows, so unticked rows leave no gaps between
+                        ' tedad_tik advances only for ticked rows, so unticked rows leave no gaps between
                         ' p1 and p4.
-                        q = q + 1
+                        tedad_tik = tedad_tik + 1
                     End If
                 Next
 
@@ -458,11 +458,11 @@ Partial Public Class Form_sorataglam2
 
                 End If
             Else
-                ' q counts ticked rows only, so the notes fill p1 to p4 without gaps.
-                Dim q As Integer = 0
+                ' tedad_tik counts ticked rows only, so the notes fill p1 to p4 without gaps.
+                Dim tedad_tik As Integer = 0
                 For i = 0 To DataGridView1.Rows.Count - 1
                     If DataGridView1.Rows(i).Cells(1).Value = True Then
-                        If q = 0 Then
+                        If tedad_tik = 0 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -470,7 +470,7 @@ Partial Public Class Form_sorataglam2
 
                             End If
                         End If
-                        If q = 1 Then
+                        If tedad_tik = 1 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -478,7 +478,7 @@ Partial Public Class Form_sorataglam2
                             End If
                         End If
 
-                        If q = 2 Then
+                        If tedad_tik = 2 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -486,7 +486,7 @@ Partial Public Class Form_sorataglam2
 
                             End If
                         End If
-                        If q = 3 Then
+                        If tedad_tik = 3 Then
                             Dim dtsum As New DataTable
                             dtsum = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                             If dtsum.Rows.Count > 0 Then
@@ -494,7 +494,7 @@ Partial Public Class Form_sorataglam2
 
                             End If
                         End If
-                        q = q + 1
+                        tedad_tik = tedad_tik + 1
                     End If
                 Next
 
