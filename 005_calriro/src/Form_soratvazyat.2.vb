@@ -201,7 +201,6 @@ Partial Public Class Form_soratvazyat
             ToolStripMenuItem4.Text = "برگ درخواست خرید کالا و خدمات فرمت 2"
         End If
 
-        Dim tmp = TextBox1.Text
         noe = 0
         j = -1
         k = -1
