@@ -114,12 +114,12 @@ Public Class Form_sanadmadark
         Me.DataGridView1.Columns(2).DataPropertyName = "r"
 
         ' Create a test DataGridViewCellStyle.
-        Dim testCellStyleAlt As New DataGridViewCellStyle()
+        Dim cellStyleAlt As New DataGridViewCellStyle()
 
         ' Change the DataGridView control's AlternatingRowsDefaultCellStyle
         ' to the test style.
-        testCellStyleAlt.BackColor = Color.WhiteSmoke
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = testCellStyleAlt
+        cellStyleAlt.BackColor = Color.WhiteSmoke
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = cellStyleAlt
         Try
             Me.ActiveControl = Me.DataGridView1
             ' On an empty grid the index is -1, so this throws and the exception is swallowed.
