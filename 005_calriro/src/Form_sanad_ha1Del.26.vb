@@ -16,7 +16,7 @@ Partial Public Class Form_sanad_ha1Del
         End If
 
         Dim kol As String
-        Dim b, c As System.Data.DataTable
+        Dim dt_darvagh, c As System.Data.DataTable
         c = New DataTable
         Dim comm1 As System.Data.SqlClient.SqlCommand
         Dim i, i2 As Integer
@@ -117,11 +117,11 @@ Partial Public Class Form_sanad_ha1Del
 
             End Try
         End If
-        b = New DataTable
-        Dim d As System.Data.DataTable
-        d = New DataTable
+        dt_darvagh = New DataTable
+        Dim dt_pish_farz As System.Data.DataTable
+        dt_pish_farz = New DataTable
         Dim k As DataTable
-        Dim s As String
+        Dim darvagh As String
         k = New DataTable
         i = 0
         ' Detects whether the user ticked any row in column 18. That decides the row filter used
@@ -148,7 +148,7 @@ Partial Public Class Form_sanad_ha1Del
         nameb = ""
         talb = 0
         tall = 0
-        s = ""
+        darvagh = ""
         nametn = ""
         adres = ""
         For i2 = 0 To DataGridView1.Rows.Count - 1
@@ -160,17 +160,17 @@ Partial Public Class Form_sanad_ha1Del
                     ' index 2 is r 12, and each is labelled by its own r. If one r is absent, the
                     ' later rows move up a position. An index past the end throws, and the Try
                     ' swallows it.
-                    d = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='9' or r='11' or r='12')  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  order by r  ", ClsFunction.DataType.DataTable)
+                    dt_pish_farz = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='9' or r='11' or r='12')  and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  order by r  ", ClsFunction.DataType.DataTable)
                 Else
-                    d = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='10' or r='11' or r='12')   and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by r  ", ClsFunction.DataType.DataTable)
+                    dt_pish_farz = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='10' or r='11' or r='12')   and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by r  ", ClsFunction.DataType.DataTable)
                 End If
                 Try
                     ' A grid line matches when code_g and code_k equal the default account's. A
                     ' zero code_m, code_t or code_t2 in pish_farz acts as a wildcard for that
                     ' level. Val turns blank or non-numeric cells into 0, so blanks only match
                     ' zero codes.
-                    If Val(d.Rows(0).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(d.Rows(0).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(d.Rows(0).Item(2).ToString) = 0 Or Val(d.Rows(0).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(d.Rows(0).Item(3).ToString) = 0 Or Val(d.Rows(0).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(d.Rows(0).Item(4).ToString) = 0 Or Val(d.Rows(0).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
-                        kol = Form_sanad_ha1a.KolByR(d.Rows(0).Item(5).ToString)
+                    If Val(dt_pish_farz.Rows(0).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(dt_pish_farz.Rows(0).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(dt_pish_farz.Rows(0).Item(2).ToString) = 0 Or Val(dt_pish_farz.Rows(0).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(dt_pish_farz.Rows(0).Item(3).ToString) = 0 Or Val(dt_pish_farz.Rows(0).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(dt_pish_farz.Rows(0).Item(4).ToString) = 0 Or Val(dt_pish_farz.Rows(0).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
+                        kol = Form_sanad_ha1a.KolByR(dt_pish_farz.Rows(0).Item(5).ToString)
                         nameb = DataGridView1.Rows(i2).Cells(3).Value.ToString.Trim
                         talb = DataGridView1.Rows(i2).Cells(4).Value.ToString
                         k = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i2).Cells(9).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i2).Cells(10).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i2).Cells(15).Value.ToString) & "' and      salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -187,8 +187,8 @@ Partial Public Class Form_sanad_ha1Del
                 End Try
 
                 Try
-                    If Val(d.Rows(1).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(d.Rows(1).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(d.Rows(1).Item(2).ToString) = 0 Or Val(d.Rows(1).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(d.Rows(1).Item(3).ToString) = 0 Or Val(d.Rows(1).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(d.Rows(1).Item(4).ToString) = 0 Or Val(d.Rows(1).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
-                        kol = Form_sanad_ha1a.KolByR(d.Rows(1).Item(5).ToString)
+                    If Val(dt_pish_farz.Rows(1).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(dt_pish_farz.Rows(1).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(dt_pish_farz.Rows(1).Item(2).ToString) = 0 Or Val(dt_pish_farz.Rows(1).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(dt_pish_farz.Rows(1).Item(3).ToString) = 0 Or Val(dt_pish_farz.Rows(1).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(dt_pish_farz.Rows(1).Item(4).ToString) = 0 Or Val(dt_pish_farz.Rows(1).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
+                        kol = Form_sanad_ha1a.KolByR(dt_pish_farz.Rows(1).Item(5).ToString)
                         nameb = DataGridView1.Rows(i2).Cells(3).Value.ToString.Trim
                         talb = DataGridView1.Rows(i2).Cells(4).Value.ToString
                         k = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i2).Cells(9).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i2).Cells(10).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i2).Cells(15).Value.ToString) & "' and      salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -203,8 +203,8 @@ Partial Public Class Form_sanad_ha1Del
                 End Try
 
                 Try
-                    If Val(d.Rows(2).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(d.Rows(2).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(d.Rows(2).Item(2).ToString) = 0 Or Val(d.Rows(2).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(d.Rows(2).Item(3).ToString) = 0 Or Val(d.Rows(2).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(d.Rows(2).Item(4).ToString) = 0 Or Val(d.Rows(2).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
-                        kol = Form_sanad_ha1a.KolByR(d.Rows(2).Item(5).ToString)
+                    If Val(dt_pish_farz.Rows(2).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(dt_pish_farz.Rows(2).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(dt_pish_farz.Rows(2).Item(2).ToString) = 0 Or Val(dt_pish_farz.Rows(2).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(dt_pish_farz.Rows(2).Item(3).ToString) = 0 Or Val(dt_pish_farz.Rows(2).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(dt_pish_farz.Rows(2).Item(4).ToString) = 0 Or Val(dt_pish_farz.Rows(2).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
+                        kol = Form_sanad_ha1a.KolByR(dt_pish_farz.Rows(2).Item(5).ToString)
                         nameb = DataGridView1.Rows(i2).Cells(3).Value.ToString.Trim
                         talb = DataGridView1.Rows(i2).Cells(4).Value.ToString
                         k = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i2).Cells(9).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i2).Cells(10).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i2).Cells(15).Value.ToString) & "' and      salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -231,14 +231,14 @@ Partial Public Class Form_sanad_ha1Del
 
                 ' Payee and contact details come from the cheque record. It is keyed by column 17
                 ' and by this voucher number.
-                b = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres  from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i2).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-                If b.Rows.Count > 0 Then
-                    s = b.Rows(0).Item(0).ToString
+                dt_darvagh = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres  from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i2).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+                If dt_darvagh.Rows.Count > 0 Then
+                    darvagh = dt_darvagh.Rows(0).Item(0).ToString
                     ' The phone number is appended to the address only when it is not blank.
-                    If Trim(b.Rows(0).Item(1).ToString) = "" Then
-                        adres = Trim(b.Rows(0).Item(2).ToString)
+                    If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
+                        adres = Trim(dt_darvagh.Rows(0).Item(2).ToString)
                     Else
-                        adres = Trim(b.Rows(0).Item(2).ToString) & " - تلفن : " & Trim(b.Rows(0).Item(1).ToString)
+                        adres = Trim(dt_darvagh.Rows(0).Item(2).ToString) & " - تلفن : " & Trim(dt_darvagh.Rows(0).Item(1).ToString)
 
                     End If
 
@@ -325,7 +325,7 @@ Partial Public Class Form_sanad_ha1Del
 
         crystalrep.SetParameterValue("MabBas", tall.ToString("N0"))
         crystalrep.SetParameterValue("BaBat", kol)
-        crystalrep.SetParameterValue("DarVagh", s.Trim)
+        crystalrep.SetParameterValue("DarVagh", darvagh.Trim)
         crystalrep.SetParameterValue("Address", adres)
         crystalrep.SetParameterValue("sharh", nameb)
 
