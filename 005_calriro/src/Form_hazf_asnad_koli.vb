@@ -69,9 +69,9 @@ Public Class Form_hazf_asnad_koli
             Dim styleDate As New DataGridViewCellStyle()
             styleDate.Alignment = DataGridViewContentAlignment.BottomRight
 
-            Dim a As New DataGridViewCellStyle
-            a.BackColor = Color.WhiteSmoke
-            Me.DataGridView1.AlternatingRowsDefaultCellStyle = a
+            Dim styleAlt As New DataGridViewCellStyle
+            styleAlt.BackColor = Color.WhiteSmoke
+            Me.DataGridView1.AlternatingRowsDefaultCellStyle = styleAlt
             DataGridView1.DataSource = Nothing
             Dim dadapteranbar As New SqlClient.SqlDataAdapter
             Dim dsanbar As New DataSet
