@@ -53,15 +53,15 @@ Public Class Frm_Restore
             ShowMessage(1, "نرم افزار فوق توسط کاربر " & nk & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         Else
-            Dim a As String
+            Dim sql_backup As String
             Dim sc, cc As SqlClient.SqlCommand
             ' Safety backup of the live database before anything is restored. The Mid calls read
             ' date_roze at fixed positions 1-4, 6-7 and 9-10. The time parts are joined with
             ' backticks. Single quotes are doubled so the path stays one T-SQL literal.
-            a = "Backup Database " & set_data.DatabaseName & " to Disk='" & Replace(patch, "'", "''") & "RestorBakup_" & set_data.DatabaseName & "_" & _
+            sql_backup = "Backup Database " & set_data.DatabaseName & " to Disk='" & Replace(patch, "'", "''") & "RestorBakup_" & set_data.DatabaseName & "_" & _
             Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & _
             Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
-            cc = New SqlClient.SqlCommand(a, Fensaro.set_data.con)
+            cc = New SqlClient.SqlCommand(sql_backup, Fensaro.set_data.con)
             cc.ExecuteNonQuery()
             objDbfunctions.FunQry_sys("CREATE DATABASE [FENSAROAllBak]  CONTAINMENT = NONE  ON  PRIMARY" & _
                          " ( NAME = N'FENSAROAllBak', FILENAME = N'" & Replace(patch, "'", "''") & "FENSAROAllBak.mdf" & "' , SIZE = 5120KB , FILEGROWTH = 1024KB ) LOG ON ( NAME = N'FENSAROAllBak_log', FILENAME = N'" & Replace(patch, "'", "''") & "FENSAROAllBak_log.ldf" & "' , SIZE = 1024KB , FILEGROWTH = 10%)", ClsFunction.DataType.DataTable)
