@@ -121,31 +121,31 @@ Partial Public Class Form_Tarif_Deh
         ' The details load only when all five codes are filled. Any blank code clears the detail
         ' fields instead.
         If Trim(TextBox1.Text) <> "" And Trim(TextBox3.Text) <> "" And Trim(TextBox5.Text) <> "" And Trim(TextBox7.Text) <> "" And Trim(TextBox9.Text) <> "" Then
-            Dim q As New DataTable
+            Dim dt_deh As New DataTable
             ' Only rows with sabt='1' are loaded. Quotes in each code are doubled so the value
             ' stays inside its SQL literal. If several rows match, only the first is shown.
-            q = objDbfunctions.FunQry(" select name_dy,code_posty,tel,fax,adress,arm,codeing_p,Daraje,Groh,Jamiyat, Kanevar, Bostan, AtashNeshani, GameZobale, HamleZpbale, GolzarShohada, Aramestan, Gasalkhane,Email from show_dehyari where code_a='" & Replace(Trim(TextBox1.Text), "'", "''") & "'  and code_sh='" & Replace(Trim(TextBox3.Text), "'", "''") & "' and code_b='" & Replace(Trim(TextBox5.Text), "'", "''") & "' and code_da='" & Replace(Trim(TextBox7.Text), "'", "''") & "' and code_dy='" & Replace(Trim(TextBox9.Text), "'", "''") & "' and sabt='1'", ClsFunction.DataType.DataTable)
-            If q.Rows.Count > 0 Then
-                TextBox10.Text = Trim(q.Rows(0)(0).ToString)
-                TextBox11.Text = Trim(q.Rows(0)(1).ToString)
-                TextBox12.Text = Trim(q.Rows(0)(2).ToString)
-                TextBox13.Text = Trim(q.Rows(0)(3).ToString)
-                TextBox14.Text = Trim(q.Rows(0)(4).ToString)
-                Jamiyat.Text = Trim(q.Rows(0)("Jamiyat").ToString)
-                Kanevar.Text = Trim(q.Rows(0)("Kanevar").ToString)
-                Bostan.Checked = CBool(q.Rows(0)("Bostan"))
-                AtashNeshani.Checked = CBool(q.Rows(0)("AtashNeshani"))
-                GameZobale.Checked = CBool(q.Rows(0)("GameZobale"))
-                HamleZpbale.Checked = CBool(q.Rows(0)("HamleZpbale"))
-                GolzarShohada.Checked = CBool(q.Rows(0)("GolzarShohada"))
-                Aramestan.Checked = CBool(q.Rows(0)("Aramestan"))
-                Gasalkhane.Checked = CBool(q.Rows(0)("Gasalkhane"))
+            dt_deh = objDbfunctions.FunQry(" select name_dy,code_posty,tel,fax,adress,arm,codeing_p,Daraje,Groh,Jamiyat, Kanevar, Bostan, AtashNeshani, GameZobale, HamleZpbale, GolzarShohada, Aramestan, Gasalkhane,Email from show_dehyari where code_a='" & Replace(Trim(TextBox1.Text), "'", "''") & "'  and code_sh='" & Replace(Trim(TextBox3.Text), "'", "''") & "' and code_b='" & Replace(Trim(TextBox5.Text), "'", "''") & "' and code_da='" & Replace(Trim(TextBox7.Text), "'", "''") & "' and code_dy='" & Replace(Trim(TextBox9.Text), "'", "''") & "' and sabt='1'", ClsFunction.DataType.DataTable)
+            If dt_deh.Rows.Count > 0 Then
+                TextBox10.Text = Trim(dt_deh.Rows(0)(0).ToString)
+                TextBox11.Text = Trim(dt_deh.Rows(0)(1).ToString)
+                TextBox12.Text = Trim(dt_deh.Rows(0)(2).ToString)
+                TextBox13.Text = Trim(dt_deh.Rows(0)(3).ToString)
+                TextBox14.Text = Trim(dt_deh.Rows(0)(4).ToString)
+                Jamiyat.Text = Trim(dt_deh.Rows(0)("Jamiyat").ToString)
+                Kanevar.Text = Trim(dt_deh.Rows(0)("Kanevar").ToString)
+                Bostan.Checked = CBool(dt_deh.Rows(0)("Bostan"))
+                AtashNeshani.Checked = CBool(dt_deh.Rows(0)("AtashNeshani"))
+                GameZobale.Checked = CBool(dt_deh.Rows(0)("GameZobale"))
+                HamleZpbale.Checked = CBool(dt_deh.Rows(0)("HamleZpbale"))
+                GolzarShohada.Checked = CBool(dt_deh.Rows(0)("GolzarShohada"))
+                Aramestan.Checked = CBool(dt_deh.Rows(0)("Aramestan"))
+                Gasalkhane.Checked = CBool(dt_deh.Rows(0)("Gasalkhane"))
 
                 Try
                     Dim bytearray() As Byte
                     ' Column 5 is arm. If it is not a byte array, the cast throws and the picture
                     ' is cleared.
-                    bytearray = CType(q.Rows(0)(5), Byte())
+                    bytearray = CType(dt_deh.Rows(0)(5), Byte())
                     Dim mstream As New System.IO.MemoryStream(bytearray)
 
                     With PictureBox1
@@ -155,14 +155,14 @@ Partial Public Class Form_Tarif_Deh
                 Catch ex As Exception
                     PictureBox1.Image = Nothing
                 End Try
-                CheckBox1.Checked = CBool(q.Rows(0)(6))
+                CheckBox1.Checked = CBool(dt_deh.Rows(0)(6))
                 ' Daraje is stored starting at 1, but the list index starts at 0. For example,
                 ' Daraje 3 selects index 2. An empty value gives Val 0, so the index is -1 and
                 ' nothing is selected.
-                ComboBox1.SelectedIndex = CInt(Val(q.Rows(0)(7).ToString) - 1)
+                ComboBox1.SelectedIndex = CInt(Val(dt_deh.Rows(0)(7).ToString) - 1)
                 ' Groh is used directly as the index, unlike Daraje.
-                ComboBox2.SelectedIndex = CInt(Val(q.Rows(0)("Groh").ToString))
-                Email.Text = Trim(q.Rows(0)("Email").ToString)
+                ComboBox2.SelectedIndex = CInt(Val(dt_deh.Rows(0)("Groh").ToString))
+                Email.Text = Trim(dt_deh.Rows(0)("Email").ToString)
 
 
             Else
