@@ -61,7 +61,7 @@ Public Class ClsFunction
     End Function
 
     ''' <summary>A query on the accounting database (signatories in amzakonadegan).</summary>
-    Function FunQryَAsli(ByVal StrQuary As String, Optional ByVal ObjResult As DataType = DataType.DataTable) As Object
+    Function FunQryAsli(ByVal StrQuary As String, Optional ByVal ObjResult As DataType = DataType.DataTable) As Object
         Return Run(StrQuary, ObjResult, Fensaro.set_data.con)
     End Function
 

@@ -187,23 +187,23 @@ Partial Public Class Form_DarkhastAsAnbar
         Dim t As String = TextBox2.Text.Replace("'", "''")
         ' Takes a signatory whose date_as to date_ta range covers the date. If several match, only
         ' the first row is used; if none match, the title and name stay empty.
-        dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             samat1 = Trim(dt1.Rows(0)(0).ToString)
             name1 = Trim(dt1.Rows(0)(1).ToString)
         End If
-        dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             samat2 = Trim(dt1.Rows(0)(0).ToString)
             name2 = Trim(dt1.Rows(0)(1).ToString)
         End If
-        dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             samat3 = Trim(dt1.Rows(0)(0).ToString)
             name3 = Trim(dt1.Rows(0)(1).ToString)
         End If
 
-        dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             name4 = Trim(dt1.Rows(0)(1).ToString)
         End If
@@ -264,23 +264,23 @@ Partial Public Class Form_DarkhastAsAnbar
             Dim dt1 As New DataTable
 
             Dim t As String = TextBox2.Text.Replace("'", "''")
-            dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
                 samat1 = Trim(dt1.Rows(0)(0).ToString)
                 name1 = Trim(dt1.Rows(0)(1).ToString)
             End If
-            dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
                 samat2 = Trim(dt1.Rows(0)(0).ToString)
                 name2 = Trim(dt1.Rows(0)(1).ToString)
             End If
-            dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
                 samat3 = Trim(dt1.Rows(0)(0).ToString)
                 name3 = Trim(dt1.Rows(0)(1).ToString)
             End If
 
-            dt1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & t & "' and date_ta>='" & t & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
                 name4 = Trim(dt1.Rows(0)(1).ToString)
             End If

@@ -195,7 +195,7 @@ Partial Public Class Form_DarkhastAsAnbar
         ' A signatory row counts when the request date falls in its date_as to date_ta range. The
         ' dates are compared as text, so the order holds only while both sides share the same
         ' fixed-width form. Only the first row is used; with no row the slot prints blank.
-        dt = CType(objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'انباردار' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = CType(objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'انباردار' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
 
         If dt.Rows.Count > 0 Then
             samatanbardar = Trim(dt.Rows(0).Item(0).ToString())
@@ -203,13 +203,13 @@ Partial Public Class Form_DarkhastAsAnbar
         End If
         ' In this layout the second query fills slot 2 and the role N'سوم' fills slot 3. The same
         ' holds in the other print path, though the variable names are swapped there.
-        dt = CType(objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'دوم' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = CType(objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'دوم' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
 
         If dt.Rows.Count > 0 Then
             samattahvil = Trim(dt.Rows(0).Item(0).ToString())
             nametahvil = Trim(dt.Rows(0).Item(1).ToString())
         End If
-        dt = CType(objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'سوم' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = CType(objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'سوم' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
 
         If dt.Rows.Count > 0 Then
             samatbazras = Trim(dt.Rows(0).Item(0).ToString())
@@ -286,19 +286,19 @@ Partial Public Class Form_DarkhastAsAnbar
         report.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
 
         tarikh1 = Replace(TextBox2.Text, "'", "''")
-        dt = CType(objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'انباردار' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = CType(objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'انباردار' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
 
         If dt.Rows.Count > 0 Then
             samatanbardar = Trim(dt.Rows(0).Item(0).ToString())
             nameanbardar = Trim(dt.Rows(0).Item(1).ToString())
         End If
-        dt = CType(objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'تدارکات' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = CType(objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'تدارکات' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
 
         If dt.Rows.Count > 0 Then
             samatbazras = Trim(dt.Rows(0).Item(0).ToString())
             namebazras = Trim(dt.Rows(0).Item(1).ToString())
         End If
-        dt = CType(objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'سوم' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = CType(objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<=" & "'" & tarikh1 & "'" & " and date_ta>=" & "'" & tarikh1 & "'" & " and amzakonade=N'سوم' " & " and code_a=" & "'" & 0 & "'" & " " & " and code_sh=" & "'" & 0 & "'" & " and code_b=" & "'" & 0 & "'" & " and code_da=" & "'" & 0 & "'" & " and code_dy=" & "'" & 0 & "'" & "  ", ClsFunction.DataType.DataTable), DataTable)
 
         If dt.Rows.Count > 0 Then
             samattahvil = Trim(dt.Rows(0).Item(0).ToString())

@@ -63,7 +63,7 @@ Partial Public Class Form_DarkhastKar1
         ' Finds the signatory whose date_as..date_ta range contains the request date, compared as
         ' the text in TextBox2. Only the first row is used, and if none matches the name and title
         ' print blank.
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'انباردار' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'انباردار' " & _
                                         " and code_a='0' " & _
                                         " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -71,7 +71,7 @@ Partial Public Class Form_DarkhastKar1
             samatanbardar = Trim(DT.Rows(0).Item(0).ToString())
             nameanbardar = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'دوم' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'دوم' " & _
                    " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -79,7 +79,7 @@ Partial Public Class Form_DarkhastKar1
             samatdoum = Trim(DT.Rows(0).Item(0).ToString())
             namedoum = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'سوم' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'سوم' " & _
                    " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -138,7 +138,7 @@ Partial Public Class Form_DarkhastKar1
         rpt.SetParameterValue("TadadAshar", TadadAshar)
         rpt.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
         Date1 = Replace(Me.TextBox2.Text, "'", "''")
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'انباردار' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'انباردار' " & _
                                         " and code_a='0' " & _
                                         " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -146,7 +146,7 @@ Partial Public Class Form_DarkhastKar1
             samatanbardar = Trim(DT.Rows(0).Item(0).ToString())
             nameanbardar = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'دوم' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'دوم' " & _
                     " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -154,7 +154,7 @@ Partial Public Class Form_DarkhastKar1
             samatdoom = Trim(DT.Rows(0).Item(0).ToString())
             nameDoom = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'تدارکات' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'تدارکات' " & _
                     " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -231,7 +231,7 @@ Partial Public Class Form_DarkhastKar1
         rpt.SetParameterValue("TadadAshar", TadadAshar)
         rpt.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
         Date1 = Replace(Me.TextBox2.Text, "'", "''")
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'انباردار' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'انباردار' " & _
                                        " and code_a='0' " & _
                                        " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                         " ", ClsFunction.DataType.DataTable)
@@ -239,7 +239,7 @@ Partial Public Class Form_DarkhastKar1
             samatanbardar = Trim(DT.Rows(0).Item(0).ToString())
             nameanbardar = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'تدارکات' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'تدارکات' " & _
                    " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
@@ -247,7 +247,7 @@ Partial Public Class Form_DarkhastKar1
             samattadarokat = Trim(DT.Rows(0).Item(0).ToString())
             nametadarokat = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'سوم' " & _
+        DT = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'سوم' " & _
                    " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)

@@ -80,13 +80,13 @@ Partial Public Class Form_DarkhastKharid1
             Dim tb As New DataTable
             ' Only the first matching row is used, and only its name column. If nothing matches,
             ' the name stays empty.
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "انباردار" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "انباردار" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t33 = Trim(tb.Rows(0).Item(1).ToString)
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "دوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "دوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t11 = Trim(tb.Rows(0).Item(1).ToString)
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "سوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "سوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t44 = Trim(tb.Rows(0).Item(1).ToString)
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "کارپرداز" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "کارپرداز" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t22 = Trim(tb.Rows(0).Item(1).ToString)
 
             ' Each signatory parameter has its own Try, so a layout missing one still receives the
@@ -180,13 +180,13 @@ Partial Public Class Form_DarkhastKharid1
             Dim t33 As String = ""
             Dim tmp_date As String = t2.Text.Replace("'", "''")
             Dim tb As New DataTable
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "انباردار" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "انباردار" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t33 = Trim(tb.Rows(0).Item(1).ToString)
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "دوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "دوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t11 = Trim(tb.Rows(0).Item(1).ToString)
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "سوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "سوم" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t44 = Trim(tb.Rows(0).Item(1).ToString)
-            tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "کارپرداز" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tmp_date & "' and date_ta>='" & tmp_date & "' and amzakonade=N'" & "کارپرداز" & "'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then t22 = Trim(tb.Rows(0).Item(1).ToString)
 
             Try

@@ -54,17 +54,17 @@ Partial Public Class Form_DarkhastKharid1
             ' This finds a storekeeper whose validity range covers the request date. Only the
             ' first matching row is used. If no row matches, the title and name stay empty on the
             ' voucher.
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem1 = Trim(tbl.Rows(0).Item(0).ToString)
                 name1 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem2 = Trim(tbl.Rows(0).Item(0).ToString)
                 name2 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem3 = Trim(tbl.Rows(0).Item(0).ToString)
                 name3 = Trim(tbl.Rows(0).Item(1).ToString)
@@ -105,17 +105,17 @@ Partial Public Class Form_DarkhastKharid1
             Dim tarikh As String
 
             tarikh = Replace(Me.t2.Text, "'", "''")
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem1 = Trim(tbl.Rows(0).Item(0).ToString)
                 name1 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem2 = Trim(tbl.Rows(0).Item(0).ToString)
                 name2 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem3 = Trim(tbl.Rows(0).Item(0).ToString)
                 name3 = Trim(tbl.Rows(0).Item(1).ToString)

@@ -213,22 +213,22 @@ Partial Public Class Form_DarkhastKharid2
             Dim dtr As DataTable = New DataTable()
             ' Finds the signer whose date_as to date_ta range contains the request date. There is
             ' no ORDER BY, so if several rows match, which one comes first is not fixed.
-            dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dtr.Rows.Count > 0 Then
                 ' Column 1 is name; semat is not read.
                 anbardar = Trim(dtr.Rows(0)(1).ToString)
             End If
             ' The role keys map to parameters: 'دوم' goes to masolmali and 'سوم' goes to shahrdar.
-            dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dtr.Rows.Count > 0 Then
                 masolmali = Trim(dtr.Rows(0)(1).ToString)
             End If
 
-            dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dtr.Rows.Count > 0 Then
                 shahrdar = Trim(dtr.Rows(0)(1).ToString)
             End If
-            dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If dtr.Rows.Count > 0 Then
                 karpardaz = Trim(dtr.Rows(0)(1).ToString)
             End If
@@ -321,20 +321,20 @@ Partial Public Class Form_DarkhastKharid2
                 Dim da As String = ""
                 da = t2.Text.Replace("'", "''")
                 Dim dtr As DataTable = New DataTable()
-                dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+                dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
                 If dtr.Rows.Count > 0 Then
                     anbardar = Trim(dtr.Rows(0)(1).ToString)
                 End If
-                dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+                dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
                 If dtr.Rows.Count > 0 Then
                     masolmali = Trim(dtr.Rows(0)(1).ToString)
                 End If
 
-                dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+                dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
                 If dtr.Rows.Count > 0 Then
                     shahrdar = Trim(dtr.Rows(0)(1).ToString)
                 End If
-                dtr = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+                dtr = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & da & "' and date_ta>='" & da & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
                 If dtr.Rows.Count > 0 Then
                     karpardaz = Trim(dtr.Rows(0)(1).ToString)
                 End If

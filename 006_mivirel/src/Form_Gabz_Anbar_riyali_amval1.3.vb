@@ -282,7 +282,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
 
         ' A signatory is picked when the receipt date falls within date_as to date_ta. If periods
         ' overlap, only the first returned row is used; if none match, the slot stays blank.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                        "' and amzakonade=N'انباردار' " +
                         " and code_a='0' " +
                         " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -290,7 +290,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
         If dt.Rows.Count > 0 Then
             sa1 = Trim(dt.Rows(0).Item(0).ToString) : n1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                        "' and amzakonade=N'دوم' " +
                         " and code_a='0' " +
                         " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -298,7 +298,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
         If dt.Rows.Count > 0 Then
             sa2 = Trim(dt.Rows(0).Item(0).ToString) : n2 = Trim(dt.Rows(0).Item(1).ToString)
         End If
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                        "' and amzakonade=N'سوم' " +
                         " and code_a='0' " +
                         " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -308,7 +308,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
         End If
 
         ' This role fills only name4; its semat is not printed.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                        "' and amzakonade=N'کارپرداز' " +
                         " and code_a='0' " +
                         " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -395,7 +395,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
 
             ' This report orders the slots differently: کارپرداز first, انباردار second, سوم
             ' third. The کارپرداز row is read again for name4.
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                            "' and amzakonade=N'کارپرداز' " +
                             " and code_a='0' " +
                             " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -403,7 +403,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             If dt.Rows.Count > 0 Then
                 sa1 = Trim(dt.Rows(0).Item(0).ToString) : n1 = Trim(dt.Rows(0).Item(1).ToString)
             End If
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                            "' and amzakonade=N'انباردار' " +
                             " and code_a='0' " +
                             " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -411,7 +411,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             If dt.Rows.Count > 0 Then
                 sa2 = Trim(dt.Rows(0).Item(0).ToString) : n2 = Trim(dt.Rows(0).Item(1).ToString)
             End If
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                            "' and amzakonade=N'سوم' " +
                             " and code_a='0' " +
                             " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +
@@ -420,7 +420,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
                 sa3 = Trim(dt.Rows(0).Item(0).ToString) : n3 = Trim(dt.Rows(0).Item(1).ToString)
             End If
 
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + da + "' and date_ta>='" + da +
                                            "' and amzakonade=N'کارپرداز' " +
                             " and code_a='0' " +
                             " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " +

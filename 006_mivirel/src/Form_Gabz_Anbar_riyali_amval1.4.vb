@@ -80,25 +80,25 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
                 ' matching row is used. With no match, the title and name stay empty strings in
                 ' the report.
                 cmdtext = "select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار' " & " and code_a='" & "0" & "' " & " and code_sh='" & "0" & "' and code_b='" & "0" & "' and code_da='" & "0" & "' and code_dy='0'  "
-                dt = modPublic.objDbfunctions.FunQryَAsli(cmdtext, ClsFunction.DataType.DataTable)
+                dt = modPublic.objDbfunctions.FunQryAsli(cmdtext, ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     amzakonade1 = Trim(dt.Rows.Item(0).Item(0).ToString())
                     name1 = Trim(dt.Rows.Item(0).Item(1).ToString())
                 End If
                 cmdtext = "select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم' " & " and code_a='" & "0" & "' " & " and code_sh='" & "0" & "' and code_b='" & "0" & "' and code_da='" & "0" & "' and code_dy='0'  "
-                dt = modPublic.objDbfunctions.FunQryَAsli(cmdtext, ClsFunction.DataType.DataTable)
+                dt = modPublic.objDbfunctions.FunQryAsli(cmdtext, ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     amzakonade2 = Trim(dt.Rows.Item(0).Item(0).ToString())
                     name2 = Trim(dt.Rows.Item(0).Item(1).ToString())
                 End If
                 cmdtext = "select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم' " & " and code_a='" & "0" & "' " & " and code_sh='" & "0" & "' and code_b='" & "0" & "' and code_da='" & "0" & "' and code_dy='0'  "
-                dt = modPublic.objDbfunctions.FunQryَAsli(cmdtext, ClsFunction.DataType.DataTable)
+                dt = modPublic.objDbfunctions.FunQryAsli(cmdtext, ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     amzakonade3 = Trim(dt.Rows.Item(0).Item(0).ToString())
                     name3 = Trim(dt.Rows.Item(0).Item(1).ToString())
                 End If
                 cmdtext = "select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'کارپرداز' " & " and code_a='" & "0" & "' " & " and code_sh='" & "0" & "' and code_b='" & "0" & "' and code_da='" & "0" & "' and code_dy='0'  "
-                dt = modPublic.objDbfunctions.FunQryَAsli(cmdtext, ClsFunction.DataType.DataTable)
+                dt = modPublic.objDbfunctions.FunQryAsli(cmdtext, ClsFunction.DataType.DataTable)
                 ' For this role only the name (column 1) is read, and no title is passed.
                 If dt.Rows.Count > 0 Then name4 = Trim(dt.Rows.Item(0).Item(1).ToString())
 

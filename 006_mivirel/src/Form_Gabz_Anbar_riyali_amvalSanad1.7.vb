@@ -333,26 +333,26 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         ' Each lookup takes the first signatory of one role whose date_as..date_ta range covers
         ' the document date and whose code columns are all '0'. With no match, the name and title
         ' stay empty.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat1 = Trim(dt.Rows(0).Item(0).ToString)
             name1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat2 = Trim(dt.Rows(0).Item(0).ToString)
             name2 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat3 = Trim(dt.Rows(0).Item(0).ToString)
             name3 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
         ' Only the name is read for this role; the report gets no title for it.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & aztar & "' and date_ta>='" & aztar & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
 
             name4 = Trim(dt.Rows(0).Item(1).ToString)

@@ -112,7 +112,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
             Dim naghsh() As String = {"انباردار", "دوم", "سوم", "کارپرداز"}
             For n As Integer = 0 To naghsh.Length - 1
                 Dim semat As String = "", name As String = ""
-                Dim dt As DataTable = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'" & naghsh(n) & "' and code_a='0' and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+                Dim dt As DataTable = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'" & naghsh(n) & "' and code_a='0' and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
                 If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                     semat = Trim(dt.Rows(0)(0).ToString)
                     name = Trim(dt.Rows(0)(1).ToString)

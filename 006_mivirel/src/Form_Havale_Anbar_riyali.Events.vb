@@ -22,7 +22,7 @@ Partial Public Class Form_Havale_Anbar_riyali
         report.SetDataSource(dt)
         report.SetParameterValue("TadadAshar", TadadAshar)
         report.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
-        ' The signatories of the issue's date, from the company database as FunQryَAsli reads them.
+        ' The signatories of the issue's date, from the company database as FunQryAsli reads them.
         Dim cmd As New SqlCommand("select semat,name from amzakonadegan where date_as<=@date and date_ta>=@date and amzakonade=@amzakonade and code_a='0' and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'", Fensaro.set_data.con)
         cmd.Parameters.AddWithValue("@date", TextBox2.Text)
         cmd.Parameters.Add("@amzakonade", SqlDbType.NVarChar, 50)

@@ -293,21 +293,21 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
 
         ' The dates are compared as text. This gives the right order only when all stored dates
         ' and TextBox2 share one fixed-width format.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat1 = Trim(dt.Rows(0).Item(0).ToString)
 
             name1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
 
             samat2 = Trim(dt.Rows(0).Item(0).ToString)
             name2 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat3 = Trim(dt.Rows(0).Item(0).ToString)
             name3 = Trim(dt.Rows(0).Item(1).ToString)

@@ -56,19 +56,19 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Dim tarikh As String = Replace(TextBox2.Text, "'", "''")
 
 
-        tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار' " & " and code_a='0' " & " and code_sh='0'" & " and code_b='0'" & " and code_da='0'" & " and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار' " & " and code_a='0' " & " and code_sh='0'" & " and code_b='0'" & " and code_da='0'" & " and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tb.Rows.Count > 0 Then
             sematanbardar = Trim(tb.Rows(0)(0).ToString)
             nameanbardar = Trim(tb.Rows(0)(1).ToString)
         End If
 
-        tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم' " & " and code_a='0' " & " and code_sh='0'" & " and code_b='0'" & " and code_da='0'" & " and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم' " & " and code_a='0' " & " and code_sh='0'" & " and code_b='0'" & " and code_da='0'" & " and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tb.Rows.Count > 0 Then
             sematnazer = Trim(tb.Rows(0)(0).ToString)
             namenazer = Trim(tb.Rows(0)(1).ToString)
         End If
 
-        tb = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم' " & " and code_a='0' " & " and code_sh='0'" & " and code_b='0'" & " and code_da='0'" & " and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tb = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم' " & " and code_a='0' " & " and code_sh='0'" & " and code_b='0'" & " and code_da='0'" & " and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tb.Rows.Count > 0 Then
             sematmonajem = Trim(tb.Rows(0)(0).ToString)
             namemonajem = Trim(tb.Rows(0)(1).ToString)

@@ -69,17 +69,17 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Dim tarikh As String = Replace(TextBox2.Text, "'", "''")
         ' This finds the signer whose term from date_as to date_ta covers the voucher date. Only
         ' the first match is used, and with no match the name and title stay blank.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat1 = Trim(dt.Rows(0).Item(0).ToString)
             name1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat2 = Trim(dt.Rows(0).Item(0).ToString)
             name2 = Trim(dt.Rows(0).Item(1).ToString)
         End If
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat3 = Trim(dt.Rows(0).Item(0).ToString)
             name3 = Trim(dt.Rows(0).Item(1).ToString)

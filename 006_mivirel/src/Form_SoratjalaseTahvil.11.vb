@@ -247,14 +247,14 @@ Partial Public Class Form_SoratjalaseTahvil
         Dim Date1 As String = Replace(TextBox2.Text, "'", "''")
         ' Picks the signatory whose validity range covers the document date. Only the first row is
         ' used; with no match, the title and name stay empty.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count > 0 Then
             s1 = Trim(dt.Rows(0).Item(0).ToString)
             n1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count > 0 Then
             s2 = Trim(dt.Rows(0).Item(0).ToString)
@@ -262,7 +262,7 @@ Partial Public Class Form_SoratjalaseTahvil
         End If
 
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count > 0 Then
             s3 = Trim(dt.Rows(0).Item(0).ToString)
@@ -270,7 +270,7 @@ Partial Public Class Form_SoratjalaseTahvil
         End If
 
         ' For this role only the name is read; no title is passed to the report.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count > 0 Then
             n4 = Trim(dt.Rows(0).Item(1).ToString)
@@ -359,14 +359,14 @@ Partial Public Class Form_SoratjalaseTahvil
             Dim n4 As String = ""
             Dim dt As New DataTable
             Dim Date1 As String = Replace(TextBox2.Text, "'", "''")
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 s1 = Trim(dt.Rows(0).Item(0).ToString)
                 n1 = Trim(dt.Rows(0).Item(1).ToString)
             End If
 
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 s2 = Trim(dt.Rows(0).Item(0).ToString)
@@ -374,14 +374,14 @@ Partial Public Class Form_SoratjalaseTahvil
             End If
 
 
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 s3 = Trim(dt.Rows(0).Item(0).ToString)
                 n3 = Trim(dt.Rows(0).Item(1).ToString)
             End If
 
-            dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & Date1 & "' and date_ta>='" & Date1 & "' and amzakonade=N'کارپرداز'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 n4 = Trim(dt.Rows(0).Item(1).ToString)

@@ -22,7 +22,7 @@ Public Class Form_entakhab_hasab_vabaste11
     End Sub
 
     Private Sub Form_entakhab_hasab_vabaste11_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        DataGridView1.DataSource = objDbfunctions.FunQryَAsli("select code_v,name_m,code_groh,code_zirgroh from ertabat_zirgroh_vabaste_show where ertabat > 0 and salmali=" & Val(set_data.id_salmali) & " " & shart & " order by code_groh,code_zirgroh", ClsFunction.DataType.DataTable)
+        DataGridView1.DataSource = objDbfunctions.FunQryAsli("select code_v,name_m,code_groh,code_zirgroh from ertabat_zirgroh_vabaste_show where ertabat > 0 and salmali=" & Val(set_data.id_salmali) & " " & shart & " order by code_groh,code_zirgroh", ClsFunction.DataType.DataTable)
     End Sub
 
     Private Sub entekhab()

@@ -139,22 +139,22 @@ Partial Public Class Form_gozarsh_amval
         End If
         ' This takes a signatory only if their term covers the whole fiscal year. Only the first
         ' matching row is used.
-        tbl1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl1.Rows.Count > 0 Then
             samat1 = Trim(tbl1.Rows(0)(0).ToString)
             name1 = Trim(tbl1.Rows(0)(1).ToString)
         End If
-        tbl1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl1.Rows.Count > 0 Then
             samat2 = Trim(tbl1.Rows(0)(0).ToString)
             name2 = Trim(tbl1.Rows(0)(1).ToString)
         End If
-        tbl1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl1.Rows.Count > 0 Then
             samat3 = Trim(tbl1.Rows(0)(0).ToString)
             name3 = Trim(tbl1.Rows(0)(1).ToString)
         End If
-        tbl1 = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & DateAs & "' and date_ta>='" & DateTah & "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl1.Rows.Count > 0 Then
             samat4 = Trim(tbl1.Rows(0)(0).ToString)
             name4 = Trim(tbl1.Rows(0)(1).ToString)

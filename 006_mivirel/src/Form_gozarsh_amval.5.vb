@@ -163,28 +163,28 @@ Partial Public Class Form_gozarsh_amval
         Dim tbl As New DataTable
         ' Signatories are looked up by role for the current date, with every scope code '0'. Only
         ' the first matching row is used, and a missing role leaves its name and title empty.
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If tbl.Rows.Count > 0 Then
             semat2 = Trim(tbl.Rows(0)(0).ToString)
             name2 = Trim(tbl.Rows(0)(1).ToString)
         End If
 
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If tbl.Rows.Count > 0 Then
             semat3 = Trim(tbl.Rows(0)(0).ToString)
             name3 = Trim(tbl.Rows(0)(1).ToString)
         End If
 
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If tbl.Rows.Count > 0 Then
             sellvl3 = Trim(tbl.Rows(0)(0).ToString)
             sellvl4 = Trim(tbl.Rows(0)(1).ToString)
         End If
 
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'جمعدار اموال'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & datee & "' and date_ta>='" & datee & "' and amzakonade=N'جمعدار اموال'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
 
         If tbl.Rows.Count > 0 Then
             sellvl1 = Trim(tbl.Rows(0)(0).ToString)

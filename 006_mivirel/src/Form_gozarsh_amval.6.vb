@@ -149,25 +149,25 @@ Partial Public Class Form_gozarsh_amval
 
         ' Each lookup takes the first signatory whose date_as to date_ta span covers today's date
         ' and whose code_* columns are all '0'. If no row is found, the strings stay empty.
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat1 = Trim(dt.Rows(0).Item(0).ToString)
             name1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat2 = Trim(dt.Rows(0).Item(0).ToString)
             name2 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat3 = Trim(dt.Rows(0).Item(0).ToString)
             name3 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'جمعدار اموال'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & date1 & "' and date_ta>='" & date1 & "' and amzakonade=N'جمعدار اموال'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             samat4 = Trim(dt.Rows(0).Item(0).ToString)
             name4 = Trim(dt.Rows(0).Item(1).ToString)

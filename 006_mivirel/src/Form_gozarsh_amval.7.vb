@@ -145,20 +145,20 @@ Partial Public Class Form_gozarsh_amval
         Dim tbl As New DataTable
         ' Only a signer whose date_as..date_ta span holds today counts; with several, the first
         ' row wins, and with none the fields stay empty.
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl.Rows.Count > 0 Then
             str30 = Trim(tbl.Rows(0)(0).ToString)
             str34 = Trim(tbl.Rows(0)(1).ToString)
         End If
 
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl.Rows.Count > 0 Then
             str31 = Trim(tbl.Rows(0)(0).ToString)
             str35 = Trim(tbl.Rows(0)(1).ToString)
         End If
 
 
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'چهارم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl.Rows.Count > 0 Then
             str32 = Trim(tbl.Rows(0)(0).ToString)
             str36 = Trim(tbl.Rows(0)(1).ToString)
@@ -166,7 +166,7 @@ Partial Public Class Form_gozarsh_amval
 
 
         ' This row feeds samat4 and name4 on the report.
-        tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'جمعدار اموال'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        tbl = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" + Replace(today, "'", "''") + "' and date_ta>='" + Replace(today, "'", "''") + "' and amzakonade=N'جمعدار اموال'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If tbl.Rows.Count > 0 Then
             str33 = Trim(tbl.Rows(0)(0).ToString)
             str37 = Trim(tbl.Rows(0)(1).ToString)
