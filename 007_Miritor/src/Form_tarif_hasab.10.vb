@@ -291,16 +291,16 @@ tekrari:
                 End If
             End If
             Dim s As Integer = 0
-            For s = 0 To dtُُSal.Rows.Count - 1
+            For s = 0 To dtSal.Rows.Count - 1
 
 
-                If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(s).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
+                If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(s).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
 
                     Dim comm0 As New SqlClient.SqlCommand
                     comm0.Connection = setcon()
 
                     comm0.CommandText = "insert into tafsili_hasab(salmali,code_g,code_k,code_m,code_t,name_t,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje,DateSabt)values(@salmali,@code_g,@code_k,@code_m,@code_t,@name_t,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje,@DateSabt)"
-                    comm0.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(s).Item(0).ToString))
+                    comm0.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(s).Item(0).ToString))
                     comm0.Parameters.AddWithValue("@code_g", code_g)
                     comm0.Parameters.AddWithValue("@code_k", code_k)
                     comm0.Parameters.AddWithValue("@code_m", code_m)
@@ -368,12 +368,12 @@ tekrari:
 
                 Dim dtab2 As New DataTable
                 objDbfunctions.FunQry("delete from moshakhasat_bank where   code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
-                For s1 = 0 To dtُُSal.Rows.Count - 1
-                    If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(s1).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
+                For s1 = 0 To dtSal.Rows.Count - 1
+                    If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(s1).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
                         Dim comm0 As New SqlClient.SqlCommand
                         comm0.Connection = setcon()
                         comm0.CommandText = "insert into moshakhasat_bank(salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek ,  code_a, code_sh, code_b, code_da, code_dy)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
-                        comm0.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(s1).Item(0).ToString))
+                        comm0.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(s1).Item(0).ToString))
                         comm0.Parameters.AddWithValue("@code_g", code_g)
                         comm0.Parameters.AddWithValue("@code_k", code_k)
                         comm0.Parameters.AddWithValue("@code_m", code_m)

@@ -12,7 +12,7 @@ Partial Public Class Form_tarif_hasab
     ''' <summary>
     ''' Every validation runs before the confirmation prompt, and each failure shows a message
     ''' and exits before anything is written. After Yes, the account is inserted for each
-    ''' qualifying dtُُSal row, or updated where the insert throws. The limit and the NoeEtebar
+    ''' qualifying dtSal row, or updated where the insert throws. The limit and the NoeEtebar
     ''' and NoeMasraf fields are then set for id_salmali only.
     ''' </summary>
     Private Sub sabt_mSh()
@@ -237,22 +237,22 @@ Partial Public Class Form_tarif_hasab
             ' insert itself stores the trimmed text.
             code_m = Val(TextBoxX1.Text)
             '-------------------------------
-            For i = 0 To dtُُSal.Rows.Count - 1
+            For i = 0 To dtSal.Rows.Count - 1
                 Try
                     If set_data.con.State = ConnectionState.Closed Then
                         set_data.con.Open()
                     End If
                 Catch ex As Exception
                 End Try
-                ' Column 0 of each dtُُSal row is the salmali written. For code_g 7 or 8 only
+                ' Column 0 of each dtSal row is the salmali written. For code_g 7 or 8 only
                 ' the row equal to id_salmali is written, and other groups get every row.
                 ' Under DatabaseName "FENSAROAll_BELROTRA" only rows whose value is above 10
                 ' qualify. And binds tighter than Or, so the grouping reads as shown.
-                If ((code_g = 7 Or code_g = 8) And id_salmali = Val(dtُُSal.Rows(i)(0).ToString) Or (code_g <> 7 And code_g <> 8)) And (DatabaseName <> "FENSAROAll_BELROTRA" Or (DatabaseName = "FENSAROAll_BELROTRA" And Val(dtُُSal.Rows(i)(0).ToString) > 10)) Then
+                If ((code_g = 7 Or code_g = 8) And id_salmali = Val(dtSal.Rows(i)(0).ToString) Or (code_g <> 7 And code_g <> 8)) And (DatabaseName <> "FENSAROAll_BELROTRA" Or (DatabaseName = "FENSAROAll_BELROTRA" And Val(dtSal.Rows(i)(0).ToString) > 10)) Then
                     Dim cmd As New SqlCommand
                     cmd.Connection = setcon()
                     cmd.CommandText = "insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,maheat_h,g_fahal,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,code_boje)values(@salmali,@code_g,@code_k,@code_m,@name_m,@maheat_h,@g_fahal,@code_h,@sharh,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje)"
-                    cmd.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i)(0).ToString))
+                    cmd.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i)(0).ToString))
                     cmd.Parameters.AddWithValue("@code_g", code_g)
                     cmd.Parameters.AddWithValue("@code_k", code_k)
                     cmd.Parameters.AddWithValue("@code_m", Trim(TextBoxX1.Text))
@@ -289,7 +289,7 @@ Partial Public Class Form_tarif_hasab
                         If (code_g = 7 Or code_g = 8) And (NoeMali <> 4 And NoeMali <> -1 And NoeMali <> 3) Then
                             ' Groups 7 and 8 under budget-code NoeMali also copy the
                             ' CheckBoxX7 state into boje.fahal for that salmali.
-                            cmd_up.CommandText = " update boje set fahal=@fahal where salmali='" & Val(dtُُSal.Rows(i)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                            cmd_up.CommandText = " update boje set fahal=@fahal where salmali='" & Val(dtSal.Rows(i)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                             cmd_up.CommandType = CommandType.Text
                             If CheckBoxX7.Checked = True Then
                                 cmd_up.Parameters.AddWithValue("@fahal", 1)
@@ -300,7 +300,7 @@ Partial Public Class Form_tarif_hasab
                         End If
                         ' cmd_up is reused here. When the boje update ran, its @fahal
                         ' parameter is still in the collection next to @g_fahal.
-                        cmd_up.CommandText = " update tafsili_hasab set g_fahal=@g_fahal where salmali='" & Val(dtُُSal.Rows(i)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                        cmd_up.CommandText = " update tafsili_hasab set g_fahal=@g_fahal where salmali='" & Val(dtSal.Rows(i)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                         cmd_up.CommandType = CommandType.Text
                         If CheckBoxX7.Checked = True Then
                             cmd_up.Parameters.AddWithValue("@g_fahal", 1)
@@ -315,7 +315,7 @@ Partial Public Class Form_tarif_hasab
                         ' This update matches code_m on Val(TextBoxX1.Text), while the other
                         ' statements use the trimmed text. For example, "0012" is sent as 12
                         ' here.
-                        cmd_up2.CommandText = " update moein_hasab set name_m=@name_m , maheat_h=@maheat_h,sharh=@sharh,g_fahal=@g_fahal,code_boje=@code_boje,code_h=@code_h  where salmali='" & Val(dtُُSal.Rows(i)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & Val(TextBoxX1.Text) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                        cmd_up2.CommandText = " update moein_hasab set name_m=@name_m , maheat_h=@maheat_h,sharh=@sharh,g_fahal=@g_fahal,code_boje=@code_boje,code_h=@code_h  where salmali='" & Val(dtSal.Rows(i)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & Val(TextBoxX1.Text) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                         cmd_up2.CommandType = CommandType.Text
                         cmd_up2.Parameters.AddWithValue("@name_m", Trim(TextBoxX2.Text).Replace("ي", "ی"))
                         cmd_up2.Parameters.AddWithValue("@maheat_h", Trim(ComboBoxEx3.Text))

@@ -284,12 +284,12 @@ Partial Public Class Form_tarif_hasab
         If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
             sabt_mode = 255
             code_t = Val(TextBoxX1.Text)
-            For I As Integer = 0 To dtُُSal.Rows.Count - 1
-                If ((code_g = 7 Or code_g = 8) And id_salmali = Val(dtُُSal.Rows(I)(0).ToString) Or code_g <> 7 And code_g <> 8) And (set_data.DatabaseName <> "CHEKADAll_BELROTRA" Or (set_data.DatabaseName = "CHEKADAll_BELROTRA" And Val(dtُُSal.Rows(I)(0).ToString) > 10)) Then
+            For I As Integer = 0 To dtSal.Rows.Count - 1
+                If ((code_g = 7 Or code_g = 8) And id_salmali = Val(dtSal.Rows(I)(0).ToString) Or code_g <> 7 And code_g <> 8) And (set_data.DatabaseName <> "CHEKADAll_BELROTRA" Or (set_data.DatabaseName = "CHEKADAll_BELROTRA" And Val(dtSal.Rows(I)(0).ToString) > 10)) Then
                     Dim cmd5 As New SqlClient.SqlCommand
                     cmd5.Connection = ClsFunction.setcon()
                     cmd5.CommandText = "insert into tafsili_hasab(salmali,code_g,code_k,code_m,code_t,name_t,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje)values(@salmali,@code_g,@code_k,@code_m,@code_t,@name_t,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje)"
-                    cmd5.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(I)(0).ToString))
+                    cmd5.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(I)(0).ToString))
                     cmd5.Parameters.AddWithValue("@code_g", code_g)
                     cmd5.Parameters.AddWithValue("@code_k", code_k)
                     cmd5.Parameters.AddWithValue("@code_m", code_m)
@@ -328,7 +328,7 @@ Partial Public Class Form_tarif_hasab
                         Dim cmd2 As New SqlClient.SqlCommand
                         cmd2.Connection = ClsFunction.setcon()
 
-                        cmd2.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtُُSal.Rows(I)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                        cmd2.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtSal.Rows(I)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                         cmd2.CommandType = CommandType.Text
                         cmd2.Parameters.AddWithValue("@name_t", Trim(TextBoxX2.Text).Replace("ي", "ی"))
                         cmd2.Parameters.AddWithValue("@sharh", Trim(TextBoxX13.Text))
@@ -356,7 +356,7 @@ Partial Public Class Form_tarif_hasab
 
                         If code_g = 7 Or code_g = 8 Then
                             If set_narmafzar.NoeMali <> 4 And set_narmafzar.NoeMali <> -1 And set_narmafzar.NoeMali <> 3 Then
-                                cmd2.CommandText = " update boje set fahal=@fahal where salmali='" & Val(dtُُSal.Rows(I)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                                cmd2.CommandText = " update boje set fahal=@fahal where salmali='" & Val(dtSal.Rows(I)(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                                 cmd2.CommandType = CommandType.Text
 
                                 If CheckBoxX7.Checked Then
@@ -385,9 +385,9 @@ Partial Public Class Form_tarif_hasab
                         Dim cmd6 As New SqlClient.SqlCommand
                         cmd6.Connection = ClsFunction.setcon()
                         Dim dtab8 As New DataTable
-                        objDbfunctions.FunQry("delete from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows(I)(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & " ", ClsFunction.DataType.DataTable)
+                        objDbfunctions.FunQry("delete from moshakhasat_bank where salmali=" & Val(dtSal.Rows(I)(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & " ", ClsFunction.DataType.DataTable)
                         cmd6.CommandText = "insert into moshakhasat_bank(salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek)"
-                        cmd6.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(I)(0).ToString))
+                        cmd6.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(I)(0).ToString))
                         cmd6.Parameters.AddWithValue("@code_g", code_g)
                         cmd6.Parameters.AddWithValue("@code_k", code_k)
                         cmd6.Parameters.AddWithValue("@code_m", code_m)

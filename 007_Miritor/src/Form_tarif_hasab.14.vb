@@ -311,13 +311,13 @@ Partial Public Class Form_tarif_hasab
 
             code_t2 = Val(TextBoxX1.Text)
 
-            For i As Integer = 0 To dtُُSal.Rows.Count - 1
+            For i As Integer = 0 To dtSal.Rows.Count - 1
 
-                If ((code_g = 7 Or code_g = 8) And (id_salmali = Val(dtُُSal.Rows(i).Item(0).ToString))) Or ((Not (code_g = 7)) And (Not (code_g = 8))) Then
-                    If Not (DatabaseName = "FENSAROAll_BELROTRA") Or (DatabaseName = "FENSAROAll_BELROTRA" And Val(dtُُSal.Rows(i).Item(0).ToString) > 10) Then
+                If ((code_g = 7 Or code_g = 8) And (id_salmali = Val(dtSal.Rows(i).Item(0).ToString))) Or ((Not (code_g = 7)) And (Not (code_g = 8))) Then
+                    If Not (DatabaseName = "FENSAROAll_BELROTRA") Or (DatabaseName = "FENSAROAll_BELROTRA" And Val(dtSal.Rows(i).Item(0).ToString) > 10) Then
 
 
-                        dtab = objDbfunctions.FunQry("SELECT code_boje from tafsili_hasab2  where code_g ='" & Val(code_g) & "' and code_m ='" & Val(code_m) & "' and code_k ='" & Val(code_k) & "'and code_t ='" & Val(code_t) & "'and code_t2 ='" & Val(TextBoxX1.Text) & "'  and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'")
+                        dtab = objDbfunctions.FunQry("SELECT code_boje from tafsili_hasab2  where code_g ='" & Val(code_g) & "' and code_m ='" & Val(code_m) & "' and code_k ='" & Val(code_k) & "'and code_t ='" & Val(code_t) & "'and code_t2 ='" & Val(TextBoxX1.Text) & "'  and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'")
 
                         If dtab.Rows.Count < 1 Then
 
@@ -327,7 +327,7 @@ Partial Public Class Form_tarif_hasab
 
                             cmd.CommandText = "insert into tafsili_hasab2(salmali,code_g,code_k,code_m,code_t,code_t2,name_t2,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@name_t2,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje)"
 
-                            cmd.Parameters.AddWithValue("@salmali", CDbl(Val(dtُُSal.Rows(i).Item(0).ToString)))
+                            cmd.Parameters.AddWithValue("@salmali", CDbl(Val(dtSal.Rows(i).Item(0).ToString)))
                             cmd.Parameters.AddWithValue("@code_g", code_g)
                             cmd.Parameters.AddWithValue("@code_k", code_k)
                             cmd.Parameters.AddWithValue("@code_m", code_m)
@@ -374,7 +374,7 @@ Partial Public Class Form_tarif_hasab
 
                                 cmd1.CommandText = "insert into boje(salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@mab_m,@mab_af,@mab_ka,@code_h,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
 
-                                cmd1.Parameters.AddWithValue("@salmali", CDbl(Val(dtُُSal.Rows(i).Item(0).ToString)))
+                                cmd1.Parameters.AddWithValue("@salmali", CDbl(Val(dtSal.Rows(i).Item(0).ToString)))
                                 cmd1.Parameters.AddWithValue("@code_g", code_g)
                                 cmd1.Parameters.AddWithValue("@code_k", code_k)
                                 cmd1.Parameters.AddWithValue("@code_m", code_m)
@@ -405,7 +405,7 @@ Partial Public Class Form_tarif_hasab
                                 Dim dtboje As New DataTable
 
 
-                                dtboje = objDbfunctions.FunQry((" select * from boje where salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "))
+                                dtboje = objDbfunctions.FunQry((" select * from boje where salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "))
 
 
 
@@ -418,7 +418,7 @@ Partial Public Class Form_tarif_hasab
 
                                     cmd_boje.CommandText = "insert into boje(salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@mab_m,@mab_af,@mab_ka,@code_h,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
 
-                                    cmd_boje.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                                    cmd_boje.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                                     cmd_boje.Parameters.AddWithValue("@code_g", code_g)
                                     cmd_boje.Parameters.AddWithValue("@code_k", code_k)
                                     cmd_boje.Parameters.AddWithValue("@code_m", code_m)
@@ -448,7 +448,7 @@ Partial Public Class Form_tarif_hasab
 
                             cmd.Connection = Fensaro.ClsFunction.setcon()
 
-                            cmd.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                            cmd.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h where salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                             cmd.CommandType = CommandType.Text
                             cmd.Parameters.AddWithValue("@name_t2", Trim(TextBoxX2.Text).Replace("ي", "ی"))
                             cmd.Parameters.AddWithValue("@sharh", Trim(TextBoxX13.Text))
@@ -472,9 +472,9 @@ Partial Public Class Form_tarif_hasab
                             If code_g = 7 Or code_g = 8 Then
 
 
-                                objDbfunctions.FunQry("update boje_kol set code_h ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "'  where salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & Val(code_t) & "'  and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and sum_mande <> 0 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
-                                objDbfunctions.FunQry("update sanad2 set code_h ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "',code_h_m ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "'  where salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & Val(code_t) & "'  and  code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
-                                objDbfunctions.FunQry("update sanad2 set code_hd ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "' where salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and code_kd='" & code_k & "'and code_gd='" & code_g & "'and code_md='" & code_m & "' and code_td ='" & Val(code_t) & "'  and  code_t2d='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
+                                objDbfunctions.FunQry("update boje_kol set code_h ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "'  where salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & Val(code_t) & "'  and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and sum_mande <> 0 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
+                                objDbfunctions.FunQry("update sanad2 set code_h ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "',code_h_m ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "'  where salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t ='" & Val(code_t) & "'  and  code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
+                                objDbfunctions.FunQry("update sanad2 set code_hd ='" & Trim(TextBoxX14.Text).Replace("'", "''") & "' where salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and code_kd='" & code_k & "'and code_gd='" & code_g & "'and code_md='" & code_m & "' and code_td ='" & Val(code_t) & "'  and  code_t2d='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
 
                             End If
 
@@ -485,7 +485,7 @@ Partial Public Class Form_tarif_hasab
 
                                 cmd1.Connection = Fensaro.ClsFunction.setcon()
 
-                                cmd1.CommandText = " update boje set fahal=@fahal,code_h=@code_h where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "'and code_t='" & code_t & "'  and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                                cmd1.CommandText = " update boje set fahal=@fahal,code_h=@code_h where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "'and code_t='" & code_t & "'  and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                                 cmd1.CommandType = CommandType.Text
                                 If CheckBoxX7.Checked = True Then
                                     cmd1.Parameters.AddWithValue("@fahal", 1)
@@ -515,18 +515,18 @@ Partial Public Class Form_tarif_hasab
                             Dim cmdbank As New SqlClient.SqlCommand
                             cmdbank.Connection = Fensaro.ClsFunction.setcon()
                             Dim dtbank As New DataTable
-                            dtbank = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & " ")
+                            dtbank = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & " ")
                             If dtbank.Rows.Count < 1 Then
                                 cmdbank.CommandText = "insert into moshakhasat_bank(salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek)"
 
-                                cmdbank.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                                cmdbank.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                                 cmdbank.Parameters.AddWithValue("@code_g", code_g)
                                 cmdbank.Parameters.AddWithValue("@code_k", code_k)
                                 cmdbank.Parameters.AddWithValue("@code_m", code_m)
                                 cmdbank.Parameters.AddWithValue("@code_t", code_t)
                                 cmdbank.Parameters.AddWithValue("@code_t2", Trim(TextBoxX1.Text))
                             Else
-                                cmdbank.CommandText = "update moshakhasat_bank set  code_shobe=@code_shobe, shomare_hesab=@shomare_hesab, name_hesab=@name_hesab, noe_hasab=@noe_hasab, format_chap_chek=@format_chap_chek, chek=@chek where salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & ""
+                                cmdbank.CommandText = "update moshakhasat_bank set  code_shobe=@code_shobe, shomare_hesab=@shomare_hesab, name_hesab=@name_hesab, noe_hasab=@noe_hasab, format_chap_chek=@format_chap_chek, chek=@chek where salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & ""
 
                             End If
                             cmdbank.Parameters.AddWithValue("@code_shobe", Val(Form_tarif_hasab_Bank.t3.Text))

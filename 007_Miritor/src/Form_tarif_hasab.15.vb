@@ -65,11 +65,11 @@ Partial Public Class Form_tarif_hasab
                                     Exit Sub
                                 End If
                             End If
-                            Dim dtSal As New DataTable
-                            ' dtSal holds the parent's budget code for the current fiscal year.
+                            Dim dt_code_boje As New DataTable
+                            ' dt_code_boje holds the parent's budget code for the current fiscal year.
                             ' The group 6 and 7 checks below compare the entered code against its
                             ' first row.
-                            dtSal = objDbfunctions.FunQry(" SELECT code_boje  from tafsili_hasab  where  salmali='" & set_data.id_salmali & "' and  code_g ='" & code_g & "' and code_k ='" & code_k & "' and code_m ='" & code_m & "' and code_t ='" & code_t & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+                            dt_code_boje = objDbfunctions.FunQry(" SELECT code_boje  from tafsili_hasab  where  salmali='" & set_data.id_salmali & "' and  code_g ='" & code_g & "' and code_k ='" & code_k & "' and code_m ='" & code_m & "' and code_t ='" & code_t & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             ' Group 6 requires a budget code of at least 4 characters that extends
                             ' the parent's code.
                             If code_g = 6 Then
@@ -78,14 +78,14 @@ Partial Public Class Form_tarif_hasab
                                     TextBoxX14.Focus()
                                     Exit Sub
                                 End If
-                                ' Or does not short-circuit in VB, so dtSal.Rows(0) is read even
+                                ' Or does not short-circuit in VB, so dt_code_boje.Rows(0) is read even
                                 ' when the length test already fails. The parent must therefore
                                 ' have a tafsili_hasab row for the current fiscal year whenever
                                 ' code_g is 6. Example with a parent budget code of "1203":
                                 ' "12031" passes (length 5, prefix "12" matches, value differs),
                                 ' "1203" fails because it equals the parent, and "1303" fails on
                                 ' the prefix.
-                                If Len(TextBoxX14.Text) < 4 Or Not (Mid(dtSal.Rows(0).Item(0).ToString, 1, 2) = Mid(TextBoxX14.Text, 1, 2)) Or (Val(dtSal.Rows(0).Item(0).ToString) = Val(TextBoxX14.Text)) Then
+                                If Len(TextBoxX14.Text) < 4 Or Not (Mid(dt_code_boje.Rows(0).Item(0).ToString, 1, 2) = Mid(TextBoxX14.Text, 1, 2)) Or (Val(dt_code_boje.Rows(0).Item(0).ToString) = Val(TextBoxX14.Text)) Then
                                     Pmsgbox.ShowMessage(1, "لطفا کد بودجه را صحیح وارد نمایید", "خطا")
                                     TextBoxX14.Focus()
                                     Exit Sub
@@ -115,8 +115,8 @@ Partial Public Class Form_tarif_hasab
                                 ' must match the parent's budget code. Example with a parent of
                                 ' "12030": "12035" passes, "12130" fails on the prefix, and
                                 ' "12030" fails as equal. Or evaluates every operand here too, so
-                                ' dtSal must have a row.
-                                If Len(TextBoxX14.Text) < 5 Or Not (Mid(dtSal.Rows(0).Item(0).ToString, 1, 3) = Mid(TextBoxX14.Text, 1, 3)) Or (Val(dtSal.Rows(0).Item(0).ToString) = Val(TextBoxX14.Text)) Then
+                                ' dt_code_boje must have a row.
+                                If Len(TextBoxX14.Text) < 5 Or Not (Mid(dt_code_boje.Rows(0).Item(0).ToString, 1, 3) = Mid(TextBoxX14.Text, 1, 3)) Or (Val(dt_code_boje.Rows(0).Item(0).ToString) = Val(TextBoxX14.Text)) Then
                                     Pmsgbox.ShowMessage(1, "لطفا کد بودجه را صحیح وارد نمایید", "خطا")
                                     TextBoxX14.Focus()
                                     Exit Sub
@@ -140,7 +140,7 @@ Partial Public Class Form_tarif_hasab
                                 ' Group 7/3 needs the first 4 characters to match instead of 3.
                                 ' Example with a parent of "12030": "12031" passes, and "12040"
                                 ' fails because "1204" differs from "1203".
-                                If Len(TextBoxX14.Text) < 5 Or Not (Mid(dtSal.Rows(0).Item(0).ToString, 1, 4) = Mid(TextBoxX14.Text, 1, 4)) Or (Val(dtSal.Rows(0).Item(0).ToString) = Val(TextBoxX14.Text)) Then
+                                If Len(TextBoxX14.Text) < 5 Or Not (Mid(dt_code_boje.Rows(0).Item(0).ToString, 1, 4) = Mid(TextBoxX14.Text, 1, 4)) Or (Val(dt_code_boje.Rows(0).Item(0).ToString) = Val(TextBoxX14.Text)) Then
                                     Pmsgbox.ShowMessage(1, "لطفا کد بودجه را صحیح وارد نمایید", "خطا")
                                     TextBoxX14.Focus()
                                     Exit Sub
@@ -309,16 +309,16 @@ l2:
                                             Next
                                         End If
                                     End If
-                                    For i As Integer = 0 To dtُُSal.Rows.Count - 1
+                                    For i As Integer = 0 To dtSal.Rows.Count - 1
                                         ' In groups 6 and 7 the account is written only for the
                                         ' row matching the current fiscal year, because budget
                                         ' codes are validated per year above. In every other
-                                        ' group, one row is written for each entry of dtُُSal.
-                                        If ((code_g = 6 Or code_g = 7) And (set_data.id_salmali = Val(dtُُSal.Rows(i).Item(0).ToString))) Or (Not (code_g = 6) And Not (code_g = 7)) Then
+                                        ' group, one row is written for each entry of dtSal.
+                                        If ((code_g = 6 Or code_g = 7) And (set_data.id_salmali = Val(dtSal.Rows(i).Item(0).ToString))) Or (Not (code_g = 6) And Not (code_g = 7)) Then
                                             Dim cmd1 As New SqlCommand
                                             cmd1.Connection = ClsFunction.setcon()
                                             cmd1.CommandText = "insert into tafsili_hasab2(salmali,code_g,code_k,code_m,code_t,code_t2,name_t2,g_fahal,code_h,sharh,m_h,maheat_h,code_a,code_sh,code_b,code_da,code_dy,code_boje,DateSabt)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@name_t2,@g_fahal,@code_h,@sharh,@m_h,@maheat_h,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje,@DateSabt)"
-                                            cmd1.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                                            cmd1.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                                             cmd1.Parameters.AddWithValue("@code_g", code_g)
                                             cmd1.Parameters.AddWithValue("@code_k", code_k)
                                             cmd1.Parameters.AddWithValue("@code_m", code_m)
@@ -357,11 +357,11 @@ l2:
                                                 Dim cmdup As New SqlCommand
                                                 cmdup.Connection = ClsFunction.setcon()
                                                 If Me.CheckBox1.Checked = True Then
-                                                    cmdup.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and  code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                                                    cmdup.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and  code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                                                 Else
                                                     ' Without copying, the update is limited to this
                                                     ' fiscal year and the current village.
-                                                    cmdup.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and  code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                                                    cmdup.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtSal.Rows(i).Item(0).ToString) & "'and  code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
 
                                                 End If
 
@@ -390,18 +390,18 @@ l2:
                                     ' Bank details are written only when a bank account name is
                                     ' filled in on Form_tarif_hasab_Bank.
                                     If Not Trim(Miritor.Form_tarif_hasab_Bank.t8.Text) = "" Then
-                                        For i As Integer = 0 To dtُُSal.Rows.Count - 1
-                                            If ((code_g = 6 Or code_g = 7) And (set_data.id_salmali = Val(dtُُSal.Rows(i).Item(0).ToString))) Or (Not (code_g = 6) And Not (code_g = 7)) Then
+                                        For i As Integer = 0 To dtSal.Rows.Count - 1
+                                            If ((code_g = 6 Or code_g = 7) And (set_data.id_salmali = Val(dtSal.Rows(i).Item(0).ToString))) Or (Not (code_g = 6) And Not (code_g = 7)) Then
                                                 Dim cmd4 As New SqlCommand
                                                 cmd4.Connection = ClsFunction.setcon()
                                                 Dim dtbank As New DataTable
                                                 ' The existence check for a bank row is scoped to
                                                 ' one fiscal year and the current village. It
                                                 ' decides between insert and update.
-                                                dtbank = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+                                                dtbank = objDbfunctions.FunQry("select code_g from moshakhasat_bank where salmali=" & Val(dtSal.Rows(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & " and code_t=" & code_t & " and code_m=" & code_m & " and code_t2=" & Val(TextBoxX1.Text) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
                                                 If dtbank.Rows.Count < 1 Then
                                                     cmd4.CommandText = "insert into moshakhasat_bank(salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek ,  code_a, code_sh, code_b, code_da, code_dy)values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
-                                                    cmd4.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                                                    cmd4.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                                                     cmd4.Parameters.AddWithValue("@code_g", code_g)
                                                     cmd4.Parameters.AddWithValue("@code_k", code_k)
                                                     cmd4.Parameters.AddWithValue("@code_m", code_m)

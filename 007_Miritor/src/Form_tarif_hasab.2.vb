@@ -189,7 +189,7 @@ Try
                 End If
 
                 ' Existence is checked only for the current fiscal year (id_salmali), while the
-                ' group links below are added for every year in dtُُSal.
+                ' group links below are added for every year in dtSal.
                 dtab = objDbfunctions.FunQry("SELECT code_m from moein_hasab  where code_g ='" & code_g & "' and code_k ='" & code_k & "'and code_m ='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and salmali=" & Trim(id_salmali) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                 If dtab.Rows.Count < 1 Then
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -270,19 +270,19 @@ Try
             ' below must follow the column order of ertabat_groh_vabaste.
             dt3 = objDbfunctions.FunQry("select salmali, code_groh, code_g, code_k, code_m, code_t, code_t2, ertabat, code_h, code_a, code_sh, code_b, code_da, code_dy from  ertabat_groh_vabaste where salmali='-1000'", DataType.DataTable)
 
-            ' For each fiscal year in dtُُSal (first column), every group code in groh_vabaste
+            ' For each fiscal year in dtSal (first column), every group code in groh_vabaste
             ' that has no link row yet for this account and year gets one. Existing rows are left
             ' alone, so running this again adds nothing for a year that already has all its links.
-            For i1 = 0 To dtُُSal.Rows.Count - 1
+            For i1 = 0 To dtSal.Rows.Count - 1
                 Dim dtgrvab As New DataTable
-                dtgrvab = objDbfunctions.FunQry(" select distinct code_m from groh_vabaste where code_m not in (select code_groh from ertabat_groh_vabaste  where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & code_t2 & "'and salmali=" & Val(dtُُSal.Rows(i1)(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", DataType.DataTable)
+                dtgrvab = objDbfunctions.FunQry(" select distinct code_m from groh_vabaste where code_m not in (select code_groh from ertabat_groh_vabaste  where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & code_t2 & "'and salmali=" & Val(dtSal.Rows(i1)(0).ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", DataType.DataTable)
 
                 If dtgrvab.Rows.Count > 0 Then
 
                     For i111 = 0 To dtgrvab.Rows.Count - 1
                         ' New link rows start with ertabat 0, meaning not linked. The dialog
                         ' decides which of them become 1.
-                        dt3.Rows.Add(Val(dtُُSal.Rows(i1)(0).ToString), Val(dtgrvab.Rows(i111)(0).ToString), code_g, code_k, code_m, code_t, code_t2, 0, _
+                        dt3.Rows.Add(Val(dtSal.Rows(i1)(0).ToString), Val(dtgrvab.Rows(i111)(0).ToString), code_g, code_k, code_m, code_t, code_t2, 0, _
                                      Trim(code_hasab(code_g, code_k, code_m, code_t, code_t2)), code_a, code_sh, code_b, code_da, code_dy)
                     Next
 

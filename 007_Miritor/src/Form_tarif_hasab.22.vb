@@ -38,7 +38,7 @@ Partial Public Class Form_tarif_hasab
 
         ' Fiscal years are limited to the current organization codes, plus the filter above when
         ' it applies.
-        dtُُSal = objDbfunctions.FunQry("select code from sal_mali where  code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "'  " + STxt, ClsFunction.DataType.DataTable)
+        dtSal = objDbfunctions.FunQry("select code from sal_mali where  code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "'  " + STxt, ClsFunction.DataType.DataTable)
 
 
         TextBoxX1.MaxLength = 2

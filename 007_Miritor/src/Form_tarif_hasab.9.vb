@@ -244,16 +244,16 @@ Partial Public Class Form_tarif_hasab
                     End If
 
                 End If
-                For i As Integer = 0 To dtُُSal.Rows.Count - 1
+                For i As Integer = 0 To dtSal.Rows.Count - 1
 
                     ' Groups 6 and 7 get a row only in the current fiscal year, the only year
                     ' whose budget codes were checked above. Every other group gets a row in each
-                    ' fiscal year listed in column 0 of dtُُSal.
-                    If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtُُSal.Rows(i).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
+                    ' fiscal year listed in column 0 of dtSal.
+                    If ((code_g = 6 Or code_g = 7) And set_data.id_salmali = Val(dtSal.Rows(i).Item(0).ToString)) Or (code_g <> 6 And code_g <> 7) Then
                         Dim cmd1 As New SqlCommand
                         cmd1.Connection = ClsFunction.setcon
                         cmd1.CommandText = "insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,maheat_h,g_fahal,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,code_boje,DateSabt)values(@salmali,@code_g,@code_k,@code_m,@name_m,@maheat_h,@g_fahal,@code_h,@sharh,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_boje,@DateSabt)"
-                        cmd1.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows(i).Item(0).ToString))
+                        cmd1.Parameters.AddWithValue("@salmali", Val(dtSal.Rows(i).Item(0).ToString))
                         cmd1.Parameters.AddWithValue("@code_g", code_g)
                         cmd1.Parameters.AddWithValue("@code_k", code_k)
                         cmd1.Parameters.AddWithValue("@code_m", Trim(TextBoxX1.Text))

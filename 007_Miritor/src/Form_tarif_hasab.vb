@@ -101,7 +101,7 @@ Partial Public Class Form_tarif_hasab
     ''' This identifier contains non-ASCII combining marks between dt and Sal, so every reference
     ''' must repeat those exact characters or it will name a different, undeclared variable.
     ''' </summary>
-    Public dtُُSal As New DataTable
+    Public dtSal As New DataTable
 
     ''' <summary>
     ''' As a Byte this holds only 0 to 255, and assigning anything outside that range throws an
