@@ -32,11 +32,11 @@ Partial Public Class Form_entakhab_hasab_pardakht
 
     ''' <summary>
     ''' Expense accounts only while checked (group 8, group 7 in the NoeMali 3 chart). Opened with
-    ''' noe above 100 the box reads "all accounts": unchecked, the caller's NoeُShart applies.
+    ''' noe above 100 the box reads "all accounts": unchecked, the caller's NoeShart applies.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If noe > 100 Then
-            s5 = If(CheckBox1.Checked, "", NoeُShart & "")
+            s5 = If(CheckBox1.Checked, "", NoeShart & "")
         ElseIf CheckBox1.Checked Then
             s5 = If(NoeMali = 3, " and code_g='7' ", " and code_g='8' ")
         Else

@@ -3,5 +3,5 @@ Partial Class Form_entakhab_hasab_pardakht
     Public s3 As String = ""
     Public s4 As String = ""
     ' Extra condition (" and code_g=...") the calling form sets on the accounts to list.
-    Public NoeُShart As String = ""
+    Public NoeShart As String = ""
 End Class

@@ -171,10 +171,10 @@ Partial Public Class Form_DarkhastKharid1
                         set_data.code_dy = 0
                         set_data.code_sh = 0
                         set_data.code_b = 0
-                        ' noe and the extra SQL condition in NoeُShart restrict the picker. For
+                        ' noe and the extra SQL condition in NoeShart restrict the picker. For
                         ' column 7 only accounts with code_g=8 are offered.
                         frm_ent.noe = 111
-                        frm_ent.NoeُShart = " and  code_g=8   "
+                        frm_ent.NoeShart = " and  code_g=8   "
                         frm_ent.ShowDialog()
                         frm_ent.Dispose()
                         If set_data.code_g > 0 Then
@@ -221,7 +221,7 @@ Partial Public Class Form_DarkhastKharid1
                         frm_ent.noe = 112
                         ' Only accounts with code_g=1, code_k=11 and code_m 2 or 3 are offered.
                         ' The codes go to cells 22 to 28 and 46 to 48.
-                        frm_ent.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
+                        frm_ent.NoeShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
                         frm_ent.ShowDialog()
                         frm_ent.Dispose()
                         If set_data.code_g > 0 Then
@@ -268,7 +268,7 @@ Partial Public Class Form_DarkhastKharid1
                             set_data.code_b = 0
                             frm_ent.id_chek = 0
                             frm_ent.noe = 113
-                            frm_ent.NoeُShart = " and  code_g=9   "
+                            frm_ent.NoeShart = " and  code_g=9   "
                             frm_ent.ShowDialog()
                             frm_ent.Dispose()
                             If set_data.code_g > 0 Then
@@ -314,7 +314,7 @@ Partial Public Class Form_DarkhastKharid1
                             set_data.code_sh = 0
                             set_data.code_b = 0
                             frm_ent.noe = 114
-                            frm_ent.NoeُShart = " and  code_g=9   "
+                            frm_ent.NoeShart = " and  code_g=9   "
                             frm_ent.ShowDialog()
                             frm_ent.Dispose()
                             If set_data.code_g > 0 Then

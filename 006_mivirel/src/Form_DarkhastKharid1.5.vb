@@ -86,7 +86,7 @@ Partial Public Class Form_DarkhastKharid1
                             set_data.code_b = 0
                             fasl.noe = 111
                             ' Cost column: the picker is limited to accounts with code_g = 8.
-                            fasl.NoeُShart = " and  code_g=8   "
+                            fasl.NoeShart = " and  code_g=8   "
 
                             fasl.ShowDialog()
                             fasl.Dispose()
@@ -135,7 +135,7 @@ Partial Public Class Form_DarkhastKharid1
                             fasl.noe = 112
                             ' Payer column: the picker is limited to code_g = 1, code_k = 11 and
                             ' code_m 2 or 3.
-                            fasl.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
+                            fasl.NoeShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
                             fasl.ShowDialog()
                             fasl.Dispose()
 
@@ -186,7 +186,7 @@ Partial Public Class Form_DarkhastKharid1
                                 set_data.code_sh = 0
                                 set_data.code_b = 0
                                 fasl.noe = 113
-                                fasl.NoeُShart = " and  code_g=9   "
+                                fasl.NoeShart = " and  code_g=9   "
                                 fasl.ShowDialog()
                                 fasl.Dispose()
 
@@ -240,7 +240,7 @@ Partial Public Class Form_DarkhastKharid1
                                 set_data.code_sh = 0
                                 set_data.code_b = 0
                                 fasl.noe = 114
-                                fasl.NoeُShart = " and  code_g=9   "
+                                fasl.NoeShart = " and  code_g=9   "
                                 fasl.ShowDialog()
                                 fasl.Dispose()
 

@@ -223,7 +223,7 @@ Partial Public Class Form_DarkhastKharid1
         set_data.code_g = 0
         set_data.code_a = 0 : set_data.code_sh = 0 : set_data.code_b = 0 : set_data.code_da = 0 : set_data.code_dy = 0
         fasl.noe = 112
-        fasl.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
+        fasl.NoeShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
         fasl.ShowDialog()
         fasl.Dispose()
         If set_data.code_g > 0 Then
