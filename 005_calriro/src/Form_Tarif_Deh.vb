@@ -359,18 +359,18 @@ Partial Public Class Form_Tarif_Deh
                                             Exit Sub
                                         End Try
                                         Dim tbl As New DataTable
-                                        ' SabtPhishfarzPayُDeh runs only when p_gorohe_maliati has
+                                        ' SabtPhishfarzPayDeh runs only when p_gorohe_maliati has
                                         ' no row for this key, so repeated saves do not call it
                                         ' again.
                                         tbl = objDbfunctions.FunQry("select * from p_gorohe_maliati where   code_a='" & Replace(Trim(TextBox1.Text), "'", "''") & "'  and code_sh='" & Replace(Trim(TextBox3.Text), "'", "''") & "' and code_b='" & Replace(Trim(TextBox5.Text), "'", "''") & "' and code_da='" & Replace(Trim(TextBox7.Text), "'", "''") & "' and code_dy='" & Replace(Trim(TextBox9.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
                                         If tbl.Rows.Count < 1 Then
-                                            Miritor.set_data.SabtPhishfarzPayُDeh(Trim(TextBox1.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox7.Text), Trim(TextBox9.Text))
+                                            Miritor.set_data.SabtPhishfarzPayDeh(Trim(TextBox1.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox7.Text), Trim(TextBox9.Text))
 
                                         End If
 
                                         ' Unlike the call above, this one runs on every save of an
                                         ' existing key.
-                                        Miritor.set_data.SabtPhishfarzPayُDehNew(Trim(TextBox1.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox7.Text), Trim(TextBox9.Text))
+                                        Miritor.set_data.SabtPhishfarzPayDehNew(Trim(TextBox1.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox7.Text), Trim(TextBox9.Text))
 
                                         reset()
                                     End If

@@ -281,13 +281,13 @@ peyvast_sal:
         ' organisation codes, and the other types pass zeros.
         If dataTable_.Rows.Count < 1 Then
             If set_narmafzar.NoeMali = 3 Then
-                set_data.SabtPhishfarzPayُDeh(set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy)
+                set_data.SabtPhishfarzPayDeh(set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy)
 
             ElseIf set_narmafzar.NoeMali = 4 Then
                 set_data.SabtPhishfarzMali(0, 0, 0, 0, 0)
 
             Else
-                set_data.SabtPhishfarzPayُShahrdari(0, 0, 0, 0, 0)
+                set_data.SabtPhishfarzPayShahrdari(0, 0, 0, 0, 0)
             End If
         End If
 

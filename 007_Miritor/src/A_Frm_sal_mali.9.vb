@@ -69,7 +69,7 @@ Partial Public Class A_Frm_sal_mali
                 ' Each council is caught separately, so a failure for one council does not stop
                 ' the others.
                 Try
-                    set_data.SabtPhishfarzPayُDehNew(dt2.Rows(i).Item(0).ToString.Trim, dt2.Rows(i).Item(1).ToString.Trim, dt2.Rows(i).Item(2).ToString.Trim, _
+                    set_data.SabtPhishfarzPayDehNew(dt2.Rows(i).Item(0).ToString.Trim, dt2.Rows(i).Item(1).ToString.Trim, dt2.Rows(i).Item(2).ToString.Trim, _
                                                 dt2.Rows(i).Item(3).ToString.Trim, dt2.Rows(i).Item(4).ToString.Trim)
                 Catch ex As Exception
                     ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)

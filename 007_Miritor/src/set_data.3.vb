@@ -9,7 +9,7 @@ Partial Public Class set_data
     ''' This sets up default pay items for one scope, given by code_a, code_sh, code_b, code_da and
     ''' code_dy. Each lookup and insert below filters on or writes all five values.
     ''' </summary>
-    Public Shared Sub SabtPhishfarzPayُDehNew(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
+    Public Shared Sub SabtPhishfarzPayDehNew(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
         Dim ds01, ds02, dss01 As New DataTable
         Dim name_m As String = ""
 
@@ -345,7 +345,7 @@ Partial Public Class set_data
 
             ' The next-year setup runs last, and only when the overtime check did not return
             ' early.
-            SabtPhishfarzPayُDeh1398(code_a, code_sh, code_b, code_da, code_dy)
+            SabtPhishfarzPayDeh1398(code_a, code_sh, code_b, code_da, code_dy)
 
         End With
 

@@ -9,7 +9,7 @@ Partial Public Class set_data
     ''' allowances. Each row is written for employment types 1 and 3, and every row carries the five
     ''' unit keys. Nothing is inserted unless the first tax table is missing for this unit.
     ''' </summary>
-    Public Shared Sub SabtPhishfarzPayُDeh1398(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
+    Public Shared Sub SabtPhishfarzPayDeh1398(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
         ' Quotes are doubled because every value is pasted inside '...' literals in the SQL below.
         ' This must happen before the first query uses the values.
         code_a = Replace(code_a, "'", "''")

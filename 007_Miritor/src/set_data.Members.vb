@@ -217,14 +217,14 @@ Partial Public Class set_data
 
     ''' <summary>
     ''' The default payroll setup of a new organisation (village council): the two tax groups that the
-    ''' default tax tables refer to, the defaults of SabtPhishfarzPayُDehNew (the savings organisation,
+    ''' default tax tables refer to, the defaults of SabtPhishfarzPayDehNew (the savings organisation,
     ''' branch and deduction, the tax tables, and last those of 1398; DehNew goes first: once the 1398
     ''' overtime exists it returns before its own), then the tax deduction (مالیات, which the calculation
     ''' computes and the payroll voucher books to the account set for it in معرفی کسورات). The tax comes
     ''' after the fixed savings deduction, as one a user adds does (max_olaviat), not at priority 1:
     ''' معرفی کسورات keeps 1, 2, 6 and 9 from being edited, and the tax's account is set there.
     ''' </summary>
-    Public Shared Sub SabtPhishfarzPayُDeh(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
+    Public Shared Sub SabtPhishfarzPayDeh(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
         Dim groups() As String = {"گروه 50 درصدی", "گروه عادی"}
         For i As Integer = 0 To groups.Length - 1
             Dim cmd As New SqlCommand("if not exists (select * from p_gorohe_maliati where code_gorohe_maliati=@code and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy) " & _
@@ -238,7 +238,7 @@ Partial Public Class set_data
             cmd.Parameters.AddWithValue("@code_dy", code_dy)
             cmd.ExecuteNonQuery()
         Next
-        SabtPhishfarzPayُDehNew(code_a, code_sh, code_b, code_da, code_dy)
+        SabtPhishfarzPayDehNew(code_a, code_sh, code_b, code_da, code_dy)
         Dim tax As New SqlCommand("if not exists (select * from p_av_moarefi_kosorat where name_kosorat=N'مالیات' and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy) " & _
             "insert into p_av_moarefi_kosorat(name_kosorat,noe_kosorat,code_t,code_m,code_k,code_g,sabt,flag,olaviat,parameter,sort,code_t2,code_a,code_sh,code_b,code_da,code_dy) " & _
             "select N'مالیات',N'محاسباتی',0,0,0,0,1,0,isnull(max(olaviat),0)+1,'kosorat'+cast(isnull(max(olaviat),0)+1 as nvarchar(10)),isnull(max(sort),0)+1,0,@code_a,@code_sh,@code_b,@code_da,@code_dy from p_av_moarefi_kosorat where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
@@ -250,12 +250,12 @@ Partial Public Class set_data
 
     ''' <summary>The default payroll setup of a company (general edition, one organisation: codes 0).</summary>
     Public Shared Sub SabtPhishfarzMali(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
-        SabtPhishfarzPayُDeh(code_a, code_sh, code_b, code_da, code_dy)
+        SabtPhishfarzPayDeh(code_a, code_sh, code_b, code_da, code_dy)
     End Sub
 
     ''' <summary>The default payroll setup of a municipality or organisation (one organisation: codes 0).</summary>
-    Public Shared Sub SabtPhishfarzPayُShahrdari(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
-        SabtPhishfarzPayُDeh(code_a, code_sh, code_b, code_da, code_dy)
+    Public Shared Sub SabtPhishfarzPayShahrdari(ByVal code_a As String, ByVal code_sh As String, ByVal code_b As String, ByVal code_da As String, ByVal code_dy As String)
+        SabtPhishfarzPayDeh(code_a, code_sh, code_b, code_da, code_dy)
     End Sub
 
     ''' <summary>

@@ -61,7 +61,7 @@ Partial Public Class PayrollTests
 
     ' The company Fensaro's company form writes (shercat), and the council as the company's coding
     ' holds it and the accounting program's council form registers it (sabt 1, then the payroll's
-    ' defaults through SabtPhishfarzPayُDeh and SabtPhishfarzPayُDehNew, as that form calls them).
+    ' defaults through SabtPhishfarzPayDeh and SabtPhishfarzPayDehNew, as that form calls them).
     ' The fiscal years of the council: the payroll's year form makes them only after reading the
     ' coding workbook through ACE OLE DB, which Mono lacks, and checking the licence's seat count.
     Private Shared Sub Register()
@@ -77,8 +77,8 @@ Partial Public Class PayrollTests
         Query("insert into bakhsh(code_a,code_sh,code_b,name_b) values('0','0','0',N'بخش')")
         Query("insert into dahastan(code_a,code_sh,code_b,code_da,name_da) values('0','0','0','0',N'دهستان')")
         Query("insert into dehyari(code_a,code_sh,code_b,code_da,code_dy,name_dy,sabt) values('0','0','0','0',@p0,@p1,1)", Scope, CouncilName)
-        Miritor.set_data.SabtPhishfarzPayُDeh("0", "0", "0", "0", Scope)
-        Miritor.set_data.SabtPhishfarzPayُDehNew("0", "0", "0", "0", Scope)
+        Miritor.set_data.SabtPhishfarzPayDeh("0", "0", "0", "0", Scope)
+        Miritor.set_data.SabtPhishfarzPayDehNew("0", "0", "0", "0", Scope)
         ' The council's chart of accounts as the accounting program holds it for each year: the
         ' personnel costs (group 7) with a wages account, which the pay elements are booked to.
         For Each y As Integer In {Year - 1, Year}

@@ -303,7 +303,7 @@ Partial Public Class PayrollTests
                                                   End Sub))
             Query("insert into dehyari(code_a,code_sh,code_b,code_da,code_dy,name_dy,sabt) values('0','0','0','0',@p0,N'دهیاری سوم',1)", bare)
             Query("insert into p_sal_mali(code,name,shoro,payan,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) select code,name,shoro,payan,sabt,flag,'0','0','0','0',@p0 from p_sal_mali where code_dy=@p1", bare, Scope)
-            Miritor.set_data.SabtPhishfarzPayُDeh("0", "0", "0", "0", bare)
+            Miritor.set_data.SabtPhishfarzPayDeh("0", "0", "0", "0", bare)
             Council = bare
             Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمرخصیToolStripMenuItem")),
                     Window(Of D_Frm_Av_Morakhasi)(Sub(f)
