@@ -141,7 +141,7 @@ Partial Public Class Frm_main
                     ' number.
                     calriro.set_data.salmali = Val(dtsalb.Rows.Item(0).Item(2).ToString)
                     calriro.set_data.NoeBarname = ""
-                    calriro.set_data.LodeُsetDeh()
+                    calriro.set_data.LodesetDeh()
                     calriro.set_data.NoeDeh = 0
                     Frm_tanzimat.dt_show()
                     calriro.set_narmafzar.NoeMali = set_narmafzar.NoeMali

@@ -613,7 +613,7 @@ Partial Public Class Form_Main_mali_a1
             ' One FrmFlag row is inserted into the system database on every load of this form,
             ' with code '0' and the current fiscal year and organisation codes.
             objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & set_data.code.ToString & "','FormMali','0','" & id_salmali & "','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
-            set_data.LodeُsetDeh()
+            set_data.LodesetDeh()
 
             ' These two account setup steps run only for user code 110, and only after the
             ' fiscal year and organisation codes above have been set.

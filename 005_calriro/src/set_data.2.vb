@@ -150,7 +150,7 @@ Partial Public Class set_data
     ''' Acts only for NoeMali 3 and only when exactly one village has sabt='1'. With zero or several
     ''' such rows, every field keeps its old value.
     ''' </summary>
-    Public Shared Sub LodeُsetDeh()
+    Public Shared Sub LodesetDeh()
 
         Dim dt As New DataTable
         dt = objDbfunctions.FunQry(" select * from show_dehyari   where sabt='1' ", ClsFunction.DataType.DataTable)
