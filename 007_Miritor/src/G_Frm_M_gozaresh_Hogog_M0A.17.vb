@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
     Inherits System.Windows.Forms.Form
 
-    Private Sub print_fishَA5(ByVal row_count As Integer, ByVal noe As String, ByVal Daemi As Boolean)
+    Private Sub print_fishA5(ByVal row_count As Integer, ByVal noe As String, ByVal Daemi As Boolean)
 
         Dim jam_h_karkard_amal As Decimal = 0
         Dim ds_fish_hogog As New DataSet1

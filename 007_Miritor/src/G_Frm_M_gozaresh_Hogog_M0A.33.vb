@@ -95,7 +95,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             ' the last grid row.
             If DataGridView1.SelectedRows.Count = 1 And DataGridView1.Rows.Count > 2 AndAlso DataGridView1.CurrentCell.RowIndex <> DataGridView1.Rows.Count - 1 Then
 
-                print_fishَA5(DataGridView1.CurrentCell.RowIndex, "taki", False)
+                print_fishA5(DataGridView1.CurrentCell.RowIndex, "taki", False)
             Else
                 Pmsgbox.ShowMessage(1, "پرسنل مورد نظر انتخاب نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
