@@ -68,7 +68,7 @@ namespace Bravara
             dgcount = 0;
             ResetJT();
         }
-        public void DeleteِDarajeParvaneQ()
+        public void DeleteDarajeParvaneQ()
         {
             DialogResult result = MsgBox.ShowMessage(0, " آیا می خواهید کد مورد نظر حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             if (result != DialogResult.Yes)
@@ -85,7 +85,7 @@ namespace Bravara
             ResetDarsadParvaneQ();
         }
 
-        public void DeleteِZarayebOR()
+        public void DeleteZarayebOR()
         {
             DialogResult result = MsgBox.ShowMessage(0, " آیا می خواهید کد مورد نظر حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             if (result != DialogResult.Yes)

@@ -287,11 +287,11 @@ namespace Bravara
 			}
 			if (this.tab1.SelectedTabIndex == 2)
 			{
-				this.DeleteِDarajeParvane();
+				this.DeleteDarajeParvane();
 			}
 			if (this.tab1.SelectedTabIndex == 3)
 			{
-				this.DeleteِDarajeAtash();
+				this.DeleteDarajeAtash();
 			}
 			if (this.tab1.SelectedTabIndex == 4)
 			{
@@ -339,11 +339,11 @@ namespace Bravara
 			}
 			if (this.tab1.SelectedTabIndex == 15)
 			{
-				this.DeleteِDarajeParvaneQ();
+				this.DeleteDarajeParvaneQ();
 			}
 			if (this.tab1.SelectedTabIndex == 0x10)
 			{
-				this.DeleteِZarayebOR();
+				this.DeleteZarayebOR();
 			}
 			if (this.tab1.SelectedTabIndex == 0x11)
 			{
@@ -415,7 +415,7 @@ namespace Bravara
 				this.ResetHafari();
 			}
 		}
-		public void DeleteِDarajeAtash()
+		public void DeleteDarajeAtash()
 		{
 			if (FarsiMessageBox.MsgBox.ShowMessage(0, " آیا می خواهید کد مورد نظر حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) != DialogResult.Yes)
 			{
@@ -433,7 +433,7 @@ namespace Bravara
 				this.ResetDarsadAtash();
 			}
 		}
-		public void DeleteِDarajeParvane()
+		public void DeleteDarajeParvane()
 		{
 			if (FarsiMessageBox.MsgBox.ShowMessage(0, " آیا می خواهید کد مورد نظر حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) != DialogResult.Yes)
 			{
