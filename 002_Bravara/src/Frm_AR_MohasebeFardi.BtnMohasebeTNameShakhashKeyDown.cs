@@ -603,10 +603,10 @@ public partial class Frm_AR_MohasebeFardi : Form
 		DataTable dataTable = new DataTable();
 		// The tax base is the remaining balance rounded to a whole amount. It is read after the
 		// overpayment reset, so it is never negative unless the total itself is.
-		double a = Math.Round(ClsFunction.Val(TMabkol15.Text));
+		double mablagh = Math.Round(ClsFunction.Val(TMabkol15.Text));
 		// The rate stays zero unless both lookups below find a row, so a levy that is not taxable,
 		// or a date with no rate band, adds nothing.
-		double num = 0.0;
+		double maliat = 0.0;
 		bool ch = false;
 		// Only a levy whose row has Arzesh='1' for this Id and code_dy goes on to the dated rate
 		// lookup. Quotes in the tag are doubled so the value stays inside the SQL string literal.
@@ -626,15 +626,15 @@ public partial class Frm_AR_MohasebeFardi : Form
 			{
 				// The two rates are added into one percentage. If several bands overlap the date,
 				// only the first returned row is used.
-				num = ClsFunction.Val(dataTable.Rows[0][0].ToString()) + ClsFunction.Val(dataTable.Rows[0][1].ToString());
+				maliat = ClsFunction.Val(dataTable.Rows[0][0].ToString()) + ClsFunction.Val(dataTable.Rows[0][1].ToString());
 			}
 		}
 		// The tax and duty amount is rounded to a whole number. Math.Round with no mode rounds
 		// halves to even, so a base of 125 at a 10 percent rate gives 12.5, which becomes 12. With
 		// a balance of 1000, malyat 6 and avarez 3, the rate is 9 and this box shows 90.
-		TMabArzesh15.Text = Math.Round(a * num / 100.0, 0).ToString();
+		TMabArzesh15.Text = Math.Round(mablagh * maliat / 100.0, 0).ToString();
 		// The new total adds the same rounded amount to the base, so this box always equals the
 		// balance plus the box above. Continuing the example, it shows 1090.
-		TMabkolN15.Text = (a + Math.Round(a * num / 100.0, 0)).ToString();
+		TMabkolN15.Text = (mablagh + Math.Round(mablagh * maliat / 100.0, 0)).ToString();
 	}
 }
