@@ -124,9 +124,9 @@ namespace Bravara
             TDT15.Clear(); TMT15.Clear();
             TMabkol15.Text = ClsFunction.Val(TMabAvarez15.Text).ToString();
             DataTable dt = new DataTable();
-            // mm is the whole-number total; e3 stays 0 when the charge is not of the Arzesh='1'
+            // mablagh is the whole-number total; maliat stays 0 when the charge is not of the Arzesh='1'
             // kind or no setting covers the date.
-            double mm = Math.Round(ClsFunction.Val(TMabkol15.Text)), e3 = 0;
+            double mablagh = Math.Round(ClsFunction.Val(TMabkol15.Text)), maliat = 0;
             
             dt = ClsFunction.FunQry(false, $" select Name from Table_AR_M_Avarez  where Arzesh='1' and  Id='{SqlLiteral(TAvarez.Tag.ToString())}' and code_dy='{ClsFunction.code_dy}' ");
             if (dt.Rows.Count > 0)
@@ -135,11 +135,11 @@ namespace Bravara
                 // string. Both date bounds are inclusive.
                 dt = ClsFunction.FunQry(false, $" SELECT malyat,avarez  from arzesh_seting  where  date_as <='{SqlLiteral(TDate15.Text)}' and   date_ta >='{SqlLiteral(TDate15.Text)}'  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  ='{ClsFunction.code_dy}' ");
                 // The added percentage is the sum of the first two columns, malyat plus avarez.
-                if (dt.Rows.Count > 0) e3 = ClsFunction.Val(dt.Rows[0][0].ToString()) + ClsFunction.Val(dt.Rows[0][1].ToString());
+                if (dt.Rows.Count > 0) maliat = ClsFunction.Val(dt.Rows[0][0].ToString()) + ClsFunction.Val(dt.Rows[0][1].ToString());
             }
-            // e.g. mm 200000 and e3 9 give 18000 here and 218000 as the new total.
-            TMabArzesh15.Text = Math.Round(mm * e3 / 100, 0).ToString();
-            TMabkolN15.Text = (mm + Math.Round(mm * e3 / 100, 0)).ToString();
+            // e.g. mablagh 200000 and maliat 9 give 18000 here and 218000 as the new total.
+            TMabArzesh15.Text = Math.Round(mablagh * maliat / 100, 0).ToString();
+            TMabkolN15.Text = (mablagh + Math.Round(mablagh * maliat / 100, 0)).ToString();
         }
 
         private void TMabAvarez14_KeyUp(object sender, KeyEventArgs e)
