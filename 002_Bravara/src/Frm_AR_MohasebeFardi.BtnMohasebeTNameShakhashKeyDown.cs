@@ -607,13 +607,11 @@ public partial class Frm_AR_MohasebeFardi : Form
 		// The rate stays zero unless both lookups below find a row, so a levy that is not taxable,
 		// or a date with no rate band, adds nothing.
 		double maliat = 0.0;
-		bool ch = false;
 		// Only a levy whose row has Arzesh='1' for this Id and code_dy goes on to the dated rate
 		// lookup. Quotes in the tag are doubled so the value stays inside the SQL string literal.
-		dataTable = ClsFunction.FunQry(ch, " select Name from Table_AR_M_Avarez  where Arzesh='1' and  Id='" + TAvarez.Tag.ToString().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy + "' ");
+		dataTable = ClsFunction.FunQry(false, " select Name from Table_AR_M_Avarez  where Arzesh='1' and  Id='" + TAvarez.Tag.ToString().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy + "' ");
 		if (dataTable.Rows.Count > 0)
 		{
-			bool isView = false;
 			// Quotes are doubled for the same reason. The date is compared as text against date_as
 			// and date_ta, so the band test is only correct when the stored dates and the typed
 			// date share one fixed-width, most-significant-first format.
@@ -621,7 +619,7 @@ public partial class Frm_AR_MohasebeFardi : Form
 			// The five code columns are trimmed and joined with '/' so the row can be matched
 			// against the single code_dy string. A row whose parts carry other spacing or
 			// separators will not match.
-			dataTable = ClsFunction.FunQry(isView, " SELECT malyat,avarez  from arzesh_seting  where  date_as <='" + date + "' and   date_ta >='" + date + "'  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  ='" + ClsFunction.code_dy + "' ");
+			dataTable = ClsFunction.FunQry(false, " SELECT malyat,avarez  from arzesh_seting  where  date_as <='" + date + "' and   date_ta >='" + date + "'  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  ='" + ClsFunction.code_dy + "' ");
 			if (dataTable.Rows.Count > 0)
 			{
 				// The two rates are added into one percentage. If several bands overlap the date,
