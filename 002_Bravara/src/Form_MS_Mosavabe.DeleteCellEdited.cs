@@ -103,15 +103,13 @@ namespace Bravara
                 if (dt.Rows.Count < 1)
                 {
                     String str = ClsFunction.MaxId("H_Table_Jalase", Id.Text.Trim());
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
+                    ClsFunction.FunQry(false, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
                     Id.Text = str;
 
                 }
 
                 DataTable dt1 = new DataTable();
-                bool blank1 = false;
-                dt1 = ClsFunction.FunQry(blank1, "select Id from H_Table_JalaseDastorKar where Id='" + ClsFunction.Val(Dg1.CurrentRow.Cells[2].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                dt1 = ClsFunction.FunQry(false, "select Id from H_Table_JalaseDastorKar where Id='" + ClsFunction.Val(Dg1.CurrentRow.Cells[2].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
                 //' حالت افزودن سطر جدید در گرید
                 if (dt1.Rows.Count < 1)
                 {
@@ -122,8 +120,7 @@ namespace Bravara
                 }
                 else
                 {
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, "update H_Table_JalaseDastorKar set DastorKar = N'" + SqlLiteral(Dg1.CurrentRow.Cells[1].Value) + "' where  Id='" + ClsFunction.Val(Dg1.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
+                    ClsFunction.FunQry(false, "update H_Table_JalaseDastorKar set DastorKar = N'" + SqlLiteral(Dg1.CurrentRow.Cells[1].Value) + "' where  Id='" + ClsFunction.Val(Dg1.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
                 }
                 SetEdite();
 
@@ -152,14 +149,12 @@ namespace Bravara
                 if (dt.Rows.Count < 1)
                 {
                     String str = ClsFunction.MaxId("H_Table_Jalase", Id.Text.Trim());
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
+                    ClsFunction.FunQry(false, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
                     Id.Text = str;
 
                 }
-                bool blank1 = false;
                 DataTable dt1 = new DataTable();
-                dt1 = ClsFunction.FunQry(blank1, "select Id from H_Table_JalaseMadoein where Id='" + ClsFunction.Val(Dg2.CurrentRow.Cells[7].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                dt1 = ClsFunction.FunQry(false, "select Id from H_Table_JalaseMadoein where Id='" + ClsFunction.Val(Dg2.CurrentRow.Cells[7].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
                 //' حالت افزودن سطر جدید در گرید
                 if (dt1.Rows.Count < 1)
                 {
@@ -175,8 +170,7 @@ namespace Bravara
                 }
                 else
                 {
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, "update  H_Table_JalaseMadoein  set  CodeMeli = N'" + SqlLiteral(Dg2.CurrentRow.Cells[1].Value) + "',Name = N'" + SqlLiteral(Dg2.CurrentRow.Cells[2].Value) + "',Famili = N'" + SqlLiteral(Dg2.CurrentRow.Cells[3].Value) + "',Telphon = N'" + SqlLiteral(Dg2.CurrentRow.Cells[4].Value) + "',ErsalDavatName = N'" + SqlLiteral(Dg2.CurrentRow.Cells[5].Value) + "',DateErsal = N'" + SqlLiteral(Dg2.CurrentRow.Cells[6].Value) + "' where  Id='" + ClsFunction.Val(Dg2.CurrentRow.Cells[7].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
+                    ClsFunction.FunQry(false, "update  H_Table_JalaseMadoein  set  CodeMeli = N'" + SqlLiteral(Dg2.CurrentRow.Cells[1].Value) + "',Name = N'" + SqlLiteral(Dg2.CurrentRow.Cells[2].Value) + "',Famili = N'" + SqlLiteral(Dg2.CurrentRow.Cells[3].Value) + "',Telphon = N'" + SqlLiteral(Dg2.CurrentRow.Cells[4].Value) + "',ErsalDavatName = N'" + SqlLiteral(Dg2.CurrentRow.Cells[5].Value) + "',DateErsal = N'" + SqlLiteral(Dg2.CurrentRow.Cells[6].Value) + "' where  Id='" + ClsFunction.Val(Dg2.CurrentRow.Cells[7].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
 
 
                 }
@@ -211,15 +205,13 @@ namespace Bravara
                 if (dt.Rows.Count < 1)
                 {
                     String str = ClsFunction.MaxId("H_Table_Jalase", Id.Text.Trim());
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
+                    ClsFunction.FunQry(false, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
                     Id.Text = str;
 
                 }
-                bool blank1 = false;
 
                 DataTable dt1 = new DataTable();
-                dt1 = ClsFunction.FunQry(blank1, "select Id from H_Table_JalaseShekatkonandegan where Id='" + ClsFunction.Val(Dg3.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                dt1 = ClsFunction.FunQry(false, "select Id from H_Table_JalaseShekatkonandegan where Id='" + ClsFunction.Val(Dg3.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
                 //' حالت افزودن سطر جدید در گرید
                 if (dt1.Rows.Count < 1)
                 {
@@ -236,8 +228,7 @@ namespace Bravara
 
 
 
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, "update H_Table_JalaseShekatkonandegan set CodeMeli = N'" + SqlLiteral(Dg3.CurrentRow.Cells[1].Value) + "',Name = N'" + SqlLiteral(Dg3.CurrentRow.Cells[2].Value) + "',Famili = N'" + SqlLiteral(Dg3.CurrentRow.Cells[3].Value) + "',DateDavat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[4].Value) + "',Semat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[5].Value) + "',Vorod = N'" + SqlLiteral(Dg3.CurrentRow.Cells[6].Value) + "',Khoroj = N'" + SqlLiteral(Dg3.CurrentRow.Cells[7].Value) + "',geybat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[8].Value) + "',Movajah = N'" + SqlLiteral(Dg3.CurrentRow.Cells[9].Value) + "',Dalilegeybat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[10].Value) + "' where  Id='" + ClsFunction.Val(Dg3.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
+                    ClsFunction.FunQry(false, "update H_Table_JalaseShekatkonandegan set CodeMeli = N'" + SqlLiteral(Dg3.CurrentRow.Cells[1].Value) + "',Name = N'" + SqlLiteral(Dg3.CurrentRow.Cells[2].Value) + "',Famili = N'" + SqlLiteral(Dg3.CurrentRow.Cells[3].Value) + "',DateDavat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[4].Value) + "',Semat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[5].Value) + "',Vorod = N'" + SqlLiteral(Dg3.CurrentRow.Cells[6].Value) + "',Khoroj = N'" + SqlLiteral(Dg3.CurrentRow.Cells[7].Value) + "',geybat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[8].Value) + "',Movajah = N'" + SqlLiteral(Dg3.CurrentRow.Cells[9].Value) + "',Dalilegeybat = N'" + SqlLiteral(Dg3.CurrentRow.Cells[10].Value) + "' where  Id='" + ClsFunction.Val(Dg3.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
 
 
                 }
@@ -265,14 +256,12 @@ namespace Bravara
                 if (dt.Rows.Count < 1)
                 {
                     String str = ClsFunction.MaxId("H_Table_Jalase", Id.Text.Trim());
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
+                    ClsFunction.FunQry(false, " insert into H_Table_Jalase( Id, code_dy, DateJs, SaatS1, SaatS2, SaatP1, SaatP2, OnvanJs, Mahal, Sharh)values('" + SqlLiteral(str) + "','" + ClsFunction.code_dy + "','" + SqlLiteral(DateJs.Text) + "','" + ClsFunction.Val(SaatS1.Text) + "','" + ClsFunction.Val(SaatS2.Text) + "','" + ClsFunction.Val(SaatP1.Text) + "','" + ClsFunction.Val(SaatP2.Text) + "',N'" + ClsFunction.toPersianSQL(OnvanJs.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Mahal.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "')  ");
                     Id.Text = str;
 
                 }
-                bool blank1 = false;
                 DataTable dt1 = new DataTable();
-                dt1 = ClsFunction.FunQry(blank1, "select Id from H_Table_JalaseMBahs where Id='" + ClsFunction.Val(Dg4.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                dt1 = ClsFunction.FunQry(false, "select Id from H_Table_JalaseMBahs where Id='" + ClsFunction.Val(Dg4.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
                 //' حالت افزودن سطر جدید در گرید
                 if (dt1.Rows.Count < 1)
                 {
@@ -288,8 +277,7 @@ namespace Bravara
                 }
                 else
                 {
-                    bool blank = false;
-                    ClsFunction.FunQry(blank, "update H_Table_JalaseMBahs set MBahs = N'" + SqlLiteral(Dg4.CurrentRow.Cells[1].Value) + "',TedadMo = N'" + SqlLiteral(Dg4.CurrentRow.Cells[2].Value) + "',TedadMa = N'" + SqlLiteral(Dg4.CurrentRow.Cells[3].Value) + "' where  Id='" + ClsFunction.Val(Dg4.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
+                    ClsFunction.FunQry(false, "update H_Table_JalaseMBahs set MBahs = N'" + SqlLiteral(Dg4.CurrentRow.Cells[1].Value) + "',TedadMo = N'" + SqlLiteral(Dg4.CurrentRow.Cells[2].Value) + "',TedadMa = N'" + SqlLiteral(Dg4.CurrentRow.Cells[3].Value) + "' where  Id='" + ClsFunction.Val(Dg4.CurrentRow.Cells["Id"].Value.ToString()) + "' and IdJ='" + ClsFunction.Val(Id.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  ");
 
 
                 }
