@@ -115,7 +115,7 @@ namespace Bravara
 							}
 						}
 						//End  Test  Anad Tarikh mohasebe
-						ClsFunction.FunQry(false,"update Table_ER_ZarayebParvane set DateTa='" + SqlText(s1.ToString().Trim()) + "' where  code_dy='" + ClsFunction.code_dy +"'" + "  and   Id = '" + SqlText(Zero.Rows[0][0].ToString().Trim()) + "' and  IdZ='" + CodeList + "'" + "and  Zavabet='" + this.Zavabet.SelectedIndex + "'" + " and Karbari='" + this.Karbari.SelectedIndex + "' ");
+						ClsFunction.FunQry(false,"update Table_ER_ZarayebParvane set DateTa='" + SqlText(s1.Trim()) + "' where  code_dy='" + ClsFunction.code_dy +"'" + "  and   Id = '" + SqlText(Zero.Rows[0][0].ToString().Trim()) + "' and  IdZ='" + CodeList + "'" + "and  Zavabet='" + this.Zavabet.SelectedIndex + "'" + " and Karbari='" + this.Karbari.SelectedIndex + "' ");
 					}
 					string tarikhTa;
 					tarikhTa = "";
@@ -134,7 +134,7 @@ namespace Bravara
 							tarikhTa = this.DateTa.Text.Trim();
 					}
 					//test tdate az va ta baine parvane har bachache
-					Zero = ClsFunction.FunQry(false,"select  Id FROM Table_ER_ZarayebParvane  where  code_dy='" + ClsFunction.code_dy +"'" + "  and  Zavabet='" + this.Zavabet.SelectedIndex + "'" + " and IdZ='" + CodeList + "'" + " and ((DateAs>='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateAs<='" + SqlText(tarikhTa.ToString()) + "') or" + " ( DateTa>='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateTa<='" + SqlText(tarikhTa.ToString()) + "') or" + " ( DateAs>='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateTa<='" + SqlText(tarikhTa.ToString()) + "')or" + " ( DateAs<='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateTa>='" + SqlText(tarikhTa.ToString()) + "'))" + " and Id<>'" + SqlText(this.TIdDP.Text.Trim()) + "'" + " and Karbari='" + this.Karbari.SelectedIndex + "'");
+					Zero = ClsFunction.FunQry(false,"select  Id FROM Table_ER_ZarayebParvane  where  code_dy='" + ClsFunction.code_dy +"'" + "  and  Zavabet='" + this.Zavabet.SelectedIndex + "'" + " and IdZ='" + CodeList + "'" + " and ((DateAs>='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateAs<='" + SqlText(tarikhTa) + "') or" + " ( DateTa>='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateTa<='" + SqlText(tarikhTa) + "') or" + " ( DateAs>='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateTa<='" + SqlText(tarikhTa) + "')or" + " ( DateAs<='" + SqlText(this.DateAs.Text.Trim()) +"'" + " and DateTa>='" + SqlText(tarikhTa) + "'))" + " and Id<>'" + SqlText(this.TIdDP.Text.Trim()) + "'" + " and Karbari='" + this.Karbari.SelectedIndex + "'");
 					if (Zero.Rows.Count > 0)
 					{
 						FarsiMessageBox.MsgBox.ShowMessage(0, "تاریخ از یا تاریخ تا در دو ره های قبلی ثبت شده است. ", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
