@@ -220,24 +220,24 @@ namespace Bravara
 
         private void toolStripButton2_Click(object sender, EventArgs e)
         {
-            string ce = "";
+            string idAvarez = "";
             // While SaveButton is still enabled the charge is taken to be unsaved, so the permit
             // form is not opened.
             if (SaveButton.Enabled)
                 FarsiMessageBox.MsgBox.ShowMessage(0, "عوارض فوق ثبت نشده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             else
             {
-                // Only tabs 1 and 21 supply an Id; on any other tab ce stays empty and a permit is
+                // Only tabs 1 and 21 supply an Id; on any other tab idAvarez stays empty and a permit is
                 // searched for under an empty IdAVarez.
-                if (tabControl2.SelectedTabIndex == 1) ce = TId2.Text.Trim();
-                if (tabControl2.SelectedTabIndex == 21) ce = TId22.Text.Trim();
-                Classfrm.SFrm_parvane1.IdAVarez = ce.ToString();
+                if (tabControl2.SelectedTabIndex == 1) idAvarez = TId2.Text.Trim();
+                if (tabControl2.SelectedTabIndex == 21) idAvarez = TId22.Text.Trim();
+                Classfrm.SFrm_parvane1.IdAVarez = idAvarez.ToString();
                 // This query may run on the internet connection, as ClsFunction.ParvaneInInternet
                 // decides, not always on the local database.
-                DataTable bdA = ClsFunction.FunQry(ClsFunction.ParvaneInInternet, $"select Id from H_Table_Parvane where  code_dy='{ClsFunction.code_dy.Trim()}' and  IdAVarez ='{SqlLiteral(ce)}'  ");
+                DataTable dtParvane = ClsFunction.FunQry(ClsFunction.ParvaneInInternet, $"select Id from H_Table_Parvane where  code_dy='{ClsFunction.code_dy.Trim()}' and  IdAVarez ='{SqlLiteral(idAvarez)}'  ");
                 // An empty TId asks the permit form to start a new record instead of loading an
                 // existing one.
-                if (bdA.Rows.Count > 0) Classfrm.SFrm_parvane1.TId.Text = bdA.Rows[0][0].ToString().Trim(); else Classfrm.SFrm_parvane1.TId.Text = "";
+                if (dtParvane.Rows.Count > 0) Classfrm.SFrm_parvane1.TId.Text = dtParvane.Rows[0][0].ToString().Trim(); else Classfrm.SFrm_parvane1.TId.Text = "";
                 Classfrm.SFrm_parvane1.ShowDialog();
                 // After the modal form closes, IdAVarez is reset to "0" so the shared form
                 // instance does not keep this link for its next use.
