@@ -231,7 +231,7 @@ namespace Bravara
                 // searched for under an empty IdAVarez.
                 if (tabControl2.SelectedTabIndex == 1) idAvarez = TId2.Text.Trim();
                 if (tabControl2.SelectedTabIndex == 21) idAvarez = TId22.Text.Trim();
-                Classfrm.SFrm_parvane1.IdAVarez = idAvarez.ToString();
+                Classfrm.SFrm_parvane1.IdAVarez = idAvarez;
                 // This query may run on the internet connection, as ClsFunction.ParvaneInInternet
                 // decides, not always on the local database.
                 DataTable dtParvane = ClsFunction.FunQry(ClsFunction.ParvaneInInternet, $"select Id from H_Table_Parvane where  code_dy='{ClsFunction.code_dy.Trim()}' and  IdAVarez ='{SqlLiteral(idAvarez)}'  ");
