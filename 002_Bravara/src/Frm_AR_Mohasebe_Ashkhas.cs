@@ -109,8 +109,8 @@ namespace Bravara
                                         ",(select DateEtebar from Table_AR_M_Avarez_nahvemohasebe where Id=Table_AR_M_Avarez_Formul.CodeAvarezNahve and CodeAvarez=Table_AR_M_Avarez_Formul.CodeAvarez and code_dy='" + ClsFunction.code_dy + "') as dateEtebar " +
                                         "from Table_AR_M_Avarez_Formul where CodeAvarez='" + Avarez + "' and code_dy='" + ClsFunction.code_dy + "' and CodeAvarezNahve in " +
                                                                 "(select Id from Table_AR_M_Avarez_nahvemohasebe where  CodeAvarez='" + Convert.ToString(Classfrm.SFrm_AR_Mohasebe.TName.Tag).Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy + "' " +
-                                                                "and (( DateEjra<='" + TTarikhAz.ToString().Trim().Replace("'", "''") + "' " +
-                                                                    ") or(DateEjra>='" + TTarikhAz.ToString().Trim().Replace("'", "''") + "' and DateEjra<='" + TTarikhTa.ToString().Trim().Replace("'", "''") + "'))" +
+                                                                "and (( DateEjra<='" + TTarikhAz.Trim().Replace("'", "''") + "' " +
+                                                                    ") or(DateEjra>='" + TTarikhAz.Trim().Replace("'", "''") + "' and DateEjra<='" + TTarikhTa.Trim().Replace("'", "''") + "'))" +
                                                                     " ) order by CodeAvarezNahve ");
 
                             if (dt4.Rows.Count > 0)
