@@ -263,7 +263,7 @@ namespace Bravara
         public void MohasebeAshkhas(string DateShoro, string Datepayan, string formul)
         {
 
-            arrEn = formul.ToString().Split(',');
+            arrEn = formul.Split(',');
             //‍Start گزينشي
 
 
