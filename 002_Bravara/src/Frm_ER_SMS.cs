@@ -381,16 +381,16 @@ namespace Bravara
         /// </summary>
         public void dgshow()
         {
-        string  gt="";
+        string  whereSarparast="";
         // Index 0 lists heads and index 1 lists everyone else. Index 2 adds no condition, so it
         // lists all members.
-        if (C1.SelectedIndex==0) { gt = " and  Sarparast='1'   "; }
-        if (C1.SelectedIndex == 1) { gt = " and  Sarparast<>'1'   "; }
+        if (C1.SelectedIndex==0) { whereSarparast = " and  Sarparast='1'   "; }
+        if (C1.SelectedIndex == 1) { whereSarparast = " and  Sarparast<>'1'   "; }
             DataTable tb = new DataTable();
             // The column order is a contract. Cells[2] is Mobile, Cells[3] is the Entekhab tick,
             // which always starts false, and Cells[4..6] are Id, CodeMelli and CodeKhanevar.
             // LoadButton_Click and the tick handlers read these cells by index.
-            tb = ClsFunction.FunQry(false, "select Name,LastName,Mobile,cast('0' as bit) as Entekhab,Id, CodeMelli, CodeKhanevar from Table_ER_Khanevar_Afrad where  Mobile<>'' and  Mobile<>'0' and Mobile is not null and  code_dy='" + ClsFunction.code_dy + "'  "+gt+" order by Id ");
+            tb = ClsFunction.FunQry(false, "select Name,LastName,Mobile,cast('0' as bit) as Entekhab,Id, CodeMelli, CodeKhanevar from Table_ER_Khanevar_Afrad where  Mobile<>'' and  Mobile<>'0' and Mobile is not null and  code_dy='" + ClsFunction.code_dy + "'  "+whereSarparast+" order by Id ");
             try { Dg.DataSource = null; }
             catch { }
             Dg.DataSource = tb;
