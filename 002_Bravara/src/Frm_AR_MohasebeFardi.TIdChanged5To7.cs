@@ -21,7 +21,7 @@ namespace Bravara
                 // Single quotes in the id and in code_dy are doubled so they stay inside the SQL
                 // string literals. Noe='5' limits the lookup to this tab's kind of assessment, and
                 // code_dy limits it to the current village administration.
-                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='5' and   Id='" + TId5.Text.Trim().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='5' and   Id='" + TId5.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                 if (dtr.Rows.Count > 0)
                 {
                     // If several rows match, the household and person ids come from the first row,
@@ -138,7 +138,7 @@ namespace Bravara
                     // shobe rows are matched by joining five trimmed code columns with '/' and
                     // comparing the result to code_dy. code_dy must have exactly that form, or no
                     // bank row is found. Only rows with En = 1 qualify.
-                    dt2 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  and    (shobe.En = 1) ");
+                    dt2 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + ClsFunction.code_dy.Replace("'", "''") + "'  and    (shobe.En = 1) ");
                     // If no active bank branch matches, TSharh5 stays empty. If several match,
                     // only the first is used.
                     if (dt2.Rows.Count > 0)
@@ -169,7 +169,7 @@ namespace Bravara
                 // Same flow as the tab 5 handler, with Noe='6'. This tab additionally loads, locks
                 // and resets TArzG, TTolG, TMsG and TArzD.
                 TAvarez.ReadOnly = true;
-                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='6' and   Id='" + TId6.Text.Trim().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='6' and   Id='" + TId6.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                 if (dtr.Rows.Count > 0)
                 {
                     Idkhanevade = dtr.Rows[0]["CodeKhanevar"].ToString();
@@ -284,7 +284,7 @@ namespace Bravara
                     DataTable dt2 = new DataTable();
                     // Same bank lookup as for tab 5. The five shobe codes joined with '/' must
                     // equal code_dy, and only rows with En = 1 count.
-                    dt2 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  and    (shobe.En = 1) ");
+                    dt2 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + ClsFunction.code_dy.Replace("'", "''") + "'  and    (shobe.En = 1) ");
                     if (dt2.Rows.Count > 0)
                     {
                         // Column 1 (shobe.fax) fills the account number position and column 0 the
@@ -313,7 +313,7 @@ namespace Bravara
                 // Same flow as the other handlers, with Noe='7'. This tab also carries Co1_7 and
                 // TMsV.
                 TAvarez.ReadOnly = true;
-                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='7' and   Id='" + TId7.Text.Trim().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='7' and   Id='" + TId7.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                 if (dtr.Rows.Count > 0)
                 {
                     Idkhanevade = dtr.Rows[0]["CodeKhanevar"].ToString();
@@ -418,7 +418,7 @@ namespace Bravara
                     DataTable dt2 = new DataTable();
                     // The five shobe codes joined with '/' must equal code_dy, and only rows with
                     // En = 1 count. Only the first matching row is used.
-                    dt2 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  and    (shobe.En = 1) ");
+                    dt2 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + ClsFunction.code_dy.Replace("'", "''") + "'  and    (shobe.En = 1) ");
                     if (dt2.Rows.Count > 0)
                     {
                         TSharh7.Text = "واریز به شماره حساب " + dt2.Rows[0][1].ToString().Trim() + " بانک " + dt2.Rows[0][0].ToString().Trim() + " بنام دهیاری " + ClsFunction.Name_dy;

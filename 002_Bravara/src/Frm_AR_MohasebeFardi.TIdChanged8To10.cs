@@ -27,7 +27,7 @@ namespace Bravara
                 // Noe picks the permit type ('8' on this tab), and code_dy limits the lookup to
                 // the current council. Doubling single quotes keeps the typed number inside the
                 // SQL literal.
-                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='8' and   Id='" + TId8.Text.Trim().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='8' and   Id='" + TId8.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                 if (dtr.Rows.Count > 0)
                 {
 
@@ -152,7 +152,7 @@ namespace Bravara
                     // branch's five codes, trimmed and joined with '/'. Only the first row is
                     // used: the branch's second column for the account number and the bank name
                     // from the first.
-                    dtr6 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  and    (shobe.En = 1) ");
+                    dtr6 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + ClsFunction.code_dy.Replace("'", "''") + "'  and    (shobe.En = 1) ");
                     // With no matching branch the description stays empty and no payment note is
                     // written.
                     if (dtr6.Rows.Count > 0)
@@ -178,7 +178,7 @@ namespace Bravara
             {
                 this.TAvarez.ReadOnly = true;
                 // Same query with Noe='9'. Quotes are doubled as on the type 8 tab.
-                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='9' and   Id='" + TId9.Text.Trim().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='9' and   Id='" + TId9.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                 if (dtr.Rows.Count > 0)
                 {
                     // As on tab 8, keys come from the first row and displayed values from the last
@@ -291,7 +291,7 @@ namespace Bravara
                     DataTable dtr6 = new DataTable();
                     // Same branch lookup as on tab 8. Only the first enabled branch is used for
                     // the payment note.
-                    dtr6 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  and    (shobe.En = 1) ");
+                    dtr6 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + ClsFunction.code_dy.Replace("'", "''") + "'  and    (shobe.En = 1) ");
                     if (dtr6.Rows.Count > 0)
                         TSharh9.Text = "واریز به شماره حساب " + dtr6.Rows[0][1].ToString().Trim() + " بانک " + dtr6.Rows[0][0].ToString().Trim() + " بنام دهیاری " + ClsFunction.Name_dy;
                 }
@@ -314,7 +314,7 @@ namespace Bravara
             {
                 this.TAvarez.ReadOnly = true;
                 // Same query with Noe='10'.
-                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='10' and   Id='" + TId10.Text.Trim().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='10' and   Id='" + TId10.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                 if (dtr.Rows.Count > 0)
                 {
                     // As on the other tabs, keys come from the first row and displayed values from
@@ -422,7 +422,7 @@ namespace Bravara
                     DataTable dtr6 = new DataTable();
                     // Same branch lookup as on tab 8. Without an enabled branch, TSharh10 stays
                     // empty.
-                    dtr6 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  and    (shobe.En = 1) ");
+                    dtr6 = ClsFunction.FunQry(false, " SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))='" + ClsFunction.code_dy.Replace("'", "''") + "'  and    (shobe.En = 1) ");
                     if (dtr6.Rows.Count > 0)
                         TSharh10.Text = "واریز به شماره حساب " + dtr6.Rows[0][1].ToString().Trim() + " بانک " + dtr6.Rows[0][0].ToString().Trim() + " بنام دهیاری " + ClsFunction.Name_dy;
                 }

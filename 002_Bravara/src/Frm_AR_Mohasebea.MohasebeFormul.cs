@@ -55,7 +55,7 @@ namespace Bravara
                 " " +
                 ") as x  GROUP BY x.IdName, x.IdLastName,x.Name,x.LastName",
                 new SqlParameter("@IdMohasebeText", TId.Text),
-                new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)),
+                new SqlParameter("@code_dy", ClsFunction.code_dy),
                 new SqlParameter("@Avarez", TName.Tag.ToString()),
                 new SqlParameter("@IdMohasebe", TId.Text.Trim()));
 
@@ -63,7 +63,7 @@ namespace Bravara
             // priced are left alone.
             dt = FunQryParams("select * from Table_AR_Mohasebe_ZirList where  IdMohasebe=@IdMohasebe and code_dy=@code_dy and  MablaghAvarez=0 ",
                 new SqlParameter("@IdMohasebe", TId.Text.Trim()),
-                new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)));
+                new SqlParameter("@code_dy", ClsFunction.code_dy));
             // dtbulkUpdate and dt point to the same DataTable. Edits made through one are seen
             // through the other, so row i in the later loop is the same row that received its
             // carried-forward debt here.
@@ -113,7 +113,7 @@ namespace Bravara
                     ",(select DateEtebar from Table_AR_M_Avarez_nahvemohasebe where Id=Table_AR_M_Avarez_Formul.CodeAvarezNahve and CodeAvarez=Table_AR_M_Avarez_Formul.CodeAvarez and code_dy=@code_dy) as dateEtebar from Table_AR_M_Avarez_Formul where CodeAvarez=@Avarez and code_dy=@code_dy and CodeAvarezNahve in (select Id from Table_AR_M_Avarez_nahvemohasebe where CodeAvarez=@AvarezMohasebe and (( DateEjra<=@TarikhAz ) or(DateEjra>=@TarikhAz and DateEjra<=@TarikhTa)) and code_dy=@code_dy and CodeAvarez=@Avarez) order by dateEjra ";
                    
                     var dts = FunQryParams(sqlndk,
-                        new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)),
+                        new SqlParameter("@code_dy", ClsFunction.code_dy),
                         new SqlParameter("@Avarez", TName.Tag.ToString()),
                         new SqlParameter("@AvarezMohasebe", Convert.ToString(Classfrm.SFrm_AR_Mohasebe.TName.Tag)),
                         new SqlParameter("@TarikhAz", TTarikhAz),
@@ -128,7 +128,7 @@ namespace Bravara
                              FunQryParams(" update Table_AR_M_Avarez_nahvemohasebe set UsingInMohasebe ='1' where  CodeAvarez=@Avarez and Id=@Id and code_dy=@code_dy",
                                  new SqlParameter("@Avarez", TName.Tag.ToString()),
                                  new SqlParameter("@Id", dts.Rows[dts.Rows.Count - 1]["CodeAvarezNahve"].ToString()),
-                                 new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)));
+                                 new SqlParameter("@code_dy", ClsFunction.code_dy));
                            
                             // This tariff has an expiry date, so both its start and its end are
                             // tested against the remaining period.
@@ -244,7 +244,7 @@ namespace Bravara
             using (SqlCommand cmd = new SqlCommand("delete from Table_AR_Mohasebe_ZirList where IdMohasebe=@IdMohasebe and MablaghAvarez='0' and code_dy=@code_dy ", cn, tr))
             {
                 cmd.Parameters.Add(new SqlParameter("@IdMohasebe", TId.Text.Trim()));
-                cmd.Parameters.Add(new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)));
+                cmd.Parameters.Add(new SqlParameter("@code_dy", ClsFunction.code_dy));
                 cmd.ExecuteNonQuery();
             }
                 // KeepIdentity writes each row back with the Id it was read with, so references to

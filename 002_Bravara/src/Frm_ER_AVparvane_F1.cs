@@ -39,11 +39,11 @@ namespace Bravara
             // Noe and NoeSayer are cast to nvarchar so the loop below can overwrite them with text
             // labels. NoeSayer is always '0', so every row gets the first floor label. Mab is the
             // sum of the eight fee parts.
-            dt = ClsFunction.FunQry(false, "select Id,CodeKhanevar, IdShaksh, TNameShakhash2 as NameShaksh, (select Name from Table_AR_M_Avarez where Id=Table_AR_MohasebeFardiParvane.Avarez and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "') as Avarez ," +
+            dt = ClsFunction.FunQry(false, "select Id,CodeKhanevar, IdShaksh, TNameShakhash2 as NameShaksh, (select Name from Table_AR_M_Avarez where Id=Table_AR_MohasebeFardiParvane.Avarez and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "') as Avarez ," +
                 "cast( Co1_2 as nvarchar(10)) as Noe , cast(0 as nvarchar(10)) as  NoeSayer,'0' ToleHesar,TDate2 as  'DateAvarez', TSharh2 as 'Sharh', TAvarezHamkaf+TAvarezAval+TAvarezPAval+TAvarezDovom+TAvarezPDovom+TAvarezFazayeSabz+TAvarezAtash+TAvarezKarshenasi  AS Mab,'' as  LastNameTag," +
                 "TDT2 AS 'DarsadTakhpiph',TMT2 as 'Takhpiph'  ,TMabkol2 as 'MabKol'" +
                 ",cast( CoZavabet as nvarchar(10)) as Zavabet,TMabkol2 as MabP,MohatPay " +
-                "from Table_AR_MohasebeFardiParvane where  Noe=0 and  code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "' " + v + " order by Id" );
+                "from Table_AR_MohasebeFardiParvane where  Noe=0 and  code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "' " + v + " order by Id" );
 
             try
             {
@@ -115,13 +115,13 @@ namespace Bravara
                     // found.
                     Classfrm.SFrm_AR_MohasebeFardi.IdAv.Text = this.Dg2.CurrentRow.Cells[0].Value.ToString();
                     DataTable dt = new DataTable();
-                    dt = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane where  Noe='0' and   Id='" + this.Dg2.CurrentRow.Cells[0].Value.ToString().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'");
+                    dt = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane where  Noe='0' and   Id='" + this.Dg2.CurrentRow.Cells[0].Value.ToString().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
                     if (dt.Rows.Count > 0)
                     {
                     
                         DataTable dt2 = new DataTable();
                         dt2 = ClsFunction.FunQry(false, "  SELECT       Masahat, PRBazSh, PRBsaSh, PRBazHa, PRBasHa, MabA, MPRBazSh, MPRBsaSh, MPRBazHa, MPRBasHa  FROM            Table_AR_MohasebeFardiParvaneM  " +
-                            "where   NoeA='0' and   Id='" + this.Dg2.CurrentRow.Cells[0].Value.ToString().Replace("'", "''") + "' and code_dy='" + Convert.ToString(ClsFunction.code_dy).Replace("'", "''") + "'  ORDER BY R ");
+                            "where   NoeA='0' and   Id='" + this.Dg2.CurrentRow.Cells[0].Value.ToString().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'  ORDER BY R ");
                         if (dt2.Rows.Count > 0)
                         {
                             // Row i of the result goes into row i of dataGridView1. That grid must
