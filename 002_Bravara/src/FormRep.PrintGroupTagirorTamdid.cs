@@ -294,7 +294,7 @@ namespace Bravara
             DataTable dt = new DataTable();
             // The Ersal branches below read dt.Rows[0] without a count check. They require a
             // H_Table_Parvane4 row for this council and IDP2.
-            dt = ClsFunction.FunQry(false, "select * from H_Table_Parvane4 where code_dy='" + SqlEsc(ClsFunction.code_dy.Trim()) + "' and id ='" + SqlEsc(Convert.ToString(ClsFunction.IDP2)) + "' ");
+            dt = ClsFunction.FunQry(false, "select * from H_Table_Parvane4 where code_dy='" + SqlEsc(ClsFunction.code_dy.Trim()) + "' and id ='" + SqlEsc(ClsFunction.IDP2) + "' ");
   
 
 

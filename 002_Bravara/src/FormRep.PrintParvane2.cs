@@ -199,7 +199,7 @@ namespace Bravara
                     SqlDataAdapter190.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 else
                     SqlDataAdapter190.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
-                SqlDataAdapter190.SelectCommand.Parameters.AddWithValue("@IdKarbar", Convert.ToString(ClsFunction.IdKarbar));
+                SqlDataAdapter190.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
                 SqlDataAdapter190.Fill(p.Tables["Table_ImageBarcode"]);
             }
 
@@ -284,12 +284,12 @@ namespace Bravara
         /// </summary>
         private static void AddSignerParameters(System.Data.SqlClient.SqlCommand command)
         {
-            command.Parameters.AddWithValue("@date_roze", Convert.ToString(Fensaro.set_data.date_roze));
-            command.Parameters.AddWithValue("@code_a", Convert.ToString(ClsFunction.code_a));
-            command.Parameters.AddWithValue("@code_sh", Convert.ToString(ClsFunction.code_sh));
-            command.Parameters.AddWithValue("@code_b", Convert.ToString(ClsFunction.code_b));
-            command.Parameters.AddWithValue("@code_da", Convert.ToString(ClsFunction.code_da));
-            command.Parameters.AddWithValue("@code_dya", Convert.ToString(ClsFunction.code_dya));
+            command.Parameters.AddWithValue("@date_roze", Fensaro.set_data.date_roze);
+            command.Parameters.AddWithValue("@code_a", ClsFunction.code_a);
+            command.Parameters.AddWithValue("@code_sh", ClsFunction.code_sh);
+            command.Parameters.AddWithValue("@code_b", ClsFunction.code_b);
+            command.Parameters.AddWithValue("@code_da", ClsFunction.code_da);
+            command.Parameters.AddWithValue("@code_dya", ClsFunction.code_dya);
         }
     }
 }

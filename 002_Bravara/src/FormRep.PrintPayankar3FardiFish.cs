@@ -224,7 +224,7 @@ namespace Bravara
                 ddaTedIm.SelectCommand = new SqlCommand(
                    "select * from Table_ImageBarcode where IdKarbar=@IdKarbar "
                   , ClsFunction.con);
-            ddaTedIm.SelectCommand.Parameters.AddWithValue("@IdKarbar", Convert.ToString(ClsFunction.IdKarbar));
+            ddaTedIm.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
             ddaTedIm.Fill(ds1.Tables["Table_ImageBarcode"]);
 
             // SetDataSource must come after every Fill, since the report takes the tables as they
