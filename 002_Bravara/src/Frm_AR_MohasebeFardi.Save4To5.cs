@@ -64,11 +64,11 @@ namespace Bravara
                 // the first form's name box.
                 if (dr4 == DialogResult.Yes)
                 {
-                    // `a` is the Id that the area rows below are keyed on. For an update it stays
+                    // `id` is the Id that the area rows below are keyed on. For an update it stays
                     // the Id typed in TId4. For an insert it is replaced by the Id MaxId returns,
                     // so the rows attach to the record just inserted rather than to the text in
                     // the box.
-                    string a = TId4.Text.Trim();
+                    string id = TId4.Text.Trim();
                     // TId4.Enabled chooses the mode. An enabled box means a new record, and a
                     // disabled box means an existing record loaded for editing. Both branches are
                     // tested separately, but only one can run because Enabled does not change
@@ -77,14 +77,14 @@ namespace Bravara
                     {
                         // MaxId is given the table and the current TId4 text, and its result
                         // becomes the stored Id. The same value must reach both the insert and the
-                        // area-row inserts, which is why it is held in `a`.
-                        a = ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", TId4.Text.Trim(), "");
+                        // area-row inserts, which is why it is held in `id`.
+                        id = ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", TId4.Text.Trim(), "");
                         SqlCommand cmd = new SqlCommand(" insert into Table_AR_MohasebeFardiParvane (code_dy, Id, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, TMasahatK, TArzeMabar, CoZavabet, ChSaken2, TMsahatHamkaf, TAvarezHamkaf, TMsahatAval,    TAvarezAval, CoPishamadgiAval, TMsahatPAval, TAvarezPAval, TMsahatDovom, TAvarezDovom, CoPishamadgiDovom, TMsahatPDovom, TAvarezPDovom, TSumAvarez, TAvarezFazayeSabz, TAvarezAtash, \r\n            TAvarezKarshenasi, TMabAvarez2, TDT2, TMT2, TMabkol2, TSharh2, Avarez,TZaribGT,TMabGT,Noe,Shart_T ) " +
                                                                  " values (@code_dy, @Id, @CodeKhanevar, @IdShaksh, @IdZamin, @TShSabti, @TNameShakhash2, @Co1_2, @TDate2, @MohatPay, @TMasahatK, @TArzeMabar, @CoZavabet, @ChSaken2, @TMsahatHamkaf, @TAvarezHamkaf, @TMsahatAval,    @TAvarezAval, @CoPishamadgiAval, @TMsahatPAval, @TAvarezPAval, @TMsahatDovom, @TAvarezDovom, @CoPishamadgiDovom, @TMsahatPDovom, @TAvarezPDovom, @TSumAvarez, @TAvarezFazayeSabz, @TAvarezAtash, \r\n             @TAvarezKarshenasi, @TMabAvarez2, @TDT2, @TMT2, @TMabkol2, @TSharh2, @Avarez,@TZaribGT,@TMabGT,@Noe,@Shart_T)"
                             , Fensaro.set_data.con);
 
                         cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
-                        cmd.Parameters.AddWithValue("Id", a);
+                        cmd.Parameters.AddWithValue("Id", id);
                         cmd.Parameters.AddWithValue("CodeKhanevar", CodeKhanevar4);
                         cmd.Parameters.AddWithValue("IdShaksh", IdShaksh4);
                         cmd.Parameters.AddWithValue("IdZamin", TShSabti2.Tag.ToString());
@@ -209,7 +209,7 @@ namespace Bravara
                     // Deleting first keeps row numbers R from repeating when the grid has fewer
                     // rows than before. An empty grid leaves the record with no area rows.
                     SqlCommand cmdDelete = new SqlCommand(" delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='2' and  Id = @Id and  code_dy=@code_dy  ", Fensaro.set_data.con);
-                    cmdDelete.Parameters.AddWithValue("Id", a);
+                    cmdDelete.Parameters.AddWithValue("Id", id);
                     cmdDelete.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
                     cmdDelete.ExecuteNonQuery();
                     // Grid rows are written in display order, so R runs from 1 to the row count.
@@ -219,7 +219,7 @@ namespace Bravara
                         SqlCommand cmdRow = new SqlCommand(" insert into  Table_AR_MohasebeFardiParvaneM ( NoeA,code_dy, Id, R, Noe, Masahat, PRBazSh, PRBsaSh, PRBazHa, PRBasHa, MabA, MPRBazSh, MPRBsaSh, MPRBazHa, MPRBasHa )  values " +
                                             "('2', @code_dy, @Id, @R, @Noe, @Masahat, @PRBazSh, @PRBsaSh, @PRBazHa, @PRBasHa, @MabA, @MPRBazSh, @MPRBsaSh, @MPRBazHa, @MPRBasHa) ", Fensaro.set_data.con);
                         cmdRow.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
-                        cmdRow.Parameters.AddWithValue("Id", a);
+                        cmdRow.Parameters.AddWithValue("Id", id);
                         // R is written as text, so "1", "2" and so on, starting at 1.
                         cmdRow.Parameters.AddWithValue("R", (i + 1).ToString());
                         // Every cell read here must hold a value, because `.Value.ToString()` is
