@@ -15,14 +15,14 @@ namespace Bravara
         /// </summary>
         public void Save8()
         {
-            var t = new DataTable();
+            var dt = new DataTable();
             // If a row with Id 999999999 already exists for this code_dy and no Id has been typed,
             // a new Id cannot be generated. The message says codes longer than 9 digits cannot be
             // registered.
-            t = ClsFunction.FunQry(false, "select Id from Table_AR_MohasebeFardiParvane where Id ='999999999' and code_dy='" + ClsFunction.code_dy + "' ");
+            dt = ClsFunction.FunQry(false, "select Id from Table_AR_MohasebeFardiParvane where Id ='999999999' and code_dy='" + ClsFunction.code_dy + "' ");
             // Both operands are always evaluated because & does not short-circuit. The query runs
             // even when TId8 holds text.
-            if ((t.Rows.Count > 0) & string.IsNullOrEmpty(TId8.Text.Trim()))
+            if ((dt.Rows.Count > 0) & string.IsNullOrEmpty(TId8.Text.Trim()))
             {
                 MsgBox.ShowMessage(0, "کد بزرگتر از 9 رقم قابل ثبت نمی باشد", "خطا", "تائید", "خیر", "انصراف", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign);
                 return;
@@ -172,11 +172,11 @@ namespace Bravara
         /// </summary>
         public void Save9()
         {
-            var t = new DataTable();
+            var dt = new DataTable();
             // If Id 999999999 already exists for this code_dy and no Id is typed, the save is
             // refused with the 9-digit message.
-            t = ClsFunction.FunQry(false, "select Id from Table_AR_MohasebeFardiParvane where Id ='999999999' and code_dy='" + ClsFunction.code_dy + "' ");
-            if ((t.Rows.Count > 0) & string.IsNullOrEmpty(TId9.Text.Trim()))
+            dt = ClsFunction.FunQry(false, "select Id from Table_AR_MohasebeFardiParvane where Id ='999999999' and code_dy='" + ClsFunction.code_dy + "' ");
+            if ((dt.Rows.Count > 0) & string.IsNullOrEmpty(TId9.Text.Trim()))
             {
                 MsgBox.ShowMessage(0, "کد بزرگتر از 9 رقم قابل ثبت نمی باشد", "خطا", "تائید", "خیر", "انصراف", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign);
                 return;
