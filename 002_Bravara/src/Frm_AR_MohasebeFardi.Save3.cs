@@ -61,15 +61,15 @@ namespace Bravara
                     }
                     else
                     {
-                        double num = ClsFunction.Val(TMabAvarez3.Text);
-                        string text = TId3.Text.Trim();
+                        double mablagh = ClsFunction.Val(TMabAvarez3.Text);
+                        string id = TId3.Text.Trim();
                         if (TId3.Enabled)
                         {
-                            text = ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", TId3.Text.Trim(), "");
+                            id = ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", TId3.Text.Trim(), "");
 
                             SqlCommand sqlCommand = new SqlCommand(" insert into Table_AR_MohasebeFardiParvane (code_dy, Id, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, TMasahatK, TArzeMabar, CoZavabet, ChSaken2, TMsahatHamkaf, TAvarezHamkaf, TMsahatAval,    TAvarezAval, CoPishamadgiAval, TMsahatPAval, TAvarezPAval, TMsahatDovom, TAvarezDovom, CoPishamadgiDovom, TMsahatPDovom, TAvarezPDovom, TSumAvarez, TAvarezFazayeSabz, TAvarezAtash,             TAvarezKarshenasi, TMabAvarez2, TDT2, TMT2, TMabkol2, TSharh2, Avarez  , IdAv,TMahT,TDateTAs,TDateTTa,TZaribGT,TMabGT,Noe,Shart_T )  values (@code_dy, @Id, @CodeKhanevar, @IdShaksh, @IdZamin, @TShSabti, @TNameShakhash2, @Co1_2, @TDate2, @MohatPay, @TMasahatK, @TArzeMabar, @CoZavabet, @ChSaken2, @TMsahatHamkaf, @TAvarezHamkaf, @TMsahatAval,    @TAvarezAval, @CoPishamadgiAval, @TMsahatPAval, @TAvarezPAval, @TMsahatDovom, @TAvarezDovom, @CoPishamadgiDovom, @TMsahatPDovom, @TAvarezPDovom, @TSumAvarez, @TAvarezFazayeSabz, @TAvarezAtash,             @TAvarezKarshenasi, @TMabAvarez2, @TDT2, @TMT2, @TMabkol2, @TSharh2, @Avarez  , @IdAv,@TMahT,@TDateTAs,@TDateTTa,@TZaribGT,@TMabGT,@Noe,@Shart_T)", Fensaro.set_data.con);
                             _ = sqlCommand.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
-                            _ = sqlCommand.Parameters.AddWithValue("Id", text);
+                            _ = sqlCommand.Parameters.AddWithValue("Id", id);
                             _ = sqlCommand.Parameters.AddWithValue("CodeKhanevar", CodeKhanevar3);
                             _ = sqlCommand.Parameters.AddWithValue("IdShaksh", IdShaksh3);
                             _ = sqlCommand.Parameters.AddWithValue("IdZamin", TShSabti1.Tag.ToString());
@@ -180,7 +180,7 @@ namespace Bravara
                         }
 
                         bool flag = false;
-                        string safeId = (text ?? "").Replace("'", "''");
+                        string safeId = (id ?? "").Replace("'", "''");
                         ClsFunction.FunQry(flag, " delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='1' and  Id = '" + safeId + "' and  code_dy='" + ClsFunction.code_dy + "'  ");
                         int num2 = 0;
                         while (true)
