@@ -120,7 +120,6 @@ namespace Bravara
 
                         if (!TId3.Enabled)
                         {
-                            string text2 = "";
                             SqlCommand sqlCommand = new SqlCommand(" update Table_AR_MohasebeFardiParvane set   IdAv=@IdAv,TMahT=@TMahT,TDateTAs=@TDateTAs,TDateTTa=@TDateTTa,TZaribGT=@TZaribGT,TMabGT=@TMabGT,  CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2, Avarez=@Avarez,Shart_T=@Shart_T  where Noe=1 and  Id = @Id and  code_dy=@code_dy  ", Fensaro.set_data.con);
                             _ = sqlCommand.Parameters.AddWithValue("IdAv", ClsFunction.Val(IdAv.Text));
                             _ = sqlCommand.Parameters.AddWithValue("TMahT", ClsFunction.Val(TMahT.Text));
@@ -175,7 +174,6 @@ namespace Bravara
                                 return;
                             }
 
-                            text2 = "";
                             dgcount = 0;
                         }
 
