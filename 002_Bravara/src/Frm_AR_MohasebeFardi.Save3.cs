@@ -177,9 +177,8 @@ namespace Bravara
                             dgcount = 0;
                         }
 
-                        bool flag = false;
                         string safeId = (id ?? "").Replace("'", "''");
-                        ClsFunction.FunQry(flag, " delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='1' and  Id = '" + safeId + "' and  code_dy='" + ClsFunction.code_dy + "'  ");
+                        ClsFunction.FunQry(false, " delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='1' and  Id = '" + safeId + "' and  code_dy='" + ClsFunction.code_dy + "'  ");
                         int num2 = 0;
                         while (true)
                         {
