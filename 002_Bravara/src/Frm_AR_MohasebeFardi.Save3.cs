@@ -182,9 +182,7 @@ namespace Bravara
                         int num2 = 0;
                         while (true)
                         {
-                            int num3 = num2;
-                            int num4 = dataGridView1.Rows.Count - 1;
-                            if (num3 > num4)
+                            if (num2 > dataGridView1.Rows.Count - 1)
                             {
                                 break;
                             }
