@@ -11,7 +11,7 @@ namespace Bravara
         {
             TDate = EscapeSqlLiteral(TDate);
             DataTable table = new DataTable();
-            DataTable table2 = new DataTable();
+            DataTable dtGroh = new DataTable();
             // Only the first row is used, so with several rows valid on TDate the one with the
             // highest CodeAvarezNahve wins. Dates compare as strings, and an empty DateEtebar
             // means the row has no end date.
@@ -22,8 +22,8 @@ namespace Bravara
             }
             // code_dy is matched against the five code columns, trimmed and joined with '/'. If no
             // dehyari row matches, the fee is 0 even when a formula exists.
-            table2 = ClsFunction.FunQry(false, " select Groh from dehyari where  Ltrim(Rtrim(code_a)) + '/' + Ltrim(Rtrim(code_sh)) + '/' + Ltrim(Rtrim(code_b)) + '/' + Ltrim(Rtrim(code_da)) + '/' + Ltrim(Rtrim(code_dy))  ='" + ClsFunction.code_dy + "'   ");
-            if (table2.Rows.Count < 1)
+            dtGroh = ClsFunction.FunQry(false, " select Groh from dehyari where  Ltrim(Rtrim(code_a)) + '/' + Ltrim(Rtrim(code_sh)) + '/' + Ltrim(Rtrim(code_b)) + '/' + Ltrim(Rtrim(code_da)) + '/' + Ltrim(Rtrim(code_dy))  ='" + ClsFunction.code_dy + "'   ");
+            if (dtGroh.Rows.Count < 1)
             {
                 return 0.0;
             }
@@ -275,7 +275,7 @@ namespace Bravara
         {
             TDate = EscapeSqlLiteral(TDate);
             DataTable table = new DataTable();
-            DataTable table2 = new DataTable();
+            DataTable dtGroh = new DataTable();
             // This reads the same permit-fee formula row that mohasebe2Avarez uses, so both
             // results depend on one FormulEn.
             table = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض صدور پروانه ساختمان'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
@@ -283,8 +283,8 @@ namespace Bravara
             {
                 return 0.0;
             }
-            table2 = ClsFunction.FunQry(false, " select Groh from dehyari where  Ltrim(Rtrim(code_a)) + '/' + Ltrim(Rtrim(code_sh)) + '/' + Ltrim(Rtrim(code_b)) + '/' + Ltrim(Rtrim(code_da)) + '/' + Ltrim(Rtrim(code_dy))  ='" + ClsFunction.code_dy + "'   ");
-            if (table2.Rows.Count < 1)
+            dtGroh = ClsFunction.FunQry(false, " select Groh from dehyari where  Ltrim(Rtrim(code_a)) + '/' + Ltrim(Rtrim(code_sh)) + '/' + Ltrim(Rtrim(code_b)) + '/' + Ltrim(Rtrim(code_da)) + '/' + Ltrim(Rtrim(code_dy))  ='" + ClsFunction.code_dy + "'   ");
+            if (dtGroh.Rows.Count < 1)
             {
                 return 0.0;
             }
