@@ -151,7 +151,7 @@ namespace Bravara
                     }
                     if (array[num3].Trim() == "P")
                     {
-                        DataTable table4 = new DataTable();
+                        DataTable dtArzesh = new DataTable();
                         string str4 = "0";
                         // The land-use index is grouped into the Noe code for the
                         // transaction-value table: indexes 0 and 1 give "0", 2 gives "1", and
@@ -202,51 +202,51 @@ namespace Bravara
                             }
                         }
                         strArray4 = new string[] { " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from Table_ER_ArzeshMamelat where       code_dy='", ClsFunction.code_dy, "'  and    Noe='", str4, "'   and    DateAs <='", TDate, "'  and  (DateTa >='", TDate, "' or DateTa='')  ORDER BY   Id DESC  " };
-                        table4 = ClsFunction.FunQry(false, string.Concat(strArray4));
-                        if (table4.Rows.Count < 1)
+                        dtArzesh = ClsFunction.FunQry(false, string.Concat(strArray4));
+                        if (dtArzesh.Rows.Count < 1)
                         {
                             return 0.0;
                         }
                         // Mab is the base value. The street-width adjustment below is added to it,
                         // and the sum replaces the P token.
-                        num7 = ClsFunction.Val(table4.Rows[0]["Mab"].ToString().Trim());
+                        num7 = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
                         // First band, TAsArzMabar to TTaArzMabar, inclusive at both ends. The
                         // surcharge grows as the width falls below the upper bound. Example: Mab
                         // 1000, TZa 2, TTa 12, width 10 gives 1000 + 1000*2*(12-10) = 5000; under
                         // a "26" code it gives 1000 + 1000*2*2/100 = 1040.
-                        if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(table4.Rows[0]["TAsArzMabar"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(table4.Rows[0]["TTaArzMabar"].ToString().Trim())))
+                        if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim())))
                         {
                             // Under "26" codes the rate is read as a percentage, so the product is
                             // divided by 100 before rounding.
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num7 += Math.Round(num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(table4.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
+                                num7 += Math.Round(num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num7 += Math.Round((num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(table4.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
+                                num7 += Math.Round((num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
                             }
                         }
-                        else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())))
+                        else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())))
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num7 += Math.Round(num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
+                                num7 += Math.Round(num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num7 += Math.Round((num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
+                                num7 += Math.Round((num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
                             }
                         }
                         else
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num7 += Math.Round(num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
+                                num7 += Math.Round(num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
                             }
                             else
                             {
-                                num7 += Math.Round((num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())));
+                                num7 += Math.Round((num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
                             }
                         }
                         // When the width falls in neither band, the full second-band surcharge is added.
@@ -399,7 +399,7 @@ namespace Bravara
                     }
                     if (array[num7].Trim() == "P")
                     {
-                        DataTable table4 = new DataTable();
+                        DataTable dtArzesh = new DataTable();
                         string str4 = "0";
                         // The land-use index grouping is the same as in mohasebe2Avarez: indexes
                         // up to 1 give "0", 2 gives "1", and above 2 gives "2".
@@ -449,34 +449,34 @@ namespace Bravara
                             }
                         }
                         strArray4 = new string[] { " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from Table_ER_ArzeshMamelat where      code_dy='", ClsFunction.code_dy, "'  and    Noe='", str4, "'   and    DateAs <='", TDate, "'  and  (DateTa >='", TDate, "' or DateTa='')  ORDER BY   Id DESC  " };
-                        table4 = ClsFunction.FunQry(false, string.Concat(strArray4));
-                        if (table4.Rows.Count < 1)
+                        dtArzesh = ClsFunction.FunQry(false, string.Concat(strArray4));
+                        if (dtArzesh.Rows.Count < 1)
                         {
                             return 0.0;
                         }
-                        num10 = ClsFunction.Val(table4.Rows[0]["Mab"].ToString().Trim());
+                        num10 = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
                         // Below the first band's upper bound, the adjustment is proportional to
                         // how far the width falls short of TTaArzMabar.
-                        if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(table4.Rows[0]["TAsArzMabar"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(table4.Rows[0]["TTaArzMabar"].ToString().Trim())))
+                        if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim())))
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num10 += Math.Round(num10 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(table4.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
+                                num10 += Math.Round(num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num10 += Math.Round((num10 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(table4.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
+                                num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
                             }
                         }
-                        else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())))
+                        else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())))
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num10 += Math.Round(num10 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
+                                num10 += Math.Round(num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num10 += Math.Round((num10 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
+                                num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
                             }
                         }
                         else
@@ -485,11 +485,11 @@ namespace Bravara
                             // 1180 for the same numbers.
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num10 += Math.Round(num10 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
+                                num10 += Math.Round(num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
                             }
                             else
                             {
-                                num10 += Math.Round((num10 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())));
+                                num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
                             }
                         }
                         array[num7] = num10.ToString();
