@@ -55,7 +55,7 @@ namespace Bravara
                     if (array[num3].Trim() == "B")
                     {
                         object[] objArray;
-                        DataTable table3 = new DataTable();
+                        DataTable dtZarib = new DataTable();
                         string str3 = "";
                         // NoeA picks the coefficient column: 1, 2 and 3 map to ZTH, ZTA and ZTD.
                         if (NoeA == 1)
@@ -72,7 +72,7 @@ namespace Bravara
                         }
                         // The zoning (CoZavabet*) and land-use (Co1_*) combos come from whichever
                         // tab is active, and each tab has its own pair. If the tab index is not 1,
-                        // 2 or 3, table3 stays empty and the method returns 0.
+                        // 2 or 3, dtZarib stays empty and the method returns 0.
                         if (this.tabControl2.SelectedTabIndex == 1)
                         {
                             objArray = new object[13];
@@ -93,7 +93,7 @@ namespace Bravara
                             // Among matching rows, the one with the highest IdZ and then the
                             // highest Id is used.
                             objArray[12] = "' or DateTa='')  ORDER BY  IdZ DESC , Id DESC  ";
-                            table3 = ClsFunction.FunQry(false, string.Concat(objArray));
+                            dtZarib = ClsFunction.FunQry(false, string.Concat(objArray));
                         }
                         if (this.tabControl2.SelectedTabIndex == 2)
                         {
@@ -111,7 +111,7 @@ namespace Bravara
                             objArray[10] = "'  and  (DateTa >='";
                             objArray[11] = TDate;
                             objArray[12] = "' or DateTa='')  ORDER BY  IdZ DESC , Id DESC  ";
-                            table3 = ClsFunction.FunQry(false, string.Concat(objArray));
+                            dtZarib = ClsFunction.FunQry(false, string.Concat(objArray));
                         }
                         if (this.tabControl2.SelectedTabIndex == 3)
                         {
@@ -129,11 +129,11 @@ namespace Bravara
                             objArray[10] = "'  and  (DateTa >='";
                             objArray[11] = TDate;
                             objArray[12] = "' or DateTa='')  ORDER BY  IdZ DESC , Id DESC  ";
-                            table3 = ClsFunction.FunQry(false, string.Concat(objArray));
+                            dtZarib = ClsFunction.FunQry(false, string.Concat(objArray));
                         }
                         // A missing coefficient makes the whole fee 0 instead of evaluating a
                         // partial formula.
-                        if (table3.Rows.Count < 1)
+                        if (dtZarib.Rows.Count < 1)
                         {
                             return 0.0;
                         }
@@ -142,11 +142,11 @@ namespace Bravara
                         // as stored.
                         if (ClsFunction.code_dy.Substring(0, 2) == "26")
                         {
-                            array[num3] = (Convert.ToDecimal(table3.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
+                            array[num3] = (Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
                         }
                         else
                         {
-                            array[num3] = Convert.ToDecimal(table3.Rows[0]["Darsad"].ToString().Trim()).ToString();
+                            array[num3] = Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()).ToString();
                         }
                     }
                     if (array[num3].Trim() == "P")
@@ -309,7 +309,7 @@ namespace Bravara
                     if (array[num7].Trim() == "B")
                     {
                         object[] objArray;
-                        DataTable table3 = new DataTable();
+                        DataTable dtZarib = new DataTable();
                         string str3 = "";
                         // NoeA 1 to 4 map to ZPB, ZPS, ZPBH and ZPSH. This method accepts a fourth
                         // kind, which mohasebe2Avarez does not.
@@ -345,7 +345,7 @@ namespace Bravara
                             objArray[10] = "'  and  (DateTa >='";
                             objArray[11] = TDate;
                             objArray[12] = "' or DateTa='')  ORDER BY  IdZ DESC , Id DESC  ";
-                            table3 = ClsFunction.FunQry(false, string.Concat(objArray));
+                            dtZarib = ClsFunction.FunQry(false, string.Concat(objArray));
                         }
                         if (this.tabControl2.SelectedTabIndex == 2)
                         {
@@ -363,7 +363,7 @@ namespace Bravara
                             objArray[10] = "'  and  (DateTa >='";
                             objArray[11] = TDate;
                             objArray[12] = "' or DateTa='')  ORDER BY  IdZ DESC , Id DESC  ";
-                            table3 = ClsFunction.FunQry(false, string.Concat(objArray));
+                            dtZarib = ClsFunction.FunQry(false, string.Concat(objArray));
                         }
                         if (this.tabControl2.SelectedTabIndex == 3)
                         {
@@ -381,20 +381,20 @@ namespace Bravara
                             objArray[10] = "'  and  (DateTa >='";
                             objArray[11] = TDate;
                             objArray[12] = "' or DateTa='')  ORDER BY  IdZ DESC , Id DESC  ";
-                            table3 = ClsFunction.FunQry(false, string.Concat(objArray));
+                            dtZarib = ClsFunction.FunQry(false, string.Concat(objArray));
                         }
-                        if (table3.Rows.Count < 1)
+                        if (dtZarib.Rows.Count < 1)
                         {
                             return 0.0;
                         }
                         // The same "26" percentage rule applies: a stored 20 becomes 0.2.
                         if (ClsFunction.code_dy.Substring(0, 2) == "26")
                         {
-                            array[num7] = (Convert.ToDecimal(table3.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
+                            array[num7] = (Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
                         }
                         else
                         {
-                            array[num7] = Convert.ToDecimal(table3.Rows[0]["Darsad"].ToString().Trim()).ToString();
+                            array[num7] = Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()).ToString();
                         }
                     }
                     if (array[num7].Trim() == "P")
