@@ -56,19 +56,19 @@ namespace Bravara
                     {
                         object[] objArray;
                         DataTable dtZarib = new DataTable();
-                        string str3 = "";
+                        string zaribColumn = "";
                         // NoeA picks the coefficient column: 1, 2 and 3 map to ZTH, ZTA and ZTD.
                         if (NoeA == 1)
                         {
-                            str3 = "ZTH";
+                            zaribColumn = "ZTH";
                         }
                         if (NoeA == 2)
                         {
-                            str3 = "ZTA";
+                            zaribColumn = "ZTA";
                         }
                         if (NoeA == 3)
                         {
-                            str3 = "ZTD";
+                            zaribColumn = "ZTD";
                         }
                         // The zoning (CoZavabet*) and land-use (Co1_*) combos come from whichever
                         // tab is active, and each tab has its own pair. If the tab index is not 1,
@@ -77,7 +77,7 @@ namespace Bravara
                         {
                             objArray = new object[13];
                             objArray[0] = " select ";
-                            objArray[1] = str3;
+                            objArray[1] = zaribColumn;
                             objArray[2] = " as Darsad  from Table_ER_ZarayebParvane where   code_dy='";
                             objArray[3] = ClsFunction.code_dy;
                             objArray[4] = "'  and  GrohRosta='0'  and Zavabet='";
@@ -99,7 +99,7 @@ namespace Bravara
                         {
                             objArray = new object[13];
                             objArray[0] = " select ";
-                            objArray[1] = str3;
+                            objArray[1] = zaribColumn;
                             objArray[2] = " as Darsad  from Table_ER_ZarayebParvane where   code_dy='";
                             objArray[3] = ClsFunction.code_dy;
                             objArray[4] = "'  and  GrohRosta='0'  and Zavabet='";
@@ -117,7 +117,7 @@ namespace Bravara
                         {
                             objArray = new object[13];
                             objArray[0] = " select ";
-                            objArray[1] = str3;
+                            objArray[1] = zaribColumn;
                             objArray[2] = " as Darsad  from Table_ER_ZarayebParvane where    code_dy='";
                             objArray[3] = ClsFunction.code_dy;
                             objArray[4] = "'  and GrohRosta='0'  and Zavabet='";
@@ -310,30 +310,30 @@ namespace Bravara
                     {
                         object[] objArray;
                         DataTable dtZarib = new DataTable();
-                        string str3 = "";
+                        string zaribColumn = "";
                         // NoeA 1 to 4 map to ZPB, ZPS, ZPBH and ZPSH. This method accepts a fourth
                         // kind, which mohasebe2Avarez does not.
                         if (NoeA == 1)
                         {
-                            str3 = "ZPB";
+                            zaribColumn = "ZPB";
                         }
                         if (NoeA == 2)
                         {
-                            str3 = "ZPS";
+                            zaribColumn = "ZPS";
                         }
                         if (NoeA == 3)
                         {
-                            str3 = "ZPBH";
+                            zaribColumn = "ZPBH";
                         }
                         if (NoeA == 4)
                         {
-                            str3 = "ZPSH";
+                            zaribColumn = "ZPSH";
                         }
                         if (this.tabControl2.SelectedTabIndex == 1)
                         {
                             objArray = new object[13];
                             objArray[0] = " select ";
-                            objArray[1] = str3;
+                            objArray[1] = zaribColumn;
                             objArray[2] = " as Darsad  from Table_ER_ZarayebParvane where  code_dy='";
                             objArray[3] = ClsFunction.code_dy;
                             objArray[4] = "'  and   GrohRosta='0'  and Zavabet='";
@@ -351,7 +351,7 @@ namespace Bravara
                         {
                             objArray = new object[13];
                             objArray[0] = " select ";
-                            objArray[1] = str3;
+                            objArray[1] = zaribColumn;
                             objArray[2] = " as Darsad  from Table_ER_ZarayebParvane where   code_dy='";
                             objArray[3] = ClsFunction.code_dy;
                             objArray[4] = "'  and  GrohRosta='0'  and Zavabet='";
@@ -369,7 +369,7 @@ namespace Bravara
                         {
                             objArray = new object[13];
                             objArray[0] = " select ";
-                            objArray[1] = str3;
+                            objArray[1] = zaribColumn;
                             objArray[2] = " as Darsad  from Table_ER_ZarayebParvane where   code_dy='";
                             objArray[3] = ClsFunction.code_dy;
                             objArray[4] = "'  and  GrohRosta='0'  and Zavabet='";
