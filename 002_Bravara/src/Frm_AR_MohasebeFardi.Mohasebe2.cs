@@ -152,7 +152,7 @@ namespace Bravara
                     if (array[num3].Trim() == "P")
                     {
                         DataTable dtArzesh = new DataTable();
-                        string str4 = "0";
+                        string noeArzesh = "0";
                         // The land-use index is grouped into the Noe code for the
                         // transaction-value table: indexes 0 and 1 give "0", 2 gives "1", and
                         // anything above 2 gives "2". An inactive tab leaves "0".
@@ -160,48 +160,48 @@ namespace Bravara
                         {
                             if (this.Co1_2.SelectedIndex < 2)
                             {
-                                str4 = "0";
+                                noeArzesh = "0";
                             }
                             if (this.Co1_2.SelectedIndex == 2)
                             {
-                                str4 = "1";
+                                noeArzesh = "1";
                             }
                             if (this.Co1_2.SelectedIndex > 2)
                             {
-                                str4 = "2";
+                                noeArzesh = "2";
                             }
                         }
                         if (this.tabControl2.SelectedTabIndex == 2)
                         {
                             if (this.Co1_3.SelectedIndex < 2)
                             {
-                                str4 = "0";
+                                noeArzesh = "0";
                             }
                             if (this.Co1_3.SelectedIndex == 2)
                             {
-                                str4 = "1";
+                                noeArzesh = "1";
                             }
                             if (this.Co1_3.SelectedIndex > 2)
                             {
-                                str4 = "2";
+                                noeArzesh = "2";
                             }
                         }
                         if (this.tabControl2.SelectedTabIndex == 3)
                         {
                             if (this.Co1_4.SelectedIndex < 2)
                             {
-                                str4 = "0";
+                                noeArzesh = "0";
                             }
                             if (this.Co1_4.SelectedIndex == 2)
                             {
-                                str4 = "1";
+                                noeArzesh = "1";
                             }
                             if (this.Co1_4.SelectedIndex > 2)
                             {
-                                str4 = "2";
+                                noeArzesh = "2";
                             }
                         }
-                        strArray4 = new string[] { " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from Table_ER_ArzeshMamelat where       code_dy='", ClsFunction.code_dy, "'  and    Noe='", str4, "'   and    DateAs <='", TDate, "'  and  (DateTa >='", TDate, "' or DateTa='')  ORDER BY   Id DESC  " };
+                        strArray4 = new string[] { " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from Table_ER_ArzeshMamelat where       code_dy='", ClsFunction.code_dy, "'  and    Noe='", noeArzesh, "'   and    DateAs <='", TDate, "'  and  (DateTa >='", TDate, "' or DateTa='')  ORDER BY   Id DESC  " };
                         dtArzesh = ClsFunction.FunQry(false, string.Concat(strArray4));
                         if (dtArzesh.Rows.Count < 1)
                         {
@@ -400,55 +400,55 @@ namespace Bravara
                     if (array[num7].Trim() == "P")
                     {
                         DataTable dtArzesh = new DataTable();
-                        string str4 = "0";
+                        string noeArzesh = "0";
                         // The land-use index grouping is the same as in mohasebe2Avarez: indexes
                         // up to 1 give "0", 2 gives "1", and above 2 gives "2".
                         if (this.tabControl2.SelectedTabIndex == 1)
                         {
                             if (this.Co1_2.SelectedIndex < 2)
                             {
-                                str4 = "0";
+                                noeArzesh = "0";
                             }
                             if (this.Co1_2.SelectedIndex == 2)
                             {
-                                str4 = "1";
+                                noeArzesh = "1";
                             }
                             if (this.Co1_2.SelectedIndex > 2)
                             {
-                                str4 = "2";
+                                noeArzesh = "2";
                             }
                         }
                         if (this.tabControl2.SelectedTabIndex == 2)
                         {
                             if (this.Co1_3.SelectedIndex < 2)
                             {
-                                str4 = "0";
+                                noeArzesh = "0";
                             }
                             if (this.Co1_3.SelectedIndex == 2)
                             {
-                                str4 = "1";
+                                noeArzesh = "1";
                             }
                             if (this.Co1_3.SelectedIndex > 2)
                             {
-                                str4 = "2";
+                                noeArzesh = "2";
                             }
                         }
                         if (this.tabControl2.SelectedTabIndex == 3)
                         {
                             if (this.Co1_4.SelectedIndex < 2)
                             {
-                                str4 = "0";
+                                noeArzesh = "0";
                             }
                             if (this.Co1_4.SelectedIndex == 2)
                             {
-                                str4 = "1";
+                                noeArzesh = "1";
                             }
                             if (this.Co1_4.SelectedIndex > 2)
                             {
-                                str4 = "2";
+                                noeArzesh = "2";
                             }
                         }
-                        strArray4 = new string[] { " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from Table_ER_ArzeshMamelat where      code_dy='", ClsFunction.code_dy, "'  and    Noe='", str4, "'   and    DateAs <='", TDate, "'  and  (DateTa >='", TDate, "' or DateTa='')  ORDER BY   Id DESC  " };
+                        strArray4 = new string[] { " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from Table_ER_ArzeshMamelat where      code_dy='", ClsFunction.code_dy, "'  and    Noe='", noeArzesh, "'   and    DateAs <='", TDate, "'  and  (DateTa >='", TDate, "' or DateTa='')  ORDER BY   Id DESC  " };
                         dtArzesh = ClsFunction.FunQry(false, string.Concat(strArray4));
                         if (dtArzesh.Rows.Count < 1)
                         {
