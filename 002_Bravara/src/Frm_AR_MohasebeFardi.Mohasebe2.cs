@@ -42,7 +42,7 @@ namespace Bravara
                 {
                     return 0.0;
                 }
-                string str2 = "";
+                string formulText = "";
                 for (num3 = 0; num3 < array.Length; num3++)
                 {
                     // Tokens are compared after Trim, so " M " matches as well. The substituted
@@ -257,11 +257,11 @@ namespace Bravara
                 // the expression.
                 for (num3 = 0; num3 < array.Length; num3++)
                 {
-                    str2 = str2 + array[num3].Trim();
+                    formulText = formulText + array[num3].Trim();
                 }
-                if (str2 != "")
+                if (formulText != "")
                 {
-                    return Convert.ToDouble(Evaluator.EvalToString(str2));
+                    return Convert.ToDouble(Evaluator.EvalToString(formulText));
                 }
             }
             return 0.0;
@@ -299,7 +299,7 @@ namespace Bravara
                 {
                     return 0.0;
                 }
-                string str2 = "";
+                string formulText = "";
                 for (num7 = 0; num7 < array.Length; num7++)
                 {
                     if (array[num7].Trim() == "M")
@@ -497,11 +497,11 @@ namespace Bravara
                 }
                 for (num7 = 0; num7 < array.Length; num7++)
                 {
-                    str2 = str2 + array[num7].Trim();
+                    formulText = formulText + array[num7].Trim();
                 }
-                if (str2 != "")
+                if (formulText != "")
                 {
-                    return Convert.ToDouble(Evaluator.EvalToString(str2));
+                    return Convert.ToDouble(Evaluator.EvalToString(formulText));
                 }
             }
             return 0.0;
