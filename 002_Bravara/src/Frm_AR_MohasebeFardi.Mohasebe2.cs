@@ -530,7 +530,7 @@ namespace Bravara
                 {
                     return 0.0;
                 }
-                string str2 = "";
+                string formulText = "";
                 for (num4 = 0; num4 < array.Length; num4++)
                 {
                     // Token A takes the total from TSumAvarez. On tab 3 the total comes from
@@ -546,11 +546,11 @@ namespace Bravara
                 }
                 for (num4 = 0; num4 < array.Length; num4++)
                 {
-                    str2 = str2 + array[num4].Trim();
+                    formulText = formulText + array[num4].Trim();
                 }
-                if (str2 != "")
+                if (formulText != "")
                 {
-                    return Convert.ToDouble(Evaluator.EvalToString(str2));
+                    return Convert.ToDouble(Evaluator.EvalToString(formulText));
                 }
             }
             return 0.0;
@@ -578,14 +578,14 @@ namespace Bravara
                 {
                     return 0.0;
                 }
-                string text = "";
+                string formulText = "";
                 for (num5 = 0; num5 < array.Length; num5++)
                 {
-                    text = text + array[num5].Trim();
+                    formulText = formulText + array[num5].Trim();
                 }
-                if (text != "")
+                if (formulText != "")
                 {
-                    return Convert.ToDouble(Evaluator.EvalToString(text));
+                    return Convert.ToDouble(Evaluator.EvalToString(formulText));
                 }
             }
             return 0.0;
