@@ -31,28 +31,28 @@ namespace Bravara
             if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
                 string[] strArray4;
-                string[] array;
+                string[] formul;
                 int num3;
                 double num7;
                 // FormulEn is a comma-separated token list. Tokens M, B and P are replaced by
                 // numbers and the rest are kept as they are, so "M,*,B,*,P" becomes something like
                 // "120*0.15*5000" before evaluation.
-                array = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
-                if (array.Length < 1)
+                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                if (formul.Length < 1)
                 {
                     return 0.0;
                 }
                 string formulText = "";
-                for (num3 = 0; num3 < array.Length; num3++)
+                for (num3 = 0; num3 < formul.Length; num3++)
                 {
                     // Tokens are compared after Trim, so " M " matches as well. The substituted
                     // value replaces the token in the same slot, which keeps its position in the
                     // expression.
-                    if (array[num3].Trim() == "M")
+                    if (formul[num3].Trim() == "M")
                     {
-                        array[num3] = ClsFunction.Val(Metraj).ToString();
+                        formul[num3] = ClsFunction.Val(Metraj).ToString();
                     }
-                    if (array[num3].Trim() == "B")
+                    if (formul[num3].Trim() == "B")
                     {
                         object[] objArray;
                         DataTable dtZarib = new DataTable();
@@ -142,14 +142,14 @@ namespace Bravara
                         // as stored.
                         if (ClsFunction.code_dy.Substring(0, 2) == "26")
                         {
-                            array[num3] = (Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
+                            formul[num3] = (Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
                         }
                         else
                         {
-                            array[num3] = Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()).ToString();
+                            formul[num3] = Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()).ToString();
                         }
                     }
-                    if (array[num3].Trim() == "P")
+                    if (formul[num3].Trim() == "P")
                     {
                         DataTable dtArzesh = new DataTable();
                         string noeArzesh = "0";
@@ -250,14 +250,14 @@ namespace Bravara
                             }
                         }
                         // When the width falls in neither band, the full second-band surcharge is added.
-                        array[num3] = num7.ToString();
+                        formul[num3] = num7.ToString();
                     }
                 }
                 // Tokens are joined without separators, so each token must be a complete piece of
                 // the expression.
-                for (num3 = 0; num3 < array.Length; num3++)
+                for (num3 = 0; num3 < formul.Length; num3++)
                 {
-                    formulText = formulText + array[num3].Trim();
+                    formulText = formulText + formul[num3].Trim();
                 }
                 if (formulText != "")
                 {
@@ -291,22 +291,22 @@ namespace Bravara
             if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
                 string[] strArray4;
-                string[] array;
+                string[] formul;
                 int num7;
                 double num10;
-                array = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
-                if (array.Length < 1)
+                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                if (formul.Length < 1)
                 {
                     return 0.0;
                 }
                 string formulText = "";
-                for (num7 = 0; num7 < array.Length; num7++)
+                for (num7 = 0; num7 < formul.Length; num7++)
                 {
-                    if (array[num7].Trim() == "M")
+                    if (formul[num7].Trim() == "M")
                     {
-                        array[num7] = ClsFunction.Val(Metraj).ToString();
+                        formul[num7] = ClsFunction.Val(Metraj).ToString();
                     }
-                    if (array[num7].Trim() == "B")
+                    if (formul[num7].Trim() == "B")
                     {
                         object[] objArray;
                         DataTable dtZarib = new DataTable();
@@ -390,14 +390,14 @@ namespace Bravara
                         // The same "26" percentage rule applies: a stored 20 becomes 0.2.
                         if (ClsFunction.code_dy.Substring(0, 2) == "26")
                         {
-                            array[num7] = (Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
+                            formul[num7] = (Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()) / 100M).ToString();
                         }
                         else
                         {
-                            array[num7] = Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()).ToString();
+                            formul[num7] = Convert.ToDecimal(dtZarib.Rows[0]["Darsad"].ToString().Trim()).ToString();
                         }
                     }
-                    if (array[num7].Trim() == "P")
+                    if (formul[num7].Trim() == "P")
                     {
                         DataTable dtArzesh = new DataTable();
                         string noeArzesh = "0";
@@ -492,12 +492,12 @@ namespace Bravara
                                 num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
                             }
                         }
-                        array[num7] = num10.ToString();
+                        formul[num7] = num10.ToString();
                     }
                 }
-                for (num7 = 0; num7 < array.Length; num7++)
+                for (num7 = 0; num7 < formul.Length; num7++)
                 {
-                    formulText = formulText + array[num7].Trim();
+                    formulText = formulText + formul[num7].Trim();
                 }
                 if (formulText != "")
                 {
@@ -523,30 +523,30 @@ namespace Bravara
             }
             if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
-                string[] array;
+                string[] formul;
                 int num4;
-                array = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
-                if (array.Length < 1)
+                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                if (formul.Length < 1)
                 {
                     return 0.0;
                 }
                 string formulText = "";
-                for (num4 = 0; num4 < array.Length; num4++)
+                for (num4 = 0; num4 < formul.Length; num4++)
                 {
                     // Token A takes the total from TSumAvarez. On tab 3 the total comes from
                     // TSumAvarez3 instead.
-                    if (array[num4].Trim() == "A")
+                    if (formul[num4].Trim() == "A")
                     {
-                        array[num4] = ClsFunction.Val(this.TSumAvarez.Text).ToString();
+                        formul[num4] = ClsFunction.Val(this.TSumAvarez.Text).ToString();
                         if (this.tabControl2.SelectedTabIndex == 3)
                         {
-                            array[num4] = ClsFunction.Val(this.TSumAvarez3.Text).ToString();
+                            formul[num4] = ClsFunction.Val(this.TSumAvarez3.Text).ToString();
                         }
                     }
                 }
-                for (num4 = 0; num4 < array.Length; num4++)
+                for (num4 = 0; num4 < formul.Length; num4++)
                 {
-                    formulText = formulText + array[num4].Trim();
+                    formulText = formulText + formul[num4].Trim();
                 }
                 if (formulText != "")
                 {
@@ -571,17 +571,17 @@ namespace Bravara
             }
             if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
-                string[] array;
+                string[] formul;
                 int num5;
-                array = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
-                if (array.Length < 1)
+                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                if (formul.Length < 1)
                 {
                     return 0.0;
                 }
                 string formulText = "";
-                for (num5 = 0; num5 < array.Length; num5++)
+                for (num5 = 0; num5 < formul.Length; num5++)
                 {
-                    formulText = formulText + array[num5].Trim();
+                    formulText = formulText + formul[num5].Trim();
                 }
                 if (formulText != "")
                 {
