@@ -33,7 +33,7 @@ namespace Bravara
                 string[] strArray4;
                 string[] formul;
                 int num3;
-                double num7;
+                double arzeshP;
                 // FormulEn is a comma-separated token list. Tokens M, B and P are replaced by
                 // numbers and the rest are kept as they are, so "M,*,B,*,P" becomes something like
                 // "120*0.15*5000" before evaluation.
@@ -209,7 +209,7 @@ namespace Bravara
                         }
                         // Mab is the base value. The street-width adjustment below is added to it,
                         // and the sum replaces the P token.
-                        num7 = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
+                        arzeshP = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
                         // First band, TAsArzMabar to TTaArzMabar, inclusive at both ends. The
                         // surcharge grows as the width falls below the upper bound. Example: Mab
                         // 1000, TZa 2, TTa 12, width 10 gives 1000 + 1000*2*(12-10) = 5000; under
@@ -220,37 +220,37 @@ namespace Bravara
                             // divided by 100 before rounding.
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num7 += Math.Round(num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
+                                arzeshP += Math.Round(arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num7 += Math.Round((num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
+                                arzeshP += Math.Round((arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
                             }
                         }
                         else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())))
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num7 += Math.Round(num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
+                                arzeshP += Math.Round(arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num7 += Math.Round((num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
+                                arzeshP += Math.Round((arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
                             }
                         }
                         else
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num7 += Math.Round(num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
+                                arzeshP += Math.Round(arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
                             }
                             else
                             {
-                                num7 += Math.Round((num7 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
+                                arzeshP += Math.Round((arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
                             }
                         }
                         // When the width falls in neither band, the full second-band surcharge is added.
-                        formul[num3] = num7.ToString();
+                        formul[num3] = arzeshP.ToString();
                     }
                 }
                 // Tokens are joined without separators, so each token must be a complete piece of
@@ -293,7 +293,7 @@ namespace Bravara
                 string[] strArray4;
                 string[] formul;
                 int num7;
-                double num10;
+                double arzeshP;
                 formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
                 if (formul.Length < 1)
                 {
@@ -454,29 +454,29 @@ namespace Bravara
                         {
                             return 0.0;
                         }
-                        num10 = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
+                        arzeshP = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
                         // Below the first band's upper bound, the adjustment is proportional to
                         // how far the width falls short of TTaArzMabar.
                         if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim())))
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num10 += Math.Round(num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
+                                arzeshP += Math.Round(arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim()) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
+                                arzeshP += Math.Round((arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar"].ToString().Trim())) * (ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar"].ToString().Trim()) - ClsFunction.Val(TArzeMabar)));
                             }
                         }
                         else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())))
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num10 += Math.Round(num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
+                                arzeshP += Math.Round(arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)) / 100.0);
                             }
                             else
                             {
-                                num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
+                                arzeshP += Math.Round((arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
                             }
                         }
                         else
@@ -485,14 +485,14 @@ namespace Bravara
                             // 1180 for the same numbers.
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
-                                num10 += Math.Round(num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
+                                arzeshP += Math.Round(arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim()) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())) / 100.0);
                             }
                             else
                             {
-                                num10 += Math.Round((num10 * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
+                                arzeshP += Math.Round((arzeshP * ClsFunction.Val(dtArzesh.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(dtArzesh.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(dtArzesh.Rows[0]["TTaArzMabar2"].ToString().Trim())));
                             }
                         }
-                        formul[num7] = num10.ToString();
+                        formul[num7] = arzeshP.ToString();
                     }
                 }
                 for (num7 = 0; num7 < formul.Length; num7++)
