@@ -10,13 +10,13 @@ namespace Bravara
         public double mohasebe2Avarez(string Metraj, int NoeA, string TDate, string TArzeMabar)
         {
             TDate = EscapeSqlLiteral(TDate);
-            DataTable table = new DataTable();
+            DataTable dtAvarez = new DataTable();
             DataTable dtGroh = new DataTable();
             // Only the first row is used, so with several rows valid on TDate the one with the
             // highest CodeAvarezNahve wins. Dates compare as strings, and an empty DateEtebar
             // means the row has no end date.
-            table = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض صدور پروانه ساختمان'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
-            if (table.Rows.Count < 1)
+            dtAvarez = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض صدور پروانه ساختمان'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
+            if (dtAvarez.Rows.Count < 1)
             {
                 return 0.0;
             }
@@ -28,7 +28,7 @@ namespace Bravara
                 return 0.0;
             }
             // Only formula-based rows are computed here; any other NoeMablagh falls through to 0.
-            if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
+            if (dtAvarez.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
                 string[] strArray4;
                 string[] formul;
@@ -37,7 +37,7 @@ namespace Bravara
                 // FormulEn is a comma-separated token list. Tokens M, B and P are replaced by
                 // numbers and the rest are kept as they are, so "M,*,B,*,P" becomes something like
                 // "120*0.15*5000" before evaluation.
-                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                formul = dtAvarez.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
                 if (formul.Length < 1)
                 {
                     return 0.0;
@@ -274,12 +274,12 @@ namespace Bravara
         public double mohasebe2Pish(string Metraj, int NoeA, string TDate, string TArzeMabar)
         {
             TDate = EscapeSqlLiteral(TDate);
-            DataTable table = new DataTable();
+            DataTable dtAvarez = new DataTable();
             DataTable dtGroh = new DataTable();
             // This reads the same permit-fee formula row that mohasebe2Avarez uses, so both
             // results depend on one FormulEn.
-            table = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض صدور پروانه ساختمان'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
-            if (table.Rows.Count < 1)
+            dtAvarez = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض صدور پروانه ساختمان'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
+            if (dtAvarez.Rows.Count < 1)
             {
                 return 0.0;
             }
@@ -288,13 +288,13 @@ namespace Bravara
             {
                 return 0.0;
             }
-            if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
+            if (dtAvarez.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
                 string[] strArray4;
                 string[] formul;
                 int num7;
                 double arzeshP;
-                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                formul = dtAvarez.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
                 if (formul.Length < 1)
                 {
                     return 0.0;
@@ -515,17 +515,17 @@ namespace Bravara
         public double mohasebe2AvarezFs(string TDate)
         {
             TDate = EscapeSqlLiteral(TDate);
-            DataTable table = new DataTable();
-            table = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض توسعه فضای سبز'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
-            if (table.Rows.Count < 1)
+            DataTable dtAvarez = new DataTable();
+            dtAvarez = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض توسعه فضای سبز'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
+            if (dtAvarez.Rows.Count < 1)
             {
                 return 0.0;
             }
-            if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
+            if (dtAvarez.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
                 string[] formul;
                 int num4;
-                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                formul = dtAvarez.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
                 if (formul.Length < 1)
                 {
                     return 0.0;
@@ -563,17 +563,17 @@ namespace Bravara
         public double mohasebe2Kar(string TDate)
         {
             TDate = EscapeSqlLiteral(TDate);
-            DataTable table = new DataTable();
-            table = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض کارشناسی'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
-            if (table.Rows.Count < 1)
+            DataTable dtAvarez = new DataTable();
+            dtAvarez = ClsFunction.FunQry(false, " select * from Table_AR_M_AvarezShow where code_dy='" + ClsFunction.code_dy + "' and Name=N'عوارض کارشناسی'   and  DateEjra <='" + TDate + "'  and  (DateEtebar >='" + TDate + "' or DateEtebar='')  ORDER BY CodeAvarezNahve DESC  ");
+            if (dtAvarez.Rows.Count < 1)
             {
                 return 0.0;
             }
-            if (table.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
+            if (dtAvarez.Rows[0]["NoeMablagh"].ToString().Trim() == "محاسبه با فرمول")
             {
                 string[] formul;
                 int num5;
-                formul = table.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
+                formul = dtAvarez.Rows[0]["FormulEn"].ToString().Split(new char[] { ',' });
                 if (formul.Length < 1)
                 {
                     return 0.0;
