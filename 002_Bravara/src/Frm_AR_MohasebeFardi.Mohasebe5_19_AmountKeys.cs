@@ -336,7 +336,7 @@ namespace Bravara
                     return;
                 }
 
-                double f = 0;
+                double mablagh = 0;
                 // The position of the selected type in Co1_19 is used as the Noe key, so
                 // reordering the combo items changes which rates match.
                 int noe = Co1_19.SelectedIndex;
@@ -346,10 +346,10 @@ namespace Bravara
                 if (dtH.Rows.Count < 1) return;
                 double mp = ClsFunction.Val(dtH.Rows[0]["TMabMetr"].ToString().Trim());
                 // Unlike the area charge above, this product is not rounded.
-                f = mp * ClsFunction.Val(TMetrMorabe.Text);
-                TMabAvarez19.Text = f.ToString();
+                mablagh = mp * ClsFunction.Val(TMetrMorabe.Text);
+                TMabAvarez19.Text = mablagh.ToString();
                 // The net total is the charge minus what TMT19 already holds.
-                TMabkol19.Text = (f - ClsFunction.Val(TMT19.Text)).ToString();
+                TMabkol19.Text = (mablagh - ClsFunction.Val(TMT19.Text)).ToString();
             }
             catch { }
         }
