@@ -198,11 +198,11 @@ namespace Bravara
                     dataGridView2.CurrentCell.Value = Math.Round(ClsFunction.Val(dataGridView2.CurrentCell.Value.ToString()), 2);
                     dataGridView2.CurrentRow.Cells[7].Value = ClsFunction.Val(dataGridView2.CurrentRow.Cells[8].Value.ToString()) + ClsFunction.Val(dataGridView2.CurrentRow.Cells[9].Value.ToString()) + ClsFunction.Val(dataGridView2.CurrentRow.Cells[10].Value.ToString()) + ClsFunction.Val(dataGridView2.CurrentRow.Cells[11].Value.ToString()) + ClsFunction.Val(dataGridView2.CurrentRow.Cells[12].Value.ToString());
                 }
-                double v = 0;
+                double sumAvarez = 0;
                 // The grand total is rebuilt from column 7 of every row, so a null cell there
                 // throws and the catch leaves the old total in place.
-                for (int ce = 0; ce <= dataGridView2.Rows.Count - 1; ce++) v += ClsFunction.Val(dataGridView2.Rows[ce].Cells[7].Value.ToString().Trim());
-                TSumAvarez.Text = v.ToString();
+                for (int ce = 0; ce <= dataGridView2.Rows.Count - 1; ce++) sumAvarez += ClsFunction.Val(dataGridView2.Rows[ce].Cells[7].Value.ToString().Trim());
+                TSumAvarez.Text = sumAvarez.ToString();
             }
             catch { }
         }
@@ -260,9 +260,9 @@ namespace Bravara
                     dataGridView1.CurrentCell.Value = Math.Round(ClsFunction.Val(dataGridView1.CurrentCell.Value.ToString()), 2);
                     dataGridView1.CurrentRow.Cells[7].Value = ClsFunction.Val(dataGridView1.CurrentRow.Cells[8].Value.ToString()) + ClsFunction.Val(dataGridView1.CurrentRow.Cells[9].Value.ToString()) + ClsFunction.Val(dataGridView1.CurrentRow.Cells[10].Value.ToString()) + ClsFunction.Val(dataGridView1.CurrentRow.Cells[11].Value.ToString()) + ClsFunction.Val(dataGridView1.CurrentRow.Cells[12].Value.ToString());
                 }
-                double v = 0;
-                for (int ce = 0; ce <= dataGridView1.Rows.Count - 1; ce++) v += ClsFunction.Val(dataGridView1.Rows[ce].Cells[7].Value.ToString().Trim());
-                TSumAvarez2.Text = v.ToString();
+                double sumAvarez = 0;
+                for (int ce = 0; ce <= dataGridView1.Rows.Count - 1; ce++) sumAvarez += ClsFunction.Val(dataGridView1.Rows[ce].Cells[7].Value.ToString().Trim());
+                TSumAvarez2.Text = sumAvarez.ToString();
             }
             catch { }
         }
@@ -282,9 +282,9 @@ namespace Bravara
                     dataGridView3.CurrentCell.Value = Math.Round(ClsFunction.Val(dataGridView3.CurrentCell.Value.ToString()), 2);
                     dataGridView3.CurrentRow.Cells[7].Value = ClsFunction.Val(dataGridView3.CurrentRow.Cells[8].Value.ToString()) + ClsFunction.Val(dataGridView3.CurrentRow.Cells[9].Value.ToString()) + ClsFunction.Val(dataGridView3.CurrentRow.Cells[10].Value.ToString()) + ClsFunction.Val(dataGridView3.CurrentRow.Cells[11].Value.ToString()) + ClsFunction.Val(dataGridView3.CurrentRow.Cells[12].Value.ToString());
                 }
-                double v = 0;
-                for (int ce = 0; ce <= dataGridView3.Rows.Count - 1; ce++) v += ClsFunction.Val(dataGridView3.Rows[ce].Cells[7].Value.ToString().Trim());
-                TSumAvarez3.Text = v.ToString();
+                double sumAvarez = 0;
+                for (int ce = 0; ce <= dataGridView3.Rows.Count - 1; ce++) sumAvarez += ClsFunction.Val(dataGridView3.Rows[ce].Cells[7].Value.ToString().Trim());
+                TSumAvarez3.Text = sumAvarez.ToString();
             }
             catch { }
         }
