@@ -57,12 +57,12 @@ namespace Bravara
 			// only rows with Active true.
 			if (ClsFunction.code_dy.Substring(0, 2) == "04")
 				ClsFunction.FunQry(false, "update Table_AR_M_Avarez set Active='0' where (Name=N'عوارض صدور پروانه ساختمانی المثنی' or Name=N'عوارض ایجاد درب اضافی' or Name=N'عوارض الحاق به محدوده روستا' or Name=N'عوارض تغییر کاربری اراضی' or Name=N'عوارض فعالیت های فصلی و دائم' or Name=N'عوارض سطح روستا' or Name=N'جریمه تخلیه نخاله' or Name=N'عوارض خدمات مدیریت پسماندها غیر مسکونی' or Name=N'پلاک کوبی مسکونی' or Name=N'پلاک کوبی غیر مسکونی' or Name=N'عوارض اخذ مجوز تاکسی تلفنی' or Name=N'خدمات تصاویر دوربین های مداربسته' or Name=N'عوارض بازدید و کارشناسی خارج از حریم طرح هادی'  or Name=N'عوارض توسعه فضای سبز') ");
-			string strq = "";
+			string whereActive = "";
 			if (ClsFunction.code_dy.Substring(0, 2) == "04")
 			{
 				// Ends in "and " so it can sit in front of each query's first condition; for other
 				// prefixes it stays empty and the where clause starts directly.
-				strq = "  Active='true'   and ";
+				whereActive = "  Active='true'   and ";
 			}
 
 			DataTable dt = new DataTable();
@@ -72,7 +72,7 @@ namespace Bravara
 				if (formtype == 1)
 				{
 					dt = ClsFunction.FunQry(false,
-						" select Id,Name from Table_AR_M_Avarez where " + strq +
+						" select Id,Name from Table_AR_M_Avarez where " + whereActive +
 						ClsFunction.toPersianSQL(
 							"  Name<>N'عوارض حصار کشی و دیوار کشی'  and   Name<>N'عوارض صدور پروانه ساختمان'  and   Name<>N'عوارض تاخیر در تمدید پروانه'  and   Name<>N'عوارض تجدید پروانه'  and   Name<>N'عوارض صدور پروانه ساختمانی المثنی'  and   Name<>N'عوارض ایجاد درب اضافی'  and   Name<>N'عوارض الحاق به محدوده روستا'  and   Name<>N'عوارض تغییر کاربری اراضی'  and   Name<>N'عوارض فعالیت و حرفه'  and   Name<>N'عوارض فعالیت های فصلی و دائم'  and   Name<>N'عوارض تابلوهای تبلیغاتی' and Name<>N'عوارض تابلوهای تبلیغاتی' and   Name<>N'عوارض قطع درختان معابر روستا'  and   Name<>N'عوارض سطح روستا'  and   Name<>N'حفاری و انشعاب'  and   Name<>N'کرایه ماشین آلات'  and   Name<>N'جریمه تخلیه نخاله'  and   Name<>N'عوارض قطع درختان معابر روستا'  and   Name<>N'عوارض تفکیک عرصه'  and  Name<>N'حفاری و انشعاب'  and  Name<>N'عوارض توسعه فضای سبز' and  Name<>N'عوارض ارزش افزوده ناشی از الحاق به بافت و تغییر کاربری عرصه در اجرای طرح های توسعه روستایی'  and   Name<>N'عوارض ارزش افزوده ناشی از اجرای طرح های عمران روستایی' and   Name<>N'عوارض مستحدثات واقع در محوطه املاک (آلاچیق، پارکینگ مسقف، استخر)' and   Name<>N'عوارض صدور مجوز احداث و نصب تاسیسات روستایی ( دکلها ، تجهیزات و آنتن های مخابراتی ، ترانسفورماتور ها و نظائر آنها )' and   Name<>N'عوارض چشمه های معدنی' and   Name<>N'بهای خدمات ایمنی و آتش نشانی' and   Name<>N'بهای خدمات استفاده از پارکینگ های عمومی' and   Name<>N'بهای خدمات مهاجرین و اتباع خارجی' and   Name<>N'بهای خدمات استفاده از مراکز رفاهی ، تفریحی ، فرهنگی ، ورزشی ، اجتمائی و خدماتی' and   Name<>N'عوارض کارشناسی فردی'") +
 						"and Name<>N'عوارض تابلوهای تبلیغاتی' and   code_dy='" + ClsFunction.code_dy +
@@ -83,24 +83,24 @@ namespace Bravara
 				if (formtype == 91)
 				{
 					dt = ClsFunction.FunQry(false,
-							@" select Id,Name from Table_AR_M_Avarez where " + strq +
+							@" select Id,Name from Table_AR_M_Avarez where " + whereActive +
 							ClsFunction.toPersianSQL(@" Name<>N'عوارض بازدید و کارشناسی خارج از حریم طرح هادی' and  Name<>N'عوارض توسعه فضای سبز'  and  Name<>N'عوارض کارشناسی' and Name<>N'عوارض خدمات مدیریت پسماندها مسکونی'   and  Name<>N'عوارض خدمات مدیریت پسماندها غیر مسکونی' and Name<>N'عوارض خدمات مدیریت پسماندها مسکونی' and Name<>N'عوارض خدمات مدیریت پسماندها غیر مسکونی' and  Name<>N'پلاک کوبی مسکونی'  and  Name<>N'پلاک کوبی غیر مسکونی'  and  Name<>N'عوارض اخذ مجوز تاکسی تلفنی'  and  Name<>N'خدمات تصاویر دوربین های مداربسته'  and  Name<>N'بهای خدمات گورستان'") +@" and  Name<>'عوارض خدمات مدیریت پسماندها مسکونی' and  Name<>N'عوارض خدمات مدیریت پسماندها غیر مسکونی' and Id <39 and code_dy='" + ClsFunction.code_dy + @"'  order by Id");
 				}
 				// Matches on the text already typed into the calculation screen's name box; quotes
 				// are doubled so the text stays inside the N'...' literal.
 				if (formtype == 2)
 					dt = ClsFunction.FunQry(false,
-						" select Id,Name from Table_AR_M_Avarez where " + strq + " Name like N'%" +
+						" select Id,Name from Table_AR_M_Avarez where " + whereActive + " Name like N'%" +
 						ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Mohasebe.TName.Text.Trim()).Replace("'", "''") +
 						"%' and  code_dy='" + ClsFunction.code_dy + "' and Khosusiat='1' order by Id");
 				if (formtype == 3)
 					dt = ClsFunction.FunQry(false,
-						" select Id,Name from Table_AR_M_Avarez where " + strq + "  code_dy='" +
+						" select Id,Name from Table_AR_M_Avarez where " + whereActive + "  code_dy='" +
 						ClsFunction.code_dy + "' and Khosusiat='1' order by Id");
 				if (formtype == 4)
 					dt =
 						ClsFunction.FunQry(false,
-							" select Id,Name from Table_AR_M_Avarez where " + strq + "  code_dy='" +
+							" select Id,Name from Table_AR_M_Avarez where " + whereActive + "  code_dy='" +
 							ClsFunction.code_dy + "' and Khosusiat='1'and Name like N'%" +
 							ClsFunction.toPersianSQL(
 								Classfrm.SFrm_AR_Avaledore.Dg.GetRow(Classfrm.SFrm_AR_Avaledore.Dg.CurrentRow.AbsolutePosition - 1)
