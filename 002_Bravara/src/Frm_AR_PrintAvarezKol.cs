@@ -214,13 +214,13 @@ namespace Bravara
                  // The same year filter, applied to the permit table's date column.
                  wh2=" and  TDate2>='"+Fensaro.set_data.date_roze.Substring(0,4)+"/01/01'" +" and  TDate2<='"+Fensaro.set_data.date_roze.Substring(0,4)+"/12/30'" +" ";
              }
-             String vaz="";
+             String whereActive="";
              // The Active='true' condition on the levy name lookup applies only when code_dy
              // starts with "04".
              if(ClsFunction.code_dy.Substring(0,2)=="04")
-                 vaz="  Active='true'   and ";
+                 whereActive="  Active='true'   and ";
              else
-                 vaz="";
+                 whereActive="";
              DataTable DTable=new DataTable();
              // Two sources are unioned: individual levies, then permit charges. A row appears only
              // while its amount after discount exceeds what Table_Avarez_Daryaft has received. For
@@ -237,7 +237,7 @@ namespace Bravara
                  " " + wh +
                  "union " +
                  "select TNameShakhash2 as NameShaksh, (select CodeMelli from Table_ER_Khanevar_Afrad where Id=a.IdShaksh and CodeKhanevar=a.CodeKhanevar and code_dy='"+ClsFunction.code_dy+"'"+") as Code_Meli,Avarez, " +
-                 " (select Name from Table_AR_M_Avarez where "+vaz+ClsFunction.toPersianSQL("Name<>N'عوارض بازدید و کارشناسی خارج از حریم طرح هادی' and  Name<>N'عوارض توسعه فضای سبز'  and  Name<>N'عوارض کارشناسی' and  Name<>N'عوارض خدمات مدیریت پسماندها مسکونی'  and  Name<>N'عوارض خدمات مدیریت پسماندها غیر مسکونی'  and  Name<>N'پلاک کوبی مسکونی'  and  Name<>N'پلاک کوبی غیر مسکونی'  and  Name<>N'عوارض اخذ مجوز تاکسی تلفنی'  and  Name<>N'خدمات تصاویر دوربین های مداربسته'  and  Name<>N'بهای خدمات گورستان'")+
+                 " (select Name from Table_AR_M_Avarez where "+whereActive+ClsFunction.toPersianSQL("Name<>N'عوارض بازدید و کارشناسی خارج از حریم طرح هادی' and  Name<>N'عوارض توسعه فضای سبز'  and  Name<>N'عوارض کارشناسی' and  Name<>N'عوارض خدمات مدیریت پسماندها مسکونی'  and  Name<>N'عوارض خدمات مدیریت پسماندها غیر مسکونی'  and  Name<>N'پلاک کوبی مسکونی'  and  Name<>N'پلاک کوبی غیر مسکونی'  and  Name<>N'عوارض اخذ مجوز تاکسی تلفنی'  and  Name<>N'خدمات تصاویر دوربین های مداربسته'  and  Name<>N'بهای خدمات گورستان'")+
                  " and  Name<>'عوارض خدمات مدیریت پسماندها مسکونی' and  Name<>N'عوارض خدمات مدیریت پسماندها غیر مسکونی'  and code_dy='"+ClsFunction.code_dy+"'"+" and Id=a.Avarez "+" ) as NameAvarez, (TMabAvarez2-(select isnull(sum(Mablagh),0) from Table_Avarez_Daryaft where a.Id=IdAvarez and a.code_dy=code_dy "+")) as TMabAvarez2,TDate2,cast(0 as bit)as Entekhab, TMT2 as Takhfif,  ((TMabkol2)-(select isnull(sum(Mablagh),0) from Table_Avarez_Daryaft where a.Id=IdAvarez and a.code_dy=code_dy "+"))as Mabkol,MohatPay as TdateP "+" "+
                  " from Table_AR_MohasebeFardiParvane as a " +
                  "  where  " +
