@@ -97,7 +97,7 @@ namespace Bravara
         {
             String sAvarez = "";
             int pos = 0;
-            String Npard = "", Tok = "";
+            String Noe = "", NameShakhash = "";
             double sAvarez2 = 0;
             double TkhAvarez2 = 0;
             double MabAvarez2 = 0;
@@ -145,9 +145,9 @@ namespace Bravara
             if (Dg.GetRow(0).Cells[3].Value.ToString() != "") TDate = Dg.GetRow(0).Cells[3].Value.ToString();
             if (Dg.GetRow(0).Cells[7].Value.ToString() != "") TDatePay = Dg.GetRow(0).Cells[7].Value.ToString();
 
-            Tok = Dg.GetRow(0).Cells[8].Value.ToString();
+            NameShakhash = Dg.GetRow(0).Cells[8].Value.ToString();
             if (Dg.GetRow(0).Cells[9].Value.ToString() != "") Sharh = Dg.GetRow(0).Cells[9].Value.ToString();
-            Classfrm.SFormRep.PrintParvaneFardiFish(sAvarez.Trim(),Npard.ToString(), Tok, sAvarez2, TkhAvarez2, MabAvarez2, TDate, TDatePay, Sharh);
+            Classfrm.SFormRep.PrintParvaneFardiFish(sAvarez.Trim(),Noe.ToString(), NameShakhash, sAvarez2, TkhAvarez2, MabAvarez2, TDate, TDatePay, Sharh);
 
         }
     }
