@@ -147,7 +147,7 @@ namespace Bravara
 
             NameShakhash = Dg.GetRow(0).Cells[8].Value.ToString();
             if (Dg.GetRow(0).Cells[9].Value.ToString() != "") Sharh = Dg.GetRow(0).Cells[9].Value.ToString();
-            Classfrm.SFormRep.PrintParvaneFardiFish(sAvarez.Trim(),Noe.ToString(), NameShakhash, sAvarez2, TkhAvarez2, MabAvarez2, TDate, TDatePay, Sharh);
+            Classfrm.SFormRep.PrintParvaneFardiFish(sAvarez.Trim(),Noe, NameShakhash, sAvarez2, TkhAvarez2, MabAvarez2, TDate, TDatePay, Sharh);
 
         }
     }
