@@ -114,7 +114,7 @@ namespace Bravara
                     }
                     else
                     {
-                        pos = Convert.ToInt32(sAvarez.IndexOf(Dg.GetRow(i).Cells[1].Value.ToString()));
+                        pos = sAvarez.IndexOf(Dg.GetRow(i).Cells[1].Value.ToString());
                         if (pos == -1)
                             sAvarez = sAvarez + " - " + Dg.GetRow(i).Cells[1].Value;
                     }
