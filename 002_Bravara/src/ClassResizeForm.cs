@@ -22,7 +22,7 @@ class ClassResizeForm
                 // Tag layout is "name/left/top/width/height/fontsize", e.g. "btnOk/10/20/75/23/8";
                 // index order must match Lode.
                 ss = x.Tag.ToString().Split('/');
-                if (x.Name == ss[0].ToString())
+                if (x.Name == ss[0])
                 {
                     // Sizes come from the values saved by Lode, not the current ones, so repeated
                     // resizes do not compound rounding errors.
@@ -45,7 +45,7 @@ class ClassResizeForm
                             foreach (Control xx in tt.Controls)
                             {
                                 ss = xx.Tag.ToString().Split('/');
-                                if (xx.Name == ss[0].ToString())
+                                if (xx.Name == ss[0])
                                 {
                                     xx.Width = (int)(Convert.ToInt32(ss[3]) * w);
                                     xx.Height = (int)(Convert.ToInt32(ss[4]) * he);
