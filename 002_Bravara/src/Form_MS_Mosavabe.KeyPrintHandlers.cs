@@ -258,7 +258,7 @@ namespace Bravara
             {
                 // A missing row or a null name cell lands in the catch, which shows the message
                 // box.
-                string Name = Dg2.CurrentRow.Cells[2].Value.ToString().Trim() + " " + Dg2.CurrentRow.Cells[3].Value.ToString().Trim();
+                string nameFamili = Dg2.CurrentRow.Cells[2].Value.ToString().Trim() + " " + Dg2.CurrentRow.Cells[3].Value.ToString().Trim();
                 string R1 = "";
                 string R2 = "";
                 string R3 = "";
@@ -283,7 +283,7 @@ namespace Bravara
 
                 // Hour and minute pass through Val, so leading zeros drop: "09" and "05" print as
                 // "9:5".
-                Classfrm.SFormRep.PrintDavatName(Name, OnvanJs.Text.Trim(), DateJs.Text, ClsFunction.Val(SaatS1.Text).ToString() + ":" + ClsFunction.Val(SaatS2.Text).ToString(), R1, R2, R3, R4, Mahal.Text.Trim());
+                Classfrm.SFormRep.PrintDavatName(nameFamili, OnvanJs.Text.Trim(), DateJs.Text, ClsFunction.Val(SaatS1.Text).ToString() + ":" + ClsFunction.Val(SaatS2.Text).ToString(), R1, R2, R3, R4, Mahal.Text.Trim());
 
             }
             catch
@@ -394,7 +394,7 @@ namespace Bravara
                 // whichever value these menu items last set.
                 NoeChap = "5";
 
-                string Name = Dg2.CurrentRow.Cells[2].Value.ToString().Trim() + " " + Dg2.CurrentRow.Cells[3].Value.ToString().Trim();
+                string nameFamili = Dg2.CurrentRow.Cells[2].Value.ToString().Trim() + " " + Dg2.CurrentRow.Cells[3].Value.ToString().Trim();
                 string R1 = "";
                 string R2 = "";
                 string R3 = "";
@@ -415,7 +415,7 @@ namespace Bravara
 
 
 
-                Classfrm.SFormRep.PrintDavatName(Name, OnvanJs.Text.Trim(), DateJs.Text, ClsFunction.Val(SaatS1.Text).ToString() + ":" + ClsFunction.Val(SaatS2.Text).ToString(), R1, R2, R3, R4, Mahal.Text.Trim());
+                Classfrm.SFormRep.PrintDavatName(nameFamili, OnvanJs.Text.Trim(), DateJs.Text, ClsFunction.Val(SaatS1.Text).ToString() + ":" + ClsFunction.Val(SaatS2.Text).ToString(), R1, R2, R3, R4, Mahal.Text.Trim());
 
             }
             catch
@@ -432,7 +432,7 @@ namespace Bravara
                 // PrintDavatName.
                 NoeChap = "4";
 
-                string Name = Dg2.CurrentRow.Cells[2].Value.ToString().Trim() + " " + Dg2.CurrentRow.Cells[3].Value.ToString().Trim();
+                string nameFamili = Dg2.CurrentRow.Cells[2].Value.ToString().Trim() + " " + Dg2.CurrentRow.Cells[3].Value.ToString().Trim();
                 string R1 = "";
                 string R2 = "";
                 string R3 = "";
@@ -452,7 +452,7 @@ namespace Bravara
 
 
 
-                Classfrm.SFormRep.PrintDavatName4(Name, OnvanJs.Text.Trim(), DateJs.Text, ClsFunction.Val(SaatS1.Text).ToString() + ":" + ClsFunction.Val(SaatS2.Text).ToString(), R1, R2, R3, R4, Mahal.Text.Trim());
+                Classfrm.SFormRep.PrintDavatName4(nameFamili, OnvanJs.Text.Trim(), DateJs.Text, ClsFunction.Val(SaatS1.Text).ToString() + ":" + ClsFunction.Val(SaatS2.Text).ToString(), R1, R2, R3, R4, Mahal.Text.Trim());
 
             }
             catch
