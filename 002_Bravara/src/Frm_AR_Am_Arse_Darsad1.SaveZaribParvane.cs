@@ -148,9 +148,9 @@ namespace Bravara
 					{
 						if (this.flagC=="0")
 						{
-							DialogResult rs;
-							rs = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-							if (rs != DialogResult.Yes)
+							DialogResult dr;
+							dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+							if (dr != DialogResult.Yes)
 							{
 								if (s1 != "")
 								{
