@@ -164,11 +164,11 @@ namespace Bravara
 						{
 							ClsFunction.FunQry(false," insert into Table_ER_ZarayebParvane(" + " IdZ, Id, GrohRosta, Karbari, Zavabet, DateAs, DateTa, ZTH, ZTA, ZTD, ZPB, ZPS, ZPBH, ZPSH, Sharh,code_dy)values(N'" + CodeList + "','" + ClsFunction.MaxIdBedomDeh("Table_ER_ZarayebParvane","","   and IdZ='" + CodeList+"' ") + "','" + this.GrohRosta.SelectedIndex + "','" + this.Karbari.SelectedIndex + "','" + this.Zavabet.SelectedIndex + "','" + SqlText(this.DateAs.Text) + "','" + SqlText(this.DateTa.Text) + "','" + ClsFunction.Val(this.ZTH.Text) + "','" + ClsFunction.Val(this.ZTA.Text) + "','" + ClsFunction.Val(this.ZTD.Text) + "','" + ClsFunction.Val(this.ZPB.Text) + "','" + ClsFunction.Val(this.ZPS.Text) + "','" + ClsFunction.Val(this.ZPBH.Text) + "','" + ClsFunction.Val(this.ZPSH.Text) + "',N'" + ClsFunction.toPersianSQL(this.Sharh.Text.Trim()) + "','" + ClsFunction.code_dy + "')  ");
 							Sharh_Save_DeleteDaftarche();
-							string com,date,ti;
-							com = ClsFunction.IdKarbar;
-							date = ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString());
-							ti = Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second;
-							ClsFunction.Amalkard(com,date,ti,"ثبت","دهیاری",this.Text.Trim(),Sharh_save_deleteDaftarche,"");
+							string idKarbar,tarikh,saat;
+							idKarbar = ClsFunction.IdKarbar;
+							tarikh = ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString());
+							saat = Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second;
+							ClsFunction.Amalkard(idKarbar,tarikh,saat,"ثبت","دهیاری",this.Text.Trim(),Sharh_save_deleteDaftarche,"");
 							Sharh_save_deleteDaftarche = "";
 							dgcount = 1;
 						}
