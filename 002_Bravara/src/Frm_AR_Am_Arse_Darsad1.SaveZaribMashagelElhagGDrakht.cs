@@ -288,10 +288,10 @@ namespace Bravara
                 ClsFunction.FunQry(false, " insert into  Table_ER_ZarayebListGathderakht(   IdZ, Id, TDateAsA, TDateTaA, TMOhitBAs, TMOhitBTa, TMabAsle, TMabJarime, TSharhGderakht,code_dy )values(N'"
                     + CodeList + "','" + ClsFunction.MaxIdBedomDeh("Table_ER_ZarayebListGathderakht", "", "  and IdZ='" + CodeList + "'") + "', N'" + this.TDateAsA1.Text.Replace("'", "''") + "', N'" + this.TDateTaA1.Text.Replace("'", "''") + "', "
                 + ClsFunction.Val(TMOhitBAs.Text) + ", " + ClsFunction.Val(TMOhitBTa.Text) + ", " + ClsFunction.Val(this.TMabAsle.Text) + ", " + ClsFunction.Val(this.TMabJarime.Text) + " , N'" + TSharhGderakht.Text.Replace("'", "''") + "','" + ClsFunction.code_dy + "' )");
-                string data1 = ClsFunction.IdKarbar;
-                string data2 = ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString());
-                string data3 = Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second;
-                ClsFunction.Amalkard(data1, data2, data3, "ثبت", "دهیاری", this.Text.Trim(), this.Sharh_save_deleteDaftarche, "");
+                string idKarbar = ClsFunction.IdKarbar;
+                string tarikh = ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString());
+                string saat = Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second;
+                ClsFunction.Amalkard(idKarbar, tarikh, saat, "ثبت", "دهیاری", this.Text.Trim(), this.Sharh_save_deleteDaftarche, "");
                 Sharh_save_deleteDaftarche = "";
                 dgcount = 1;
 
