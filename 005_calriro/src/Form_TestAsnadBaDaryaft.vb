@@ -48,22 +48,22 @@ Public Class Form_TestAsnadBaDaryaft
 
     ''' <summary>
     ''' Rebuilds both lists from the database on each call. Nothing from a previous call is kept,
-    ''' since b and d are new tables every time.
+    ''' since dt_chek and dt_sanad are new tables every time.
     ''' </summary>
     Private Sub db_show()
         Dim mojodi As Double = 0
         Dim jame As Double = 0
-        Dim b As New DataTable
-        Dim d As New DataTable
+        Dim dt_chek As New DataTable
+        Dim dt_sanad As New DataTable
         Dim kol As Integer
         ' Both tables take their columns from this query: sharh_articl, mab_bad and a. The grids
         ' below bind to those three names, and every Rows.Add fills them by position, whatever the
         ' source columns are called.
-        b = objDbfunctions.FunQry("select   sharh_articl, mab_bad, sharh_articl as a from sanad2 where salmali='-100' ", ClsFunction.DataType.DataTable)
-        d = objDbfunctions.FunQry("select   sharh_articl, mab_bad, sharh_articl as a from sanad2 where salmali='-100' ", ClsFunction.DataType.DataTable)
+        dt_chek = objDbfunctions.FunQry("select   sharh_articl, mab_bad, sharh_articl as a from sanad2 where salmali='-100' ", ClsFunction.DataType.DataTable)
+        dt_sanad = objDbfunctions.FunQry("select   sharh_articl, mab_bad, sharh_articl as a from sanad2 where salmali='-100' ", ClsFunction.DataType.DataTable)
 
         ' shart must equal one of these five texts exactly, compared under Option Compare Text.
-        ' Any other value leaves b and d with only the rows this query returned.
+        ' Any other value leaves dt_chek and dt_sanad with only the rows this query returned.
         If shart = "مغایرت اسناد دریافتنی نزد صندوق - سند افتتاحیه" Then
             ' A cheque counts as matched only when a voucher line on account 9/15/1 has its number
             ' in sh_fish and the same amount. A matching number alone is not enough.
@@ -71,10 +71,10 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    ' A cheque lands in b with code_d under sharh_articl, its amount under mab_bad
+                    ' A cheque lands in dt_chek with code_d under sharh_articl, its amount under mab_bad
                     ' and its cheque number under a. Val keeps only the leading number of the
                     ' text, so "1250000.00" gives 1250000 and non-numeric text gives 0.
-                    b.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_chek.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
 
@@ -82,7 +82,7 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    d.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_sanad.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
         End If
@@ -95,7 +95,7 @@ Public Class Form_TestAsnadBaDaryaft
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
 
-                    b.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_chek.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
 
@@ -104,7 +104,7 @@ Public Class Form_TestAsnadBaDaryaft
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
 
-                    d.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_sanad.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
         End If
@@ -116,7 +116,7 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    b.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_chek.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
 
@@ -124,7 +124,7 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    d.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_sanad.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
         End If
@@ -135,18 +135,18 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    b.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_chek.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
 
             ' The voucher amount is read from mab_bas here, but it still fills the mab_bad column
-            ' of d because rows are added by position.
+            ' of dt_sanad because rows are added by position.
             dt = objDbfunctions.FunQry("select code_s,mab_bas,sh_fish from sanad2 as a where  mab_bas>'0' and noe_atf=N'نقد چک' and sharh_articl like N'%واگذاری%'  and salmali='" & set_data.id_salmali & "' and  noe_atf<>N'سند افتتاحيه' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' AND (code_g = 9) AND (code_k = 15) AND (code_m = 1)  and sh_fish not in(select  daryaft2.sh_chek  FROM            daryaft2 INNER JOIN  nagde_vagozari_daryafty2 ON daryaft2.salmali = nagde_vagozari_daryafty2.salmali AND daryaft2.id = nagde_vagozari_daryafty2.id_chek INNER JOIN  nagde_vagozari_daryafty1 ON nagde_vagozari_daryafty2.salmali = nagde_vagozari_daryafty1.salmali AND nagde_vagozari_daryafty2.code = nagde_vagozari_daryafty1.code WHERE        (nagde_vagozari_daryafty1.salmali ='" & set_data.id_salmali & "') AND (nagde_vagozari_daryafty1.nagde = 0) AND   a.mab_bad=daryaft2.mablag_chek   )    ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
 
-                    d.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_sanad.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
         End If
@@ -159,7 +159,7 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    b.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_chek.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
 
@@ -167,7 +167,7 @@ Public Class Form_TestAsnadBaDaryaft
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
-                    d.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
+                    dt_sanad.Rows.Add(dt.Rows(kol)(0).ToString, Val(dt.Rows(kol)(1).ToString), dt.Rows(kol)(2).ToString)
                 Next
             End If
         End If
@@ -177,9 +177,9 @@ Public Class Form_TestAsnadBaDaryaft
         DataGridView1.DataSource = Nothing
         DataGridView1.AutoGenerateColumns = False
 
-        ' d holds voucher lines with no matching cheque and goes to DataGridView1. b holds cheques
+        ' dt_sanad holds voucher lines with no matching cheque and goes to DataGridView1. dt_chek holds cheques
         ' with no matching voucher line and goes to DataGridView2.
-        DataGridView1.DataSource = d
+        DataGridView1.DataSource = dt_sanad
         DataGridView1.Columns(0).DataPropertyName = "sharh_articl"
         DataGridView1.Columns(1).DataPropertyName = "mab_bad"
         DataGridView1.Columns(2).DataPropertyName = "a"
@@ -197,7 +197,7 @@ Public Class Form_TestAsnadBaDaryaft
         DataGridView2.DataSource = Nothing
         DataGridView2.AutoGenerateColumns = False
 
-        DataGridView2.DataSource = b
+        DataGridView2.DataSource = dt_chek
         DataGridView2.Columns(0).DataPropertyName = "sharh_articl"
         DataGridView2.Columns(1).DataPropertyName = "mab_bad"
         DataGridView2.Columns(2).DataPropertyName = "a"
