@@ -36,8 +36,8 @@ Public Class Form_TestAsnadBaDaryaft1
     Private Sub db_show()
         Dim dsanad1, dsanad2 As Double
 
-        Dim dd As New DataTable
-        dd = objDbfunctions.FunQry(" select   sharh_articl, mab_bad, mab_bas,mab_bas as a from sanad2 where salmali='-100'  ", ClsFunction.DataType.DataTable)
+        Dim dt_moghayerat As New DataTable
+        dt_moghayerat = objDbfunctions.FunQry(" select   sharh_articl, mab_bad, mab_bas,mab_bas as a from sanad2 where salmali='-100'  ", ClsFunction.DataType.DataTable)
 
         ' dsanad1 holds the treasury total for the whole block. Both the 915 row and its paired
         ' 916 row are compared against it, so only dsanad2 is reset between them.
@@ -53,7 +53,7 @@ Public Class Form_TestAsnadBaDaryaft1
         dt = objDbfunctions.FunQry("select sum(mab_bad-mab_bas) from sanad2 where    salmali='" & SqlQuote(id_salmali) & "'and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' and  (code_g = 9) AND (code_k = 15) AND (code_m = 1)     ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then dsanad2 = Val(dt.Rows(0).Item(0).ToString)
 
-        dd.Rows.Add("91501- اسناد دریافتنی نزد صندوق", dsanad2, dsanad1, dsanad2 - dsanad1)
+        dt_moghayerat.Rows.Add("91501- اسناد دریافتنی نزد صندوق", dsanad2, dsanad1, dsanad2 - dsanad1)
 
         dsanad2 = 0
         ' Credit minus debit, the reverse of the 915 query. For example, credits 500 and debits
@@ -61,7 +61,7 @@ Public Class Form_TestAsnadBaDaryaft1
         dt = objDbfunctions.FunQry("select sum(mab_bas-mab_bad) from sanad2 where   salmali='" & SqlQuote(id_salmali) & "'and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' and  (code_g = 9) AND (code_k = 16) AND (code_m = 1)     ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then dsanad2 = Val(dt.Rows(0).Item(0).ToString)
 
-        dd.Rows.Add("91601- طرف اسناد دریافتنی نزد صندوق", dsanad2, dsanad1, dsanad2 - dsanad1)
+        dt_moghayerat.Rows.Add("91601- طرف اسناد دریافتنی نزد صندوق", dsanad2, dsanad1, dsanad2 - dsanad1)
         '****************************************************************************************************************
         dsanad1 = 0 : dsanad2 = 0
         dt = objDbfunctions.FunQry(" select sum(mablag_chek) from daftar_asnad_daryaftani_show_max_bank where mablag_chek>'0'  and   salmali=" & Val(id_salmali) & " and vaziat='nazdebank'" & _
@@ -71,13 +71,13 @@ Public Class Form_TestAsnadBaDaryaft1
         dt = objDbfunctions.FunQry("select sum(mab_bad-mab_bas) from sanad2 where   salmali='" & SqlQuote(id_salmali) & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' and  (code_g = 9) AND (code_k = 15) AND (code_m = 2)     ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then dsanad2 = Val(dt.Rows(0).Item(0).ToString)
 
-        dd.Rows.Add("91502- اسناد دریافتنی نزد بانک", dsanad2, dsanad1, dsanad2 - dsanad1)
+        dt_moghayerat.Rows.Add("91502- اسناد دریافتنی نزد بانک", dsanad2, dsanad1, dsanad2 - dsanad1)
         '------------
         dsanad2 = 0
         dt = objDbfunctions.FunQry("select sum(mab_bas-mab_bad) from sanad2 where     salmali='" & SqlQuote(id_salmali) & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' and  (code_g = 9) AND (code_k = 16) AND (code_m = 2)     ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then dsanad2 = Val(dt.Rows(0).Item(0).ToString)
 
-        dd.Rows.Add("91602- طرف اسناد دریافتنی نزد بانک", dsanad2, dsanad1, dsanad2 - dsanad1)
+        dt_moghayerat.Rows.Add("91602- طرف اسناد دریافتنی نزد بانک", dsanad2, dsanad1, dsanad2 - dsanad1)
         '****************************************************************************************************************
         dsanad1 = 0 : dsanad2 = 0
         dt = objDbfunctions.FunQry(" select sum(mablag_chek) from daftar_asnad_daryaftani_show_max_bank where mablag_chek>'0'  and   salmali=" & Val(id_salmali) & " and vaziat='bargashti'" & _
@@ -87,20 +87,20 @@ Public Class Form_TestAsnadBaDaryaft1
         dt = objDbfunctions.FunQry("select sum(mab_bad- mab_bas) from sanad2 where     salmali='" & SqlQuote(id_salmali) & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' and  (code_g = 9) AND (code_k = 15) AND (code_m = 3)     ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then dsanad2 = Val(dt.Rows(0).Item(0).ToString)
 
-        dd.Rows.Add("91503- اسناد دریافتنی برگشتی", dsanad2, dsanad1, dsanad2 - dsanad1)
+        dt_moghayerat.Rows.Add("91503- اسناد دریافتنی برگشتی", dsanad2, dsanad1, dsanad2 - dsanad1)
         '------------
         dsanad2 = 0
         dt = objDbfunctions.FunQry("select sum(mab_bas- mab_bad) from sanad2 where     salmali='" & SqlQuote(id_salmali) & "'  and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' and  (code_g = 9) AND (code_k = 16) AND (code_m = 3)     ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then dsanad2 = Val(dt.Rows(0).Item(0).ToString)
 
-        dd.Rows.Add("91603- طرف اسناد دریافتنی برگشتی", dsanad2, dsanad1, dsanad2 - dsanad1)
+        dt_moghayerat.Rows.Add("91603- طرف اسناد دریافتنی برگشتی", dsanad2, dsanad1, dsanad2 - dsanad1)
 
 
         DataGridView1.DataSource = Nothing
         ' Turning off column generation before rebinding keeps the four designer columns as the
         ' only columns; otherwise the grid would add columns for the table's fields.
         DataGridView1.AutoGenerateColumns = False
-        DataGridView1.DataSource = dd
+        DataGridView1.DataSource = dt_moghayerat
         DataGridView1.Columns(0).DataPropertyName = "sharh_articl"
         DataGridView1.Columns(1).DataPropertyName = "mab_bad"
         DataGridView1.Columns(2).DataPropertyName = "mab_bas"
