@@ -44,7 +44,7 @@ Public Class Form_Show_Taraz8
         DataGridView1.AlternatingRowsDefaultCellStyle = style
         DataGridView1.DataSource = Nothing
         DataGridView1.AutoGenerateColumns = False
-        Dim t As String = ""
+        Dim shart_mande As String = ""
 
         '*************************************
         If Form_Taraze_Kol.Visible Then
@@ -52,17 +52,17 @@ Public Class Form_Show_Taraz8
             ' Index 0 keeps accounts whose net balance (debit minus credit, opening plus period)
             ' is nonzero, and index 1 keeps only zero balances. Any other index adds no clause.
             If Form_Taraze_Kol.ComboBox29.SelectedIndex = 0 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
             End If
             If Form_Taraze_Kol.ComboBox29.SelectedIndex = 1 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
             End If
             ' The range applies only when both bounds are above zero. An empty or non-numeric
             ' bound makes CDec throw. A row passes if its debit-side or credit-side balance lies
             ' within the bounds. With bounds 100 and 500, debits 300 and credits 50 give 250 and
             ' pass, and debits 50 and credits 300 pass through the second branch.
             If CDec(Replace(Trim(Form_Taraze_Kol.TextBox9.Text), ",", "").ToString) > 0 And CDec(Replace(Trim(Form_Taraze_Kol.TextBox10.Text), ",", "").ToString) > 0 Then
-                t = t & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >= " & CDec(Replace(Trim(Form_Taraze_Kol.TextBox9.Text), ",", "").ToString) & _
+                shart_mande = shart_mande & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >= " & CDec(Replace(Trim(Form_Taraze_Kol.TextBox9.Text), ",", "").ToString) & _
                  "  and ((mab_bad+mab_bada)- (mab_bas+mab_basa))<=  " & CDec(Replace(Trim(Form_Taraze_Kol.TextBox10.Text), ",", "").ToString) & " ) " & _
       "or   (((mab_bas+mab_basa)- (mab_bad+mab_bada)) >= " & CDec(Replace(Trim(Form_Taraze_Kol.TextBox9.Text), ",", "").ToString) & " and ((mab_bas+mab_basa)- (mab_bad+mab_bada)) <=" & CDec(Replace(Trim(Form_Taraze_Kol.TextBox10.Text), ",", "").ToString) & ")) "
             End If
@@ -71,13 +71,13 @@ Public Class Form_Show_Taraz8
         ''''''''''''''''''''''''''''''''''''''''''''moein
         If Form_Taraze_Moein.Visible Then
             If Form_Taraze_Moein.ComboBox29.SelectedIndex = 0 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
             End If
             If Form_Taraze_Moein.ComboBox29.SelectedIndex = 1 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
             End If
             If CDec(Replace(Trim(Form_Taraze_Moein.TextBox9.Text), ",", "").ToString) > 0 And CDec(Replace(Trim(Form_Taraze_Moein.TextBox10.Text), ",", "").ToString) > 0 Then
-                t = t & " and  ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >=  " & CDec(Replace(Trim(Form_Taraze_Moein.TextBox9.Text), ",", "").ToString) & _
+                shart_mande = shart_mande & " and  ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >=  " & CDec(Replace(Trim(Form_Taraze_Moein.TextBox9.Text), ",", "").ToString) & _
                     "  and ((mab_bad+mab_bada)- (mab_bas+mab_basa))<=  " & CDec(Replace(Trim(Form_Taraze_Moein.TextBox10.Text), ",", "").ToString) & " ) " & _
          "or   (((mab_bas+mab_basa)- (mab_bad+mab_bada)) >= " & CDec(Replace(Trim(Form_Taraze_Moein.TextBox9.Text), ",", "").ToString) & " and ((mab_bas+mab_basa)- (mab_bad+mab_bada)) <= " & CDec(Replace(Trim(Form_Taraze_Moein.TextBox10.Text), ",", "").ToString) & ")) "
             End If
@@ -85,13 +85,13 @@ Public Class Form_Show_Taraz8
         ''''''''''''''''''''''''''''''''''''''''''''tafzili
         If Form_Taraze_Tafzili.Visible Then
             If Form_Taraze_Tafzili.ComboBox29.SelectedIndex = 0 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
             End If
             If Form_Taraze_Tafzili.ComboBox29.SelectedIndex = 1 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
             End If
             If CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox9.Text), ",", "").ToString) > 0 And CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox10.Text), ",", "").ToString) > 0 Then
-                t = t & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >=  " & CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox9.Text), ",", "").ToString) & _
+                shart_mande = shart_mande & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >=  " & CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox9.Text), ",", "").ToString) & _
                     "  and ((mab_bad+mab_bada)- (mab_bas+mab_basa))<=  " & CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox10.Text), ",", "").ToString) & "  ) " & _
                     "or   (((mab_bas+mab_basa)- (mab_bad+mab_bada)) >= " & CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox9.Text), ",", "").ToString) & " and ((mab_bas+mab_basa)- (mab_bad+mab_bada)) <= " & CDec(Replace(Trim(Form_Taraze_Tafzili.TextBox10.Text), ",", "").ToString) & ")) "
             End If
@@ -99,13 +99,13 @@ Public Class Form_Show_Taraz8
         '''''''''''''''''''''''''''''''anbare
         If Form_Taraze_Vabaste_Hesab.Visible Then
             If Form_Taraze_Vabaste_Hesab.ComboBox29.SelectedIndex = 0 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
             End If
             If Form_Taraze_Vabaste_Hesab.ComboBox29.SelectedIndex = 1 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
             End If
             If CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox9.Text), ",", "").ToString) > 0 And CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox10.Text), ",", "").ToString) > 0 Then
-                t = t & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >= " & CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox9.Text), ",", "").ToString) & _
+                shart_mande = shart_mande & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >= " & CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox9.Text), ",", "").ToString) & _
                                 "  and ((mab_bad+mab_bada)- (mab_bas+mab_basa))<=  " & CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox10.Text), ",", "").ToString) & "  ) " & _
                                    "or   (((mab_bas+mab_basa)- (mab_bad+mab_bada)) >= " & CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox9.Text), ",", "").ToString) & _
                                    " and ((mab_bas+mab_basa)- (mab_bad+mab_bada)) <= " & CDec(Replace(Trim(Form_Taraze_Vabaste_Hesab.TextBox10.Text), ",", "").ToString) & ")) "
@@ -115,14 +115,14 @@ Public Class Form_Show_Taraz8
 
         If Form_Taraze_Vabaste11.Visible Then
             If Form_Taraze_Vabaste11.ComboBox29.SelectedIndex = 0 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) <>0 "
             End If
             If Form_Taraze_Vabaste11.ComboBox29.SelectedIndex = 1 Then
-                t = t & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
+                shart_mande = shart_mande & " and   ((mab_bad+mab_bada)- (mab_bas+mab_basa)) =0 "
             End If
             ' This form takes its bounds from TextBox19 and TextBox13, not TextBox9 and TextBox10.
             If CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox19.Text), ",", "").ToString) > 0 And CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox13.Text), ",", "").ToString) > 0 Then
-                t = t & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >=  " & CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox19.Text), ",", "").ToString) & _
+                shart_mande = shart_mande & " and   ((((mab_bad+mab_bada)- (mab_bas+mab_basa)) >=  " & CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox19.Text), ",", "").ToString) & _
                                 "  and ((mab_bad+mab_bada)- (mab_bas+mab_basa))<=  " & CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox13.Text), ",", "").ToString) & " ) " & _
                                    "or   (((mab_bas+mab_basa)- (mab_bad+mab_bada)) >= " & CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox19.Text), ",", "").ToString) & _
                                    " and ((mab_bas+mab_basa)- (mab_bad+mab_bada)) <= " & CDec(Replace(Trim(Form_Taraze_Vabaste11.TextBox13.Text), ",", "").ToString) & ")) "
@@ -134,10 +134,10 @@ Public Class Form_Show_Taraz8
         DataGridView1.AlternatingRowsDefaultCellStyle = style
         DataGridView1.DataSource = Nothing
         DataGridView1.AutoGenerateColumns = False
-        ' Every clause in t starts with " and ", so it appends straight onto this base. The base
+        ' Every clause in shart_mande starts with " and ", so it appends straight onto this base. The base
         ' drops rows where none of the four amounts is above zero. If several balance forms are
         ' visible, all their clauses are ANDed together.
-        dt.DefaultView.RowFilter = " (mab_bada>'0' or mab_basa>'0' or mab_bad>'0' or mab_bas>'0') " & t
+        dt.DefaultView.RowFilter = " (mab_bada>'0' or mab_basa>'0' or mab_bad>'0' or mab_bas>'0') " & shart_mande
         DataGridView1.DataSource = dt.DefaultView
         DataGridView1.DataSource = dt.DefaultView
         ' The indexes follow the designer column order. Columns 6 to 9 have no DataPropertyName
