@@ -280,13 +280,13 @@ Partial Public Class Form_sanad_ha1Del
                                 End If
 
 
-                                Dim w As String
-                                w = TextBox1.Text
+                                Dim shsabt As String
+                                shsabt = TextBox1.Text
 
                                 ' Clearing and then restoring the same number raises TextChanged,
                                 ' so any handler sees the new state.
                                 TextBox1.Text = ""
-                                TextBox1.Text = w
+                                TextBox1.Text = shsabt
 
                                 dat = objDbfunctions.FunQry(" select chap,new_sanad from samat where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                                 If dat.Rows.Count > 0 Then
