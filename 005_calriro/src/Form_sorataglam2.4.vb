@@ -54,7 +54,6 @@ Partial Public Class Form_sorataglam2
                 ' sub-levels 1 to 4. Val turns an empty cell into 0.
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from groh_vabaste where salmali=" & Trim(id_salmali) & " and code_m='" & Val(DataGridView1.CurrentRow.Cells(19).Value.ToString()) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                 If dtab3.Rows.Count > 0 Then ListBox1.Items.Add("گروه وابسته :" & Trim(DataGridView1.CurrentRow.Cells(19).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString()))
-                Dim e As String = ""
                 ' Each sub-level row has its own code above zero and the next deeper code at zero.
                 ' That is why level 1 requires code_m1=0 and levels 2 and 3 require code_m2=0 and
                 ' code_m3=0, so each query returns the row of exactly one level.
