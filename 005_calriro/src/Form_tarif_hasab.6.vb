@@ -301,21 +301,21 @@ Partial Public Class Form_tarif_hasab
     ''' above.
     ''' </summary>
     Public Function code_hasabDeh(ByVal code_g, ByVal code_k, ByVal code_m, ByVal code_t, ByVal code_t2) As String
-        Dim s As String = ""
+        Dim strReturn As String = ""
         ' Levels must be filled from the top with no gap. If code_k is 0, or only code_g is set,
         ' the result is an empty string.
         If code_g > 0 And code_k > 0 And code_m > 0 And code_t > 0 And code_t2 > 0 Then
-            s = (10 ^ (TedadKol + TedadMoein + TedadT1 + TedadT2) * code_g) + (10 ^ (TedadMoein + TedadT1 + TedadT2) * code_k) + (10 ^ (TedadT1 + TedadT2) * code_m) + (10 ^ TedadT2 * code_t) + code_t2
+            strReturn = (10 ^ (TedadKol + TedadMoein + TedadT1 + TedadT2) * code_g) + (10 ^ (TedadMoein + TedadT1 + TedadT2) * code_k) + (10 ^ (TedadT1 + TedadT2) * code_m) + (10 ^ TedadT2 * code_t) + code_t2
         ElseIf code_g > 0 And code_k > 0 And code_m > 0 And code_t > 0 Then
-            s = (10 ^ (TedadKol + TedadMoein + TedadT1) * code_g) + (10 ^ (TedadMoein + TedadT1) * code_k) + (10 ^ (TedadT1) * code_m) + code_t
+            strReturn = (10 ^ (TedadKol + TedadMoein + TedadT1) * code_g) + (10 ^ (TedadMoein + TedadT1) * code_k) + (10 ^ (TedadT1) * code_m) + code_t
         ElseIf code_g > 0 And code_k > 0 And code_m > 0 Then
             ' With the defaults (TedadKol 2, TedadMoein 3), code_g 1, code_k 2 and code_m 5 give
             ' 1*10^5 + 2*10^3 + 5 = 102005.
-            s = (10 ^ (TedadKol + TedadMoein) * code_g) + (10 ^ (TedadMoein) * code_k) + code_m
+            strReturn = (10 ^ (TedadKol + TedadMoein) * code_g) + (10 ^ (TedadMoein) * code_k) + code_m
         ElseIf code_g > 0 And code_k > 0 Then
-            s = (10 ^ (TedadKol) * code_g) + code_k
+            strReturn = (10 ^ (TedadKol) * code_g) + code_k
         End If
-        Return s
+        Return strReturn
 
     End Function
 
