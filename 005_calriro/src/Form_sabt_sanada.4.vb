@@ -11,7 +11,7 @@ Partial Public Class Form_sabt_sanada
     Private Function sabt_Form_Kh_Form_Kh_AsnadDarjaryanvosol() As Boolean
         Dim code_s As Integer
 
-        Dim rr As Integer
+        Dim radif As Integer
         Dim ty11 As Integer
         Dim rst, rst2, rst3, rst4 As SqlCommand
         Dim sharh_articl, shrfish As String
@@ -33,7 +33,7 @@ Partial Public Class Form_sabt_sanada
         adaptor.SelectCommand.Parameters.AddWithValue("@code_da", If(code_da, ""))
         adaptor.SelectCommand.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
         code_s = 0
-        rr = 0
+        radif = 0
         If sabt_new = False Then
             ' With no voucher listed there is nothing to extend, so the function returns False
             ' without a message.
@@ -65,7 +65,7 @@ Partial Public Class Form_sabt_sanada
                 Exit Function
             End If
             code_s = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
-            rr = Val(ds.Tables("sanad2").Rows(0).Item(0).ToString) + 1
+            radif = Val(ds.Tables("sanad2").Rows(0).Item(0).ToString) + 1
         End If
 
         If sabt_new = True Then
@@ -136,7 +136,7 @@ Partial Public Class Form_sabt_sanada
             rst.ExecuteNonQuery()
             code_s = ty11
             ' A fresh voucher has no lines, so numbering starts at 1.
-            rr = 1
+            radif = 1
 
         Else
             ' For an existing voucher, posting stops with False when test_sand rejects it. This
@@ -167,7 +167,7 @@ Partial Public Class Form_sabt_sanada
 
                     rst.Parameters.AddWithValue("@salmali", id_salmali)
                     rst.Parameters.AddWithValue("@code_s", code_s)
-                    rst.Parameters.AddWithValue("@r", rr)
+                    rst.Parameters.AddWithValue("@r", radif)
                     rst.Parameters.AddWithValue("@code_h", Trim(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(11).Value.ToString))
 
                     rst.Parameters.AddWithValue("@code_g", Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(26).Value.ToString))
@@ -202,7 +202,7 @@ Partial Public Class Form_sabt_sanada
                     rst.Parameters.AddWithValue("@noe_atf", "در جریان وصول")
 
                     rst.ExecuteNonQuery()
-                    rr = rr + 1
+                    radif = radif + 1
                     rst2 = New SqlCommand
 
                     rst2.Connection = ClsFunction.setcon()
@@ -211,7 +211,7 @@ Partial Public Class Form_sabt_sanada
 
                     rst2.Parameters.AddWithValue("@salmali", id_salmali)
                     rst2.Parameters.AddWithValue("@code_s", code_s)
-                    rst2.Parameters.AddWithValue("@r", rr)
+                    rst2.Parameters.AddWithValue("@r", radif)
 
                     ' The credit side takes its account from columns 9 and 19 to 22 and its detail
                     ' from column 10. The debit line above used columns 11, 26 to 29 and 12.
@@ -246,7 +246,7 @@ Partial Public Class Form_sabt_sanada
                     rst2.Parameters.AddWithValue("@noe_atf", "در جریان وصول")
 
                     rst2.ExecuteNonQuery()
-                    rr = rr + 1
+                    radif = radif + 1
                     rst3 = New SqlCommand
 
                     rst3.Connection = ClsFunction.setcon()
@@ -254,7 +254,7 @@ Partial Public Class Form_sabt_sanada
 
                     rst3.Parameters.AddWithValue("@salmali", id_salmali)
                     rst3.Parameters.AddWithValue("@code_s", code_s)
-                    rst3.Parameters.AddWithValue("@r", rr)
+                    rst3.Parameters.AddWithValue("@r", radif)
                     ' This line always posts to account 915002, split as 9, 15, 2 and 0. It takes
                     ' its detail code from column 10, the credit-side detail.
                     rst3.Parameters.AddWithValue("@code_h", "915002")
@@ -288,7 +288,7 @@ Partial Public Class Form_sabt_sanada
                     rst3.Parameters.AddWithValue("@noe_atf", "در جریان وصول")
 
                     rst3.ExecuteNonQuery()
-                    rr = rr + 1
+                    radif = radif + 1
                     rst4 = New SqlCommand
 
                     rst4.Connection = ClsFunction.setcon()
@@ -296,7 +296,7 @@ Partial Public Class Form_sabt_sanada
 
                     rst4.Parameters.AddWithValue("@salmali", id_salmali)
                     rst4.Parameters.AddWithValue("@code_s", code_s)
-                    rst4.Parameters.AddWithValue("@r", rr)
+                    rst4.Parameters.AddWithValue("@r", radif)
                     ' This line always posts to account 916002, split as 9, 16, 2 and 0. It takes
                     ' its detail code from column 12, the debit-side detail.
                     rst4.Parameters.AddWithValue("@code_h", "916002")
@@ -331,7 +331,7 @@ Partial Public Class Form_sabt_sanada
                     rst4.Parameters.AddWithValue("@noe_atf", "در جریان وصول")
 
                     rst4.ExecuteNonQuery()
-                    rr = rr + 1
+                    radif = radif + 1
                 End If
 
             Next
