@@ -83,8 +83,8 @@ Partial Public Class Form_sanad_ha1a
 
 
         Dim dt As New DataTable
-        Dim y As Integer
-        y = DataGridView1.CurrentCell.RowIndex
+        Dim radif_jari As Integer
+        radif_jari = DataGridView1.CurrentCell.RowIndex
         dt = objDbfunctions.FunQry("SELECT * FROM  sanad2 where r='" & copy_r & "' and  code_s='" & copy_code_s & "' and salmali='" & set_data.id_salmali & "'and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  order by r", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
 
@@ -139,7 +139,7 @@ Partial Public Class Form_sanad_ha1a
             End Try
             db_show()
             Try
-                DataGridView1.CurrentCell = DataGridView1.Rows(y).Cells(0)
+                DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(0)
             Catch ex As Exception
             End Try
             copy_code_s = 0
