@@ -162,7 +162,7 @@ Partial Public Class Form_sanad_ha1a
         End If
         If Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim r As Integer = Val(DataGridView1.CurrentRow.Cells(18).Value.ToString)
-        Dim y As Integer = DataGridView1.CurrentRow.Index
+        Dim radif_jari As Integer = DataGridView1.CurrentRow.Index
         SanadTable("update sanad2 set r=r+1 where r>=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
         SanadTable("update sanad2markazhazine set r=r+1 where r>=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
         SanadTable("insert into sanad2 (salmali,code_s,r,mab_bad,mab_bas,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,sharh_articl,Ersal)" &
@@ -170,7 +170,7 @@ Partial Public Class Form_sanad_ha1a
                    "@code_s", Val(TextBox1.Text), "@r", r, "@sharh_articl", IIf(CopySharhKoli, Trim(TextBox3.Text), ""))
         db_show()
         Try
-            DataGridView1.CurrentCell = DataGridView1.Rows(y).Cells(1)
+            DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(1)
         Catch ex As Exception
         End Try
         enter_moshkhat()
@@ -223,12 +223,12 @@ Partial Public Class Form_sanad_ha1a
                         Pmsgbox.ShowMessage(1, "ردیف فوق دارای مبلغ می باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Sub
                     End If
-                    Dim d As Integer = DataGridView1.CurrentCell.RowIndex
+                    Dim radif_jari As Integer = DataGridView1.CurrentCell.RowIndex
                     DataGridView1.CurrentRow.Cells(cell).Value = Math.Abs(Val(TextBox11.Text.Trim.Replace(",", "")))
                     sabt2()
                     db_show()
                     Try
-                        DataGridView1.CurrentCell = DataGridView1.Rows(d).Cells(cell)
+                        DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(cell)
                     Catch ex As Exception
                     End Try
                 End If
@@ -493,7 +493,7 @@ Partial Public Class Form_sanad_ha1a
             rows.Add(row)
         Next
         If rows.Count = 0 AndAlso DataGridView1.CurrentRow IsNot Nothing Then rows.Add(DataGridView1.CurrentRow)
-        Dim y As Integer = If(DataGridView1.CurrentRow Is Nothing, 0, DataGridView1.CurrentRow.Index)
+        Dim radif_jari As Integer = If(DataGridView1.CurrentRow Is Nothing, 0, DataGridView1.CurrentRow.Index)
         For Each row As DataGridViewRow In rows
             If Trim(row.Cells(12).Value & "") <> "" Then
                 Pmsgbox.ShowMessage(1, "ردیف فوق بصورت اتوماتیک ایجاد شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -505,7 +505,7 @@ Partial Public Class Form_sanad_ha1a
         Next
         db_show()
         Try
-            DataGridView1.CurrentCell = DataGridView1.Rows(y).Cells(1)
+            DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(1)
         Catch ex As Exception
         End Try
         sabt1()
