@@ -148,9 +148,9 @@ Partial Public Class Form_sanad_ha1Del
                     DataGridView1.CurrentRow.Cells(4).Value = Val(TextBox11.Text.Trim.Replace(",", ""))
                     ' The row index is saved so the same cell can be made current again after
                     ' db_show. Each Try covers the case where that index or cell is unavailable.
-                    Dim d As Integer = DataGridView1.CurrentCell.RowIndex
+                    Dim radif_jari As Integer = DataGridView1.CurrentCell.RowIndex
                     Try
-                        DataGridView1.CurrentCell = DataGridView1.Rows(d).Cells(4)
+                        DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(4)
                     Catch ex As Exception
 
                     End Try
@@ -159,7 +159,7 @@ Partial Public Class Form_sanad_ha1Del
                     DataGridView1_CellEndEdit(Nothing, Nothing)
                     Call db_show()
                     Try
-                        DataGridView1.CurrentCell = DataGridView1.Rows(d).Cells(4)
+                        DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(4)
                     Catch ex As Exception
 
                     End Try
@@ -200,16 +200,16 @@ Partial Public Class Form_sanad_ha1Del
                         Exit Sub
                     End If
                     DataGridView1.CurrentRow.Cells(5).Value = Val(TextBox11.Text.Trim.Replace(",", ""))
-                    Dim d As Integer = DataGridView1.CurrentCell.RowIndex
+                    Dim radif_jari As Integer = DataGridView1.CurrentCell.RowIndex
                     Try
-                        DataGridView1.CurrentCell = DataGridView1.Rows(d).Cells(5)
+                        DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(5)
                     Catch ex As Exception
 
                     End Try
                     DataGridView1_CellEndEdit(Nothing, Nothing)
                     Call db_show()
                     Try
-                        DataGridView1.CurrentCell = DataGridView1.Rows(d).Cells(5)
+                        DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(5)
                     Catch ex As Exception
 
                     End Try
