@@ -14,7 +14,6 @@ Partial Public Class Form_sanad_ha1a
         ' reads mixed-type columns as text.
         Dim cn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & "; Extended Properties='" & If(OpenFileDialog1.FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase), "Excel 12.0 Xml", "Excel 8.0") & "; IMEX=1; HDR=YES'"
 
-        Dim l As Integer = 0
         Dim dt As New DataTable
         ' Rows are sorted by entity code so that each entity's rows sit together. The header logic
         ' below writes a new voucher each time the code changes from the previous row, so unsorted
@@ -97,10 +96,6 @@ Partial Public Class Form_sanad_ha1a
 
                 For I As Integer = 0 To dt.Rows.Count - 1
 
-
-                    If dt.Rows(I).Item(0).ToString.Trim = "217799" Then
-                        l = 1
-                    End If
 
                     Dim dsalmali As New DataTable
                     ' A row whose entity has no fiscal year starting on the first day of
