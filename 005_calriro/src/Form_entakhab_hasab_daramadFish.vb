@@ -65,12 +65,12 @@ Public Class Form_entakhab_hasab_daramadFish
 
     ''' <summary>The shares' total and what of the slip's amount is left.</summary>
     Private Sub jam()
-        Dim s As Decimal = 0
+        Dim jam_mablag As Decimal = 0
         For Each r As DataGridViewRow In DataGridView1.Rows
-            s += Val(Replace(r.Cells(0).Value & "", ",", ""))
+            jam_mablag += Val(Replace(r.Cells(0).Value & "", ",", ""))
         Next
-        TextBoxX1.Text = Format(s, "#,##0")
-        TextBoxX2.Text = Format(mab_chek - s, "#,##0")
+        TextBoxX1.Text = Format(jam_mablag, "#,##0")
+        TextBoxX2.Text = Format(mab_chek - jam_mablag, "#,##0")
     End Sub
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
