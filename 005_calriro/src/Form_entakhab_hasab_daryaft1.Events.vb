@@ -99,12 +99,12 @@ Partial Public Class Form_entakhab_hasab_daryaft1
 
     ''' <summary>Sum of the shares typed in column 0 and what is left of the cheque amount.</summary>
     Private Sub jam()
-        Dim s As Double = 0
+        Dim jam_mablag As Double = 0
         For Each r As DataGridViewRow In DataGridView1.Rows
-            s += Val(Replace(r.Cells(0).Value & "", ",", ""))
+            jam_mablag += Val(Replace(r.Cells(0).Value & "", ",", ""))
         Next
-        TextBoxX1.Text = Format(s, "#,##0")
-        TextBoxX2.Text = Format(mab_chek - s, "#,##0")
+        TextBoxX1.Text = Format(jam_mablag, "#,##0")
+        TextBoxX2.Text = Format(mab_chek - jam_mablag, "#,##0")
     End Sub
 
 #Region "accounts: TextBox1 code, TextBox2 name, ComboBoxEx1 level"
@@ -342,12 +342,12 @@ Partial Public Class Form_entakhab_hasab_daryaft1
 
     Private Sub DataGridView2_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellEndEdit
         If e.ColumnIndex <> 0 Then Exit Sub
-        Dim s As Double = 0
+        Dim jam_mablag As Double = 0
         For Each r As DataGridViewRow In DataGridView2.Rows
-            s += Val(Replace(r.Cells(0).Value & "", ",", ""))
+            jam_mablag += Val(Replace(r.Cells(0).Value & "", ",", ""))
         Next
-        TextBoxX1.Text = Format(s, "#,##0")
-        TextBoxX2.Text = Format(mab_chek - s, "#,##0")
+        TextBoxX1.Text = Format(jam_mablag, "#,##0")
+        TextBoxX2.Text = Format(mab_chek - jam_mablag, "#,##0")
     End Sub
 
     ''' <summary>An amount that is not a number is refused and the cell keeps its former value.</summary>
