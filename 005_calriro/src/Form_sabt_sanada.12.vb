@@ -155,7 +155,7 @@ Partial Public Class Form_sabt_sanada
                     iC.Parameters.AddWithValue("@mab_bad", Val(dt.Rows(i)("mab").ToString))
                     iC.Parameters.AddWithValue("@mab_bas", 0)
                     ' Joined as strings, not added, so code_h "12" and code_mh "3" give "123".
-                    iC.Parameters.AddWithValue("@code_h_m", dt.Rows(i)("code_h").ToString.Trim.ToString.Trim + dt.Rows(i)("code_mh").ToString.Trim.ToString)
+                    iC.Parameters.AddWithValue("@code_h_m", dt.Rows(i)("code_h").ToString.Trim + dt.Rows(i)("code_mh").ToString.Trim)
                     iC.Parameters.AddWithValue("@sh_fish", "")
                     iC.Parameters.AddWithValue("@code_a", set_data.code_a)
                     iC.Parameters.AddWithValue("@code_sh", set_data.code_sh)
