@@ -143,12 +143,12 @@ Public Class Form_Show_Taraz6
         DataGridView1.Columns(15).DataPropertyName = "code_m1"
         DataGridView1.Columns(16).DataPropertyName = "code_m2"
         DataGridView1.Columns(17).DataPropertyName = "code_m3"
-        Dim e1 As Decimal = 0
-        Dim e2 As Decimal = 0
-        Dim e3 As Decimal = 0
-        Dim e4 As Decimal = 0
-        Dim e5 As Decimal = 0
-        Dim e6 As Decimal = 0
+        Dim jam_bada As Decimal = 0
+        Dim jam_basa As Decimal = 0
+        Dim jam_bad As Decimal = 0
+        Dim jam_bas As Decimal = 0
+        Dim jam_mande_bad As Decimal = 0
+        Dim jam_mande_bas As Decimal = 0
         If DataGridView1.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
                 ' Closing balance is (opening debit + period debit) minus (opening credit + period
@@ -164,22 +164,22 @@ Public Class Form_Show_Taraz6
                 End If
                 ' The totals are taken from the rows the grid shows, so they match the filter
                 ' above.
-                e1 += CDec(DataGridView1.Rows(i).Cells(2).Value.ToString)
-                e2 += CDec(DataGridView1.Rows(i).Cells(3).Value.ToString)
-                e3 += CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
-                e4 += CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
-                e5 += CDec(DataGridView1.Rows(i).Cells(6).Value.ToString)
-                e6 += CDec(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                jam_bada += CDec(DataGridView1.Rows(i).Cells(2).Value.ToString)
+                jam_basa += CDec(DataGridView1.Rows(i).Cells(3).Value.ToString)
+                jam_bad += CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
+                jam_bas += CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                jam_mande_bad += CDec(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                jam_mande_bas += CDec(DataGridView1.Rows(i).Cells(7).Value.ToString)
             Next
         End If
         ' The order is opening debit, opening credit, period debit, period credit, closing debit
         ' and closing credit.
-        t1.Text = e1
-        t2.Text = e2
-        t3.Text = e3
-        t4.Text = e4
-        t5.Text = e5
-        t6.Text = e6
+        t1.Text = jam_bada
+        t2.Text = jam_basa
+        t3.Text = jam_bad
+        t4.Text = jam_bas
+        t5.Text = jam_mande_bad
+        t6.Text = jam_mande_bas
 
     End Sub
 
