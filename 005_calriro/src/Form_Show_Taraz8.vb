@@ -166,10 +166,10 @@ Public Class Form_Show_Taraz8
         Dim xmab_bas1 As Decimal = 0
         Dim xmab_bada1 As Decimal = 0
         Dim xmab_basa1 As Decimal = 0
-        Dim xmd1 As Decimal = 0
-        Dim xmd2 As Decimal = 0
-        Dim xmd3 As Decimal = 0
-        Dim xmd4 As Decimal = 0
+        Dim xmab_bd1 As Decimal = 0
+        Dim xmab_bs1 As Decimal = 0
+        Dim xmande_bad1 As Decimal = 0
+        Dim xmande_bas1 As Decimal = 0
         If DataGridView1.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
                 ' Column 6 is opening plus period debit, and column 7 is opening plus period
@@ -190,10 +190,10 @@ Public Class Form_Show_Taraz8
                 xmab_bad1 = xmab_bad1 + CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
 
                 xmab_bas1 = xmab_bas1 + CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
-                xmd1 = xmd1 + CDec(DataGridView1.Rows(i).Cells(6).Value.ToString)
-                xmd2 = xmd2 + CDec(DataGridView1.Rows(i).Cells(7).Value.ToString)
-                xmd3 = xmd3 + CDec(DataGridView1.Rows(i).Cells(8).Value.ToString)
-                xmd4 = xmd4 + CDec(DataGridView1.Rows(i).Cells(9).Value.ToString)
+                xmab_bd1 = xmab_bd1 + CDec(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                xmab_bs1 = xmab_bs1 + CDec(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                xmande_bad1 = xmande_bad1 + CDec(DataGridView1.Rows(i).Cells(8).Value.ToString)
+                xmande_bas1 = xmande_bas1 + CDec(DataGridView1.Rows(i).Cells(9).Value.ToString)
             Next
         End If
 
@@ -203,10 +203,10 @@ Public Class Form_Show_Taraz8
         t2.Text = xmab_basa1
         t3.Text = xmab_bad1
         t4.Text = xmab_bas1
-        t5.Text = xmd1
-        t6.Text = xmd2
-        t7.Text = xmd3
-        t8.Text = xmd4
+        t5.Text = xmab_bd1
+        t6.Text = xmab_bs1
+        t7.Text = xmande_bad1
+        t8.Text = xmande_bas1
     End Sub
 
 
