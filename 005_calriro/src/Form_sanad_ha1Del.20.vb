@@ -241,58 +241,58 @@ Partial Public Class Form_sanad_ha1Del
         ' When no row qualified or the chosen amount is zero, the method ends without a message
         ' and without showing anything.
         If name_chek_k.Rows.Count > 0 And MablaghSanad > 0 Then
-            Dim h1 As Double = 0
-            Dim h2 As Double = 0
-            Dim h3 As Double = 0
-            Dim h4 As Double = 0
-            Dim h5 As Double = 0
-            Dim h6 As Double = 0
+            Dim mablag1 As Double = 0
+            Dim mablag2 As Double = 0
+            Dim mablag3 As Double = 0
+            Dim mablag4 As Double = 0
+            Dim mablag5 As Double = 0
+            Dim mablag6 As Double = 0
 
-            Dim s1 As String = ""
-            Dim s2 As String = ""
-            Dim s3 As String = ""
-            Dim s4 As String = ""
-            Dim s5 As String = ""
-            Dim s6 As String = ""
+            Dim name_h1 As String = ""
+            Dim name_h2 As String = ""
+            Dim name_h3 As String = ""
+            Dim name_h4 As String = ""
+            Dim name_h5 As String = ""
+            Dim name_h6 As String = ""
 
             Dim distinct_name_m As New DataTable
 
             ' Every grid row is scanned here, selected or not. Debit rows (cell 4 > 0) fill slots
-            ' h1 to h3 in grid order. All other rows fill h4 to h6 from cell 5. A fourth row of
+            ' mablag1 to mablag3 in grid order. All other rows fill mablag4 to mablag6 from cell 5. A fourth row of
             ' either kind is dropped.
             For i = 0 To DataGridView1.Rows.Count - 1
                 distinct_name_m = objDbfunctions.FunQry(" select name_h from serch_hasab where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(7).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(8).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(9).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(10).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
                 If CDec(DataGridView1.Rows(i).Cells(4).Value.ToString) > 0 Then
-                    If h1 = 0 Then
-                        h1 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
-                        s1 = distinct_name_m.Rows(0)(0).ToString.Trim
+                    If mablag1 = 0 Then
+                        mablag1 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
+                        name_h1 = distinct_name_m.Rows(0)(0).ToString.Trim
                     Else
-                        If h2 = 0 Then
-                            h2 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
-                            s2 = distinct_name_m.Rows(0)(0).ToString.Trim
+                        If mablag2 = 0 Then
+                            mablag2 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
+                            name_h2 = distinct_name_m.Rows(0)(0).ToString.Trim
 
                         Else
-                            If h3 = 0 Then
-                                h3 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
-                                s3 = distinct_name_m.Rows(0)(0).ToString.Trim
+                            If mablag3 = 0 Then
+                                mablag3 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString)
+                                name_h3 = distinct_name_m.Rows(0)(0).ToString.Trim
                             End If
                         End If
                     End If
                 Else
                     ' A slot counts as free while its amount is 0. A row whose cell 5 is also zero
-                    ' leaves h4 at 0, so the next credit row overwrites both h4 and s4.
-                    If h4 = 0 Then
-                        h4 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
-                        s4 = distinct_name_m.Rows(0)(0).ToString.Trim
+                    ' leaves mablag4 at 0, so the next credit row overwrites both mablag4 and name_h4.
+                    If mablag4 = 0 Then
+                        mablag4 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                        name_h4 = distinct_name_m.Rows(0)(0).ToString.Trim
                     Else
-                        If h5 = 0 Then
-                            h5 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
-                            s5 = distinct_name_m.Rows(0)(0).ToString.Trim
+                        If mablag5 = 0 Then
+                            mablag5 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                            name_h5 = distinct_name_m.Rows(0)(0).ToString.Trim
                         Else
-                            If h6 = 0 Then
-                                h6 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
-                                s6 = distinct_name_m.Rows(0)(0).ToString.Trim
+                            If mablag6 = 0 Then
+                                mablag6 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                                name_h6 = distinct_name_m.Rows(0)(0).ToString.Trim
                             End If
                         End If
                     End If
@@ -356,21 +356,21 @@ Partial Public Class Form_sanad_ha1Del
                 Rptsanad_Hazine.SetParameterValue("namef", name_sh)
                 Rptsanad_Hazine.SetParameterValue("nameb", name_b)
 
-                Rptsanad_Hazine.SetParameterValue("h1", s1)
-                Rptsanad_Hazine.SetParameterValue("h2", s2)
-                Rptsanad_Hazine.SetParameterValue("h3", s3)
-                Rptsanad_Hazine.SetParameterValue("h4", s4)
-                Rptsanad_Hazine.SetParameterValue("h5", s5)
-                Rptsanad_Hazine.SetParameterValue("h6", s6)
+                Rptsanad_Hazine.SetParameterValue("h1", name_h1)
+                Rptsanad_Hazine.SetParameterValue("h2", name_h2)
+                Rptsanad_Hazine.SetParameterValue("h3", name_h3)
+                Rptsanad_Hazine.SetParameterValue("h4", name_h4)
+                Rptsanad_Hazine.SetParameterValue("h5", name_h5)
+                Rptsanad_Hazine.SetParameterValue("h6", name_h6)
                 Rptsanad_Hazine.SetParameterValue("adres", Adres)
 
                 ' m1 to m6 come from the slots filled above, each paired with its own name.
-                Rptsanad_Hazine.SetParameterValue("m1", h1)
-                Rptsanad_Hazine.SetParameterValue("m2", h2)
-                Rptsanad_Hazine.SetParameterValue("m3", h3)
-                Rptsanad_Hazine.SetParameterValue("m4", h4)
-                Rptsanad_Hazine.SetParameterValue("m5", h5)
-                Rptsanad_Hazine.SetParameterValue("m6", h6)
+                Rptsanad_Hazine.SetParameterValue("m1", mablag1)
+                Rptsanad_Hazine.SetParameterValue("m2", mablag2)
+                Rptsanad_Hazine.SetParameterValue("m3", mablag3)
+                Rptsanad_Hazine.SetParameterValue("m4", mablag4)
+                Rptsanad_Hazine.SetParameterValue("m5", mablag5)
+                Rptsanad_Hazine.SetParameterValue("m6", mablag6)
 
                 Dim tosihat As New DataTable
 
@@ -491,19 +491,19 @@ Partial Public Class Form_sanad_ha1Del
                 Rptsanad_HazineTankhah.SetParameterValue("nameb", name_b)
                 Rptsanad_HazineTankhah.SetParameterValue("adres", Adres)
 
-                Rptsanad_HazineTankhah.SetParameterValue("h1", s1)
-                Rptsanad_HazineTankhah.SetParameterValue("h2", s2)
-                Rptsanad_HazineTankhah.SetParameterValue("h3", s3)
-                Rptsanad_HazineTankhah.SetParameterValue("h4", s4)
-                Rptsanad_HazineTankhah.SetParameterValue("h5", s5)
-                Rptsanad_HazineTankhah.SetParameterValue("h6", s6)
+                Rptsanad_HazineTankhah.SetParameterValue("h1", name_h1)
+                Rptsanad_HazineTankhah.SetParameterValue("h2", name_h2)
+                Rptsanad_HazineTankhah.SetParameterValue("h3", name_h3)
+                Rptsanad_HazineTankhah.SetParameterValue("h4", name_h4)
+                Rptsanad_HazineTankhah.SetParameterValue("h5", name_h5)
+                Rptsanad_HazineTankhah.SetParameterValue("h6", name_h6)
 
-                Rptsanad_HazineTankhah.SetParameterValue("m1", h1)
-                Rptsanad_HazineTankhah.SetParameterValue("m2", h2)
-                Rptsanad_HazineTankhah.SetParameterValue("m3", h3)
-                Rptsanad_HazineTankhah.SetParameterValue("m4", h4)
-                Rptsanad_HazineTankhah.SetParameterValue("m5", h5)
-                Rptsanad_HazineTankhah.SetParameterValue("m6", h6)
+                Rptsanad_HazineTankhah.SetParameterValue("m1", mablag1)
+                Rptsanad_HazineTankhah.SetParameterValue("m2", mablag2)
+                Rptsanad_HazineTankhah.SetParameterValue("m3", mablag3)
+                Rptsanad_HazineTankhah.SetParameterValue("m4", mablag4)
+                Rptsanad_HazineTankhah.SetParameterValue("m5", mablag5)
+                Rptsanad_HazineTankhah.SetParameterValue("m6", mablag6)
 
                 Rptsanad_HazineTankhah.SetParameterValue("shhesab", shmosharekat)
 
