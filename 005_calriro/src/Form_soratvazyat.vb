@@ -138,7 +138,6 @@ Partial Public Class Form_soratvazyat
     ''' rial stay consistent.
     ''' </summary>
     Private mab As Decimal
-    Private s As Boolean
     ''' <summary>
     ''' It is initialised to a string instead of Nothing, so string methods can be called on it
     ''' before the first assignment.
