@@ -514,12 +514,12 @@ Partial Public Class Form_sanad_ha1Del
                 If DataGridView1.CurrentCell.ColumnIndex = 6 And Trim(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0 And sh = True And chek = True Then
 
                     ' A number rejected by test_sh_chek is put back to sh_shek. An accepted one,
-                    ' with s True, releases sh_shek and marks the line as a cheque again.
+                    ' with dasta_chek_darad True, releases sh_shek and marks the line as a cheque again.
                     If test_sh_chek() = False Then
                         DataGridView1.CurrentRow.Cells(6).Value = sh_shek
                         m = DataGridView1.CurrentCell.RowIndex
                         k = DataGridView1.CurrentCell.ColumnIndex
-                    ElseIf s = True Then
+                    ElseIf dasta_chek_darad = True Then
                         sabt_chek2(sh_shek, DataGridView1.CurrentCell.RowIndex)
                         objDbfunctions.FunQry("update  Sanad2Del set chek=1 where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.CurrentRow.Cells(17).Value.ToString) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "'" & _
                                                    " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_s=" & Val(TextBox1.Text) & "", ClsFunction.DataType.DataTable)

@@ -28,11 +28,11 @@ Partial Public Class Form_sanad_ha1Del
         ' Only rows with cell 7 = 1, cell 8 equal to code_k_bank and a nonzero cell 10 are
         ' checked.
         If Val(Me.DataGridView1.CurrentRow.Cells(07).Value.ToString) = 1 And Val(Me.DataGridView1.CurrentRow.Cells(08).Value.ToString) = code_k_bank And chek = True And Val(Me.DataGridView1.CurrentRow.Cells(10).Value.ToString) <> 0 Then
-            ' s ends True only when a cheque book for this account is found.
-            s = False
+            ' dasta_chek_darad ends True only when a cheque book for this account is found.
+            dasta_chek_darad = False
             Dim dt As DataTable = DirectCast(objDbfunctions.FunQry(" SELECT sh_chek  FROM moror_dasta_chek where  code_gb ='" & Val(Me.DataGridView1.CurrentRow.Cells(07).Value.ToString) & "'and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  code_kb ='" & Val(Me.DataGridView1.CurrentRow.Cells(08).Value.ToString) & "'and code_mb ='" & Val(Me.DataGridView1.CurrentRow.Cells(09).Value.ToString) & "' and  code_tb ='" & Val(Me.DataGridView1.CurrentRow.Cells(10).Value.ToString) & "'  and  code_t2b ='" & Val(Me.DataGridView1.CurrentRow.Cells(15).Value.ToString) & "'  and   salmali='" & set_data.id_salmali & "' ", ClsFunction.DataType.DataTable), DataTable)
             If dt.Rows.Count > 0 Then
-                s = True
+                dasta_chek_darad = True
                 ' The cheque number is checked only for a positive amount. A zero amount passes
                 ' once the book exists.
                 If CDec(Me.DataGridView1.CurrentRow.Cells(05).Value.ToString) > 0 Then

@@ -104,7 +104,7 @@ Partial Public Class Form_sanad_ha1Del
     Dim mh, ch As String
     Dim m_r, m_c As Integer
     Dim mab As Decimal
-    Dim s As Boolean
+    Dim dasta_chek_darad As Boolean
     Dim sh_shek As String = ""
     ''' <summary>
     ''' Both are public counters that start at 0. Outside code can change them between calls.
