@@ -165,7 +165,7 @@ Partial Public Class Form_sanad_ha1a
     ''' Option Compare Text at the top of this file makes = and &lt;&gt; on strings in this file
     ''' case-insensitive. For example, "ABC" = "abc" is True here.
     ''' </summary>
-    Dim s As Boolean, sh_shek As String = ""
+    Dim sh_shek As String = ""
     Public i As Integer, j As Integer, noe As Integer = 0
     ''' <summary>
     ''' NameHesab and s3 have no initializer and stay Nothing until assigned. VB's = and &amp; treat
