@@ -11,7 +11,7 @@ Public Class Form_Morore_Daste_Chek
     Public code_t2 As Integer
 
     Public loadaval As Boolean
-    Private s As String
+    Private shart_filter As String
     Private m As Integer = -1
     Private k As Integer = -1
     Private i As Integer = 0
@@ -289,43 +289,43 @@ Public Class Form_Morore_Daste_Chek
             da.SelectCommand = New SqlCommand
             da.SelectCommand.Connection = ClsFunction.setcon()
 
-            s = ""
+            shart_filter = ""
             If Not Trim(tt1.Text) = "" Then
 
-                s = " and sh_chek like '%" & Replace(Trim(tt1.Text), "'", "''") & "%'"
+                shart_filter = " and sh_chek like '%" & Replace(Trim(tt1.Text), "'", "''") & "%'"
             End If
             If Not Trim(tt2.Text) = "" Then
 
-                s = s & " and mablagd like '%" & Val(Replace(tt2.Text, ",", "", 1, -1, CompareMethod.Text)) & "%'"
+                shart_filter = shart_filter & " and mablagd like '%" & Val(Replace(tt2.Text, ",", "", 1, -1, CompareMethod.Text)) & "%'"
 
             End If
 
             If Not Trim(tt3.Text) = "" Then
-                s = s & " and  date_chd like '%" & Replace(Trim(tt3.Text), "'", "''") & "%'"
+                shart_filter = shart_filter & " and  date_chd like '%" & Replace(Trim(tt3.Text), "'", "''") & "%'"
             End If
             If Not Trim(tt4.Text) = "" Then
-                s = s & " and " & ClsFunction.toPersianSQL(" babatd like N'%" & Replace(Trim(tt4.Text), "'", "''") & "%' ")
+                shart_filter = shart_filter & " and " & ClsFunction.toPersianSQL(" babatd like N'%" & Replace(Trim(tt4.Text), "'", "''") & "%' ")
             End If
             If Not Trim(tt5.Text) = "" Then
 
-                s = s & " and  " & ClsFunction.toPersianSQL(" daryaftkonandehh like N'%" & Replace(Trim(tt5.Text), "'", "''") & "%' ")
+                shart_filter = shart_filter & " and  " & ClsFunction.toPersianSQL(" daryaftkonandehh like N'%" & Replace(Trim(tt5.Text), "'", "''") & "%' ")
 
             End If
 
             If ch1.Checked Then
-                s = s & " and date_chd >'" & date_roze & "' "
+                shart_filter = shart_filter & " and date_chd >'" & date_roze & "' "
             End If
 
 
 
 
             If Not TextBox4.Text.Trim = "" Then
-                da.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & " and code_d=" & Val(TextBox3.Text) & s & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by sh_chek "
+                da.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & " and code_d=" & Val(TextBox3.Text) & shart_filter & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by sh_chek "
             ElseIf Not TextBox2.Text.Trim = "" Then
-                da.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & s & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_d ,sh_chek "
+                da.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & shart_filter & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_d ,sh_chek "
 
             Else
-                da.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' " & s & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_gb,code_kb,code_mb,code_tb,code_t2b,code_d, sh_chek  "
+                da.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' " & shart_filter & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_gb,code_kb,code_mb,code_tb,code_t2b,code_d, sh_chek  "
             End If
 
 
@@ -413,7 +413,7 @@ Public Class Form_Morore_Daste_Chek
                 If DataGridView1.CurrentCell.Selected Then
                     Dim dt As New DataTable
 
-                    dt = objDbfunctions.FunQry("  SELECT vazeatd   FROM moror_dasta_chek where  salmali='" & id_salmali.ToString & "' and code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & s & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                    dt = objDbfunctions.FunQry("  SELECT vazeatd   FROM moror_dasta_chek where  salmali='" & id_salmali.ToString & "' and code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & shart_filter & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                     If Val(dt.Rows(0).Item(0).ToString()) > 0 Then
                         Pmsgbox.ShowMessage(1, "چک مورد نظر قابل ابطال نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Sub
@@ -421,7 +421,7 @@ Public Class Form_Morore_Daste_Chek
                     If Pmsgbox.ShowMessage(1, "آیا می خواهید چک مورد نظر ابطال شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                         Dim cmd As New SqlCommand
                         cmd.Connection = ClsFunction.setcon()
-                        cmd.CommandText = " update moror_dasta_chek set vazeatd=@vazeatd   where  salmali='" & id_salmali.ToString & "' and code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & s & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                        cmd.CommandText = " update moror_dasta_chek set vazeatd=@vazeatd   where  salmali='" & id_salmali.ToString & "' and code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & shart_filter & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                         cmd.CommandType = CommandType.Text
                         cmd.Parameters.AddWithValue("@vazeatd", "2")
                         cmd.ExecuteNonQuery()
@@ -450,7 +450,7 @@ Public Class Form_Morore_Daste_Chek
                     If Pmsgbox.ShowMessage(1, "آیا می خواهید چک مورد نظر برگشت ابطال شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                         Dim cmd As New SqlCommand
                         cmd.Connection = ClsFunction.setcon()
-                        cmd.CommandText = " update moror_dasta_chek set vazeatd=@vazeatd   where  salmali='" & id_salmali.ToString & "' and code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & s & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                        cmd.CommandText = " update moror_dasta_chek set vazeatd=@vazeatd   where  salmali='" & id_salmali.ToString & "' and code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & shart_filter & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                         cmd.CommandType = CommandType.Text
                         If Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) = "" Then
                             cmd.Parameters.AddWithValue("@vazeatd", "0")
@@ -665,7 +665,7 @@ Public Class Form_Morore_Daste_Chek
 
             Exit Sub
         End If
-        objDbfunctions.FunQry(" update moror_dasta_chek set mablagd='" & Val(DataGridView1.CurrentRow.Cells(3).Value.ToString.Trim) & "' ,date_chd='" & Replace(Trim(DataGridView1.CurrentRow.Cells(4).Value.ToString.Trim()), "'", "''") & "',babatd=N'" & Replace(Trim(DataGridView1.CurrentRow.Cells(5).Value.ToString.Trim()), "'", "''") & "',daryaftkonandehh=N'" & Replace(Trim(DataGridView1.CurrentRow.Cells(6).Value.ToString.Trim()), "'", "''") & "'  where  code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & s & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry(" update moror_dasta_chek set mablagd='" & Val(DataGridView1.CurrentRow.Cells(3).Value.ToString.Trim) & "' ,date_chd='" & Replace(Trim(DataGridView1.CurrentRow.Cells(4).Value.ToString.Trim()), "'", "''") & "',babatd=N'" & Replace(Trim(DataGridView1.CurrentRow.Cells(5).Value.ToString.Trim()), "'", "''") & "',daryaftkonandehh=N'" & Replace(Trim(DataGridView1.CurrentRow.Cells(6).Value.ToString.Trim()), "'", "''") & "'  where  code_gb=" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "and code_kb=" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_mb=" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_tb=" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) & " and code_t2b=" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) & " and code_d=" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString) & shart_filter & " and sh_chek=" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
     End Sub
 
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
