@@ -12,8 +12,8 @@ Public Class Form_Morore_Daste_Chek
 
     Public loadaval As Boolean
     Private shart_filter As String
-    Private m As Integer = -1
-    Private k As Integer = -1
+    Private radif_khata As Integer = -1
+    Private sotoon_khata As Integer = -1
     Private i As Integer = 0
 
     Private Sub SetChek()
@@ -658,8 +658,8 @@ Public Class Form_Morore_Daste_Chek
 
         If (Not DataGridView1.CurrentRow.Cells(4).Value.ToString.Trim() = "") And (DataGridView1.CurrentCell.ColumnIndex = 4 And Not IsDate(tabdil(DataGridView1.CurrentRow.Cells(4).Value.ToString))) Then
 
-            m = DataGridView1.CurrentCell.RowIndex
-            k = DataGridView1.CurrentCell.ColumnIndex
+            radif_khata = DataGridView1.CurrentCell.RowIndex
+            sotoon_khata = DataGridView1.CurrentCell.ColumnIndex
             DataGridView1.CurrentRow.Cells(4).Value = ""
             Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
@@ -702,12 +702,12 @@ Public Class Form_Morore_Daste_Chek
                     End If
                 End If
             End If
-            If k > -1 And m > -1 Then
-                DataGridView1.CurrentCell = DataGridView1.Rows(m).Cells(k)
+            If sotoon_khata > -1 And radif_khata > -1 Then
+                DataGridView1.CurrentCell = DataGridView1.Rows(radif_khata).Cells(sotoon_khata)
 
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
-                k = -1
-                m = -1
+                sotoon_khata = -1
+                radif_khata = -1
             End If
             i = -5
         Catch ex As Exception
