@@ -11,7 +11,7 @@ Public Class Form_Morore_Daste_Cheka
     ''' CheckedChanged from firing.
     ''' </summary>
     Public loadaval As Boolean
-    Dim s As String
+    Dim shart_filter As String
     Private Sub SetChek()
         ' Same clearing rule as the first update in reset, but limited to the current
         ' code_a/code_sh/code_b/code_da/code_dy scope. It also skips only voided leaves, so state
@@ -23,12 +23,12 @@ Public Class Form_Morore_Daste_Cheka
                               , DataType.DataTable)
     End Sub
     Private Function ChekKeyFilter() As String
-        ' The shared field s is appended here, so the key used to read or update a cheque also
+        ' The shared field shart_filter is appended here, so the key used to read or update a cheque also
         ' repeats the search conditions from the last data_show call (cheque-number LIKE and the
         ' due-date test). data_show must have run first. A row that no longer meets those
         ' conditions is neither read nor updated. The parameter names must match the ones
         ' AddChekKeys adds.
-        Return " code_gb=@code_gb and code_kb=@code_kb and code_mb=@code_mb and code_tb=@code_tb and code_t2b=@code_t2b and code_d=@code_d" & s & " and sh_chek=@sh_chek  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        Return " code_gb=@code_gb and code_kb=@code_kb and code_mb=@code_mb and code_tb=@code_tb and code_t2b=@code_t2b and code_d=@code_d" & shart_filter & " and sh_chek=@sh_chek  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
     End Function
 
     ''' <summary>
@@ -133,7 +133,7 @@ Public Class Form_Morore_Daste_Cheka
         End If
     End Sub
     Private Sub Form_Morore_Daste_Cheka_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' This local s hides the filter field s, so the field is left untouched here.
+        ' This local s is not the filter field shart_filter, so the field is left untouched here.
         Dim s As String = ""
         s &= " ALTER VIEW [dbo].[show_moror_dasta_chek]"
         s &= " AS"
@@ -257,32 +257,32 @@ Public Class Form_Morore_Daste_Cheka
         Dim ad As New SqlDataAdapter
         ad.SelectCommand = New SqlCommand
         ad.SelectCommand.Connection = setcon()
-        ' s is a field, not a local, because ChekKeyFilter reuses the fragment built here for the
+        ' shart_filter is a field, not a local, because ChekKeyFilter reuses the fragment built here for the
         ' void and restore updates.
-        s = ""
+        shart_filter = ""
         If Trim(TextBox5.Text) <> "" Then
 
             ' TextBox5 takes only digits through KeyPress, and quotes are doubled as well. The
             ' match is a substring, so "12" also finds 5120.
-            s &= " and sh_chek like '%" & Trim(TextBox5.Text).Replace("'", "''") & "%'"
+            shart_filter &= " and sh_chek like '%" & Trim(TextBox5.Text).Replace("'", "''") & "%'"
 
         End If
 
         If ch1.Checked = True Then
             ' This is a text comparison. It follows date order only when date_ch and date_roze
             ' share the same fixed-width layout.
-            s &= " and date_ch >'" & date_roze & "' "
+            shart_filter &= " and date_ch >'" & date_roze & "' "
         End If
 
         If TextBox4.Text.Trim <> "" Then
-            ad.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & " and code_d=" & Val(TextBox3.Text) & s & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by sh_chek "
+            ad.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & " and code_d=" & Val(TextBox3.Text) & shart_filter & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by sh_chek "
         Else
             If TextBox2.Text.Trim <> "" Then
-                ad.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & s & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_d ,sh_chek "
+                ad.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' and code_gb=" & code_g & "and code_kb=" & code_k & " and code_mb=" & code_m & " and code_tb=" & code_t & " and code_t2b=" & code_t2 & shart_filter & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_d ,sh_chek "
 
             Else
 
-                ad.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' " & s & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_gb,code_kb,code_mb,code_tb,code_t2b,code_d, sh_chek  "
+                ad.SelectCommand.CommandText = "SELECT *FROM show_moror_dasta_chek where salmali='" & id_salmali.ToString & "' " & shart_filter & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by code_gb,code_kb,code_mb,code_tb,code_t2b,code_d, sh_chek  "
 
             End If
 
