@@ -49,9 +49,9 @@ Partial Public Class Form_sabt_sanada
     ''' </summary>
     Private Sub new_sabt()
         Try
-            ' The first four characters of d must equal the fiscal year. If this comparison
+            ' The first four characters of tarikh_form must equal the fiscal year. If this comparison
             ' throws, the exception is swallowed and issuing continues.
-            If Microsoft.VisualBasic.Mid(Me.d, 1, 4) <> set_data.salmali.ToString() Then
+            If Microsoft.VisualBasic.Mid(Me.tarikh_form, 1, 4) <> set_data.salmali.ToString() Then
                 Pmsgbox.ShowMessage(1, "تاریخ روز در محدوده سال مالی نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 ' Refreshes the grid before leaving on a refused request.
                 dg_show()

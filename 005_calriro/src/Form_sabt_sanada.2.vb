@@ -27,35 +27,35 @@ Partial Public Class Form_sabt_sanada
         End Try
         da.SelectCommand.Connection = ClsFunction.setcon()
 
-        If Form_Kh_Mororetebarat.Visible Then d = Trim(Form_Kh_Mororetebarat.TextboxX1.Text)
-        If Form_Kh_Daryaft2.Visible Then d = Trim(Form_Kh_Daryaft2.t2.Text)
-        If Form_Kh_Darkhast1.Visible Then d = Trim(Form_Kh_Darkhast1.t2.Text)
-        If Form_Kh_Takhsis1.Visible Then d = Trim(Form_Kh_Takhsis1.t2.Text)
-        If Form_Kh_Nagd.Visible Then d = Trim(Form_Kh_Nagd.t2.Text)
-        If Form_Kh_Vosol1.Visible Then d = Trim(Form_Kh_Vosol1.t2.Text)
+        If Form_Kh_Mororetebarat.Visible Then tarikh_form = Trim(Form_Kh_Mororetebarat.TextboxX1.Text)
+        If Form_Kh_Daryaft2.Visible Then tarikh_form = Trim(Form_Kh_Daryaft2.t2.Text)
+        If Form_Kh_Darkhast1.Visible Then tarikh_form = Trim(Form_Kh_Darkhast1.t2.Text)
+        If Form_Kh_Takhsis1.Visible Then tarikh_form = Trim(Form_Kh_Takhsis1.t2.Text)
+        If Form_Kh_Nagd.Visible Then tarikh_form = Trim(Form_Kh_Nagd.t2.Text)
+        If Form_Kh_Vosol1.Visible Then tarikh_form = Trim(Form_Kh_Vosol1.t2.Text)
 
-        If Form_Kh_Odat.Visible Then d = Trim(Form_Kh_Odat.t2.Text)
+        If Form_Kh_Odat.Visible Then tarikh_form = Trim(Form_Kh_Odat.t2.Text)
        
-        If Form_Kh_moro_Daramad1.Visible Then d = Trim(Form_Kh_moro_Daramad1.DateChek)
-        If Form_sorataglam2.Visible Then d = Trim(Form_sorataglam2.date_sanad)
-        If Form_DaramadTax.Visible Then d = Trim(Form_DaramadTax.TextBox2.Text)
-        If Form_Kh_Pardakht1.Visible Then d = Trim(Form_Kh_Pardakht1.t2.Text)
-        If Form_Kh_PardakhtAmaliyat.Visible Then d = Trim(Form_Kh_PardakhtAmaliyat.t2.Text)
-        If Form_Kh_AsnadSarrsidShodeh1.Visible Then d = Trim(Form_Kh_AsnadSarrsidShodeh1.TextBoxX2.Text)
+        If Form_Kh_moro_Daramad1.Visible Then tarikh_form = Trim(Form_Kh_moro_Daramad1.DateChek)
+        If Form_sorataglam2.Visible Then tarikh_form = Trim(Form_sorataglam2.date_sanad)
+        If Form_DaramadTax.Visible Then tarikh_form = Trim(Form_DaramadTax.TextBox2.Text)
+        If Form_Kh_Pardakht1.Visible Then tarikh_form = Trim(Form_Kh_Pardakht1.t2.Text)
+        If Form_Kh_PardakhtAmaliyat.Visible Then tarikh_form = Trim(Form_Kh_PardakhtAmaliyat.t2.Text)
+        If Form_Kh_AsnadSarrsidShodeh1.Visible Then tarikh_form = Trim(Form_Kh_AsnadSarrsidShodeh1.TextBoxX2.Text)
 
-        If Form_Kh_AsnadDarjaryanVosol1.Visible Then d = Trim(Form_Kh_AsnadDarjaryanVosol1.TextBoxX2.Text)
+        If Form_Kh_AsnadDarjaryanVosol1.Visible Then tarikh_form = Trim(Form_Kh_AsnadDarjaryanVosol1.TextBoxX2.Text)
 
-        If Form_Kh_AsnadVosola.Visible Then d = Trim(Form_Kh_AsnadVosola.TextBoxX2.Text)
+        If Form_Kh_AsnadVosola.Visible Then tarikh_form = Trim(Form_Kh_AsnadVosola.TextBoxX2.Text)
 
-        If Form_Kh_AsnadNekol.Visible Then d = Trim(Form_Kh_AsnadNekol.TextBoxX2.Text)
+        If Form_Kh_AsnadNekol.Visible Then tarikh_form = Trim(Form_Kh_AsnadNekol.TextBoxX2.Text)
 
-        If Form_Budget_Mosavab1.Visible Then d = Trim(Form_Budget_Mosavab1.t5.Text)
+        If Form_Budget_Mosavab1.Visible Then tarikh_form = Trim(Form_Budget_Mosavab1.t5.Text)
 
-        If Form_soratvazyat.Visible Then d = Trim(Form_soratvazyat.TextBox2.Text)
+        If Form_soratvazyat.Visible Then tarikh_form = Trim(Form_soratvazyat.TextBox2.Text)
 
-        If d = "" Then d = DateSanad
+        If tarikh_form = "" Then tarikh_form = DateSanad
 
-        If d = "" Then d = date_roze
+        If tarikh_form = "" Then tarikh_form = date_roze
         Dim dt_smt As New DataTable
         dt_smt = objDbfunctions.FunQry(" select SabtDateMSoratriz from samat  where SabtDateMSoratriz='1' and  code_a='" & code_a & "'  " & _
                                        "and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
@@ -67,7 +67,7 @@ Partial Public Class Form_sabt_sanada
             da.SelectCommand.CommandText = "SELECT code_s,date_s FROM  sanad1  where sabt_m='false' and date_s =@date_s and  salmali=@salmali  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
 
         End If
-        da.SelectCommand.Parameters.AddWithValue("@date_s", d & "")
+        da.SelectCommand.Parameters.AddWithValue("@date_s", tarikh_form & "")
         da.SelectCommand.Parameters.AddWithValue("@salmali", CStr(id_salmali) & "")
         da.SelectCommand.Parameters.AddWithValue("@code_a", code_a & "")
         da.SelectCommand.Parameters.AddWithValue("@code_sh", code_sh & "")
@@ -87,7 +87,7 @@ Partial Public Class Form_sabt_sanada
         i = -1
         If Form_Kh_Daryaft2.Visible Then
             For k = 0 To DataGridView2.Rows.Count - 1
-                If d = Trim(DataGridView2.Rows(k).Cells(1).Value.ToString) Then
+                If tarikh_form = Trim(DataGridView2.Rows(k).Cells(1).Value.ToString) Then
                     DataGridView2.CurrentCell = DataGridView2.Rows(k).Cells(0)
                     i = 1
                 End If

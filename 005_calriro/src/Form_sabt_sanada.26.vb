@@ -6,7 +6,7 @@ Imports DevComponents.DotNetBar
 Partial Public Class Form_sabt_sanada
     Inherits System.Windows.Forms.Form
 
-    Dim d As String = ""
+    Dim tarikh_form As String = ""
 
     ''' <summary>
     ''' InitializeComponent must run first, since the form's designer controls do not exist until it

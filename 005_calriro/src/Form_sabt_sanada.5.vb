@@ -43,9 +43,9 @@ Partial Public Class Form_sabt_sanada
             da1.Fill(ds1, "sanad1")
 
 
-            ' The header's stored date, after trimming, must equal d exactly. Lines are added only
+            ' The header's stored date, after trimming, must equal tarikh_form exactly. Lines are added only
             ' to a voucher dated the same as the form.
-            If Trim(ds1.Tables("sanad1").Rows(0).Item(0)) <> d Then
+            If Trim(ds1.Tables("sanad1").Rows(0).Item(0)) <> tarikh_form Then
 
                 Pmsgbox.ShowMessage(1, "تاريخ  فرم با تاريخ سند برابر نمي باشد", "خطا",
                         MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1,
