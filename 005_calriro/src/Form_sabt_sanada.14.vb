@@ -83,13 +83,13 @@ Partial Public Class Form_sabt_sanada
             da.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali=@salmali  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "sanad11")
-            Dim S As Integer
+            Dim code_sanad_jadid As Integer
             If ds.Tables("sanad11").Rows.Count > 0 Then
                 ' An aggregate query always returns one row, so Rows(0) exists here even when the
                 ' table is empty.
-                S = Val(ds.Tables("sanad11").Rows(0).Item(0).ToString) + 1
+                code_sanad_jadid = Val(ds.Tables("sanad11").Rows(0).Item(0).ToString) + 1
             Else
-                S = 1
+                code_sanad_jadid = 1
             End If
 
             Dim cmdsan As New SqlCommand()
@@ -99,7 +99,7 @@ Partial Public Class Form_sabt_sanada
             ' is taken as the raw t2.Text that passed the check above.
             cmdsan.CommandText = "insert into sanad1(salmali,code_s,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@code_s,@date_s,@sharh,@taraz,@sabt_m,@sabt_g,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
             cmdsan.Parameters.AddWithValue("@salmali", id_salmali)
-            cmdsan.Parameters.AddWithValue("@code_s", S)
+            cmdsan.Parameters.AddWithValue("@code_s", code_sanad_jadid)
             cmdsan.Parameters.AddWithValue("@date_s", Form_Kh_Nagd.t2.Text)
             cmdsan.Parameters.AddWithValue("@sharh", "")
             cmdsan.Parameters.AddWithValue("@taraz", True)
@@ -116,11 +116,11 @@ Partial Public Class Form_sabt_sanada
             ' starts with Atf equal to its own number.
             Dim cmdatf As New SqlCommand("update sanad1 set Atf=@atf  where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", ClsFunction.setcon)
             AddScopeParameters(cmdatf)
-            cmdatf.Parameters.AddWithValue("@atf", S.ToString())
-            cmdatf.Parameters.AddWithValue("@code_s", S.ToString())
+            cmdatf.Parameters.AddWithValue("@atf", code_sanad_jadid.ToString())
+            cmdatf.Parameters.AddWithValue("@code_s", code_sanad_jadid.ToString())
             cmdatf.ExecuteNonQuery()
             ' A new voucher has no lines yet, so numbering starts at 1.
-            snd = S
+            snd = code_sanad_jadid
             snd_de = 1
         Else
             ' test_sand runs only for an existing voucher. It runs after the date check and before
