@@ -131,9 +131,9 @@ Partial Public Class Form_sabt_sanada
             ' When CopyNameHesab is set, line descriptions take the account name instead of the
             ' form text.
             h_name = objDbfunctions.FunQry(" select CopyNameHesab from samat where CopyNameHesab='1' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-            Dim s As Boolean = False
+            Dim copy_name_hesab As Boolean = False
             If h_name.Rows.Count > 0 Then
-                s = True
+                copy_name_hesab = True
             End If
             For i = 0 To h.Rows.Count - 1
 
@@ -176,7 +176,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_sorataglam2.CheckBoxX2.Checked = True Then
                     command.Parameters.AddWithValue("@sharh_articl", Trim(h.Rows(i)("sharh_articl").ToString.Trim))
                 Else
-                    If s = False Then
+                    If copy_name_hesab = False Then
                         command.Parameters.AddWithValue("@sharh_articl", CType(Form_sorataglam2.TextBox3, Windows.Forms.TextBox).Text.Trim)
                     Else
                         command.Parameters.AddWithValue("@sharh_articl", Name_hm)
@@ -287,7 +287,7 @@ Partial Public Class Form_sabt_sanada
                 command.Parameters.AddWithValue("@code_m", Val(h_sathy.Rows(i_sathy)("code_mp").ToString.Trim))
                 command.Parameters.AddWithValue("@code_t", Val(h_sathy.Rows(i_sathy)("code_tp").ToString.Trim))
                 command.Parameters.AddWithValue("@code_mh", code_hp)
-                If s = False Then
+                If copy_name_hesab = False Then
                     command.Parameters.AddWithValue("@sharh_articl", CType(Form_sorataglam2.TextBox3, Windows.Forms.TextBox).Text.Trim)
                 Else
                     command.Parameters.AddWithValue("@sharh_articl", Name_h_mazad)
@@ -366,7 +366,7 @@ Partial Public Class Form_sabt_sanada
                     command.Parameters.AddWithValue("@code_m", Val(h_hy_masarefajaneby.Rows(0)("code_m").ToString.Trim))
                     command.Parameters.AddWithValue("@code_t", Val(h_hy_masarefajaneby.Rows(0)("code_t").ToString.Trim))
                     command.Parameters.AddWithValue("@code_mh", "0")
-                    If s = False Then
+                    If copy_name_hesab = False Then
                         command.Parameters.AddWithValue("@sharh_articl", CType(Form_sorataglam2.TextBox3, Windows.Forms.TextBox).Text.Trim)
                     Else
                         command.Parameters.AddWithValue("@sharh_articl", code_h)
@@ -423,7 +423,7 @@ Partial Public Class Form_sabt_sanada
                     command.Parameters.AddWithValue("@code_m", Val(h_hy_masarefajaneby.Rows(0)("code_m").ToString.Trim))
                     command.Parameters.AddWithValue("@code_t", Val(h_hy_masarefajaneby.Rows(0)("code_t").ToString.Trim))
                     command.Parameters.AddWithValue("@code_mh", "0")
-                    If s = False Then
+                    If copy_name_hesab = False Then
                         command.Parameters.AddWithValue("@sharh_articl", CType(Form_sorataglam2.TextBox3, Windows.Forms.TextBox).Text.Trim)
                     Else
                         command.Parameters.AddWithValue("@sharh_articl", code_h)
