@@ -61,10 +61,10 @@ Partial Public Class Form_soratvazyat
             Dim c = Function(i As Integer) Val(Trim(Convert.ToString(row.Cells(i).Value)))
             NameHesab = ""
             ListBox1.Items.Clear()
-            Dim h As DataTable = SoratTable("select code_g,name_g,code_hk,name_k,code_hm,name_m,code_ht,name_t,code_h_t2,name_t2,name_h from serch_hasab where salmali=@salmali and code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
+            Dim dt_hesab As DataTable = SoratTable("select code_g,name_g,code_hk,name_k,code_hm,name_m,code_ht,name_t,code_h_t2,name_t2,name_h from serch_hasab where salmali=@salmali and code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
                                             "@g", c(8), "@k", c(9), "@m", c(10), "@t", c(11), "@t2", c(12))
-            If h.Rows.Count > 0 Then
-                Dim r As DataRow = h.Rows(0)
+            If dt_hesab.Rows.Count > 0 Then
+                Dim r As DataRow = dt_hesab.Rows(0)
                 ListBox1.Items.Add("گروه : " & Trim(r(0).ToString) & " - " & Trim(r(1).ToString))
                 ListBox1.Items.Add("کل : " & Trim(r(2).ToString) & " - " & Trim(r(3).ToString))
                 ListBox1.Items.Add("معین : " & Trim(r(4).ToString) & " - " & Trim(r(5).ToString))
@@ -72,17 +72,17 @@ Partial Public Class Form_soratvazyat
                 If Trim(r(9).ToString) <> "" Then ListBox1.Items.Add("تفصیل2: " & Trim(r(8).ToString) & " - " & Trim(r(9).ToString))
                 NameHesab = Trim(r("name_h").ToString)
             End If
-            Dim g As DataTable = SoratTable("select name_m from groh_vabaste where salmali=@salmali and code_m=@goroh and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@goroh", c(13))
-            If g.Rows.Count > 0 Then ListBox1.Items.Add("گروه وابسته :" & c(13) & "-" & Trim(g.Rows(0)(0).ToString))
+            Dim dt_groh As DataTable = SoratTable("select name_m from groh_vabaste where salmali=@salmali and code_m=@goroh and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@goroh", c(13))
+            If dt_groh.Rows.Count > 0 Then ListBox1.Items.Add("گروه وابسته :" & c(13) & "-" & Trim(dt_groh.Rows(0)(0).ToString))
             Dim levels() As Integer = {c(14), c(18), c(19), c(20)}
             Dim names() As String = {"سطح1 :", "سطح2 :", "سطح3 :", "سطح4 :"}
             For lv As Integer = 0 To 3
                 If levels(lv) = 0 Then Exit For
-                Dim z As DataTable = SoratTable("select name_m from zirgroh_vabaste where salmali=@salmali and code_groh=@goroh and code_m=@zir and code_m1=@m1 and code_m2=@m2 and code_m3=@m3 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
+                Dim dt_zirgroh As DataTable = SoratTable("select name_m from zirgroh_vabaste where salmali=@salmali and code_groh=@goroh and code_m=@zir and code_m1=@m1 and code_m2=@m2 and code_m3=@m3 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
                                                 "@goroh", c(13), "@zir", c(14), "@m1", IIf(lv >= 1, c(18), 0), "@m2", IIf(lv >= 2, c(19), 0), "@m3", IIf(lv >= 3, c(20), 0))
-                If z.Rows.Count > 0 Then
-                    ListBox1.Items.Add(names(lv) & levels(lv) & "-" & Trim(z.Rows(0)(0).ToString))
-                    NameHesab = Trim(z.Rows(0)(0).ToString)
+                If dt_zirgroh.Rows.Count > 0 Then
+                    ListBox1.Items.Add(names(lv) & levels(lv) & "-" & Trim(dt_zirgroh.Rows(0)(0).ToString))
+                    NameHesab = Trim(dt_zirgroh.Rows(0)(0).ToString)
                 End If
             Next
         Catch ex As Exception
