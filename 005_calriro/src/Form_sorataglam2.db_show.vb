@@ -35,10 +35,10 @@ Partial Public Class Form_sorataglam2
     Sub db_show()
         Try
             If Val(TextBox1.Text) <> id Then
-                Dim h As DataTable = SoratTable("select a.*, (select top(1) name_m from code_hasab c where c.salmali=a.salmali and c.code_g=a.code_g and c.code_k=a.code_k and c.code_m=a.code_m and c.code_t=a.code_t and c.code_t2=a.code_t2 and c.code_a=a.code_a and c.code_sh=a.code_sh and c.code_b=a.code_b and c.code_da=a.code_da and c.code_dy=a.code_dy) as name_h from SoratAglam1 a where" & SoratKey.Replace(" code_", " a.code_").Replace("salmali=", "a.salmali="))
-                If h.Rows.Count > 0 Then
+                Dim dt_sarbarg As DataTable = SoratTable("select a.*, (select top(1) name_m from code_hasab c where c.salmali=a.salmali and c.code_g=a.code_g and c.code_k=a.code_k and c.code_m=a.code_m and c.code_t=a.code_t and c.code_t2=a.code_t2 and c.code_a=a.code_a and c.code_sh=a.code_sh and c.code_b=a.code_b and c.code_da=a.code_da and c.code_dy=a.code_dy) as name_h from SoratAglam1 a where" & SoratKey.Replace(" code_", " a.code_").Replace("salmali=", "a.salmali="))
+                If dt_sarbarg.Rows.Count > 0 Then
                     id = Val(TextBox1.Text)
-                    Dim r As DataRow = h.Rows(0)
+                    Dim r As DataRow = dt_sarbarg.Rows(0)
                     TextBox2.Text = Trim(r("date_s").ToString)
                     TextBox3.Text = Trim(r("sharh").ToString)
                     TIdBank.Text = Trim(r("code_h").ToString)
@@ -181,9 +181,9 @@ Partial Public Class Form_sorataglam2
                 Exit Sub
             End If
             Dim key As String = " code_s=" & sanad & " and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
-            Dim h As DataTable = SoratTable("select sabt_m from sanad1 where" & key & " and @code_s=@code_s")
-            If h.Rows.Count < 1 Then Exit Sub
-            If Val(IIf(TypeOf h.Rows(0)(0) Is Boolean, IIf(h.Rows(0)(0), 1, 0), h.Rows(0)(0)).ToString) <> 0 Then
+            Dim dt_sanad As DataTable = SoratTable("select sabt_m from sanad1 where" & key & " and @code_s=@code_s")
+            If dt_sanad.Rows.Count < 1 Then Exit Sub
+            If Val(IIf(TypeOf dt_sanad.Rows(0)(0) Is Boolean, IIf(dt_sanad.Rows(0)(0), 1, 0), dt_sanad.Rows(0)(0)).ToString) <> 0 Then
                 Pmsgbox.ShowMessage(1, "  سند شماره  " & sanad & " ثبت شده است لطفا سند فوق را برگشت دهید  ", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
