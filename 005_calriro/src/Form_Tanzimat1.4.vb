@@ -326,7 +326,7 @@ Partial Public Class Form_Tanzimat1
     ''' SelectedIndex, unlike the other lists on this form.
     ''' </summary>
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        Dim f As Integer
+        Dim kotrol_sh_fish As Integer
         Dim Cmd31 As New SqlClient.SqlCommand
         Cmd31.Connection = setcon()
         Cmd31.CommandText = " update samat set kotrol_sh_fish=@kotrol_sh_fish where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -335,16 +335,16 @@ Partial Public Class Form_Tanzimat1
         ' three items throws only for text outside them.
         Select Case Trim(ComboBox2.Text)
             Case Trim(ComboBox2.Items(0))
-                f = 1
+                kotrol_sh_fish = 1
             Case Trim(ComboBox2.Items(1))
-                f = 2
+                kotrol_sh_fish = 2
             Case Trim(ComboBox2.Items(2))
-                f = 3
+                kotrol_sh_fish = 3
             ' Empty or unmatched text stores 0.
             Case Else
-                f = 0
+                kotrol_sh_fish = 0
         End Select
-        Cmd31.Parameters.AddWithValue("@kotrol_sh_fish", f)
+        Cmd31.Parameters.AddWithValue("@kotrol_sh_fish", kotrol_sh_fish)
         AddCodeParameters(Cmd31)
         Cmd31.CommandType = CommandType.Text
         Cmd31.ExecuteNonQuery()
