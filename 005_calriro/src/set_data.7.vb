@@ -175,17 +175,17 @@ Public Class test_date_in_salmali
     ''' character.
     ''' </summary>
     Public Shared Function test(ByVal date_t As String) As Boolean
-        Dim b As Boolean = True
+        Dim dar_salmali As Boolean = True
         Dim dt_s_m As New DataTable()
         dt_s_m = DirectCast(modPublic.objDbfunctions.FunQry("select shoro,payan from sal_mali where code=" & set_data.id_salmali.ToString() & "", ClsFunction.DataType.DataTable), DataTable)
-        ' When no sal_mali row matches, the date is accepted, because b starts True.
+        ' When no sal_mali row matches, the date is accepted, because dar_salmali starts True.
         If dt_s_m.Rows.Count > 0 Then
             ' Both bounds are inclusive: a date equal to either column passes. Column 1 (payan) is
             ' the upper bound and column 0 (shoro) the lower.
             If ((date_t > Trim(dt_s_m.Rows(0)(1).ToString())) Or date_t < (Trim(dt_s_m.Rows(0)(0).ToString()))) Then
-                b = False
+                dar_salmali = False
             End If
         End If
-        Return b
+        Return dar_salmali
     End Function
 End Class
