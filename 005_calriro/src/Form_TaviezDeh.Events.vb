@@ -29,10 +29,10 @@ Partial Public Class Form_TaviezDeh
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged, TextBox2.TextChanged
         Dim tb As DataTable = TryCast(DataGridView1.DataSource, DataTable)
         If tb Is Nothing Then Exit Sub
-        Dim f As String = ""
-        If Trim(TextBox1.Text) <> "" Then f = "convert(code_dy, 'System.String') like '%" & Trim(TextBox1.Text).Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
-        If Trim(TextBox2.Text) <> "" Then f = If(f = "", "", f & " and ") & "name_dy like '%" & Trim(TextBox2.Text).Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
-        tb.DefaultView.RowFilter = f
+        Dim shart_filter As String = ""
+        If Trim(TextBox1.Text) <> "" Then shart_filter = "convert(code_dy, 'System.String') like '%" & Trim(TextBox1.Text).Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
+        If Trim(TextBox2.Text) <> "" Then shart_filter = If(shart_filter = "", "", shart_filter & " and ") & "name_dy like '%" & Trim(TextBox2.Text).Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
+        tb.DefaultView.RowFilter = shart_filter
     End Sub
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
