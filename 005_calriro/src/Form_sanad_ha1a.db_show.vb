@@ -197,9 +197,9 @@ Partial Public Class Form_sanad_ha1a
     Public Sub print_SanadHazine(ByVal ChapMostagim As Boolean)
         Try
             dtFormatSanadhazine = SanadTable(" select FormatSanadhazine,FormaResidChek,ChapDarvaghSanadHazine from samat where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
-            Dim f As Integer = 0
-            If dtFormatSanadhazine.Rows.Count > 0 Then f = Val(dtFormatSanadhazine.Rows(0)(0).ToString)
-            Select Case f
+            Dim noe_format As Integer = 0
+            If dtFormatSanadhazine.Rows.Count > 0 Then noe_format = Val(dtFormatSanadhazine.Rows(0)(0).ToString)
+            Select Case noe_format
                 Case 3, 4
                     SanadHazine4Deh(ChapMostagim)
                 Case 5, 6
