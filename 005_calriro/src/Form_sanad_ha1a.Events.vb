@@ -405,8 +405,8 @@ Partial Public Class Form_sanad_ha1a
             If Not LineToPrint() Then Exit Sub
             Dim dtshar As DataTable = CurrentLine("dae_ch,mab_bas,shomare,vagh,sharh_articl")
             If dtshar.Rows.Count < 1 Then Exit Sub
-            Dim f As DataTable = SanadTable("select formatDarkhastSanad from samat where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
-            formatDarkhastSanad = If(f.Rows.Count > 0, CInt(Val(f.Rows(0).Item(0).ToString)), 0)
+            Dim dt_format As DataTable = SanadTable("select formatDarkhastSanad from samat where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
+            formatDarkhastSanad = If(dt_format.Rows.Count > 0, CInt(Val(dt_format.Rows(0).Item(0).ToString)), 0)
             Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
             If formatDarkhastSanad = 0 Then
                 report = New DarkhastAlalhesab
