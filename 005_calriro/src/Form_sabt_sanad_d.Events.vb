@@ -11,9 +11,9 @@ Partial Public Class Form_sabt_sanad_d
     ''' Lists the open (unposted) vouchers of the form's date, the one of the receipt's date chosen.
     ''' </summary>
     Private Sub dg_show()
-        Dim d As String = FormDate()
+        Dim tarikh_form As String = FormDate()
         Dim cmd As New SqlCommand("SELECT code_s,date_s FROM  sanad1  where sabt_m='false' and date_s =@date_s and  salmali=@salmali  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
-        cmd.Parameters.AddWithValue("@date_s", d)
+        cmd.Parameters.AddWithValue("@date_s", tarikh_form)
         cmd.Parameters.AddWithValue("@salmali", CStr(id_salmali))
         cmd.Parameters.AddWithValue("@code_a", code_a & "")
         cmd.Parameters.AddWithValue("@code_sh", code_sh & "")
@@ -33,13 +33,13 @@ Partial Public Class Form_sabt_sanad_d
 
     ''' <summary>The date of the form being posted, else today.</summary>
     Private Function FormDate() As String
-        Dim d As String = ""
-        If Form_Kh_Daryaft2.Visible Then d = Trim(Form_Kh_Daryaft2.t2.Text)
-        If Form_Kh_Nagd.Visible Then d = Trim(Form_Kh_Nagd.t2.Text)
-        If Form_Kh_Vosol1.Visible Then d = Trim(Form_Kh_Vosol1.t2.Text)
-        If Form_Kh_Odat.Visible Then d = Trim(Form_Kh_Odat.t2.Text)
-        If d = "" Then d = date_roze
-        Return d
+        Dim tarikh_form As String = ""
+        If Form_Kh_Daryaft2.Visible Then tarikh_form = Trim(Form_Kh_Daryaft2.t2.Text)
+        If Form_Kh_Nagd.Visible Then tarikh_form = Trim(Form_Kh_Nagd.t2.Text)
+        If Form_Kh_Vosol1.Visible Then tarikh_form = Trim(Form_Kh_Vosol1.t2.Text)
+        If Form_Kh_Odat.Visible Then tarikh_form = Trim(Form_Kh_Odat.t2.Text)
+        If tarikh_form = "" Then tarikh_form = date_roze
+        Return tarikh_form
     End Function
 
     ''' <summary>
