@@ -37,15 +37,15 @@ Partial Public Class Form_shomaregozari_asnad1
         End If
 
 
-        Dim d As String = ""
+        Dim max_sanad As String = ""
         ' The maximum covers only this unit and fiscal year, matching the filters of the updates
         ' below.
-        d = Val(objDbfunctions.FunQry("select max(code_s) from sanad1 where salmali=" & id_salmali.ToString & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.Int32).ToString())
+        max_sanad = Val(objDbfunctions.FunQry("select max(code_s) from sanad1 where salmali=" & id_salmali.ToString & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.Int32).ToString())
 
-        ' d holds text, but adding a number to it makes VB add numerically. Example: a highest
+        ' max_sanad holds text, but adding a number to it makes VB add numerically. Example: a highest
         ' voucher of 999990 and a shift of 20 give 1000010, which is refused. In compact mode the
         ' shift box is empty, Val gives 0, and only the current maximum is tested.
-        If d + Val(TextBox2.Text) > 999999 Then
+        If max_sanad + Val(TextBox2.Text) > 999999 Then
             Pmsgbox.ShowMessage(1, "شماره سند بزرگتر از 6 رقم می باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
