@@ -94,18 +94,18 @@ Public Class Form_sabt_sanad
 
                 End If
                 Dim r As Integer
-                Dim d As DataTable
+                Dim dt_copy_name As DataTable
                 Dim r2 As Decimal
                 Dim r1 As Decimal
 
                 ' The appended rows continue the selected voucher's row numbering. For example, if
                 ' its highest r is 7, the three opening rows get r = 8, 9 and 10.
                 r = Val(Trim(objDbfunctions.FunQry("select max (r) from sanad2 where salmali=" & id_salmali & " and code_s=" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.Int64).ToString)) + 1
-                d = New DataTable
+                dt_copy_name = New DataTable
                 ' If the organisation has a samat row with CopyNameHesab = '1', each row keeps its
                 ' own description from cell 1. Otherwise every row gets the fixed opening-voucher
                 ' text.
-                d = objDbfunctions.FunQry(" select CopyNameHesab from samat where CopyNameHesab='1' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                dt_copy_name = objDbfunctions.FunQry(" select CopyNameHesab from samat where CopyNameHesab='1' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                 chek_rows()
                 ' Each opening row is inserted by its own command with no shared transaction. If
                 ' one insert fails, the rows already written stay in sanad2 and the header totals
@@ -127,7 +127,7 @@ Public Class Form_sabt_sanad
                     sqlcom.Parameters.AddWithValue("@code_t", Val(Trim(Form_sanad_aftatahe.DataGridView1.Rows(rowIndex).Cells(7).Value.ToString)))
                     sqlcom.Parameters.AddWithValue("@code_mh", Val(Trim(Form_sanad_aftatahe.DataGridView1.Rows(rowIndex).Cells(8).Value.ToString)))
 
-                    If d.Rows.Count < 1 Then
+                    If dt_copy_name.Rows.Count < 1 Then
                         sqlcom.Parameters.AddWithValue("@sharh_articl", "بابت سند افتتاحیه")
                     Else
                         sqlcom.Parameters.AddWithValue("@sharh_articl", Trim(Form_sanad_aftatahe.DataGridView1.Rows(rowIndex).Cells(1).Value.ToString))
@@ -192,7 +192,7 @@ Public Class Form_sabt_sanad
             End If
             chek_rows()
             Dim code_s As Integer
-            Dim d As DataTable
+            Dim dt_copy_name As DataTable
 
             ' The new number is one past the highest code_s for this fiscal year and organisation.
             ' For example, if the highest is 41, the new voucher is 42.
@@ -224,8 +224,8 @@ Public Class Form_sabt_sanad
             sqlcom.ExecuteNonQuery()
             ' Atf is set to the voucher's own number in a second statement after the insert.
             objDbfunctions.FunQry("update sanad1 set Atf='" & code_s & "'  where code_s='" & code_s & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
-            d = New DataTable
-            d = objDbfunctions.FunQry(" select CopyNameHesab from samat where CopyNameHesab='1' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+            dt_copy_name = New DataTable
+            dt_copy_name = objDbfunctions.FunQry(" select CopyNameHesab from samat where CopyNameHesab='1' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             For R1 As Integer = 0 To Form_sanad_aftatahe.DataGridView1.Rows.Count - 1
                 Dim sqlcom2 As New SqlClient.SqlCommand
                 sqlcom2.Connection = ClsFunction.setcon()
@@ -241,7 +241,7 @@ Public Class Form_sabt_sanad
                 sqlcom2.Parameters.AddWithValue("@code_t", Val(Trim(Form_sanad_aftatahe.DataGridView1.Rows(R1).Cells(7).Value.ToString)))
                 sqlcom2.Parameters.AddWithValue("@code_mh", Val(Trim(Form_sanad_aftatahe.DataGridView1.Rows(R1).Cells(8).Value.ToString)))
 
-                If d.Rows.Count < 1 Then
+                If dt_copy_name.Rows.Count < 1 Then
                     sqlcom2.Parameters.AddWithValue("@sharh_articl", "بابت سند افتتاحیه")
                 Else
                     sqlcom2.Parameters.AddWithValue("@sharh_articl", Trim(Form_sanad_aftatahe.DataGridView1.Rows(R1).Cells(1).Value.ToString))
