@@ -20,7 +20,7 @@ Partial Public Class Form_Show_Dafater
         sum_bad = 0
         sum_bas = 0
 
-        Dim t5 As Integer = set_data.id_salmali
+        Dim salmali_gozaresh As Integer = set_data.id_salmali
 
         s_m_code += " and code_k not in(select code_k from DatstrasiHesab where  IdKarbar='" & set_data.code & "' and  aa.code_g=code_g and aa.code_k=code_k and code_m=0 ) "
         s_m_code += " and code_m not in(select code_m from DatstrasiHesab where  IdKarbar='" & set_data.code & "' and  aa.code_g=code_g and aa.code_k=code_k  and aa.code_m=code_m and code_t=0 ) "
@@ -44,12 +44,12 @@ Partial Public Class Form_Show_Dafater
                          & "/01/01' and  payan<='" & Replace(Mid(Trim(Form_Daftare_Kol11.TextBox3.Text), 1, 4), "'", "''") & "/12/30')", DataType.DataTable)
 
                 If dt_mali.Rows.Count > 0 Then
-                    t5 = Val(dt_mali.Rows(0).Item(0).ToString)
+                    salmali_gozaresh = Val(dt_mali.Rows(0).Item(0).ToString)
                 End If
             End If
             '--------------------------------
 
-            sum_m_bad = Val(Trim(objDbfunctions.FunQry(" SELECT sum(mab_bad) as a   FROM sanad_kol as aa  where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+            sum_m_bad = Val(Trim(objDbfunctions.FunQry(" SELECT sum(mab_bad) as a   FROM sanad_kol as aa  where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                            "'  and code_sh='" & set_data.code_sh & _
                                            "' and code_b='" & set_data.code_b & _
                                            "' and code_da='" & set_data.code_da & _
@@ -58,7 +58,7 @@ Partial Public Class Form_Show_Dafater
                                            "  and code_k = " & Form_Daftare_Kol11.k & _
                                            "", DataType.Desimal).ToString))
 
-            sum_m_bas = Val(Trim(objDbfunctions.FunQry(" SELECT sum(mab_bas) as a    FROM sanad_kol as aa where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+            sum_m_bas = Val(Trim(objDbfunctions.FunQry(" SELECT sum(mab_bas) as a    FROM sanad_kol as aa where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                   "'  and code_sh='" & set_data.code_sh & _
                                   "' and code_b='" & set_data.code_b & _
                                   "' and code_da='" & set_data.code_da & _
@@ -83,10 +83,10 @@ Partial Public Class Form_Show_Dafater
                          & "' and (shoro  >='" & Replace(Mid(Trim(Form_Daftare_Moen.TextBox3.Text), 1, 4), "'", "''") _
                          & "/01/01' and  payan<='" & Replace(Mid(Trim(Form_Daftare_Moen.TextBox3.Text), 1, 4), "'", "''") & "/12/30')", DataType.DataTable)
                 If dt_mali.Rows.Count > 0 Then
-                    t5 = Val(dt_mali.Rows(0).Item(0).ToString)
+                    salmali_gozaresh = Val(dt_mali.Rows(0).Item(0).ToString)
                 End If
             End If
-            sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)   FROM sanad_kol as aa  where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+            sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)   FROM sanad_kol as aa  where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                            "'  and code_sh='" & set_data.code_sh & _
                                            "' and code_b='" & set_data.code_b & _
                                            "' and code_da='" & set_data.code_da & _
@@ -97,7 +97,7 @@ Partial Public Class Form_Show_Dafater
                                            "", DataType.Desimal).ToString)
 
 
-            sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)   FROM sanad_kol as aa where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+            sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)   FROM sanad_kol as aa where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                   "'  and code_sh='" & set_data.code_sh & _
                                   "' and code_b='" & set_data.code_b & _
                                   "' and code_da='" & set_data.code_da & _
@@ -122,12 +122,12 @@ Partial Public Class Form_Show_Dafater
                          & "' and (shoro  >='" & Replace(Mid(Trim(Form_Daftare_Tafsili.TextBox3.Text), 1, 4), "'", "''") _
                          & "/01/01' and  payan<='" & Replace(Mid(Trim(Form_Daftare_Tafsili.TextBox3.Text), 1, 4), "'", "''") & "/12/30')", DataType.DataTable)
                 If dt_mali.Rows.Count > 0 Then
-                    t5 = Val(dt_mali.Rows(0).Item(0).ToString)
+                    salmali_gozaresh = Val(dt_mali.Rows(0).Item(0).ToString)
                 End If
             End If
 
             If Form_Daftare_Tafsili.Visible And Form_Daftare_Tafsili.CheckBoxX1.Checked = True Then '  ''Tafsili
-                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM ( mab_bad)   FROM sanad_kol as aa  where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM ( mab_bad)   FROM sanad_kol as aa  where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                            "'  and code_sh='" & set_data.code_sh & _
                                            "' and code_b='" & set_data.code_b & _
                                            "' and code_da='" & set_data.code_da & _
@@ -139,7 +139,7 @@ Partial Public Class Form_Show_Dafater
                                            " ", DataType.Desimal).ToString)
 
 
-                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM(mab_bas)   FROM sanad_kol as aa where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM(mab_bas)   FROM sanad_kol as aa where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                       "'  and code_sh='" & set_data.code_sh & _
                                       "' and code_b='" & set_data.code_b & _
                                       "' and code_da='" & set_data.code_da & _
@@ -166,12 +166,12 @@ Partial Public Class Form_Show_Dafater
                          & "' and (shoro  >='" & Replace(Mid(Trim(Form_Daftare_Tafsili.TextBox3.Text), 1, 4), "'", "''") _
                          & "/01/01' and  payan<='" & Replace(Mid(Trim(Form_Daftare_Tafsili.TextBox3.Text), 1, 4), "'", "''") & "/12/30')", DataType.DataTable)
                 If dt_mali.Rows.Count > 0 Then
-                    t5 = Val(dt_mali.Rows(0).Item(0).ToString)
+                    salmali_gozaresh = Val(dt_mali.Rows(0).Item(0).ToString)
                 End If
             End If
 
             If Form_Daftare_Tafsili.Visible And Form_Daftare_Tafsili.CheckBoxX1.Checked = True Then '  ''Tafsili
-                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM ( mab_bad)   FROM sanad_kol as aa  where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM ( mab_bad)   FROM sanad_kol as aa  where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                            "'  and code_sh='" & set_data.code_sh & _
                                            "' and code_b='" & set_data.code_b & _
                                            "' and code_da='" & set_data.code_da & _
@@ -184,7 +184,7 @@ Partial Public Class Form_Show_Dafater
                                            "  ", DataType.Desimal).ToString)
 
 
-                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM(mab_bas)   FROM sanad_kol as aa where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM(mab_bas)   FROM sanad_kol as aa where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                       "'  and code_sh='" & set_data.code_sh & _
                                       "' and code_b='" & set_data.code_b & _
                                       "' and code_da='" & set_data.code_da & _
@@ -211,10 +211,10 @@ Partial Public Class Form_Show_Dafater
                          & "' and (shoro  >='" & Replace(Mid(Trim(Form_Daftare_Vabaste1.TextBox3.Text), 1, 4), "'", "''") _
                          & "/01/01' and  payan<='" & Replace(Mid(Trim(Form_Daftare_Vabaste1.TextBox3.Text), 1, 4), "'", "''") & "/12/30')", DataType.DataTable)
                 If dtm.Rows.Count > 0 Then
-                    t5 = Val(dtm.Rows(0).Item(0).ToString)
+                    salmali_gozaresh = Val(dtm.Rows(0).Item(0).ToString)
                 End If
             End If
-            sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)    FROM sanad  as aa   where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+            sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)    FROM sanad  as aa   where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                                "'  and code_sh='" & set_data.code_sh & _
                                                "' and code_b='" & set_data.code_b & _
                                                "' and code_da='" & set_data.code_da & _
@@ -222,7 +222,7 @@ Partial Public Class Form_Show_Dafater
                                                "'" & s_m_code & s7 & s_m_date & " and code_goroh =" & Form_Daftare_Vabaste1.g & " and code_zirgoroh =" & Form_Daftare_Vabaste1.z & "  and code_mh > 0 ", DataType.Desimal).ToString)
 
 
-            sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)    FROM sanad  as aa   where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+            sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)    FROM sanad  as aa   where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                   "'  and code_sh='" & set_data.code_sh & _
                                   "' and code_b='" & set_data.code_b & _
                                   "' and code_da='" & set_data.code_da & _
@@ -245,12 +245,12 @@ Partial Public Class Form_Show_Dafater
                          & "' and (shoro  >='" & Replace(Mid(Trim(Form_Daftare_Hesab.TextBox3.Text), 1, 4), "'", "''") _
                          & "/01/01' and  payan<='" & Replace(Mid(Trim(Form_Daftare_Hesab.TextBox3.Text), 1, 4), "'", "''") & "/12/30')", DataType.DataTable)
                 If dt_sanad.Rows.Count > 0 Then
-                    t5 = Val(dt_sanad.Rows(0).Item(0).ToString)
+                    salmali_gozaresh = Val(dt_sanad.Rows(0).Item(0).ToString)
                 End If
             End If
 
             If Form_Daftare_Hesab.g > 0 Then
-                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)    FROM sanad  as aa   where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)    FROM sanad  as aa   where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                                "'  and code_sh='" & set_data.code_sh & _
                                                "' and code_b='" & set_data.code_b & _
                                                "' and code_da='" & set_data.code_da & _
@@ -258,7 +258,7 @@ Partial Public Class Form_Show_Dafater
                                                "'" & s_m_code & s7 & s_m_date & " and code_goroh =" & Form_Daftare_Hesab.g & " and code_zirgoroh =" & Form_Daftare_Hesab.z & "  and code_mh > 0 ", DataType.Desimal).ToString)
 
 
-                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)    FROM sanad  as aa   where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)    FROM sanad  as aa   where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                       "'  and code_sh='" & set_data.code_sh & _
                                       "' and code_b='" & set_data.code_b & _
                                       "' and code_da='" & set_data.code_da & _
@@ -266,7 +266,7 @@ Partial Public Class Form_Show_Dafater
                                       "' " & s_m_code & s7 & s_m_date & "   and code_goroh =" & Form_Daftare_Hesab.g & " and code_zirgoroh =" & Form_Daftare_Hesab.z & " and code_mh > 0 ", DataType.Desimal).ToString)
             Else
 
-                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)    FROM sanad  as aa   where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bad = Val(objDbfunctions.FunQry("SELECT SUM (mab_bad)    FROM sanad  as aa   where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                                 "'  and code_sh='" & set_data.code_sh & _
                                                 "' and code_b='" & set_data.code_b & _
                                                 "' and code_da='" & set_data.code_da & _
@@ -274,7 +274,7 @@ Partial Public Class Form_Show_Dafater
                                                 "'" & s_m_code & s7 & s_m_date & " ", DataType.Desimal).ToString)
 
 
-                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)    FROM sanad  as aa   where (salmali =" & t5 & ") and code_a='" & set_data.code_a & _
+                sum_m_bas = Val(objDbfunctions.FunQry("SELECT SUM (mab_bas)    FROM sanad  as aa   where (salmali =" & salmali_gozaresh & ") and code_a='" & set_data.code_a & _
                                       "'  and code_sh='" & set_data.code_sh & _
                                       "' and code_b='" & set_data.code_b & _
                                       "' and code_da='" & set_data.code_da & _
