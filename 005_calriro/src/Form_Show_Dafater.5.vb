@@ -91,45 +91,45 @@ Partial Public Class Form_Show_Dafater
 
                                 table = objDbfunctions.FunQry(stq, ClsFunction.DataType.DataTable)
                             Else
-                                Dim st As String
-                                Dim sx As String
-                                st = ""
-                                sx = Form_Daftare_Kol11.ComboBox4.Text.Trim
-                                If sx = "1" Then
-                                    st = "فروردین ماه"
+                                Dim nam_mah As String
+                                Dim shomare_mah As String
+                                nam_mah = ""
+                                shomare_mah = Form_Daftare_Kol11.ComboBox4.Text.Trim
+                                If shomare_mah = "1" Then
+                                    nam_mah = "فروردین ماه"
                                 Else
-                                    If sx = "2" Then
-                                        st = "اردیبهشت ماه"
+                                    If shomare_mah = "2" Then
+                                        nam_mah = "اردیبهشت ماه"
                                     Else
-                                        If sx = "3" Then
-                                            st = "خرداد ماه"
+                                        If shomare_mah = "3" Then
+                                            nam_mah = "خرداد ماه"
                                         Else
-                                            If sx = "4" Then
-                                                st = "تیر ماه"
+                                            If shomare_mah = "4" Then
+                                                nam_mah = "تیر ماه"
                                             Else
-                                                If sx = "5" Then
-                                                    st = "مرداد ماه"
+                                                If shomare_mah = "5" Then
+                                                    nam_mah = "مرداد ماه"
                                                 Else
-                                                    If sx = "6" Then
-                                                        st = "شهریور ماه"
+                                                    If shomare_mah = "6" Then
+                                                        nam_mah = "شهریور ماه"
                                                     Else
-                                                        If sx = "7" Then
-                                                            st = "مهر ماه"
+                                                        If shomare_mah = "7" Then
+                                                            nam_mah = "مهر ماه"
                                                         Else
-                                                            If sx = "8" Then
-                                                                st = "آبان ماه"
+                                                            If shomare_mah = "8" Then
+                                                                nam_mah = "آبان ماه"
                                                             Else
-                                                                If sx = "9" Then
-                                                                    st = "آذر ماه"
+                                                                If shomare_mah = "9" Then
+                                                                    nam_mah = "آذر ماه"
                                                                 Else
-                                                                    If sx = "10" Then
-                                                                        st = "دی ماه"
+                                                                    If shomare_mah = "10" Then
+                                                                        nam_mah = "دی ماه"
                                                                     Else
-                                                                        If sx = "11" Then
-                                                                            st = "بهمن ماه"
+                                                                        If shomare_mah = "11" Then
+                                                                            nam_mah = "بهمن ماه"
                                                                         Else
-                                                                            If sx = "12" Then
-                                                                                st = "اسفند ماه"
+                                                                            If shomare_mah = "12" Then
+                                                                                nam_mah = "اسفند ماه"
                                                                             End If
                                                                         End If
                                                                     End If
@@ -143,7 +143,7 @@ Partial Public Class Form_Show_Dafater
                                     End If
                                 End If
 
-                                table = objDbfunctions.FunQry("SELECT     salmali, '" & Form_Daftare_Kol11.ComboBox4.Text.Trim.Replace("'", "''") & "' as  code_s, noe_bad_bas, SUM(mab_bad) AS mab_bad, SUM(mab_bas) AS mab_bas, code_g, code_k, sabt_m, sabt_g,N'" & st & "' as  sharh,'" & Form_Daftare_Kol11.TextBox4.Text.Trim.Replace("'", "''") & "' as  date_s, code_a, code_sh, code_b, code_da,    code_dy   FROM sanad_kol as a where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & s1 & s2 & s3 & s4 & " GROUP BY code_a, code_sh, code_b, code_da, code_dy, salmali, noe_bad_bas, code_g, code_k, sabt_m, sabt_g, code_a, code_sh, code_b, code_da, code_dy   HAVING       code_g = " & Form_Daftare_Kol11.g & s5 & s6 & "  and code_k = " & Form_Daftare_Kol11.k & " order by noe_bad_bas,code_g,code_k ", ClsFunction.DataType.DataTable)
+                                table = objDbfunctions.FunQry("SELECT     salmali, '" & Form_Daftare_Kol11.ComboBox4.Text.Trim.Replace("'", "''") & "' as  code_s, noe_bad_bas, SUM(mab_bad) AS mab_bad, SUM(mab_bas) AS mab_bas, code_g, code_k, sabt_m, sabt_g,N'" & nam_mah & "' as  sharh,'" & Form_Daftare_Kol11.TextBox4.Text.Trim.Replace("'", "''") & "' as  date_s, code_a, code_sh, code_b, code_da,    code_dy   FROM sanad_kol as a where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & s1 & s2 & s3 & s4 & " GROUP BY code_a, code_sh, code_b, code_da, code_dy, salmali, noe_bad_bas, code_g, code_k, sabt_m, sabt_g, code_a, code_sh, code_b, code_da, code_dy   HAVING       code_g = " & Form_Daftare_Kol11.g & s5 & s6 & "  and code_k = " & Form_Daftare_Kol11.k & " order by noe_bad_bas,code_g,code_k ", ClsFunction.DataType.DataTable)
                             End If
                         Else
                             table = objDbfunctions.FunQry("SELECT     salmali, " & NameCode_s & " as code_s, date_s, sharh, taraz, sabt_m, sabt_g, sum_bad, sum_bas, ekhtalaf, r, code_h, code_g, code_k, code_m, code_t, code_mh, sharh_articl, mab_bad, mab_bas, name_m, name_ma, id, noe, noe_bad_bas, code_h_m, name_h_m, code_sal, sh_atf, noe_atf, shomare, dae_ch, code_hd, code_gd, code_kd, code_md, code_td, vagh, code_a, code_sh, code_b, code_da, code_dy, chek, sh_fish,   code_t2, code_goroh, code_zirgoroh, name_vabaste   ,code_s as code_sa   FROM sanad  as a where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & s1 & s2 & s3 & s4 & s5 & s6 & " and code_g = " & Form_Daftare_Kol11.g & "  and code_k = " & Form_Daftare_Kol11.k & " order by date_s , " & NameCode_s & " ,r ", ClsFunction.DataType.DataTable)
