@@ -98,7 +98,7 @@ Public Class Form_Show_Amare_mahane
             For cou As Integer = 0 To dta.Rows.Count - 1
                 Dim dat As New DataTable
                 Dim bj_mas As Decimal
-                Dim ec As Decimal
+                Dim ekhtelaf As Decimal
                 Dim cm_tn As Decimal
                 If IsDBNull(dta.Rows(cou).Item(3)) = True Then
                     bj_mas = 0
@@ -112,9 +112,9 @@ Public Class Form_Show_Amare_mahane
                 dat.Columns.Add("sum")
                 dat.Rows.Add(If(IsDBNull(dta.Rows(cou).Item(7)), 0, dta.Rows(cou).Item(7)))
                 If IsDBNull(dta.Rows(cou).Item(7)) = True Then
-                    ec = bj_mas
+                    ekhtelaf = bj_mas
                 Else
-                    ec = dta.Rows(cou).Item(7).ToString
+                    ekhtelaf = dta.Rows(cou).Item(7).ToString
                 End If
 
 
@@ -159,11 +159,11 @@ Public Class Form_Show_Amare_mahane
 
                 End If
                 ' For group code 10 the difference is actual minus budget. For every other group
-                ' it is budget minus actual. The value of ec set above is always replaced here.
+                ' it is budget minus actual. The value of ekhtelaf set above is always replaced here.
                 If Val(dta.Rows(cou).Item(0).ToString) = 10 Then
-                    ec = (cm_tn) - (bj_mas_kol)
+                    ekhtelaf = (cm_tn) - (bj_mas_kol)
                 Else
-                    ec = (bj_mas_kol) - (cm_tn)
+                    ekhtelaf = (bj_mas_kol) - (cm_tn)
                 End If
 
                 Dim ghyr As Decimal = 0
@@ -180,7 +180,7 @@ Public Class Form_Show_Amare_mahane
                 ' added, so Rows(cm) is always the row just added. Keep the increment inside this
                 ' block.
                 If cm_tn <> 0 Or bj_mas_kol <> 0 Then
-                    DataGridView1.Rows.Add(Trim(dta.Rows(cou).Item(4).ToString), Trim(dta.Rows(cou).Item(5).ToString), bj_mas_kol, cm_tn, ec, ghyr)
+                    DataGridView1.Rows.Add(Trim(dta.Rows(cou).Item(4).ToString), Trim(dta.Rows(cou).Item(5).ToString), bj_mas_kol, cm_tn, ekhtelaf, ghyr)
                     sum_oprt = sum_oprt + CDec(DataGridView1.Rows(cm).Cells(2).Value.ToString)
                     sum_enf = sum_enf + CDec(DataGridView1.Rows(cm).Cells(3).Value.ToString)
                     sum_dc = sum_dc + CDec(DataGridView1.Rows(cm).Cells(4).Value.ToString)
