@@ -79,19 +79,19 @@ Partial Public Class Form_sabt_sanada
             ad.SelectCommand.CommandType = CommandType.Text
             ad.Fill(dat, "sanad11")
 
-            Dim c1 As Integer
+            Dim code_sanad_jadid As Integer
             If dat.Tables("sanad11").Rows.Count > 0 Then
                 ' MAX in an empty year gives NULL, and Val turns it into 0, so the first voucher
                 ' is 1. If the highest is 41, the new one is 42.
-                c1 = Val(dat.Tables("sanad11").Rows(0).Item(0).ToString) + 1
+                code_sanad_jadid = Val(dat.Tables("sanad11").Rows(0).Item(0).ToString) + 1
             Else
-                c1 = 1
+                code_sanad_jadid = 1
             End If
             Dim xc111 As SqlCommand = New SqlCommand
             xc111.Connection = ClsFunction.setcon()
             xc111.CommandText = "insert into sanad1(salmali,code_s,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@code_s,@date_s,@sharh,@taraz,@sabt_m,@sabt_g,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
             xc111.Parameters.AddWithValue("@salmali", id_salmali.ToString)
-            xc111.Parameters.AddWithValue("@code_s", c1)
+            xc111.Parameters.AddWithValue("@code_s", code_sanad_jadid)
             xc111.Parameters.AddWithValue("@date_s", date_s)
             xc111.Parameters.AddWithValue("@sharh", Shart)
             xc111.Parameters.AddWithValue("@taraz", True)
@@ -111,8 +111,8 @@ Partial Public Class Form_sabt_sanada
             Dim xcAtf As SqlCommand = New SqlCommand
             xcAtf.Connection = ClsFunction.setcon()
             xcAtf.CommandText = "update sanad1 set Atf=@atf  where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
-            xcAtf.Parameters.AddWithValue("@atf", c1.ToString)
-            xcAtf.Parameters.AddWithValue("@code_s", c1.ToString)
+            xcAtf.Parameters.AddWithValue("@atf", code_sanad_jadid.ToString)
+            xcAtf.Parameters.AddWithValue("@code_s", code_sanad_jadid.ToString)
             xcAtf.Parameters.AddWithValue("@salmali", id_salmali.ToString)
             xcAtf.Parameters.AddWithValue("@code_a", Convert.ToString(code_a))
             xcAtf.Parameters.AddWithValue("@code_sh", Convert.ToString(code_sh))
@@ -121,7 +121,7 @@ Partial Public Class Form_sabt_sanada
             xcAtf.Parameters.AddWithValue("@code_dy", Convert.ToString(code_dy))
             xcAtf.ExecuteNonQuery()
 
-            codesanad = c1
+            codesanad = code_sanad_jadid
             ' Lines of a new voucher are numbered from 1.
             rsanad = 1
 
