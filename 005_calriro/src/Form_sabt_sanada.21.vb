@@ -149,21 +149,21 @@ Partial Public Class Form_sabt_sanada
         End If
 
 
-        Dim a111 As New SqlConnection
+        Dim con_mivirel As New SqlConnection
 
         ' This is the shared connection. It is moved to the inventory database only for these two
         ' reads and switched back below, so other users of set_data.con see the accounting
         ' database again.
-        a111 = Fensaro.set_data.con
-        a111.ChangeDatabase("mivirel")
+        con_mivirel = Fensaro.set_data.con
+        con_mivirel.ChangeDatabase("mivirel")
 
-        Dim Ad3 As New SqlDataAdapter(qu1, a111)
+        Dim Ad3 As New SqlDataAdapter(qu1, con_mivirel)
         Ad3.Fill(dr1)
-        Dim Ad2 As New SqlDataAdapter(qu2, a111)
+        Dim Ad2 As New SqlDataAdapter(qu2, con_mivirel)
         Ad2.Fill(dr2)
 
 
-        a111.ChangeDatabase(Fensaro.set_data.databaseName)
+        con_mivirel.ChangeDatabase(Fensaro.set_data.databaseName)
 
         ' No voucher line is written unless both the debit and the credit query returned rows.
         If dr1.Rows.Count < 1 Or dr2.Rows.Count < 1 Then
