@@ -143,8 +143,6 @@ Partial Public Class Form_sabt_sanada
                 End If
             End If
 
-            Dim kol As String = ""
-            kol = "ثبت بودجه مصوب"
             Dim sharh_articl As String = "ثبت بودجه مصوب"
             sharh_articl = "ثبت بودجه مصوب"
             ' This is the multiplier from stored budget amounts to posted amounts.
