@@ -51,8 +51,6 @@ Public Class Form_TestAsnadBaDaryaft
     ''' since dt_chek and dt_sanad are new tables every time.
     ''' </summary>
     Private Sub db_show()
-        Dim mojodi As Double = 0
-        Dim jame As Double = 0
         Dim dt_chek As New DataTable
         Dim dt_sanad As New DataTable
         Dim kol As Integer
