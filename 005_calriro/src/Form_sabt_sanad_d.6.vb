@@ -15,7 +15,6 @@ Partial Public Class Form_sabt_sanad_d
     ''' nothing more to post".
     ''' </summary>
     Public Function sabt_Form_Kh_Odat() As Boolean
-        Dim sabt_sanad As Boolean = False
         Dim rd As SqlClient.SqlDataAdapter
         Dim dss As DataSet
         rd = New SqlClient.SqlDataAdapter
