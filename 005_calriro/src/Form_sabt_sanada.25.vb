@@ -7,10 +7,8 @@ Partial Public Class Form_sabt_sanada
 
     Private Function sabt_Form_Kh_etebar() As Boolean
         Dim Ser As Integer
-        Dim DT_sanad1 As DataTable
-        Dim tarih, sharh As String
 
-        Dim dt, dt1 As DataTable
+        Dim dt As DataTable
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         da.SelectCommand = New SqlCommand
@@ -79,7 +77,6 @@ Partial Public Class Form_sabt_sanada
             r = 1
         End If
 
-        Dim str As String = ""
 
         Dim dt_code_hesab As New DataTable
         dt_code_hesab = objDbfunctions.FunQry(" select * from samat where sabtdaramadriz='0' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
