@@ -53,7 +53,6 @@ Partial Public Class Form_sanad_ha1Del
                     dtshar = objDbfunctions.FunQry("SELECT dae_ch,mab_bas,shomare ,vagh,sharh_articl from Sanad2Del where salmali=" + set_data.id_salmali.ToString + " and code_a='" + Replace(set_data.code_a, "'", "''") + "'  and code_sh='" + Replace(set_data.code_sh, "'", "''") + "' and code_b='" + Replace(set_data.code_b, "'", "''") + "' and code_da='" + Replace(set_data.code_da, "'", "''") + "' and code_dy='" + Replace(set_data.code_dy, "'", "''") + "'  and r=" + CStr(Val(DataGridView1.CurrentRow.Cells(17).Value.ToString)) + " and code_s=" + CStr(Val(TextBox1.Text)) + "", ClsFunction.DataType.DataTable)
 
                     If (dtshar.Rows.Count > 0) Then
-                        Dim sharh As String = ""
 
                         ' Layout is chosen by formatDarkhastSanad. Any value other than 0 or 1
                         ' prints nothing.
