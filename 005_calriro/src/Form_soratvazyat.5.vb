@@ -184,12 +184,10 @@ Partial Public Class Form_soratvazyat
             End If
 
             If DataGridView1.Rows.Count > 0 Then
-                Dim index As Integer = 0
                 Try
                     DataGridView1.EndEdit()
                 Catch ex As Exception
                 End Try
-                Dim flg As Boolean = False
                 date_sanad = ""
                 Shomare_sanad = ""
                 CodeHpay = ""
