@@ -15,7 +15,7 @@ Partial Public Class Form_sabt_sanada
         Catch ex As Exception
 
         End Try
-        Dim row, i, k As Integer
+        Dim i, k As Integer
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
         da.SelectCommand = New SqlCommand
