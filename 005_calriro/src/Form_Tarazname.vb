@@ -170,7 +170,7 @@ Public Class Form_Tarazname
 
     Private Sub DataGridView2_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellEndEdit
         If DataGridView2.Rows.Count > 0 Then
-            Dim i, j As Integer
+            Dim i As Integer
             If Not IsNumeric(DataGridView2.CurrentCell.Value) Then
 
                 Pmsgbox.ShowMessage(1, " لطفا اطلاعات را عددی وارد کنید ", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
