@@ -649,9 +649,9 @@ Public Class Form_PrintFactorDeh
             End If
             ds.Tables("FactorFensaro").Rows.Clear()
 
-            ' mab is the total amount and an is the number of ticked villages.
+            ' mab is the total amount and tedad_deh is the number of ticked villages.
             Dim mab As Double = 0
-            Dim an As Integer = 0
+            Dim tedad_deh As Integer = 0
             For i1 As Integer = 0 To DataGridView2.RowCount - 1
                 If DataGridView2.GetRow(i1).Cells(2).Value = True Then
 
@@ -671,9 +671,9 @@ Public Class Form_PrintFactorDeh
                     Else
                         mab += Val(dt.Rows(0)(3).ToString)
                     End If
-                    ' An "04" village with no [2deh] row is still counted in an, though it adds
+                    ' An "04" village with no [2deh] row is still counted in tedad_deh, though it adds
                     ' nothing to mab.
-                    an += 1
+                    tedad_deh += 1
                 End If
 
             Next
@@ -700,7 +700,7 @@ Public Class Form_PrintFactorDeh
                 rp.SetDataSource(ds)
                 rp.SetParameterValue("darsadav", Val(dt.Rows(0)(5).ToString))
                 rp.SetParameterValue("sal", ComboBox1.Text.Trim)
-                rp.SetParameterValue("Tedad", an.ToString)
+                rp.SetParameterValue("Tedad", tedad_deh.ToString)
                 rp.SetParameterValue("Noe", "0")
                 My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = rp
                 My.Forms.Form_gozaresh.ShowDialog()
@@ -709,7 +709,7 @@ Public Class Form_PrintFactorDeh
                 rp.SetDataSource(ds)
                 rp.SetParameterValue("darsadav", Val(dt.Rows(0)(5).ToString))
                 rp.SetParameterValue("sal", ComboBox1.Text.Trim)
-                rp.SetParameterValue("Tedad", an.ToString)
+                rp.SetParameterValue("Tedad", tedad_deh.ToString)
                 rp.SetParameterValue("Noe", "0")
                 My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = rp
                 My.Forms.Form_gozaresh.ShowDialog()
