@@ -327,8 +327,8 @@ Partial Public Class Form_Show_Taraz2
         ' from TextBox19 and TextBox13 instead.
         If Form_Taraze_Vabaste11.Visible = True Then
             Dim rpt As New taraz_asli_6
-            Dim mm1 As String
-            Dim mm2 As String
+            Dim az_hesab As String
+            Dim ta_hesab As String
 
             chap_samat = True
             reset_table6()
@@ -354,23 +354,23 @@ Partial Public Class Form_Show_Taraz2
             rpt.SetParameterValue("date_s_min", Trim(Form_Taraze_Vabaste11.TextBox3.Text))
             rpt.SetParameterValue("date_s_max", Trim(Form_Taraze_Vabaste11.TextBox4.Text))
             rpt.SetParameterValue("tarikh", Trim(date_roze))
-            ' mm1 and mm2 default to the group code text. They are replaced by a looked-up account
+            ' az_hesab and ta_hesab default to the group code text. They are replaced by a looked-up account
             ' code only when the matching code_m box is filled in.
-            mm1 = Trim(Form_Taraze_Vabaste11.TextBox9.Text)
-            mm2 = Trim(Form_Taraze_Vabaste11.TextBox11.Text)
+            az_hesab = Trim(Form_Taraze_Vabaste11.TextBox9.Text)
+            ta_hesab = Trim(Form_Taraze_Vabaste11.TextBox11.Text)
             If Form_Taraze_Vabaste11.TextBoxX3.Text.Trim() <> "" Then
                 ' The lookup is scoped to the company codes and the fiscal year id as well as the
                 ' group and the code_m, code_m1, code_m2 and code_m3 parts. This keeps an account
                 ' code from another year or company from being picked up.
-                mm1 = objDbfunctions.FunQry("select code_h from code_hasabvabaste where   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & id_salmali & " and code_groh =" & Val(Form_Taraze_Vabaste11.TextBox9.Text) & "  and code_m =" & Val(Form_Taraze_Vabaste11.TextBoxX3.Text) & "   and code_m1 =" & Val(Form_Taraze_Vabaste11.t1.Text) & "   and code_m2 =" & Val(Form_Taraze_Vabaste11.t2.Text) & "   and code_m3 =" & Val(Form_Taraze_Vabaste11.t3.Text) & "  ", ClsFunction.DataType.[String])
+                az_hesab = objDbfunctions.FunQry("select code_h from code_hasabvabaste where   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & id_salmali & " and code_groh =" & Val(Form_Taraze_Vabaste11.TextBox9.Text) & "  and code_m =" & Val(Form_Taraze_Vabaste11.TextBoxX3.Text) & "   and code_m1 =" & Val(Form_Taraze_Vabaste11.t1.Text) & "   and code_m2 =" & Val(Form_Taraze_Vabaste11.t2.Text) & "   and code_m3 =" & Val(Form_Taraze_Vabaste11.t3.Text) & "  ", ClsFunction.DataType.[String])
             End If
             If Form_Taraze_Vabaste11.TextBoxX4.Text.Trim() <> "" Then
                 ' Same lookup for the upper bound, built from the second group box and the t4 to
                 ' t6 parts.
-                mm2 = objDbfunctions.FunQry("select code_h from code_hasabvabaste where   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & id_salmali & " and code_groh =" & Val(Form_Taraze_Vabaste11.TextBox11.Text) & "  and code_m =" & Val(Form_Taraze_Vabaste11.TextBoxX4.Text) & "   and code_m1 =" & Val(Form_Taraze_Vabaste11.t4.Text) & "   and code_m2 =" & Val(Form_Taraze_Vabaste11.t5.Text) & "   and code_m3 =" & Val(Form_Taraze_Vabaste11.t6.Text) & "  ", ClsFunction.DataType.[String])
+                ta_hesab = objDbfunctions.FunQry("select code_h from code_hasabvabaste where   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & id_salmali & " and code_groh =" & Val(Form_Taraze_Vabaste11.TextBox11.Text) & "  and code_m =" & Val(Form_Taraze_Vabaste11.TextBoxX4.Text) & "   and code_m1 =" & Val(Form_Taraze_Vabaste11.t4.Text) & "   and code_m2 =" & Val(Form_Taraze_Vabaste11.t5.Text) & "   and code_m3 =" & Val(Form_Taraze_Vabaste11.t6.Text) & "  ", ClsFunction.DataType.[String])
             End If
-            rpt.SetParameterValue("az_hesab", mm1)
-            rpt.SetParameterValue("ta_hesab", mm2)
+            rpt.SetParameterValue("az_hesab", az_hesab)
+            rpt.SetParameterValue("ta_hesab", ta_hesab)
             rpt.SetParameterValue("name_hesab_az", Trim(Form_Taraze_Vabaste11.TextBox10.Text))
             rpt.SetParameterValue("name_hesab_ta", Trim(Form_Taraze_Vabaste11.TextBox12.Text))
             rpt.SetParameterValue("mablag_az", Trim(Form_Taraze_Vabaste11.TextBox19.Text))
