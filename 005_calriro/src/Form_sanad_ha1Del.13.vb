@@ -30,7 +30,7 @@ Partial Public Class Form_sanad_ha1Del
     End Sub
 
     Private Function test_code_hasab() As Boolean
-        Dim ble As Boolean = False
+        Dim hesab_mojod As Boolean = False
         Try
             Dim DATAtebe As New DataTable
             If NomayeshSotonNameHesabDarSanad = True Then
@@ -58,7 +58,7 @@ Partial Public Class Form_sanad_ha1Del
                 s3 = ""
             ElseIf DATAtebe.Rows.Count = 1 Then
 
-                ble = True
+                hesab_mojod = True
                 Me.DataGridView1.CurrentRow.Cells(7).Value = Val(DATAtebe.Rows(0).Item(1).ToString)
                 Me.DataGridView1.CurrentRow.Cells(8).Value = Val(DATAtebe.Rows(0).Item(2).ToString)
                 Me.DataGridView1.CurrentRow.Cells(9).Value = Val(DATAtebe.Rows(0).Item(3).ToString)
@@ -82,7 +82,7 @@ Partial Public Class Form_sanad_ha1Del
                     End Try
 
 
-                    Return ble
+                    Return hesab_mojod
                 End If
 
 
@@ -101,7 +101,7 @@ Partial Public Class Form_sanad_ha1Del
 
         End Try
 
-        Return ble
+        Return hesab_mojod
     End Function
 
     Private Sub RichTextBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
