@@ -189,12 +189,12 @@ Partial Public Class Form_sorataglam2
 
                 ' The index is taken before db_show so the same position can be selected again
                 ' after the reload.
-                Dim sat As Integer = DataGridView1.CurrentCell.RowIndex
+                Dim radif_jari As Integer = DataGridView1.CurrentCell.RowIndex
                 db_show()
 
 
 
-                DataGridView1.CurrentCell = DataGridView1.Rows(sat).Cells(2)
+                DataGridView1.CurrentCell = DataGridView1.Rows(radif_jari).Cells(2)
                 If DataGridView1.DisplayedRowCount(True) > 0 Then
                     DataGridView1.CurrentCell.Selected = True
                 End If
