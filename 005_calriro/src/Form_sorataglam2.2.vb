@@ -241,16 +241,16 @@ Partial Public Class Form_sorataglam2
                         comm1.Parameters.AddWithValue("@code_da", code_da)
                         comm1.Parameters.AddWithValue("@code_dy", code_dy)
                         comm1.ExecuteNonQuery()
-                        Dim sat As Integer
+                        Dim radif_entekhab As Integer
 
 
                         ' When the last row is deleted, the previous index is kept for
                         ' reselection. Otherwise the same index is kept. At least two rows exist
-                        ' here, so sat is never negative.
+                        ' here, so radif_entekhab is never negative.
                         If DataGridView1.CurrentCell.RowIndex = DataGridView1.Rows.Count - 1 Then
-                            sat = (DataGridView1.CurrentCell.RowIndex - 1)
+                            radif_entekhab = (DataGridView1.CurrentCell.RowIndex - 1)
                         Else
-                            sat = DataGridView1.CurrentCell.RowIndex
+                            radif_entekhab = DataGridView1.CurrentCell.RowIndex
                         End If
                         ' This runs before db_show because it reads r from the current grid row.
                         ' That row still refers to the deleted one only until the grid is
@@ -258,9 +258,9 @@ Partial Public Class Form_sorataglam2
                         ' string literal.
                         objDbfunctions.FunQry(" delete  from sanad2markazhazines where r=" & "'" & Replace(Convert.ToString(DataGridView1.CurrentRow.Cells(21).Value), "'", "''") & "'" & "and code_s='" & Replace(TextBox1.Text, "'", "''") & "' and salmali='" & Replace(id_salmali.ToString, "'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "' ", ClsFunction.DataType.DataTable)
                         db_show()
-                        ' This is kept in a Try because the reloaded grid may have no row at sat.
+                        ' This is kept in a Try because the reloaded grid may have no row at radif_entekhab.
                         Try
-                            DataGridView1.CurrentCell = DataGridView1.Rows(sat).Cells(1)
+                            DataGridView1.CurrentCell = DataGridView1.Rows(radif_entekhab).Cells(1)
                         Catch ex As Exception
 
                         End Try
