@@ -16,12 +16,12 @@ Partial Public Class Form_soratvazyat
         If sh Then
             sh = objDbfunctions.FunQry("select h_ch from samat where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.Byte)
         End If
-        Dim db As New DataTable
-        db = objDbfunctions.FunQry(" select CopySharhKoli,CopyNameHesab from samat where  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+        Dim dt_samat As New DataTable
+        dt_samat = objDbfunctions.FunQry(" select CopySharhKoli,CopyNameHesab from samat where  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
         ' With no settings row for this company and period, both copy flags fall back to False.
-        If db.Rows.Count > 0 Then
-            CopySharhKoli = db.Rows(0)(0)
-            CopyNameHesab = db.Rows(0)(1)
+        If dt_samat.Rows.Count > 0 Then
+            CopySharhKoli = dt_samat.Rows(0)(0)
+            CopyNameHesab = dt_samat.Rows(0)(1)
         Else
             CopySharhKoli = False
             CopyNameHesab = False
@@ -52,8 +52,8 @@ Partial Public Class Form_soratvazyat
         Dim dt As New DataTable
         dt = objDbfunctions.FunQry(" select  arzesh from arzesh_seting where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code ", ClsFunction.DataType.DataTable)
 
-        Dim dk As New DataTable
-        dk = objDbfunctions.FunQry(" select  takhfif from arzesh_seting where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code ", ClsFunction.DataType.DataTable)
+        Dim dt_takhfif As New DataTable
+        dt_takhfif = objDbfunctions.FunQry(" select  takhfif from arzesh_seting where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code ", ClsFunction.DataType.DataTable)
     End Sub
 
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
