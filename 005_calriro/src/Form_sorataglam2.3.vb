@@ -180,19 +180,19 @@ Partial Public Class Form_sorataglam2
         t2 = t2pay
 
 
-        Dim A4 As Boolean = False
+        Dim hesab_banki As Boolean = False
         ' When code_m_bank is above zero, the m level must also match for the row to count as a
         ' bank payment.
         If code_m_bank > 0 Then
             If g1 = 1 And k1 = code_k_bank And m1 = code_m_bank Then
-                A4 = True
+                hesab_banki = True
             End If
         Else
             If g1 = 1 And k1 = code_k_bank Then
-                A4 = True
+                hesab_banki = True
             End If
         End If
-        If A4 = False Then
+        If hesab_banki = False Then
             GoTo tafz
         End If
         Dim kotrol_sh_chek As Boolean = False
