@@ -157,11 +157,11 @@ Partial Public Class Form_sabt_sanada
         End If
 
         Dim mod_Sharh_Articel As String = ""
-        Dim akh As String
+        Dim sharh_articl As String
 
         mod_Sharh_Articel = "ثبت بودجه مصوب"
-        akh = "ثبت بودجه مصوب"
-        akh = "ثبت بودجه مصوب"
+        sharh_articl = "ثبت بودجه مصوب"
+        sharh_articl = "ثبت بودجه مصوب"
         Dim tabdil As Integer = 1
 
         ' Unit factor for the year's setting: 0 gives 1000, 1 gives 1,000,000, 2 gives 1. A
@@ -195,7 +195,7 @@ Partial Public Class Form_sabt_sanada
         cmdInsert2.Parameters.AddWithValue("@code_m", 1)
         cmdInsert2.Parameters.AddWithValue("@code_t", 0)
         cmdInsert2.Parameters.AddWithValue("@code_mh", 0)
-        cmdInsert2.Parameters.AddWithValue("@sharh_articl", akh)
+        cmdInsert2.Parameters.AddWithValue("@sharh_articl", sharh_articl)
         ' TextBoxX3 is used for the amount; the check above guarantees it equals TextBoxX1.
         cmdInsert2.Parameters.AddWithValue("@mab_bad", Val(Replace(Form_Budget_Mosavab_Daramad1.TextBoxX3.Text, ",", "")) * tabdil)
         cmdInsert2.Parameters.AddWithValue("@mab_bas", 0)
@@ -226,7 +226,7 @@ Partial Public Class Form_sabt_sanada
         cmdInsert2.Parameters.AddWithValue("@code_m", 1)
         cmdInsert2.Parameters.AddWithValue("@code_t", 0)
         cmdInsert2.Parameters.AddWithValue("@code_mh", 0)
-        cmdInsert2.Parameters.AddWithValue("@sharh_articl", akh)
+        cmdInsert2.Parameters.AddWithValue("@sharh_articl", sharh_articl)
         cmdInsert2.Parameters.AddWithValue("@mab_bad", 0)
         cmdInsert2.Parameters.AddWithValue("@mab_bas", Val(Replace(Form_Budget_Mosavab_Daramad1.TextBoxX3.Text, ",", "")) * tabdil)
         cmdInsert2.Parameters.AddWithValue("@code_h_m", "602001")
