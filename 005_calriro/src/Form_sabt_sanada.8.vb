@@ -161,7 +161,6 @@ Partial Public Class Form_sabt_sanada
 
         mod_Sharh_Articel = "ثبت بودجه مصوب"
         sharh_articl = "ثبت بودجه مصوب"
-        sharh_articl = "ثبت بودجه مصوب"
         Dim tabdil As Integer = 1
 
         ' Unit factor for the year's setting: 0 gives 1000, 1 gives 1,000,000, 2 gives 1. A
