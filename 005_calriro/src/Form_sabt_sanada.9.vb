@@ -144,7 +144,6 @@ Partial Public Class Form_sabt_sanada
             End If
 
             Dim sharh_articl As String = "ثبت بودجه مصوب"
-            sharh_articl = "ثبت بودجه مصوب"
             ' This is the multiplier from stored budget amounts to posted amounts.
             ' TabileArgamBeMelion 0 gives 1000, 1 gives 1,000,000 and 2 gives 1. Any other value,
             ' or no fiscal-year row, keeps 1. With setting 0, a budget of 250 posts as 250,000.
