@@ -50,7 +50,6 @@ Partial Public Class Form_Tarife_Gharardad
         Dim dt_end As New DataTable
         dt_end = objDbfunctions.FunQry("select code from sal_mali where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         Dim dtpay As DataTable = New DataTable
-        Dim row_pay As Integer = 1
         Dim id_pay As String = set_data.code_dy
         ' Nothing is written unless the user answers Yes.
         If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
