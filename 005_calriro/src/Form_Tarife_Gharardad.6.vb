@@ -216,7 +216,6 @@ Partial Public Class Form_Tarife_Gharardad
             End If
             Dim dt2 As New DataTable
             Dim dt As New DataTable
-            Dim code_d As Integer = 1
             Dim shamaresanad As String
             shamaresanad = set_data.code_dy
 
