@@ -171,7 +171,6 @@ Partial Public Class Form_soratvazyat
         formatDarkhastKharid = 0
         ChekShomareChek()
         Dim tmpTable As New DataTable
-        Dim shomare As String
         Dim id_salmaliTmp = id_salmali
 
         ' Each setting is read from the samat row that matches the current company keys in
