@@ -143,7 +143,6 @@ Partial Public Class Form_sanad_ha1Del
         Dim TenPowNum(4) As Double     ' FIVE Position
         Dim FixString As String        ' make all element to 15 Length and fill empty from ZERO.
         Dim LenthAll As Byte           ' Data INput Len for Example 9999 have 4 lenth.
-        Dim Offsetter As Byte          ' My private variable
         Dim HasSonThousand As Boolean  ' Help for put VAV
         Dim TempString As String       ' Help for saving data
         Dim index As Byte              ' My private  for loop !
