@@ -257,8 +257,8 @@ Partial Public Class Form_Daftare_Kol11
         ' With no accounts listed this returns without any message.
         If Form_entakhab_hasab_kol.DataGridView1.RowCount < 1 Then Exit Sub
         If Pmsgbox.ShowMessage(1, "آیا می خواهید چاپ انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
-        Dim C1 As Boolean
-        C1 = False
+        Dim chap_shod As Boolean
+        chap_shod = False
         ' Only rows ticked in cell 6 are printed. g, k and TextBox5/TextBox6 are overwritten per
         ' row, so after the loop they hold the last account printed.
         For Ss As Integer = 0 To Form_entakhab_hasab_kol.DataGridView1.RowCount - 1
@@ -276,10 +276,10 @@ Partial Public Class Form_Daftare_Kol11
                 TextBox5.Text = Trim(Form_entakhab_hasab_kol.DataGridView1.GetRow(Ss).Cells(0).Value.ToString)
                 TextBox6.Text = Trim(Form_entakhab_hasab_kol.DataGridView1.GetRow(Ss).Cells(1).Value.ToString)
                 Form_Show_Dafater.print(True, False, "")
-                C1 = True
+                chap_shod = True
             End If
         Next
-        If C1 = False Then
+        If chap_shod = False Then
             Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         Else
             Pmsgbox.ShowMessage(1, "چاپ به اتمام رسید", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
