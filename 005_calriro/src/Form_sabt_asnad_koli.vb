@@ -265,7 +265,7 @@ Public Class Form_sabt_asnad_koli
             Case 1
                 Dim ii As Integer
                 Dim tab As New DataTable
-                Dim dtr As Integer
+                Dim kotrol_sh_fish As Integer
                 tab = CType(objDbfunctions.FunQry("select kotrol_sh_chek from samat where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable), DataTable)
                 ii = 0
                 If tab.Rows(0)(0) = True Then
@@ -282,8 +282,8 @@ Public Class Form_sabt_asnad_koli
                     Next
 
                 End If
-                dtr = Val(objDbfunctions.FunQry("select kotrol_sh_fish from samat where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.Int16).ToString)
-                If dtr = 3 Then
+                kotrol_sh_fish = Val(objDbfunctions.FunQry("select kotrol_sh_fish from samat where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.Int16).ToString)
+                If kotrol_sh_fish = 3 Then
                     For i = 0 To Me.DataGridView1.Rows.Count - 1
                         If Me.DataGridView1.Rows(i).Cells(2).Value = True Then
                             tab = CType(objDbfunctions.FunQry(" select code_s,r from sanad2 where salmali='" & id_salmali & "' and  code_s=" & Trim(Me.DataGridView1.Rows(i).Cells(0).Value.ToString) & " and code_g=1  " & shart_bank & "  and mab_bad>0 and  (sh_fish=0 or sh_fish='' or (sh_fish IS NULL ))  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and ( sh_atf = 0 or sh_atf is null) and code_s in (select code_s from sanad1 where salmali='" & id_salmali & "' and sabt_m<>1 and taraz=1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable), DataTable)
