@@ -84,11 +84,11 @@ Partial Public Class Form_moro_asnad1
     ''' end is left open, and a blank range gives no condition.
     ''' </summary>
     Private Function Range(ByVal cmd As SqlCommand, ByVal col As String, ByVal az As String, ByVal ta As String, ByVal tag As String) As String
-        Dim s As String = ""
+        Dim shart As String = ""
         az = Replace(Trim(az & ""), ",", "") : ta = Replace(Trim(ta & ""), ",", "")
-        If az <> "" AndAlso IsNumeric(az) Then s &= " and " & col & ">=@" & tag & "1" : cmd.Parameters.AddWithValue("@" & tag & "1", CDec(az))
-        If ta <> "" AndAlso IsNumeric(ta) Then s &= " and " & col & "<=@" & tag & "2" : cmd.Parameters.AddWithValue("@" & tag & "2", CDec(ta))
-        Return s
+        If az <> "" AndAlso IsNumeric(az) Then shart &= " and " & col & ">=@" & tag & "1" : cmd.Parameters.AddWithValue("@" & tag & "1", CDec(az))
+        If ta <> "" AndAlso IsNumeric(ta) Then shart &= " and " & col & "<=@" & tag & "2" : cmd.Parameters.AddWithValue("@" & tag & "2", CDec(ta))
+        Return shart
     End Function
 
 End Class
