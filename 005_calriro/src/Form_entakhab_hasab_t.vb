@@ -40,13 +40,13 @@ Public Class Form_entakhab_hasab_t
         If e.KeyCode = Keys.Space Then db_goroh_show()
     End Sub
     Private Sub db_goroh_show()
-        Dim s As String = ""
+        Dim shart_sanad As String = ""
         If Form_Daftare_Tafsili.Visible Then
             If ch1.Checked = False Then
                 ' Used only for the detail-ledger form with ch1 unchecked. Keeps only accounts
                 ' that have at least one sanad2 row in the current fiscal year and the same
                 ' code_da and code_dy, so accounts never used in a voucher drop out.
-                s = " and a.code_g in(select top(1) code_g from sanad2  where salmali=" & Trim(set_data.id_salmali) & " and a.code_dy=code_dy  and a.salmali=salmali and a.code_g=code_g and a.code_k=code_k and a.code_m=code_m and a.code_t=code_t  and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "' ) "
+                shart_sanad = " and a.code_g in(select top(1) code_g from sanad2  where salmali=" & Trim(set_data.id_salmali) & " and a.code_dy=code_dy  and a.salmali=salmali and a.code_g=code_g and a.code_k=code_k and a.code_m=code_m and a.code_t=code_t  and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "' ) "
             End If
         End If
         ' The old filter is cleared before the grid is rebound, so a filter typed against the
@@ -76,7 +76,7 @@ Public Class Form_entakhab_hasab_t
 
         ' Each detail account is joined to its parent accounts on every shared key column. code_t
         ' > '0' is a string comparison, and En starts as an unchecked bit for every row.
-        dtab = objDbfunctions.FunQry("select  DISTINCT  a.code_h as  code_ht,a.name_t,b.code_h as code_hm,b.name_m,c.code_h as code_hk,c.name_k,a.code_g,a.code_k,a.code_m,a.code_t,cast('0'  as bit) as En" & " FROM            kol_hasab  as c INNER JOIN  moein_hasab as b ON c.salmali = b.salmali AND c.code_g = b.code_g AND c.code_k = b.code_k AND     c.code_a = b.code_a AND c.code_sh = b.code_sh AND c.code_b = b.code_b AND     c.code_da = b.code_da AND c.code_dy = b.code_dy INNER JOIN  tafsili_hasab AS a ON b.salmali = a.salmali AND b.code_g = a.code_g AND b.code_k = a.code_k AND b.code_m = a.code_m AND     b.code_a = a.code_a AND b.code_sh = a.code_sh AND b.code_b = a.code_b AND b.code_da = a.code_da AND b.code_dy = a.code_dy    where a.salmali=" & Trim(set_data.id_salmali) & "  " + s + "  and a.code_da='" + set_data.code_da + "' and a.code_dy='" + set_data.code_dy + "' and a.code_t > '0' order by a.code_g,a.code_k,a.code_m,a.code_t", ClsFunction.DataType.DataTable)
+        dtab = objDbfunctions.FunQry("select  DISTINCT  a.code_h as  code_ht,a.name_t,b.code_h as code_hm,b.name_m,c.code_h as code_hk,c.name_k,a.code_g,a.code_k,a.code_m,a.code_t,cast('0'  as bit) as En" & " FROM            kol_hasab  as c INNER JOIN  moein_hasab as b ON c.salmali = b.salmali AND c.code_g = b.code_g AND c.code_k = b.code_k AND     c.code_a = b.code_a AND c.code_sh = b.code_sh AND c.code_b = b.code_b AND     c.code_da = b.code_da AND c.code_dy = b.code_dy INNER JOIN  tafsili_hasab AS a ON b.salmali = a.salmali AND b.code_g = a.code_g AND b.code_k = a.code_k AND b.code_m = a.code_m AND     b.code_a = a.code_a AND b.code_sh = a.code_sh AND b.code_b = a.code_b AND b.code_da = a.code_da AND b.code_dy = a.code_dy    where a.salmali=" & Trim(set_data.id_salmali) & "  " + shart_sanad + "  and a.code_da='" + set_data.code_da + "' and a.code_dy='" + set_data.code_dy + "' and a.code_t > '0' order by a.code_g,a.code_k,a.code_m,a.code_t", ClsFunction.DataType.DataTable)
 
         Me.DataGridView1.DataSource = Me.dtab
         ' entakab reads cells 0, 1 and 6 to 9 and writes cell 10 by position. Any change to this
