@@ -32,13 +32,13 @@ Public Class Form_entakhab_hasab_kol
         Me.Close()
     End Sub
     Private Sub db_goroh_show()
-        Dim sf As String = ""
+        Dim shart_sanad As String = ""
 
         If Form_Daftare_Kol11.Visible Then
             ' The subquery is tied to the outer alias "a" on code_g and code_k. It keeps only
             ' accounts that have sanad2 rows in the same fiscal year and organisation codes.
             If ch1.Checked = False Then
-                sf = "and code_g in(select code_g from sanad2 where salmali=" & Trim(set_data.id_salmali) & " and a.code_g=code_g and a.code_k=code_k   and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "' ) "
+                shart_sanad = "and code_g in(select code_g from sanad2 where salmali=" & Trim(set_data.id_salmali) & " and a.code_g=code_g and a.code_k=code_k   and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "' ) "
             End If
 
         End If
@@ -69,7 +69,7 @@ Public Class Form_entakhab_hasab_kol
         ' s1, s2, sf, Form_sanad_ha1a.s3 and shart are pasted straight into the WHERE clause, so
         ' each must be empty or begin with " and". The En bit column starts at 0, giving every row
         ' an unticked box.
-        dtab = objDbfunctions.FunQry("select  DISTINCT  code_hk,name_k,code_g,code_k,name_g,cast('0'  as bit) as En from hasab_kol as a where salmali=" & Trim(set_data.id_salmali) & "  " & s1 & s2 & sf & Form_sanad_ha1a.s3 & shart & "  and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "' and code_k >'0' order by code_g,code_k", ClsFunction.DataType.DataTable)
+        dtab = objDbfunctions.FunQry("select  DISTINCT  code_hk,name_k,code_g,code_k,name_g,cast('0'  as bit) as En from hasab_kol as a where salmali=" & Trim(set_data.id_salmali) & "  " & s1 & s2 & shart_sanad & Form_sanad_ha1a.s3 & shart & "  and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "' and code_k >'0' order by code_g,code_k", ClsFunction.DataType.DataTable)
         DataGridView1.DataSource = dtab
         ' entakab reads cells 0, 1, 4 and 5 by position, so this column order must stay in step
         ' with it. Columns 2 and 4 are both bound to code_g.
