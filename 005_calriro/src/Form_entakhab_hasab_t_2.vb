@@ -28,10 +28,10 @@ Public Class Form_entakhab_hasab_t_2
         Me.Close()
     End Sub
     Private Sub db_goroh_show()
-        Dim sha As String = ""
+        Dim shart_sanad As String = ""
         If Form_Daftare_Tafsili.Visible = True Then
             If ch1.Checked = False Then
-                sha = " and EXISTS (select top(1) code_g from sanad2  where salmali=" & Trim(id_salmali) & " and d.code_dy=code_dy  and d.salmali=salmali  and d.code_g=code_g and d.code_k=code_k and d.code_m=code_m and d.code_t=code_t and d.code_t2=code_t2  and code_da='" & code_da & "' and code_dy='" & code_dy & "' ) "
+                shart_sanad = " and EXISTS (select top(1) code_g from sanad2  where salmali=" & Trim(id_salmali) & " and d.code_dy=code_dy  and d.salmali=salmali  and d.code_g=code_g and d.code_k=code_k and d.code_m=code_m and d.code_t=code_t and d.code_t2=code_t2  and code_da='" & code_da & "' and code_dy='" & code_dy & "' ) "
             End If
         End If
         DataGridView1.RootTable.FilterCondition = Nothing
@@ -54,7 +54,7 @@ Public Class Form_entakhab_hasab_t_2
         Catch ex As Exception
             Exit Sub
         End Try
-        dtab = objDbfunctions.FunQry("select     d.code_h,d.name_t2 as name_h,a.code_h as code_ht,a.name_t,b.code_h as code_hm,b.name_m,c.code_h as code_hk,c.name_k,d.code_g,d.code_k,d.code_m,d.code_t,d.code_t2,cast('0'  as bit) as En  FROM            kol_hasab AS c INNER JOIN       moein_hasab AS b ON c.salmali = b.salmali AND c.code_g = b.code_g AND c.code_k = b.code_k AND c.code_a = b.code_a AND c.code_sh = b.code_sh AND c.code_b = b.code_b AND c.code_da = b.code_da AND          c.code_dy = b.code_dy INNER JOIN         tafsili_hasab AS a ON b.salmali = a.salmali AND b.code_g = a.code_g AND b.code_k = a.code_k AND b.code_m = a.code_m AND b.code_a = a.code_a AND b.code_sh = a.code_sh AND b.code_b = a.code_b AND          b.code_da = a.code_da AND b.code_dy = a.code_dy INNER JOIN      tafsili_hasab2 as d ON a.salmali = d.salmali AND a.code_g = d.code_g AND a.code_k = d.code_k AND a.code_m = d.code_m AND          a.code_t = d.code_t AND a.code_a = d.code_a AND a.code_sh = d.code_sh AND a.code_b = d.code_b AND a.code_da = d.code_da AND       a.code_dy = d.code_dy  and d.code_da='" & code_da & "' and d.code_dy='" & code_dy & "' and   d.salmali=" & Trim(id_salmali) & "     where   d.salmali=" & Trim(id_salmali) & "  " & sha & Form_sanad_ha1a.s3 & shart & "  and d.code_da='" & code_da & "' and d.code_dy='" & code_dy & "' and d.code_t2>'0' order by d.code_g,d.code_k,d.code_m,d.code_t,d.code_t2", ClsFunction.DataType.DataTable)
+        dtab = objDbfunctions.FunQry("select     d.code_h,d.name_t2 as name_h,a.code_h as code_ht,a.name_t,b.code_h as code_hm,b.name_m,c.code_h as code_hk,c.name_k,d.code_g,d.code_k,d.code_m,d.code_t,d.code_t2,cast('0'  as bit) as En  FROM            kol_hasab AS c INNER JOIN       moein_hasab AS b ON c.salmali = b.salmali AND c.code_g = b.code_g AND c.code_k = b.code_k AND c.code_a = b.code_a AND c.code_sh = b.code_sh AND c.code_b = b.code_b AND c.code_da = b.code_da AND          c.code_dy = b.code_dy INNER JOIN         tafsili_hasab AS a ON b.salmali = a.salmali AND b.code_g = a.code_g AND b.code_k = a.code_k AND b.code_m = a.code_m AND b.code_a = a.code_a AND b.code_sh = a.code_sh AND b.code_b = a.code_b AND          b.code_da = a.code_da AND b.code_dy = a.code_dy INNER JOIN      tafsili_hasab2 as d ON a.salmali = d.salmali AND a.code_g = d.code_g AND a.code_k = d.code_k AND a.code_m = d.code_m AND          a.code_t = d.code_t AND a.code_a = d.code_a AND a.code_sh = d.code_sh AND a.code_b = d.code_b AND a.code_da = d.code_da AND       a.code_dy = d.code_dy  and d.code_da='" & code_da & "' and d.code_dy='" & code_dy & "' and   d.salmali=" & Trim(id_salmali) & "     where   d.salmali=" & Trim(id_salmali) & "  " & shart_sanad & Form_sanad_ha1a.s3 & shart & "  and d.code_da='" & code_da & "' and d.code_dy='" & code_dy & "' and d.code_t2>'0' order by d.code_g,d.code_k,d.code_m,d.code_t,d.code_t2", ClsFunction.DataType.DataTable)
         DataGridView1.DataSource = dtab
 
         DataGridView1.RootTable.Columns(0).DataMember = "code_h"
