@@ -423,11 +423,11 @@ Public Class Form_PrintFactorDeh
                 If Me.DataGridView2.CurrentColumn.Index > 6 Then
                     e.Handled = True
 
-                    rr = Me.DataGridView2.Row
-                    jj = Me.DataGridView2.CurrentColumn.Index
+                    radif_enter = Me.DataGridView2.Row
+                    sotoon_enter = Me.DataGridView2.CurrentColumn.Index
                 End If
                 ' These If blocks are not exclusive, so after one move the next test can also
-                ' match. KeyUp then sets the cell from rr and jj.
+                ' match. KeyUp then sets the cell from radif_enter and sotoon_enter.
                 If Me.DataGridView2.CurrentColumn.Index = 7 Then
                     e.Handled = True
 
@@ -462,39 +462,39 @@ Public Class Form_PrintFactorDeh
 
 
     ''' <summary>
-    ''' -1 in rr and jj means no Enter move is pending from KeyDown.
+    ''' -1 in radif_enter and sotoon_enter means no Enter move is pending from KeyDown.
     ''' </summary>
-    Dim rr As Integer = -1, jj As Integer = -1
+    Dim radif_enter As Integer = -1, sotoon_enter As Integer = -1
     Private Sub DataGridView2_KeyUp(sender As Object, e As KeyEventArgs) Handles DataGridView2.KeyUp
         Try
             If e.KeyCode = Keys.Return Then
                 ' Repositions relative to where Enter was pressed, not to where KeyDown left the
                 ' current cell.
-                If rr > -1 Then
+                If radif_enter > -1 Then
 
 
-                    If jj = 7 Then
+                    If sotoon_enter = 7 Then
 
-                        Me.DataGridView2.Row = rr
+                        Me.DataGridView2.Row = radif_enter
 
                         Me.DataGridView2.CurrentColumn = Me.DataGridView2.RootTable.Columns(8)
                     End If
-                    If jj = 8 Then
+                    If sotoon_enter = 8 Then
 
-                        Me.DataGridView2.Row = rr
+                        Me.DataGridView2.Row = radif_enter
 
                         Me.DataGridView2.CurrentColumn = Me.DataGridView2.RootTable.Columns(9)
                     End If
-                    If jj = 9 Then
+                    If sotoon_enter = 9 Then
 
-                        Me.DataGridView2.Row = rr + 1
+                        Me.DataGridView2.Row = radif_enter + 1
 
                         Me.DataGridView2.CurrentColumn = Me.DataGridView2.RootTable.Columns(7)
                     End If
                 End If
                 ' Reset after every Enter so a later KeyUp does not reuse a stale position.
-                rr = -1
-                jj = -1
+                radif_enter = -1
+                sotoon_enter = -1
 
             End If
         Catch ex As Exception
