@@ -107,23 +107,23 @@ Partial Public Class Form_sanad_ha1a
         Dim maxr As Integer = If(top.Rows.Count > 0, CInt(Val(top.Rows(0)(0).ToString)), 0)
         If dt.Rows.Count < 1 Or maxr < 1 Then Exit Sub
         For i As Integer = 0 To dt.Rows.Count - 1
-            Dim s As DataRow = dt.Rows(i)
+            Dim satr_kopi As DataRow = dt.Rows(i)
             ' An account missing from this year's chart is pasted without its codes, as the sibling does.
             Dim known As Boolean = SanadTable("select code_h from code_hasab where code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2 and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
-                                              "@g", Val(s("code_g").ToString), "@k", Val(s("code_k").ToString), "@m", Val(s("code_m").ToString), "@t", Val(s("code_t").ToString), "@t2", Val(s("code_t2").ToString)).Rows.Count > 0
+                                              "@g", Val(satr_kopi("code_g").ToString), "@k", Val(satr_kopi("code_k").ToString), "@m", Val(satr_kopi("code_m").ToString), "@t", Val(satr_kopi("code_t").ToString), "@t2", Val(satr_kopi("code_t2").ToString)).Rows.Count > 0
             Dim cm1 As New SqlCommand("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,code_t2,code_goroh,code_zirgoroh,code_m1,code_m2,code_m3,Ersal)" &
                                       " values (@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,0,@code_a,@code_sh,@code_b,@code_da,@code_dy,0,@code_t2,@code_goroh,@code_zirgoroh,@code_m1,@code_m2,@code_m3,0)", ClsFunction.setcon())
             AddSanadFilter(cm1)
             cm1.Parameters.AddWithValue("@code_s", Val(TextBox1.Text))
             cm1.Parameters.AddWithValue("@r", maxr + i + 1)
-            cm1.Parameters.AddWithValue("@code_h", If(known, Trim(s("code_h").ToString), ""))
+            cm1.Parameters.AddWithValue("@code_h", If(known, Trim(satr_kopi("code_h").ToString), ""))
             For Each c As String In New String() {"code_g", "code_k", "code_m", "code_t", "code_mh", "code_t2", "code_goroh", "code_zirgoroh", "code_m1", "code_m2", "code_m3"}
-                cm1.Parameters.AddWithValue("@" & c, If(known, Val(s(c).ToString), 0))
+                cm1.Parameters.AddWithValue("@" & c, If(known, Val(satr_kopi(c).ToString), 0))
             Next
-            cm1.Parameters.AddWithValue("@code_h_m", If(known, Trim(s("code_h_m").ToString), ""))
-            cm1.Parameters.AddWithValue("@sharh_articl", Trim(s("sharh_articl").ToString))
-            cm1.Parameters.AddWithValue("@mab_bad", CDec(Val(s("mab_bad").ToString)))
-            cm1.Parameters.AddWithValue("@mab_bas", CDec(Val(s("mab_bas").ToString)))
+            cm1.Parameters.AddWithValue("@code_h_m", If(known, Trim(satr_kopi("code_h_m").ToString), ""))
+            cm1.Parameters.AddWithValue("@sharh_articl", Trim(satr_kopi("sharh_articl").ToString))
+            cm1.Parameters.AddWithValue("@mab_bad", CDec(Val(satr_kopi("mab_bad").ToString)))
+            cm1.Parameters.AddWithValue("@mab_bas", CDec(Val(satr_kopi("mab_bas").ToString)))
             Try
                 cm1.ExecuteNonQuery()
             Catch ex As Exception
@@ -140,7 +140,7 @@ Partial Public Class Form_sanad_ha1a
             mh.Parameters.AddWithValue("@src_salmali", copy_salmali)
             mh.Parameters.AddWithValue("@src_da", copy_codeda)
             mh.Parameters.AddWithValue("@src_dy", copy_codedy)
-            mh.Parameters.AddWithValue("@src_r", Val(s("r").ToString))
+            mh.Parameters.AddWithValue("@src_r", Val(satr_kopi("r").ToString))
             Try
                 mh.ExecuteNonQuery()
             Catch ex As Exception
