@@ -54,9 +54,9 @@ Partial Public Class Form_sanad_ha1a
         TextBox5.Text = d1
         TextBox4.Text = w1
         TextBox11.Text = d1 - w1
-        Dim s As New DataGridViewCellStyle
-        s.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = s
+        Dim styleAlt As New DataGridViewCellStyle
+        styleAlt.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = styleAlt
     End Sub
 
     ''' <summary>
