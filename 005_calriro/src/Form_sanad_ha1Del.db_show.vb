@@ -47,14 +47,14 @@ Partial Public Class Form_sanad_ha1Del
             Catch ex As Exception
             End Try
         End If
-        Dim d1 As Decimal = 0, w1 As Decimal = 0
+        Dim jam_bad As Decimal = 0, jam_bas As Decimal = 0
         For Each r As DataRow In dtab_d.Rows
-            d1 += Val(r("mab_bad").ToString)
-            w1 += Val(r("mab_bas").ToString)
+            jam_bad += Val(r("mab_bad").ToString)
+            jam_bas += Val(r("mab_bas").ToString)
         Next
-        TextBox5.Text = d1
-        TextBox4.Text = w1
-        TextBox11.Text = d1 - w1
+        TextBox5.Text = jam_bad
+        TextBox4.Text = jam_bas
+        TextBox11.Text = jam_bad - jam_bas
         Dim st As New DataGridViewCellStyle
         st.BackColor = Color.WhiteSmoke
         DataGridView1.AlternatingRowsDefaultCellStyle = st
