@@ -55,9 +55,9 @@ Partial Public Class Form_sanad_ha1Del
         TextBox5.Text = jam_bad
         TextBox4.Text = jam_bas
         TextBox11.Text = jam_bad - jam_bas
-        Dim st As New DataGridViewCellStyle
-        st.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = st
+        Dim styleAlt As New DataGridViewCellStyle
+        styleAlt.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = styleAlt
     End Sub
 
     ''' <summary>
