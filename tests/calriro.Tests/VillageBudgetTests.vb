@@ -17,6 +17,11 @@ Public Class VillageBudgetTests
         Exec("delete from Vorod_dehyari where code=1", sys:=True)
         Dim cols = Query("select * from Vorod_dehyari where 1=0", sys:=True).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).Where(Function(c) Not {"code", "name", "ramze"}.Contains(c)).ToList()
         Exec("insert into Vorod_dehyari (code,name,ramze," & String.Join(",", cols) & ") values (1,N'test',@r," & String.Join(",", cols.Select(Function(c) "1")) & ")", sys:=True, args:={"@r", set_data.ramz})
+        ' With exactly one registered village the village entry takes that village's codes
+        ' (set_data.LodesetDeh); these tests' rows are the company's own (unit 0), so the villages
+        ' other tests registered are set aside until LeaveVillage.
+        Registered = Query("select code_a,code_sh,code_b,code_da,code_dy from dehyari where sabt='1'")
+        Exec("update dehyari set sabt='0' where sabt='1'")
         set_narmafzar.NoeMali = 3
         ' The village entry (Fensaro's VorodMali) chooses the year of this Shamsi year itself.
         set_data.id_salmali = AccountingWindow.ThisYear
@@ -25,12 +30,18 @@ Public Class VillageBudgetTests
         Return AccountingWindow.Open()
     End Function
 
-    ' The sign-in's rights row and kind, which the village window's start replaces, back for the next tests.
+    ' The sign-in's rights row and kind, which the village window's start replaces, and the villages set
+    ' aside, back for the next tests.
     Private Shared Rights As DataTable
+    Private Shared Registered As New DataTable
     Private Shared Sub LeaveVillage(kind As Integer)
         set_narmafzar.NoeMali = kind
         set_data.dtab = Rights
         set_data.NameSalmali = ""
+        For Each r As DataRow In Registered.Rows
+            Exec("update dehyari set sabt='1' where code_a=@a and code_sh=@sh and code_b=@b and code_da=@da and code_dy=@dy", args:={"@a", r(0), "@sh", r(1), "@b", r(2), "@da", r(3), "@dy", r(4)})
+        Next
+        Registered = New DataTable
     End Sub
 
     Private Shared Sub Clear(y As Integer)
