@@ -167,6 +167,7 @@ Partial Public Class Frm_GozareshTajmi
 
         chap_samat = False
 
+        dt1 = objDbfunctions.FunQry("select max(date_mosavab) as date_mosavab from budje_date where salmali=" & Val(set_data.id_salmali) & " and code_dy in (select code_dy from dehyariShow where budje_date.code_dy=code_dy " & ClsFunction.SetSelectDeh("dehyariShow") & ") group by salmali", ClsFunction.DataType.DataTable)
         If (dt1.Rows.Count > 0) Then
             ob_8.SetParameterValue("tatarikh", "بودجه مصوب مورخه : " & Trim(dt1.Rows(0)("date_mosavab").ToString))
         Else

@@ -165,6 +165,7 @@ Partial Public Class Frm_GozareshTajmi
         rep_fish_gozaresh_my.SetDataSource(dss)
         rep_set.seting(rep_fish_gozaresh_my)
         chap_samat = False
+        dt = objDbfunctions.FunQry("select max(date_motamem_p) as date_motamem_p from budje_date where salmali=" & Val(set_data.id_salmali) & " and code_dy in (select code_dy from dehyariShow where budje_date.code_dy=code_dy " & ClsFunction.SetSelectDeh("dehyariShow") & ") group by salmali", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             rep_fish_gozaresh_my.SetParameterValue("tatarikh", "اصلاح و متمم پيشنهادي بودجه مورخه : " & Trim(dt.Rows(0).Item("date_motamem_p").ToString))
         Else

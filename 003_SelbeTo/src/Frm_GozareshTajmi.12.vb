@@ -530,6 +530,7 @@ Partial Public Class Frm_GozareshTajmi
                 chap_samat = False
                 ' The heading date comes from dt: the approval date for index 0 and the amendment
                 ' date otherwise. It is empty when dt has no rows.
+                dt = objDbfunctions.FunQry("select max(date_mosavab) as date_mosavab, max(date_motamem) as date_motamem from budje_date where salmali=" & Val(id_salmali) & " and code_dy in (select code_dy from dehyariShow where budje_date.code_dy=code_dy " & SetSelectDeh("dehyariShow") & ") group by salmali", DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     If c11.SelectedIndex = 0 Then
                         report.SetParameterValue("tatarikh", "بودجه مصوب مورخه : " & Trim(dt.Rows(0)("date_mosavab").ToString))

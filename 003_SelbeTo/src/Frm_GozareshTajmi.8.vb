@@ -46,6 +46,8 @@ Partial Public Class Frm_GozareshTajmi
             ' not numeric, Val returns 0 and the years print as -2 and -1.
             sal = Val(Mid(dt_sal.Rows(0).Item(0).ToString, 1, 4))
         End If
+        ' The date of each stage in the councils of the scope; with several councils, the latest.
+        dt_pishnahadi = objDbfunctions.FunQry("select max(date_pishnahadi) as date_pishnahadi, max(date_mosavab) as date_mosavab, max(date_motamem_p) as date_motamem_p, max(date_motamem) as date_motamem from budje_date where salmali=" & Val(set_data.id_salmali) & " and code_dy in (select code_dy from dehyariShow where budje_date.code_dy=code_dy " & ClsFunction.SetSelectDeh("dehyariShow") & ") group by salmali", ClsFunction.DataType.DataTable)
 
         If (c1.SelectedIndex = 0 Or c1.SelectedIndex = 4) And c2.SelectedIndex = 0 Then
 

@@ -171,6 +171,7 @@ Partial Public Class Frm_GozareshTajmi
 
         rep_set.seting(rptDocument_8)
         chap_samat = False
+        dtCo = objDbfunctions.FunQry("select max(date_pishnahadi) as date_pishnahadi from budje_date where salmali=" & Val(set_data.id_salmali) & " and code_dy in (select code_dy from dehyariShow where budje_date.code_dy=code_dy " & ClsFunction.SetSelectDeh("dehyariShow") & ") group by salmali", ClsFunction.DataType.DataTable)
         If dtCo.Rows.Count > 0 Then
             rptDocument_8.SetParameterValue("tatarikh", "بودجه پيشنهادي مورخه : " & Trim(dtCo.Rows(0).Item("date_pishnahadi").ToString))
         Else

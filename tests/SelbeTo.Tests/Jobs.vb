@@ -117,7 +117,7 @@ Friend Module Jobs
     ''' its councils and fiscal year there, and the main window takes the latest year it holds.
     ''' </summary>
     Friend Sub Clean()
-        For Each t In {"sanad1", "sanad2", "Coding", "dehyari", "budje_pishnahadi_daramad", "budje_pishnahadi_hazinejari", "zamayem", "Ersal", "sal_mali"}
+        For Each t In {"sanad1", "sanad2", "Coding", "dehyari", "budje_pishnahadi_daramad", "budje_pishnahadi_hazinejari", "zamayem", "Ersal", "sal_mali", "budje_date"}
             Exec(Db("CalriRoRAD"), "delete from " & t)
         Next
         For Each t In {"dehyarientekab", "Ostan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
