@@ -102,7 +102,7 @@ CREATE TABLE [dbo].[shercat] (
     [NameFont] nvarchar(100) NULL,
     [SizeFont] int NULL,
     -- The tax-system identity the company form saves. SetDatabase adds these only to a company
-    -- database below version 1403008; a new install (Soft_Version empty) never runs that step.
+    -- database below version 1403008 or with an empty Soft_Version.
     [NameLatin] nvarchar(max) NOT NULL DEFAULT(''),
     [ShenaseMaliyati] nvarchar(max) NOT NULL DEFAULT(''),
     [KilidKhososi] nvarchar(max) NOT NULL DEFAULT(''),

@@ -86,7 +86,7 @@ Partial Public Class Frm_vorod
 
 
         ' This resets ErsalFensaro and EditeSanad on every sanad1 row for databases below 139939.
-        If Val(tb_version.Rows(0).Item(0).ToString) < 139939 Then
+        If tb_version.Rows.Count > 0 AndAlso Val(tb_version.Rows(0).Item(0).ToString) < 139939 Then
             objDbfunctions.FunQry(" update sanad1 set ErsalFensaro='0',EditeSanad='0'  ", ClsFunction.DataType.DataTable)
         End If
 

@@ -50,6 +50,21 @@ Public Class JobsTests
         End Try
     End Sub
 
+    ' A company whose version table is empty gets the program's version at its choice, and the
+    ' upgrade goes on past it: the wait window shows no error.
+    <Fact>
+    Public Sub CompanyWithAnEmptyVersionTableIsChosenWithoutAnError()
+        Connect()
+        Sql(set_data.con, "delete from Soft_Version")
+        Try
+            Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
+            Assert.True(shown.Count = 0, String.Join(" / ", shown))
+            Assert.Equal("1403008", CStr(Sql(set_data.con, "select version from Soft_Version").Rows(0)(0)))
+        Finally
+            If Sql(set_data.con, "select version from Soft_Version").Rows.Count = 0 Then Sql(set_data.con, "insert into Soft_Version (version) values ('1403008')")
+        End Try
+    End Sub
+
     ' A user saved from the users item gets the sign-in row and the accounting rights row; deleting
     ' the user removes both.
     <Fact>
