@@ -44,7 +44,7 @@ Partial Public Class Frm_EP_Company1
 
                 End Try
             End If
-            ' This id is computed before the existence check, but only the insert branch uses it.
+            ' This id is computed before the existence check, but only a new company's rows use it.
             Dim max_id As Integer = max_code()
             Dim dt_mojod As New DataTable
             ' The insert or update choice depends on whether a row with the id in t0 exists.
@@ -193,17 +193,19 @@ Partial Public Class Frm_EP_Company1
             sabt_listbox.Parameters.AddWithValue("@KilidOmomi", KilidOmomi.Text)
 
             sabt_listbox.ExecuteNonQuery()
+            ' A new company's row was written under max_id; its address row takes the same id.
+            Dim id_sherkat As Integer = If(dt_mojod.Rows.Count < 1, max_id, CInt(Val(t0.Text)))
 
             modPublic.id_shercat = 0
             Frm_main.ToolStripStatusLabel19.Text = ""
             'sabt jadval address
-            dt_mojod = objDbfunctions.FunQry_Sys("select ostan from Address_shercat  where id_shercat= '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt_mojod = objDbfunctions.FunQry_Sys("select ostan from Address_shercat  where id_shercat= '" & id_sherkat & "' ", ClsFunction.DataType.DataTable)
 
             ' sabt_listbox is reused for the address row. The parameters added earlier stay
             ' attached and the address ones are added on top.
             If dt_mojod.Rows.Count < 1 Then
                 sabt_listbox.CommandText = " insert into Address_shercat( id_shercat, ostan, shahr, code_posti, tel, email, fax, veb_site, address)values( @id_shercat, @ostan, @shahr, @code_posti, @tel, @email, @fax, @veb_site, @address)"
-                sabt_listbox.Parameters.AddWithValue("@id_shercat", Val(t0.Text))
+                sabt_listbox.Parameters.AddWithValue("@id_shercat", id_sherkat)
 
                 Try
 
@@ -216,7 +218,7 @@ Partial Public Class Frm_EP_Company1
 
             Else
 
-                sabt_listbox.CommandText = " update  Address_shercat set  ostan=@ostan, shahr=@shahr, code_posti=@code_posti, tel=@tel, email=@email, fax=@fax, veb_site=@veb_site, address=@address where id_shercat= '" & Val(t0.Text) & "' "
+                sabt_listbox.CommandText = " update  Address_shercat set  ostan=@ostan, shahr=@shahr, code_posti=@code_posti, tel=@tel, email=@email, fax=@fax, veb_site=@veb_site, address=@address where id_shercat= '" & id_sherkat & "' "
 
             End If
             sabt_listbox.Parameters.AddWithValue("@ostan", Trim(Frm_EP_Address.t1.Text))

@@ -298,6 +298,23 @@ Public Class JobsTests
         Assert.False(CBool(row.Rows(0)("flag")))
     End Sub
 
+    ' A new company's address, typed in its address window before the save, is kept under the
+    ' company's own id.
+    <Fact>
+    Public Sub NewCompanysAddressIsKeptUnderItsId()
+        SignedIn.Connect()
+        If IO.Directory.Exists(IO.Path.Combine(BinFolder, "Data", "AddressCo")) Then IO.Directory.Delete(IO.Path.Combine(BinFolder, "Data", "AddressCo"), True)
+        Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
+                                                                                                         SetText(f, "t1", "دهیاری نشانی")
+                                                                                                         SetText(f, "t2", "AddressCo")
+                                                                                                         Through(Of Frm_EP_Address)(Field(f, "Address"), Sub(a) SetText(a, "t1", "فارس"))
+                                                                                                         Press(Field(f, "SaveToolStripButton"))
+                                                                                                     End Sub)
+        Dim id As Object = SysValue("select id from shercat where database_name=@p0", "AddressCo")
+        Assert.True(id IsNot Nothing, String.Join(" / ", shown))
+        Assert.Equal("فارس", CStr(SysValue("select ostan from Address_shercat where id_shercat=@p0", id)).Trim)
+    End Sub
+
     <Fact>
     Public Sub SecretariatKeepsAPersonOutsideTheOrganisation()
         SignedIn.Connect()
