@@ -230,7 +230,7 @@ Partial Public Class Frm_EP_Company1
             sabt_listbox.Parameters.AddWithValue("@veb_site", Trim(Frm_EP_Address.t7.Text))
             sabt_listbox.Parameters.AddWithValue("@address", Trim(Frm_EP_Address.t8.Text))
             If CheckBox1.Checked Then
-                objDbfunctions.FunQry_Sys(" update pishfarz='0' where id_shercat<> '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry_Sys(" update shercat set pishfarz='0' where id<> '" & id_sherkat & "' ", ClsFunction.DataType.DataTable)
 
             End If
             Try

@@ -315,6 +315,28 @@ Public Class JobsTests
         Assert.Equal("فارس", CStr(SysValue("select ostan from Address_shercat where id_shercat=@p0", id)).Trim)
     End Sub
 
+    ' Marking a company the default one in the companies window leaves the one marked before it
+    ' no longer the default, so the start opens the last one marked.
+    <Fact>
+    Public Sub OnlyTheCompanyMarkedLastIsTheDefault()
+        SignedIn.Connect()
+        Try
+            For Each db As String In {"DefaultOne", "DefaultTwo"}
+                If IO.Directory.Exists(IO.Path.Combine(BinFolder, "Data", db)) Then IO.Directory.Delete(IO.Path.Combine(BinFolder, "Data", db), True)
+                Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
+                                                                                  SetText(f, "t1", "دهیاری " & db)
+                                                                                  SetText(f, "t2", db)
+                                                                                  Tick(Field(f, "CheckBox1"))
+                                                                                  Press(Field(f, "SaveToolStripButton"))
+                                                                              End Sub)
+            Next
+            Assert.True(CBool(SysValue("select pishfarz from shercat where database_name=@p0", "DefaultTwo")))
+            Assert.False(CBool(SysValue("select pishfarz from shercat where database_name=@p0", "DefaultOne")))
+        Finally
+            Sql(set_data.con_Sys, "update shercat set pishfarz=0")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SecretariatKeepsAPersonOutsideTheOrganisation()
         SignedIn.Connect()
