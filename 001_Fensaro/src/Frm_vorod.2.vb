@@ -278,9 +278,11 @@ Partial Public Class Frm_vorod
                             cmd3.ExecuteNonQuery()
 
                             ' Marks the local header once per inserted article, so a voucher with
-                            ' several articles is updated several times. A header with no articles
-                            ' never appears in the join above and stays at 0.
-                            objDbfunctions.FunQryErsal("update  sanad1   set ErsalFensaro=1   where salmali='" & dt_Ersal.Rows(th_sanad)("salmali").ToString.Trim & "' and  code_s='" & dt_Ersal.Rows(th_sanad)("code_s").ToString.Trim & "'  and  code_a='" & dt_Ersal.Rows(th_sanad)("code_a").ToString & "' and  code_sh='" & dt_Ersal.Rows(th_sanad)("code_sh").ToString & "' and  code_b='" & dt_Ersal.Rows(th_sanad)("code_b").ToString & "' and  code_da='" & dt_Ersal.Rows(th_sanad)("code_da").ToString & "' and  code_dy='" & dt_Ersal.Rows(th_sanad)("code_dy").ToString & "' " & order_id & whereErsal, DataType.DataTable)
+                            ' several articles is updated several times. The header is found by its
+                            ' own codes and the year whose payan prefix was sent, as the read above
+                            ' took it. A header with no articles never appears in the join above and
+                            ' stays at 0.
+                            objDbfunctions.FunQryErsal("update  sanad1   set ErsalFensaro=1   where salmali in(select code   from sal_mali  where substring(payan, 1, 4)='" & dt_Ersal.Rows(th_sanad)("salmali").ToString.Trim & "' and  code_a=sanad1.code_a and code_sh=sanad1.code_sh and code_b=sanad1.code_b and code_da=sanad1.code_da and  code_dy=sanad1.code_dy ) and  code_s='" & dt_Ersal.Rows(th_sanad)("code_s").ToString.Trim & "' " & order_id & whereErsal, DataType.DataTable)
                         Catch ex As Exception
                             Return
                         End Try

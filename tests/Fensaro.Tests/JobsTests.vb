@@ -436,4 +436,35 @@ Public Class JobsTests
             End Try
         End Using
     End Sub
+
+    ' Sent one voucher at a time (Frm_vorod.Ersal), a voucher is marked sent in the company
+    ' (ErsalFensaro), so the next send leaves it out.
+    <Fact>
+    Public Sub VoucherSentOneAtATimeIsMarkedSent()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0, code_sh=@p1, code_dy=@p2 where id=@p3", "91", "92", "93", modPublic.id_shercat)
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        Dim co As SqlConnection = set_data.con
+        SignedIn.Sql(co, "insert into sal_mali (code, name, payan, code_a, code_sh, code_b, code_da, code_dy) values (@p0, @p1, @p2, '0', '0', '0', '0', '0')", 9212, "1403", "1403/12/29")
+        SignedIn.Sql(co, "insert into sanad1 (noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,Creator,Ersal,ErsalFensaro) values (0, @p0, 1, 1, @p1, @p2, 0, 0, 0, '0', '0', '0', '0', '0', @p3, 0, 0)", 9212, "1403/01/05", "سند تکی", "کاربر : مدیر سیستم")
+        SignedIn.Sql(co, "insert into sanad2 (salmali,code_s,r,mab_bad,mab_bas,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,sharh_articl,Ersal) values (@p0, 1, 1, 0, 0, 0, '0', '0', '0', '0', '0', 0, @p1, 0)", 9212, "")
+        Using cen As New SqlConnection("server=" & SignedIn.Server & "; database=CalriRoRADSh; user id=fensaro; password=")
+            cen.Open()
+            vorod.Ersal = True
+            Try
+                Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() Invoke(Main, "ارسالشهرداریآذربایجانشرقیToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+                Assert.True(SignedIn.Sql(cen, "select sharh from sanad1 where code_a=@p0 and code_dy=@p1", "91", "93").Rows.Count = 1, String.Join(" / ", shown))
+                Assert.Equal(1, CInt(SignedIn.Sql(co, "select ErsalFensaro from sanad1 where salmali=@p0", 9212).Rows(0)(0)))
+            Finally
+                vorod.Ersal = False
+                For Each t As String In {"Coding", "sanad1", "sanad2"}
+                    SignedIn.Sql(cen, "delete from " & t & If(t = "Coding", " where CodeA=@p0", " where code_a=@p0"), "91")
+                Next
+                For Each t As String In {"sanad1", "sanad2", "sal_mali"}
+                    SignedIn.Sql(co, "delete from " & t & If(t = "sal_mali", " where code=@p0", " where salmali=@p0"), 9212)
+                Next
+                SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=NULL, code_sh=NULL, code_dy=NULL where id=@p0", modPublic.id_shercat)
+            End Try
+        End Using
+    End Sub
 End Class
