@@ -200,4 +200,37 @@ Public Class BudgetTests
             End Try
         End Using
     End Sub
+
+    ' A development line approved again in the new format ("مصوب هزینه های عمرانی") after its
+    ' proposed amendment was recorded has that amendment's details cleared, and the amendment is
+    ' no longer marked recorded.
+    <Fact>
+    Public Sub ReapprovedDevelopmentLineLeavesNoAmendmentRecorded()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            ClearBudget(y)
+            Exec("delete from budje_pishnahadi_hazineomrani where salmali=@y and code_dy='0'; delete from budje_pishnahadi_hazineomrani_manabetamin where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "احداث پارک", 8, 3, 1, 1, 1)
+            Exec("insert into budje_date (salmali,sabt_pishnahadi,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,'0','0','0','0','0')", args:={"@y", y})
+            Exec("insert into budje_pishnahadi_hazineomrani (salmali,code_g,code_k,code_m,code_t,code_t2,pi_sabt,ms_sabt,p_mt_sabt,p_mt_address,code_a,code_sh,code_b,code_da,code_dy) values (@y,8,3,1,1,1,1,1,1,N'پارک محله','0','0','0','0','0')", args:={"@y", y})
+            If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+            Exec("update samat set formatjadisabtbodjeOmrani=1 where code_dy='0'")
+            Try
+                Dim seen = ClickThrough(w.Item("OmraniMosavab"),
+                    Sub(f)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Bound(x, "code_g") = "8" AndAlso Bound(x, "code_t2") = "1").Cells(2)
+                        Typing(g, "700000")
+                    End Sub)
+                Dim line = Query("select p_mt_sabt, p_mt_address from budje_pishnahadi_hazineomrani where salmali=@y and code_g=8 and code_k=3 and code_t2=1 and code_dy='0'", args:={"@y", y})
+                Assert.True(line.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.True("False/" = line.Rows(0)(0).ToString() & "/" & line.Rows(0)(1).ToString().Trim(), line.Rows(0)(0).ToString() & "/" & line.Rows(0)(1).ToString() & " / " & String.Join(" / ", seen))
+            Finally
+                Exec("update samat set formatjadisabtbodjeOmrani=0 where code_dy='0'")
+                ClearBudget(y)
+                Exec("delete from budje_pishnahadi_hazineomrani where salmali=@y and code_dy='0'; delete from budje_pishnahadi_hazineomrani_manabetamin where salmali=@y and code_dy='0'", args:={"@y", y})
+                Exec("delete from tafsili_hasab2 where salmali=@y and code_g=8 and code_k=3 and code_m=1 and code_dy='0'; delete from tafsili_hasab where salmali=@y and code_g=8 and code_k=3 and code_m=1 and code_dy='0'", args:={"@y", y})
+            End Try
+        End Using
+    End Sub
 End Class
