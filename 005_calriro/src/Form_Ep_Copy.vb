@@ -90,7 +90,7 @@ Partial Public Class Form_Ep_Copy
                     If Not (dt.Rows.Count > 1 And r4.Checked = True) Then
                         insert_t2(0, Trim(dtab1.Rows(0)("name_t2").ToString))
                     Else
-                        code_insert_t1 = Val(dtab1.Rows(0)("code_t2").ToString)
+                        code_insert_t2 = Val(dtab1.Rows(0)("code_t2").ToString)
                         update_t2(0, Trim(dtab1.Rows(0)("name_t2").ToString))
                     End If
                 Case "E_13"

@@ -131,6 +131,31 @@ Public Class ChartTests
         End Try
     End Sub
 
+    ' Copying a second-level detail account (Form_Ep_Copy) with "account and its sub-accounts" and
+    ' "merge with existing accounts" onto a detail that already holds its code (twice) renames
+    ' those accounts after the copied one, under the detail typed as the target.
+    <Fact>
+    Public Sub CopiedDetailAccountRenamesTheOnesOfItsCodeUnderTheTarget()
+        Account(Year, "حساب مبدا", 5, 4, 1, 1, 5)
+        Account(Year, "حساب مقصد", 5, 4, 2, 1, 5)
+        Exec("insert into tafsili_hasab2 (salmali,code_g,code_k,code_m,code_t,code_t2,name_t2,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,4,2,1,5,N'حساب مقصد','504002001005','0','0','0','0','0')", args:={"@y", Year})
+        Exec("delete from sanad2 where salmali=@y and code_g=5 and code_k=4 and code_dy='0'", args:={"@y", Year})
+        Dim f As New Form_Ep_Copy
+        Try
+            For Each b In {"t1:5", "t2:4", "t3:1", "t4:1", "t5:5", "t8:5", "t9:4", "t10:2", "t11:1", "t12:5"}
+                TypeIn(f, b.Split(":"c)(0), b.Split(":"c)(1))
+            Next
+            Ctl(Of RadioButton)(f, "r4").Checked = True
+            Ctl(Of RadioButton)(f, "r5").Checked = True
+            Dim seen = AnsweringYes(Sub() Invoke(f, "shoro"))
+            Dim names = Query("select name_t2 from tafsili_hasab2 where salmali=@y and code_g=5 and code_k=4 and code_m=2 and code_t=1 and code_t2=5 and code_dy='0'", args:={"@y", Year})
+            Assert.True("حساب مبدا/حساب مبدا" = String.Join("/", names.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim())), String.Join("/", names.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString())) & " / " & String.Join(" / ", seen))
+        Finally
+            f.Dispose()
+            Exec("delete from tafsili_hasab2 where salmali=@y and code_g=5 and code_k=4 and code_dy='0'; delete from tafsili_hasab where salmali=@y and code_g=5 and code_k=4 and code_dy='0'", args:={"@y", Year})
+        End Try
+    End Sub
+
     ' The accounting window after cost centres (related accounts) are turned on in its settings.
     Private Function CostCentresOn() As Form_Main_mali_a1
         Dim main = MainWindow()
