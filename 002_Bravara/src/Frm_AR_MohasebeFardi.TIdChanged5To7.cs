@@ -184,7 +184,7 @@ namespace Bravara
                     MohatPay6.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
                     // Convert.ToInt16 throws on an empty or non-numeric Co1_2 value. This value is
                     // read from the first row, unlike the fields around it.
-                    Co1_7.SelectedIndex = Convert.ToInt16(dtr.Rows[0]["Co1_2"].ToString());
+                    Co1_6.SelectedIndex = Convert.ToInt16(dtr.Rows[0]["Co1_2"].ToString());
                     TArzG.Text = dtr.Rows[dtr.Rows.Count - 1]["TMasahatK"].ToString();
                     TTolG.Text = dtr.Rows[dtr.Rows.Count - 1]["TArzeMabar"].ToString();
                     TMsG.Text = dtr.Rows[dtr.Rows.Count - 1]["TMsahatHamkaf"].ToString();

@@ -1109,3 +1109,42 @@ public partial class JobTests
             Rows("select code, amzakonade, date_as, date_ta from amzakonadegan where code_dy='01' and code_a='01' order by code"));
     }
 }
+
+public partial class JobTests
+{
+    /// <summary>
+    /// Two saved levies of the individual levy window's permit tabs, as their Save writes them
+    /// (Table_AR_MohasebeFardiParvane) for Hassan Karimi, once: 901 of tab 6 (its group, Co1_2, the
+    /// third entry), 920 of tab 20 (land use, Co1_2, the fourth entry) with the areas of its two
+    /// floor categories; the categories of the first and the fourth land use.
+    /// </summary>
+    static void PermitLevies()
+    {
+        if (Sql("select * from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=901", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        foreach (var (id, noe, co1) in new[] { (901, 6, 2), (920, 20, 3) })
+            Sql("insert into Table_AR_MohasebeFardiParvane (code_dy, Id, Noe, Avarez, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, CoZavabet, ChSaken2, TMabkol2, TSharh2)" +
+                " values (@p0, @p1, @p2, 99, 2, 1, 0, '', N'حسن کریمی', @p3, '1403/05/01', '1403/06/01', 0, 0, 0, N'عوارض پروانه')", RegisteredVillage.CodeDy, id, noe, co1);
+        foreach (var (r, masahat) in new[] { (1, 120), (2, 80) })
+            Sql("insert into Table_AR_MohasebeFardiParvaneM (code_dy, Id, R, NoeA, Masahat, MPRBazSh) values (@p0, 920, @p1, '20', @p2, 0)", RegisteredVillage.CodeDy, r, masahat);
+        foreach (var (id, karbari, tabage) in new[] { (1, 0, "زیرزمین مسکونی"), (2, 0, "همکف مسکونی"), (3, 3, "زیرزمین اداری"), (4, 3, "همکف اداری") })
+            Sql("insert into Table_ER_ZarayebParvaneQ (IdZ, Id, Karbari, Tabage, code_dy) values (90, @p1, @p2, @p3, @p0)", RegisteredVillage.CodeDy, id, karbari, tabage);
+    }
+
+    // A saved levy of tab 6 loaded by its id shows its group in tab 6's combo and leaves tab 7's alone.
+    [Fact]
+    public void ALoadedTab6LevyShowsItsGroupInItsOwnCombo()
+    {
+        InMain(main =>
+        {
+            PermitLevies();
+            Command(main, "buttonCommand57");
+            var form = Tab<Frm_AR_MohasebeFardi>(main);
+            Field<ComboBox>(form, "Co1_6").SelectedIndex = 0;
+            Field<ComboBox>(form, "Co1_7").SelectedIndex = 0;
+            Type(form, "TId6", "");
+            Type(form, "TId6", "901");
+            Assert.Equal(2, Field<ComboBox>(form, "Co1_6").SelectedIndex);
+            Assert.Equal(0, Field<ComboBox>(form, "Co1_7").SelectedIndex);
+        });
+    }
+}
