@@ -64,6 +64,9 @@ namespace Bravara
                 dtr = ClsFunction.FunQry(false, "  select  code_dy, Id, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, TMasahatK, TArzeMabar, CoZavabet, ChSaken2, TMsahatHamkaf, TAvarezHamkaf, TMsahatAval,    TAvarezAval, CoPishamadgiAval, TMsahatPAval, TAvarezPAval, TMsahatDovom, TAvarezDovom, CoPishamadgiDovom, TMsahatPDovom, TAvarezPDovom, TSumAvarez, TAvarezFazayeSabz, TAvarezAtash,          TAvarezKarshenasi, TMabAvarez2, TDT2, TMT2, TMabkol2, TSharh2   from Table_AR_MohasebeFardiParvane where  Noe='20' and   Id='" + TId20.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy + "'");
                 if (dtr.Rows.Count > 0)
                 {
+                    // The saved land use goes back into the combo first; a different one raises
+                    // Co1_20_SelectedIndexChanged, which rebuilds the grid for its categories.
+                    Co1_20.SelectedIndex = Convert.ToInt32(dtr.Rows[0]["Co1_2"].ToString());
                     // Loads the saved per-category area and levy. Row i is written into grid row
                     // i. If more saved rows exist than grid rows (for example after the category
                     // list for this land use changed), the indexer throws.

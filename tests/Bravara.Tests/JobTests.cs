@@ -1147,4 +1147,23 @@ public partial class JobTests
             Assert.Equal(0, Field<ComboBox>(form, "Co1_7").SelectedIndex);
         });
     }
+
+    // A saved levy of tab 20 loaded by its id, while another land use is chosen, shows its own
+    // land use and its areas under that land use's floor categories.
+    [Fact]
+    public void ALoadedTab20LevyShowsItsLandUseAndItsCategories()
+    {
+        InMain(main =>
+        {
+            PermitLevies();
+            Command(main, "buttonCommand57");
+            var form = Tab<Frm_AR_MohasebeFardi>(main);
+            Type(form, "TId20", "");
+            Field<ComboBox>(form, "Co1_20").SelectedIndex = 0;
+            Type(form, "TId20", "920");
+            Assert.Equal(3, Field<ComboBox>(form, "Co1_20").SelectedIndex);
+            Assert.Equal(new[] { "زیرزمین اداری 120", "همکف اداری 80" },
+                Field<DataGridView>(form, "dataGridView5").Rows.Cast<DataGridViewRow>().Select(r => r.Cells[1].Value + " " + r.Cells[2].Value).ToArray());
+        });
+    }
 }
