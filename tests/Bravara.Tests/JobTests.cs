@@ -1166,4 +1166,37 @@ public partial class JobTests
                 Field<DataGridView>(form, "dataGridView5").Rows.Cast<DataGridViewRow>().Select(r => r.Cells[1].Value + " " + r.Cells[2].Value).ToArray());
         });
     }
+
+    // In the ledger, a new description typed over a resident's fence levy and over his permit levy
+    // is kept by each levy's own record.
+    [Fact]
+    public void LedgerDescriptionsAreKeptByTheirOwnLevies()
+    {
+        InMain(main =>
+        {
+            PermitLevies();
+            FenceLevies(main);
+            OpeningBalances(main);
+            // The two levies' descriptions as saved (an earlier run of this test typed over them).
+            Sql("update Table_AR_MohasebeFardi set Sharh=N'عوارض حصار' where code_dy=@p0 and Id=1; update Table_AR_MohasebeFardiParvane set TSharh2=N'عوارض پروانه' where code_dy=@p0 and Id=901", RegisteredVillage.CodeDy);
+            Command(main, "buttonCommand4");
+            var daftar = Tab<Frm_AR_Daftar>(main);
+            TypeAndLeave(daftar, "TLastName", "کریمی");
+            // The grid's layout (a blank placeholder in the form's resx) as the form's code reads
+            // it: the id first, the running balance 7th, the description 8th, the kind 9th.
+            var grid = Field<Janus.Windows.GridEX.GridEX>(daftar, "Dg");
+            grid.DataSource = null;
+            grid.RetrieveStructure();
+            foreach (string member in new[] { "Id", "IdTartib", "Date1", "sharh1", "MablaghAvarez1", "MablaghDaryaft1", "sumMande", "Tozihat", "Noe", "shomare1", "mande" })
+                grid.RootTable.Columns.Add(member).DataMember = member;
+            Click(daftar, "LoadButton");
+            foreach (var (id, sharh) in new[] { ("1", "حصار باغ"), ("901", "پروانه انبار") })
+            {
+                grid.Row = Enumerable.Range(0, grid.RowCount).Single(i => grid.GetRow(i).Cells["Id"].Value.ToString() == id && grid.GetRow(i).Cells["IdTartib"].Value.ToString() == "6");
+                TypeCell(grid, 7, sharh);
+            }
+        });
+        Assert.Equal(new[] { "حصار باغ" }, Rows("select Sharh from Table_AR_MohasebeFardi where code_dy=@p0 and Id=1", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "پروانه انبار" }, Rows("select TSharh2 from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=901", RegisteredVillage.CodeDy));
+    }
 }
