@@ -452,8 +452,9 @@ namespace Bravara
                         SqlCommand Cmd = new SqlCommand();
                         Cmd.Connection = Fensaro.set_data.con;
                         // The update matches on Id and code_dy alone, with no Noe condition, so
-                        // the typed Id must belong to the current code_dy.
-                        Cmd.CommandText = "update Table_AR_MohasebeFardi set   DarsadTakhpiph=@DarsadTakhpiph,Takhpiph=@Takhpiph,Dasti=@Dasti,CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, NameShaksh=@NameShaksh, Avarez=@Avarez, Noe=@Noe, NoeSayer=@NoeSayer, ToleHesar=@ToleHesar, DateAvarez=@DateAvarez, Sharh=@Sharh, Mab=@Mab, ZaribAvarez=@ZaribAvarez,Shart_T=@Shart_T  where Id = @Id and  code_dy=@code_dy ";
+                        // the typed Id must belong to the current code_dy. Flag '0' releases the
+                        // edit lock that Edit set on the record.
+                        Cmd.CommandText = "update Table_AR_MohasebeFardi set   Flag='0',DarsadTakhpiph=@DarsadTakhpiph,Takhpiph=@Takhpiph,Dasti=@Dasti,CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, NameShaksh=@NameShaksh, Avarez=@Avarez, Noe=@Noe, NoeSayer=@NoeSayer, ToleHesar=@ToleHesar, DateAvarez=@DateAvarez, Sharh=@Sharh, Mab=@Mab, ZaribAvarez=@ZaribAvarez,Shart_T=@Shart_T  where Id = @Id and  code_dy=@code_dy ";
                         Cmd.Parameters.AddWithValue("DarsadTakhpiph", ClsFunction.Val(TDT.Text));
                         Cmd.Parameters.AddWithValue("Takhpiph", ClsFunction.Val(TMT.Text));
                         Cmd.Parameters.AddWithValue("Dasti", ChSaken.Checked);

@@ -679,6 +679,28 @@ public partial class JobTests
         return form;
     }
 
+    // A resident's fence levy edited and saved, then edited again: its save released the lock
+    // its edit set, so the second edit is not refused as opened by another user.
+    [Fact]
+    public void AFenceLevyIsEditedAgainAfterItsSave()
+    {
+        InMain(main =>
+        {
+            var form = FenceLevies(main);
+            // Unlocked, as the first edit finds it (a run stopped between an edit and its save leaves it locked).
+            Sql("update Table_AR_MohasebeFardi set Flag=0 where code_dy=@p0 and Id=1", RegisteredVillage.CodeDy);
+            Field<DevComponents.DotNetBar.TabControl>(form, "tabControl2").SelectedTabIndex = 0;
+            for (int i = 0; i < 2; i++)
+            {
+                Type(form, "TId", "");
+                Type(form, "TId", "1");
+                Assert.DoesNotContain(Answering(DialogResult.Yes, () => Click(form, "EditButton")), m => m.Contains("کاربر دیگری"));
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "False" }, Rows("select Flag from Table_AR_MohasebeFardi where code_dy=@p0 and Id=1", RegisteredVillage.CodeDy));
+    }
+
     // The fence levy of two residents, each by the length of their fence (L * B * 100, B = 5).
     [Fact]
     public void IndividualFenceLevyFollowsTheLengthEntered()
