@@ -202,19 +202,19 @@ namespace Bravara
 
 		public void UpdateRow()
 		{ if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "1")
-			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar1=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()) + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
+			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar1=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()).Replace("'", "''") + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "2")
-			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar2=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()) + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
+			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar2=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()).Replace("'", "''") + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "3")
-			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar3=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()) + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
+			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar3=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()).Replace("'", "''") + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "4")
-			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar4=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()) + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
+			{ ClsFunction.FunQry(false, "update Table_AR_Avaledore set SharheDarftar4=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()).Replace("'", "''") + "' where code_dy='" + ClsFunction.code_dy + "' and Id='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "5")
-			{ ClsFunction.FunQry(false, "update Table_AR_Mohasebe_ZirList set SharheDaftarAvarez=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()) + "' where code_dy='" + ClsFunction.code_dy + "' and IdGabz='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
+			{ ClsFunction.FunQry(false, "update Table_AR_Mohasebe_ZirList set SharheDaftarAvarez=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()).Replace("'", "''") + "' where code_dy='" + ClsFunction.code_dy + "' and IdGabz='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "6")
 			{ System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand("update Table_AR_MohasebeFardi set Sharh=@Tozihat where code_dy=@code_dy and Id=@Id", Fensaro.set_data.con);

@@ -1189,8 +1189,8 @@ public partial class JobTests
         });
     }
 
-    // In the ledger, a new description typed over a resident's fence levy and over his permit levy
-    // is kept by each levy's own record.
+    // In the ledger, a new description typed over a resident's fence levy, over his permit levy and
+    // (with an apostrophe) over his opening balance is kept by each one's own record.
     [Fact]
     public void LedgerDescriptionsAreKeptByTheirOwnLevies()
     {
@@ -1200,7 +1200,7 @@ public partial class JobTests
             FenceLevies(main);
             OpeningBalances(main);
             // The two levies' descriptions as saved (an earlier run of this test typed over them).
-            Sql("update Table_AR_MohasebeFardi set Sharh=N'عوارض حصار' where code_dy=@p0 and Id=1; update Table_AR_MohasebeFardiParvane set TSharh2=N'عوارض پروانه' where code_dy=@p0 and Id=901", RegisteredVillage.CodeDy);
+            Sql("update Table_AR_MohasebeFardi set Sharh=N'عوارض حصار' where code_dy=@p0 and Id=1; update Table_AR_MohasebeFardiParvane set TSharh2=N'عوارض پروانه' where code_dy=@p0 and Id=901; update Table_AR_Avaledore set SharheDarftar1=N'' where code_dy=@p0 and Id=1", RegisteredVillage.CodeDy);
             Command(main, "buttonCommand4");
             var daftar = Tab<Frm_AR_Daftar>(main);
             TypeAndLeave(daftar, "TLastName", "کریمی");
@@ -1212,13 +1212,14 @@ public partial class JobTests
             foreach (string member in new[] { "Id", "IdTartib", "Date1", "sharh1", "MablaghAvarez1", "MablaghDaryaft1", "sumMande", "Tozihat", "Noe", "shomare1", "mande" })
                 grid.RootTable.Columns.Add(member).DataMember = member;
             Click(daftar, "LoadButton");
-            foreach (var (id, sharh) in new[] { ("1", "حصار باغ"), ("901", "پروانه انبار") })
+            foreach (var (id, noe, sharh) in new[] { ("1", "6", "حصار باغ"), ("901", "7", "پروانه انبار"), ("1", "1", "مانده سال 'قبل'") })
             {
-                grid.Row = Enumerable.Range(0, grid.RowCount).Single(i => grid.GetRow(i).Cells["Id"].Value.ToString() == id && grid.GetRow(i).Cells["IdTartib"].Value.ToString() == "6");
+                grid.Row = Enumerable.Range(0, grid.RowCount).Single(i => grid.GetRow(i).Cells["Id"].Value.ToString() == id && grid.GetRow(i).Cells["Noe"].Value.ToString() == noe);
                 TypeCell(grid, 7, sharh);
             }
         });
         Assert.Equal(new[] { "حصار باغ" }, Rows("select Sharh from Table_AR_MohasebeFardi where code_dy=@p0 and Id=1", RegisteredVillage.CodeDy));
         Assert.Equal(new[] { "پروانه انبار" }, Rows("select TSharh2 from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=901", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "مانده سال 'قبل'" }, Rows("select SharheDarftar1 from Table_AR_Avaledore where code_dy=@p0 and Id=1", RegisteredVillage.CodeDy));
     }
 }
