@@ -17,29 +17,29 @@ Partial Public Class G_Frm_M_ListMaliyat
         Dim dtlist As New DataTable
         Dim sqllist As String = ""
 
-        sqllist = "select DISTINCT code_p,olaviat from      p_M_Mohasebe_HogogShowKoliFuShow     where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+        sqllist = "select DISTINCT code_p,olaviat from      p_M_Mohasebe_HogogShowKoliFuShow     where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
               " and magdar>'-1'  " & _
               "    and noe_amalkar='mablag_maliat' " & _
-              " and code_p not in(select code_p from p_ep_bime_darmani where  tarikh_ejra<='" & t1.Text.Trim & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah((c1.SelectedIndex + 1)).ToString & "/01'  and " & _
+              " and code_p not in(select code_p from p_ep_bime_darmani where  tarikh_ejra<=@sal + '/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah((c1.SelectedIndex + 1)).ToString & "/01'  and " & _
               " ( vaziat_bime_shode =N'بازنشسته' or vaziat_bime_shode =N'وظیفه بگیر') and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )  "
 
         sqllist = sqllist & "union  select DISTINCT code_p,0 as olaviat from     p_M_Mohasebe_Eydi where  Maliayat>0 and Id in (select Id from p_M_Mohasebe_EydiSarbarg   " & _
-    " where    sal_jari=" & t1.Text.Trim & " and  mah_jari=" & (c1.SelectedIndex + 1).ToString & ") and code_p not in(select  code_p from      p_M_Mohasebe_HogogShowKoliFuShow     where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+    " where    sal_jari=@sal and  mah_jari=" & (c1.SelectedIndex + 1).ToString & ") and code_p not in(select  code_p from      p_M_Mohasebe_HogogShowKoliFuShow     where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                      "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
                      " and magdar>'-1'  " & _
                      "    and noe_amalkar='mablag_maliat' " & _
-                     " and code_p not in(select code_p from p_ep_bime_darmani where  tarikh_ejra<='" & t1.Text.Trim & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah((c1.SelectedIndex + 1)).ToString & "/01'  and " & _
+                     " and code_p not in(select code_p from p_ep_bime_darmani where  tarikh_ejra<=@sal + '/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah((c1.SelectedIndex + 1)).ToString & "/01'  and " & _
                      " ( vaziat_bime_shode =N'بازنشسته' or vaziat_bime_shode =N'وظیفه بگیر') and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ))    "
 
-        dtlist = objDbfunctions.FunQry(sqllist, ClsFunction.DataType.DataTable)
+        dtlist = FunQry_param(sqllist, "@sal", t1.Text.Trim)
 
 
         Dim tblmaliat As New DataTable
 
-        tblmaliat = objDbfunctions.FunQry("select * from P_SanadPardakhtMaliyat " & _
-            " where  Sal='" & t1.Text.Trim & "' and mah='" & (c1.SelectedIndex + 1).ToString & "' " & _
-             "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", ClsFunction.DataType.DataTable)
+        tblmaliat = FunQry_param("select * from P_SanadPardakhtMaliyat " & _
+            " where  Sal=@sal and mah='" & (c1.SelectedIndex + 1).ToString & "' " & _
+             "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", "@sal", t1.Text.Trim)
 
         If tblmaliat.Rows.Count < 1 Then
             If ChAll.Checked = True Then
@@ -55,8 +55,8 @@ Partial Public Class G_Frm_M_ListMaliyat
                 End If
                 If CheckBox1.Checked = True Then
                     Dim tblhogogmohasebemah As New DataTable
-                    tblhogogmohasebemah = objDbfunctions.FunQry(" select magdar from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
-                         "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
+                    tblhogogmohasebemah = FunQry_param(" select magdar from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
+                         "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", "@sal", t1.Text.Trim)
                     If tblhogogmohasebemah.Rows.Count < 1 Then
                         If tahiyeNamedy = "" Then
                             tahiyeNamedy = nameDeh
@@ -83,12 +83,12 @@ Partial Public Class G_Frm_M_ListMaliyat
         If tblmaliat.Rows.Count < 1 Then
             Dim tblMaliyat As New DataTable
             If CheckBox1.Checked = False Then
-                tblMaliyat = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
-                         "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
+                tblMaliyat = FunQry_param(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
+                         "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", "@sal", t1.Text.Trim)
             End If
             Dim tblmaliatEydi As New DataTable
-            tblmaliatEydi = objDbfunctions.FunQry("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
-                                " where Id In (select Id from p_M_Mohasebe_EydiSarbarg where sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", ClsFunction.DataType.DataTable)
+            tblmaliatEydi = FunQry_param("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
+                                " where Id In (select Id from p_M_Mohasebe_EydiSarbarg where sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", "@sal", t1.Text.Trim)
             Dim MabMaliayatEydi As Double = 0
             If tblmaliatEydi.Rows.Count > 0 And CheckBx1.Checked = False Then
                 MabMaliayatEydi = Val(tblmaliatEydi.Rows(0).Item(0).ToString)
@@ -212,9 +212,9 @@ Partial Public Class G_Frm_M_ListMaliyat
                     TextKol = TextKol & "," & Val(MabMabnaMaliyat.ToString).ToString
                 End If
                 Dim tblmount As New DataTable
-                tblmount = objDbfunctions.FunQry("select sum(MabBad) from P_SanadPardakhtMaliyat " & _
-                                    " where  ((Sal='" & t1.Text.Trim & "' and mah<'" & (c1.SelectedIndex + 1).ToString & "' )or Sal<'" & t1.Text.Trim & "')" & _
-                                    "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", ClsFunction.DataType.DataTable)
+                tblmount = FunQry_param("select sum(MabBad) from P_SanadPardakhtMaliyat " & _
+                                    " where  ((Sal=@sal and mah<'" & (c1.SelectedIndex + 1).ToString & "' )or Sal<@sal)" & _
+                                    "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", "@sal", t1.Text.Trim)
                 If tblmaliat.Rows.Count > 0 And CheckBox1.Checked = False Then
                     TextKol = TextKol & "," & Val(tblmaliat.Rows(0)("MabBad").ToString).ToString
                 Else
@@ -426,14 +426,14 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         codem = codem & "," & 1
                         Dim tbletlatvpardakhtsal As DataTable
-                        tbletlatvpardakhtsal = objDbfunctions.FunQry("select count (sal_jari) from       p_M_Mohasebe_Hogog    where noe_amalkar='sum_daryafti' and sal_jari='" & t1.Text & "' and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+                        tbletlatvpardakhtsal = FunQry_param("select count (sal_jari) from       p_M_Mohasebe_Hogog    where noe_amalkar='sum_daryafti' and sal_jari=@sal and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@sal", t1.Text.Trim)
 
                         codem = codem & "," & Trim(tbletlatvpardakhtsal.Rows(0).Item(0).ToString)
 
                         Dim tblPayanKar As DataTable
 
-                        tblPayanKar = objDbfunctions.FunQry("select code_p from p_Ev_Ahkam_Moshakhasat where   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and   code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and " & ClsFunction.toPersianSQL(" name_hokm=N'حکم پایان خدمت' ") & _
-                         "  and date_ejra>='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' ", ClsFunction.DataType.DataTable)
+                        tblPayanKar = FunQry_param("select code_p from p_Ev_Ahkam_Moshakhasat where   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and   code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and " & ClsFunction.toPersianSQL(" name_hokm=N'حکم پایان خدمت' ") & _
+                         "  and date_ejra>=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' ", "@sal", t1.Text.Trim)
 
 
                         If tblPayanKar.Rows.Count > 0 Then
@@ -474,7 +474,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Else
                             codem = codem & ","
                         End If
-                        tblOther = objDbfunctions.FunQry("select vaziat_moafiat,VaziatMahalKhamat,maskan,darsad_maskan,otomobil,darsad_otomobil from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   and tarikh_ejra in (select max(tarikh_ejra) from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   ) ", ClsFunction.DataType.DataTable)
+                        tblOther = FunQry_param("select vaziat_moafiat,VaziatMahalKhamat,maskan,darsad_maskan,otomobil,darsad_otomobil from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   and tarikh_ejra in (select max(tarikh_ejra) from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   ) ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + 1
 
@@ -498,27 +498,27 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         End If
                         Dim tblEze As New DataTable
-                        tblEze = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                        "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                            "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری'  ", ClsFunction.DataType.DataTable)
+                        tblEze = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                        "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                            "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری'  ", "@sal", t1.Text.Trim)
                         Dim Mabeze As Double = 0
                         If tblEze.Rows.Count > 0 Then
                             Mabeze = Val(tblEze.Rows(0)(0).ToString)
                         End If
 
-                        tblEze = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                           "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", ClsFunction.DataType.DataTable)
+                        tblEze = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                           "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", "@sal", t1.Text.Trim)
                         If tblEze.Rows.Count > 0 Then
                             If Val(tblEze.Rows(0)(0).ToString) = 0 Then
                                 Dim tblhogogKolipardakhti As New DataTable
-                                tblEze = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                   "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                       "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", ClsFunction.DataType.DataTable)
+                                tblEze = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                                   "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                       "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", "@sal", t1.Text.Trim)
 
-                                tblhogogKolipardakhti = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                      "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                          "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", ClsFunction.DataType.DataTable)
+                                tblhogogKolipardakhti = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                                      "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                          "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", "@sal", t1.Text.Trim)
 
                                 Dim mabhogogKolipardakh As Double = 0
                                 Dim Mabeydi As Double = 0
@@ -538,14 +538,14 @@ Partial Public Class G_Frm_M_ListMaliyat
                             codem = codem & ",0"
                         End If
                         Dim Mabeydihogog As DataTable
-                        Mabeydihogog = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                             "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", ClsFunction.DataType.DataTable)
+                        Mabeydihogog = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                             "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", "@sal", t1.Text.Trim)
 
                         Dim tblMashmolMaliatasli As New DataTable
-                        tblMashmolMaliatasli = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                           "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", ClsFunction.DataType.DataTable)
+                        tblMashmolMaliatasli = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                           "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", "@sal", t1.Text.Trim)
 
                         codem = codem & ",0"
 
@@ -601,19 +601,19 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & "," & 0
 
 
-                        tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", ClsFunction.DataType.DataTable)
+                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                            "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", "@sal", t1.Text.Trim)
 
                         Dim tblMashmolMaliatasli2 As DataTable
-                        tblMashmolMaliatasli2 = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                          "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                              "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", ClsFunction.DataType.DataTable)
+                        tblMashmolMaliatasli2 = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                          "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                              "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             If Val(tblOther.Rows(0)(0).ToString) = 0 Then
-                                tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                   "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                       "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", ClsFunction.DataType.DataTable)
+                                tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                                   "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                       "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", "@sal", t1.Text.Trim)
                                 If tblOther.Rows.Count > 0 Then
                                     codem = codem & "," & Val(tblOther.Rows(0)(0).ToString)
                                 Else
@@ -631,9 +631,9 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
 
 
-                        tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                          "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                              "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری' ", ClsFunction.DataType.DataTable)
+                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                          "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                              "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری' ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString)
                         Else
@@ -644,20 +644,20 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         If InStr(set_data.name_shercat, "میانه") > 0 And set_narmafzar.NoeMali = 1 Then
 
-                            tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                  "    and  sal_jari='" & t1.Text.Trim & "' " & _
+                            tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                                  "    and  sal_jari=@sal " & _
                                                   "and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
-                                                  " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' ) and name_amalkar in(select top(1) name_mazaya from p_av_mazaya_khososiat where  p_M_Mohasebe_HogogShowKoliFuShow.code_dy=code_dy and p_M_Mohasebe_HogogShowKoliFuShow.code_da=code_da and p_M_Mohasebe_HogogShowKoliFuShow.code_estakhdam =code_estekhdam and maliat='1' and (sale_sodor<'" & t1.Text.Trim & "' or (sale_sodor='" & t1.Text.Trim & "' and " & _
-                      "mahe_sodor<='" & (c1.SelectedIndex + 1).ToString & "'  ))   and (sale_ejra<'" & t1.Text.Trim & "' or (sale_ejra='" & t1.Text.Trim & "' and " & _
-                      "mahe_ejra<='" & (c1.SelectedIndex + 1).ToString & "'  ))   and p_M_Mohasebe_HogogShowKoliFuShow.name_amalkar =name_mazaya  ORDER BY sale_sodor DESC, mahe_sodor DESC  )", ClsFunction.DataType.DataTable)
+                                                  " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' ) and name_amalkar in(select top(1) name_mazaya from p_av_mazaya_khososiat where  p_M_Mohasebe_HogogShowKoliFuShow.code_dy=code_dy and p_M_Mohasebe_HogogShowKoliFuShow.code_da=code_da and p_M_Mohasebe_HogogShowKoliFuShow.code_estakhdam =code_estekhdam and maliat='1' and (sale_sodor<@sal or (sale_sodor=@sal and " & _
+                      "mahe_sodor<='" & (c1.SelectedIndex + 1).ToString & "'  ))   and (sale_ejra<@sal or (sale_ejra=@sal and " & _
+                      "mahe_ejra<='" & (c1.SelectedIndex + 1).ToString & "'  ))   and p_M_Mohasebe_HogogShowKoliFuShow.name_amalkar =name_mazaya  ORDER BY sale_sodor DESC, mahe_sodor DESC  )", "@sal", t1.Text.Trim)
 
 
                         Else
 
-                            tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                  "    and  sal_jari='" & t1.Text.Trim & "' " & _
+                            tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                                  "    and  sal_jari=@sal " & _
                                                   "and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
-                                                  " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' )  ", ClsFunction.DataType.DataTable)
+                                                  " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' )  ", "@sal", t1.Text.Trim)
 
                         End If
 
@@ -673,16 +673,16 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
                         codem = codem & ",0"
                         If set_narmafzar.NoeMali = 3 Then
-                            tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                  "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                      "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  name_amalkar = N'عیدی و پاداش'  ", ClsFunction.DataType.DataTable)
+                            tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                                  "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                      "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  name_amalkar = N'عیدی و پاداش'  ", "@sal", t1.Text.Trim)
 
                         Else
 
                             If CheckBx1.Checked = False Then
-                                tblOther = objDbfunctions.FunQry("select sum(Mablag) from p_M_Mohasebe_Eydi " & _
+                                tblOther = FunQry_param("select sum(Mablag) from p_M_Mohasebe_Eydi " & _
                                                                     " where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                                   "    and  Id In (select Id from p_M_Mohasebe_EydiSarbarg where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", ClsFunction.DataType.DataTable)
+                                                                   "    and  Id In (select Id from p_M_Mohasebe_EydiSarbarg where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", "@sal", t1.Text.Trim)
 
                             End If
 
@@ -692,9 +692,9 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Else
                             codem = codem & ",0"
                         End If
-                        tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and (name_amalkar = N'پایانکار' or  name_amalkar = N'پایان کار' or  name_amalkar = N'مانده مرخصی'  or  name_amalkar = N'باز خرید مرخصی'  or  name_amalkar = N'باز خرید سنوات')  ", ClsFunction.DataType.DataTable)
+                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                            "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and (name_amalkar = N'پایانکار' or  name_amalkar = N'پایان کار' or  name_amalkar = N'مانده مرخصی'  or  name_amalkar = N'باز خرید مرخصی'  or  name_amalkar = N'باز خرید سنوات')  ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString)
                         Else
@@ -707,9 +707,9 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
                         Dim TblEydimahaneHogogi As New DataTable
 
-                        TblEydimahaneHogogi = objDbfunctions.FunQry("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
+                        TblEydimahaneHogogi = FunQry_param("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
                                                                     " where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                                   "    and  Id In (select Id from p_M_Mohasebe_EydiSarbarg where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", ClsFunction.DataType.DataTable)
+                                                                   "    and  Id In (select Id from p_M_Mohasebe_EydiSarbarg where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", "@sal", t1.Text.Trim)
                         Dim Mabeydimahanehogogi As Double = 0
                         If TblEydimahaneHogogi.Rows.Count > 0 And CheckBx1.Checked = False Then
                             Mabeydimahanehogogi = Val(TblEydimahaneHogogi.Rows(0)(0).ToString)
@@ -718,10 +718,10 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Dim Tbl As New DataTable
                         If set_narmafzar.NoeMali = 3 Then
 
-                            Tbl = objDbfunctions.FunQry("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ,0," & t1.Text.Trim & " ," & (c1.SelectedIndex).ToString & " ) " & _
+                            Tbl = FunQry_param("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ,0,@sal ," & (c1.SelectedIndex).ToString & " ) " & _
                                                         "where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                     "    and    sal_jari=" & t1.Text.Trim & " and mah_jari=" & (c1.SelectedIndex).ToString & "    " & _
-                             "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and    name_amalkar=N'مالیات'   ", ClsFunction.DataType.DataTable)
+                                                     "    and    sal_jari=@sal and mah_jari=" & (c1.SelectedIndex).ToString & "    " & _
+                             "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and    name_amalkar=N'مالیات'   ", "@sal", t1.Text.Trim)
                         End If
                         Dim MaberHogogi As Double = 0
                         If Tbl.Rows.Count > 0 Then
@@ -735,17 +735,17 @@ Partial Public Class G_Frm_M_ListMaliyat
                             MaberHogogi = 0
                         End If
 
-                        tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
+                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                            "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + Mabeydimahanehogogi + MaberHogogi
                         Else
                             codem = codem & "," & Mabeydimahanehogogi.ToString
                         End If
-                        tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
-                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
+                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                            "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
+                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + Mabeydimahanehogogi + MaberHogogi
                         Else
@@ -800,7 +800,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                                     End If
                                 End If
                                 Dim tblEtlatTaahol3 As DataTable
-                                tblEtlatTaahol3 = objDbfunctions.FunQry("select count (sal_jari) from       p_M_Mohasebe_HogogShowKoliFuShow    where noe_amalkar='sum_daryafti' and ((sal_jari='" & t1.Text & "' and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' ) or sal_jari<'" & t1.Text & "') and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'", ClsFunction.DataType.DataTable)
+                                tblEtlatTaahol3 = FunQry_param("select count (sal_jari) from       p_M_Mohasebe_HogogShowKoliFuShow    where noe_amalkar='sum_daryafti' and ((sal_jari=@sal and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' ) or sal_jari<@sal) and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'", "@sal", t1.Text.Trim)
                                 If tblEtlatTaahol3.Rows.Count > 0 Then
                                     If Val(tblEtlatTaahol3.Rows(0)(0).ToString) > 1 Then
                                         sabiq = sabiq & "," & 2
@@ -918,12 +918,12 @@ Partial Public Class G_Frm_M_ListMaliyat
                                 End If
 
                                 Dim tblBimet As DataTable
-                                tblBimet = objDbfunctions.FunQry("select noe_bime,name_bime,shomare_daftarche from p_ep_bime_sarbarg where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
+                                tblBimet = FunQry_param("select noe_bime,name_bime,shomare_daftarche from p_ep_bime_sarbarg where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
                                    " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and " & _
-                                   " ( tarikh_bime_shode <>'' and tarikh_bime_shode is not null and tarikh_bime_shode in(select max(tarikh_bime_shode)  from p_ep_bime_sarbarg where tarikh_bime_shode<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' and " & _
+                                   " ( tarikh_bime_shode <>'' and tarikh_bime_shode is not null and tarikh_bime_shode in(select max(tarikh_bime_shode)  from p_ep_bime_sarbarg where tarikh_bime_shode<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' and " & _
                                   "code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
                                   " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ))  " & _
-                                     " ORDER BY  tarikh_bime_shode DESC ", ClsFunction.DataType.DataTable)
+                                     " ORDER BY  tarikh_bime_shode DESC ", "@sal", t1.Text.Trim)
                                 If tblBimet.Rows.Count > 0 Then
                                     If Val(tblBimet.Rows(0)(0).ToString) = 0 Then
                                         sabiq = sabiq & "," & 2
@@ -1099,5 +1099,25 @@ Partial Public Class G_Frm_M_ListMaliyat
 
     End Sub
 
+
+    ''' <summary>
+    ''' Runs a query on the company database with its (name, value) pairs as parameters; a failing
+    ''' query gives an empty table, as FunQry does.
+    ''' </summary>
+    Private Function FunQry_param(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Dim table As New DataTable
+        Using com As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
+            For i As Integer = 0 To values.Length - 2 Step 2
+                com.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
+            Next
+            Try
+                Using da As New SqlClient.SqlDataAdapter(com)
+                    da.Fill(table)
+                End Using
+            Catch ex As Exception
+            End Try
+        End Using
+        Return table
+    End Function
 
 End Class
