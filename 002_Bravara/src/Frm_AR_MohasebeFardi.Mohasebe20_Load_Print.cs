@@ -93,6 +93,7 @@ namespace Bravara
 
                     TNameShakhash20.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh20 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar20 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash20.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti20.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
 

@@ -28,6 +28,7 @@ namespace Bravara
                     ChSaken12.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash12.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh12 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar12 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash12.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate12.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay12.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
@@ -156,6 +157,7 @@ namespace Bravara
                     TShSabti11.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash11.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh11 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar11 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash11.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti11.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate11.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
@@ -296,6 +298,7 @@ namespace Bravara
                     TShSabti13.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash13.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh13 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar13 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash13.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti13.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate13.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();

@@ -53,6 +53,7 @@ namespace Bravara
                     TShSabti14.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TNameShakhash14.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh14 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar14 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TTolh.Text = dtr.Rows[dtr.Rows.Count - 1]["TMasahatK"].ToString();
                     TArzh.Text = dtr.Rows[dtr.Rows.Count - 1]["TMsahatHamkaf"].ToString();
                     TMabTon.Text = dtr.Rows[dtr.Rows.Count - 1]["TAvarezHamkaf"].ToString();
@@ -229,6 +230,7 @@ namespace Bravara
                     ChSaken15.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash15.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh15 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar15 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash15.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate15.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay15.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
@@ -370,6 +372,7 @@ namespace Bravara
                     ChSaken16.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash16.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh16 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar16 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash16.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate16.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay16.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();

@@ -193,9 +193,9 @@ namespace Bravara {
                 dtr = ClsFunction.FunQry(false, "  select  *  from Table_AR_MohasebeFardiParvane  where   Noe='18' and   Id='" + TId18.Text.Trim().Replace("'", "''") + "' and code_dy='" + ClsFunction.code_dy.Replace("'", "''") + "'");
 
                 if (dtr.Rows.Count > 0) {
-                    // The household code is read from the first row. It is stored both in
-                    // Idkhanevade and in TShSabti18.Tag, while the TShSabti18 text comes from the
-                    // last row.
+                    // The household code is read from the first row. It is stored in
+                    // Idkhanevade, CodeKhanevar18 and TShSabti18.Tag, while the TShSabti18 text
+                    // comes from the last row.
                     Idkhanevade = dtr.Rows[0]["CodeKhanevar"].ToString();
                     // Co1_2 must parse as a 16-bit integer inside the combo's range, or this
                     // throws.
@@ -203,6 +203,7 @@ namespace Bravara {
                     ChSaken18.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash18.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh18 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar18 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash18.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate18.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay18.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
@@ -335,6 +336,7 @@ namespace Bravara {
                     ChSaken19.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash19.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh19 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar19 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash19.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate19.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay19.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();

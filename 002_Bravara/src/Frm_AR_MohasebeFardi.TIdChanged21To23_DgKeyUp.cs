@@ -51,6 +51,7 @@ namespace Bravara
                     ChSaken21.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash21.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh21 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar21 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash21.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate21.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay21.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
@@ -218,6 +219,7 @@ namespace Bravara
                     ChSaken22.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash22.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh22 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar22 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash22.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate22.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay22.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
@@ -350,6 +352,7 @@ namespace Bravara
                     ChSaken23.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash23.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh23 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar23 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash23.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate23.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay23.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();

@@ -33,6 +33,7 @@ namespace Bravara
                     TShSabti5.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash5.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh5 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar5 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash5.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti5.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate5.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
@@ -178,6 +179,7 @@ namespace Bravara
                     TShSabti6.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash6.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh6 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar6 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash6.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti6.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate6.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
@@ -322,6 +324,7 @@ namespace Bravara
                     TShSabti7.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash7.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh7 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar7 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash7.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti7.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate7.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();

@@ -39,6 +39,7 @@ namespace Bravara
                     TShSabti8.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash8.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh8 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar8 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash8.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti8.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate8.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
@@ -188,6 +189,7 @@ namespace Bravara
                     TShSabti9.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash9.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh9 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar9 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash9.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti9.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate9.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
@@ -324,6 +326,7 @@ namespace Bravara
                     TShSabti10.Tag = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash10.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh10 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar10 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash10.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TShSabti10.Text = dtr.Rows[dtr.Rows.Count - 1]["TShSabti"].ToString();
                     TDate10.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();

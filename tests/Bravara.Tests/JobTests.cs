@@ -1189,6 +1189,30 @@ public partial class JobTests
         });
     }
 
+    // A saved tab-6 levy of Hassan Karimi (household 2, amount typed by hand) loaded by its id in a
+    // new window, edited and saved again without picking him again, keeps his household.
+    [Fact]
+    public void AReSavedTab6LevyKeepsItsHousehold()
+    {
+        InMain(main =>
+        {
+            Sql("delete from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=906;" +
+                "insert into Table_AR_MohasebeFardiParvane (code_dy, Id, Noe, Avarez, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, CoZavabet, ChSaken2, TMabAvarez2, TMabkol2, TSharh2)" +
+                " values (@p0, 906, 6, 99, 2, 1, 0, '', N'حسن کریمی', 0, '1403/05/01', '1403/06/01', 0, 1, 0, 0, N'درب اضافی')", RegisteredVillage.CodeDy);
+            Command(main, "buttonCommand57");
+            var form = Tab<Frm_AR_MohasebeFardi>(main);
+            Type(form, "TAvarez", "عوارض ایجاد درب اضافی");
+            Field<Control>(form, "TAvarez").Tag = "99";
+            Field<DevComponents.DotNetBar.TabControl>(form, "tabControl2").SelectedTabIndex = 5;
+            Type(form, "TId6", "");
+            Type(form, "TId6", "906");
+            Answering(DialogResult.Yes, () => Click(form, "EditButton"));
+            Type(form, "TSharh6", "درب اضافی مغازه");
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        });
+        Assert.Equal(new[] { "2 1 درب اضافی مغازه" }, Rows("select CodeKhanevar, IdShaksh, TSharh2 from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=906", RegisteredVillage.CodeDy));
+    }
+
     // In the ledger, a new description typed over a resident's fence levy, over his permit levy and
     // (with an apostrophe) over his opening balance is kept by each one's own record.
     [Fact]
