@@ -217,18 +217,26 @@ namespace Bravara
 			{ ClsFunction.FunQry(false, "update Table_AR_Mohasebe_ZirList set SharheDaftarAvarez=N'" + ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()).Replace("'", "''") + "' where code_dy='" + ClsFunction.code_dy + "' and IdGabz='" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + "'");
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "6")
-			{ System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand("update Table_AR_MohasebeFardi set Sharh=@Tozihat where code_dy=@code_dy and Id=@Id", Fensaro.set_data.con);
+			{ try
+				{ if (Fensaro.set_data.con.State == ConnectionState.Closed) Fensaro.set_data.con.Open();
+				System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand("update Table_AR_MohasebeFardi set Sharh=@Tozihat where code_dy=@code_dy and Id=@Id", Fensaro.set_data.con);
 				cmd.Parameters.AddWithValue("Tozihat", ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()));
 				cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 				cmd.Parameters.AddWithValue("Id", Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString());
 				cmd.ExecuteNonQuery();
+				}
+				catch (Exception) { }
 			}
 			if (Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[8].Value.ToString() == "7")
-			{ System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand("update Table_AR_MohasebeFardiParvane set TSharh2=@Tozihat where code_dy=@code_dy and Id=@Id", Fensaro.set_data.con);
+			{ try
+				{ if (Fensaro.set_data.con.State == ConnectionState.Closed) Fensaro.set_data.con.Open();
+				System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand("update Table_AR_MohasebeFardiParvane set TSharh2=@Tozihat where code_dy=@code_dy and Id=@Id", Fensaro.set_data.con);
 				cmd.Parameters.AddWithValue("Tozihat", ClsFunction.toPersianSQL(Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString()));
 				cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 				cmd.Parameters.AddWithValue("Id", Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString());
 				cmd.ExecuteNonQuery();
+				}
+				catch (Exception) { }
 			}
             string amal = "کد:" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[0].Value.ToString() + ",توضیحات:" + Dg.GetRow(Dg.CurrentRow.AbsolutePosition - 1).Cells[7].Value.ToString();
             ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()),
