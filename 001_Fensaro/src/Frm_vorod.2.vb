@@ -278,10 +278,12 @@ Partial Public Class Frm_vorod
                             cmd3.ExecuteNonQuery()
 
                             ' Marks the local header once per inserted article, so a voucher with
-                            ' several articles is updated several times. The header is found by its
-                            ' own codes and the year whose payan prefix was sent, as the read above
-                            ' took it. A header with no articles never appears in the join above and
-                            ' stays at 0.
+                            ' several articles is updated several times. The sent row carries the
+                            ' central codes, so the header is found by its code_s and the year whose
+                            ' payan prefix was sent, each row's year read under its own codes; a
+                            ' voucher of the same number and year in another local unit, which the
+                            ' read above sent too, is marked with it. A header with no articles never
+                            ' appears in the join above and stays at 0.
                             objDbfunctions.FunQryErsal("update  sanad1   set ErsalFensaro=1   where salmali in(select code   from sal_mali  where substring(payan, 1, 4)='" & dt_Ersal.Rows(th_sanad)("salmali").ToString.Trim & "' and  code_a=sanad1.code_a and code_sh=sanad1.code_sh and code_b=sanad1.code_b and code_da=sanad1.code_da and  code_dy=sanad1.code_dy ) and  code_s='" & dt_Ersal.Rows(th_sanad)("code_s").ToString.Trim & "' " & order_id & whereErsal, DataType.DataTable)
                         Catch ex As Exception
                             Return

@@ -24,8 +24,8 @@ Partial Public Class Frm_vorod
         Dim tb8 As New DataTable
         ' Only the first row is ever read, so Soft_Version is treated as holding a single version.
         tb_version = CType(objDbfunctions.FunQry(" select version from Soft_Version   ", ClsFunction.DataType.DataTable), DataTable)
-        ' An empty Soft_Version gets the target version inserted instead of being upgraded. The
-        ' steps gated by the stored version run only in the Else branch.
+        ' An empty Soft_Version gets the target version inserted. The steps gated by the stored
+        ' version run only in the Else branch; the ungated steps below still run.
         If tb_version.Rows.Count < 1 Then
 
 
