@@ -46,7 +46,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
 
         Dim dt_hi As New DataTable
 
-        dt_hi = objDbfunctions.FunQry(" select  olaviat,sh_hokm,date_sodor,date_ejra    from p_Ev_Ahkam_Moshakhasat where    name_hokm in( select anvan from p_Ev_Anvae_Hokm where noe=N'حقوق') and   date_sodor>='" & date_sodorM.Substring(0, 7) & "/01'  and     date_sodor<='" & Trim(t3.Text) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1) & "/31' and   code_p='" & Trim(code_p) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by olaviat  ", ClsFunction.DataType.DataTable)
+        dt_hi = FillTable(" select  olaviat,sh_hokm,date_sodor,date_ejra    from p_Ev_Ahkam_Moshakhasat where    name_hokm in( select anvan from p_Ev_Anvae_Hokm where noe=N'حقوق') and   date_sodor>='" & date_sodorM.Substring(0, 7) & "/01'  and     date_sodor<=@p0 and   code_p='" & Trim(code_p) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by olaviat  ", Trim(t3.Text) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1) & "/31")
 
 
         If name_shercat = "شهرداری ملکان" And (code_p = "0000000271" Or code_p = "0000000177" Or code_p = "0000000262") And t3.Text = "1402" And c1.SelectedIndex = 9 Then
