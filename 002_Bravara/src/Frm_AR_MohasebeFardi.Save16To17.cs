@@ -208,9 +208,8 @@ namespace Bravara
                     cmd.CommandText = @"update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT ,Shart_T=@Shart_T  where Noe=17 and Id = @Id and  code_dy='" + ClsFunction.code_dy + "'   ";
                     cmd.Parameters.AddWithValue("Id", id);
                 }
-                // CodeKhanevar is set to 17 here, while Save16 passes CodeKhanevar16. Co1_2 and
-                // TMasahatK are 0 for this type.
-                cmd.Parameters.AddWithValue("CodeKhanevar", 17);
+                // Co1_2 and TMasahatK are 0 for this type.
+                cmd.Parameters.AddWithValue("CodeKhanevar", CodeKhanevar17);
                 cmd.Parameters.AddWithValue("IdShaksh", IdShaksh17);
                 cmd.Parameters.AddWithValue("IdZamin", 0);
                 cmd.Parameters.AddWithValue("TShSabti", 0);

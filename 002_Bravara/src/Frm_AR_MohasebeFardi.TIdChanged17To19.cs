@@ -50,6 +50,7 @@ namespace Bravara {
                     ChSaken17.Checked = Convert.ToBoolean(dtr.Rows[dtr.Rows.Count - 1]["ChSaken2"]);
                     TNameShakhash17.Tag = dtr.Rows[0]["IdShaksh"].ToString();
                     IdShaksh17 = dtr.Rows[0]["IdShaksh"].ToString();
+                    CodeKhanevar17 = dtr.Rows[0]["CodeKhanevar"].ToString();
                     TNameShakhash17.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate17.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay17.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();

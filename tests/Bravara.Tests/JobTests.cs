@@ -1189,16 +1189,18 @@ public partial class JobTests
         });
     }
 
-    // A saved tab-6 levy of Hassan Karimi (household 2, amount typed by hand) loaded by its id in a
-    // new window, edited and saved again without picking him again, keeps his household.
+    // A saved tab-6 levy and a saved tab-16 levy of Hassan Karimi (household 2, amount typed by
+    // hand) loaded by their ids in a new window, edited and saved again without picking him again,
+    // keep his household.
     [Fact]
     public void AReSavedTab6LevyKeepsItsHousehold()
     {
         InMain(main =>
         {
-            Sql("delete from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=906;" +
+            Sql("delete from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id in (906, 917);" +
                 "insert into Table_AR_MohasebeFardiParvane (code_dy, Id, Noe, Avarez, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, CoZavabet, ChSaken2, TMabAvarez2, TMabkol2, TSharh2)" +
-                " values (@p0, 906, 6, 99, 2, 1, 0, '', N'حسن کریمی', 0, '1403/05/01', '1403/06/01', 0, 1, 0, 0, N'درب اضافی')", RegisteredVillage.CodeDy);
+                " values (@p0, 906, 6, 99, 2, 1, 0, '', N'حسن کریمی', 0, '1403/05/01', '1403/06/01', 0, 1, 0, 0, N'درب اضافی')," +
+                " (@p0, 917, 17, 99, 2, 1, 0, '', N'حسن کریمی', 0, '1403/05/01', '1403/06/01', 0, 1, 0, 0, N'تابلو')", RegisteredVillage.CodeDy);
             Command(main, "buttonCommand57");
             var form = Tab<Frm_AR_MohasebeFardi>(main);
             Type(form, "TAvarez", "عوارض ایجاد درب اضافی");
@@ -1209,8 +1211,15 @@ public partial class JobTests
             Answering(DialogResult.Yes, () => Click(form, "EditButton"));
             Type(form, "TSharh6", "درب اضافی مغازه");
             Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            Field<DevComponents.DotNetBar.TabControl>(form, "tabControl2").SelectedTabIndex = 16;
+            Type(form, "TId17", "");
+            Type(form, "TId17", "917");
+            Answering(DialogResult.Yes, () => Click(form, "EditButton"));
+            Type(form, "TSharh17", "تابلو مغازه");
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
         });
         Assert.Equal(new[] { "2 1 درب اضافی مغازه" }, Rows("select CodeKhanevar, IdShaksh, TSharh2 from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=906", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "2 1 تابلو مغازه" }, Rows("select CodeKhanevar, IdShaksh, TSharh2 from Table_AR_MohasebeFardiParvane where code_dy=@p0 and Id=917", RegisteredVillage.CodeDy));
     }
 
     // In the ledger, a new description typed over a resident's fence levy, over his permit levy and
