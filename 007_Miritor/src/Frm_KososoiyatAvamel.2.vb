@@ -90,7 +90,7 @@ Partial Public Class Frm_KososoiyatAvamel
 
 
                         Dim tablesh As New DataTable
-                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_mazaya_estekhdam_hesab   where name_mazaya=N'" & table1.Rows(rr)("name_mazaya").ToString.Trim & "' and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text))
+                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_mazaya_estekhdam_hesab   where name_mazaya=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
                         If tablesh.Rows.Count > 0 Then
                             Xcode_h = ""
                             Xname_h = ""
@@ -144,7 +144,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     For rr = 0 To table1.Rows.Count - 1
 
                         Dim tablesh As New DataTable
-                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_kosorat_estekhdam_hesab   where name_kosorat=N'" & table1.Rows(rr)("name_mazaya").ToString.Trim & "' and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text))
+                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_kosorat_estekhdam_hesab   where name_kosorat=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
                         If tablesh.Rows.Count > 0 Then
                             Xcode_h = ""
                             Xname_h = ""
@@ -196,7 +196,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     For rr = 0 To table1.Rows.Count - 1
 
                         Dim tablesh As New DataTable
-                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_taahodat_estekhdam_hesab   where name_taahodat=N'" & table1.Rows(rr)("name_mazaya").ToString.Trim & "' and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text))
+                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_taahodat_estekhdam_hesab   where name_taahodat=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
                         If tablesh.Rows.Count > 0 Then
                             Xcode_h = ""
                             Xname_h = ""

@@ -82,13 +82,17 @@ Partial Public Class PayrollTests
 
     ' "خصوصیات عوامل حقوقی": an earning's account for an employment type changed in the account
     ' column (F1) of the earnings' list, the account picked on the tab the picker opens on (جستجوی
-    ' ریز): the earning of that type is booked to the picked account.
-    <Fact>
-    Public Sub EarningAccountIsChangedInTheItemsProperties()
+    ' ریز): the earning of that type is booked to the picked account, which the list shows after
+    ' the save; so too for an earning whose name has an apostrophe.
+    <Theory>
+    <InlineData("مزایای ")>
+    <InlineData("مزایای 'ویژه' ")>
+    Public Sub EarningAccountIsChangedInTheItemsProperties(ByVal prefix As String)
         Session()
         Dim type As String = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim name As String = prefix & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim code As Integer
+        Dim account As String = ""
         Payroll(EmploymentType(type),
                 Window(Of Frm_Main_payroll)(Sub(m) code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)),
                 EarningFor(name, "حکمی", Function() code),
@@ -111,11 +115,13 @@ Partial Public Class PayrollTests
                 Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) PickAccount(picker, "301001")),
                 Window(Of Frm_KososoiyatAvamel)(Sub(f)
                                                     Click(f, "SaveToolStripButton")
+                                                    account = Trim(Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = name).Cells(17).Value & "")
                                                     f.Close()
                                                 End Sub))
         Dim rows As DataTable = Query("select code_g,code_k,code_m from p_mazaya_estekhdam_hesab where name_mazaya=@p0 and code_estekhdam=@p1 and code_dy=@p2", name, code, Scope)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal({3, 1, 1}, {0, 1, 2}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
+        Assert.Equal("301001", account)
     End Sub
 
     ' The monthly calculation (ورود اطلاعات ماهانه گروهی, محاسبه) of a person hired under a decree
