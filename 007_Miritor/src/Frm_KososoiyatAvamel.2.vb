@@ -318,6 +318,7 @@ Partial Public Class Frm_KososoiyatAvamel
     Private Function FunQry_param(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim table As New DataTable
         Using com As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
+            com.CommandTimeout = 0
             For i As Integer = 0 To values.Length - 2 Step 2
                 com.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
             Next
