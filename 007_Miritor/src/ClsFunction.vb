@@ -80,6 +80,25 @@ Public Class ClsFunction
     End Function
 
     ''' <summary>
+    ''' FunQry's table, with (name, value) pairs as the query's parameters; a failing query gives
+    ''' an empty table.
+    ''' </summary>
+    Function FunQry_param(ByVal StrQuary As String, ByVal ParamArray values() As Object) As DataTable
+        Dim dtLocal As New DataTable
+        Dim da As New SqlDataAdapter(StrQuary, setcon())
+        For i As Integer = 0 To values.Length - 2 Step 2
+            da.SelectCommand.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
+        Next
+        Try
+            da.SelectCommand.CommandTimeout = 0
+            da.Fill(dtLocal)
+        Catch ex As Exception
+            strerr = ex.ToString
+        End Try
+        Return dtLocal
+    End Function
+
+    ''' <summary>
     ''' Runs stored procedure sp on the company database with its first n (name, value) pairs as
     ''' parameters and returns the rows it selects.
     ''' </summary>

@@ -477,7 +477,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             Exit Sub
         End If
         If dt_dastmozd.Rows.Count > 0 Then
-            FunQry_param(" delete from p_M_Mohasebe_Eydi where Id=@Id ", "@Id", Val(t0.Text))
+            objDbfunctions.FunQry_param(" delete from p_M_Mohasebe_Eydi where Id=@Id ", "@Id", Val(t0.Text))
             Using sqbc As New SqlBulkCopy(Fensaro.set_data.con)
                 sqbc.BulkCopyTimeout = 600
                 sqbc.DestinationTableName = "p_M_Mohasebe_Eydi"
@@ -486,29 +486,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             End Using
 
         End If
-        FunQry_param(" update  p_M_Mohasebe_EydiSarbarg set Sabt='1' , code_makhfi='" & code_makhfi & "' where Id=@Id ", "@Id", Val(t0.Text))
+        objDbfunctions.FunQry_param(" update  p_M_Mohasebe_EydiSarbarg set Sabt='1' , code_makhfi='" & code_makhfi & "' where Id=@Id ", "@Id", Val(t0.Text))
         RRefresh()
     End Sub
-
-    ''' <summary>
-    ''' Runs a query on the company database with its (name, value) pairs as parameters; a failing
-    ''' query gives an empty table, as FunQry does.
-    ''' </summary>
-    Private Function FunQry_param(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim table As New DataTable
-        Using com As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
-            com.CommandTimeout = 0
-            For i As Integer = 0 To values.Length - 2 Step 2
-                com.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
-            Next
-            Try
-                Using da As New SqlClient.SqlDataAdapter(com)
-                    da.Fill(table)
-                End Using
-            Catch ex As Exception
-            End Try
-        End Using
-        Return table
-    End Function
 
 End Class

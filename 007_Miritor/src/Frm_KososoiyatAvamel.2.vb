@@ -67,7 +67,7 @@ Partial Public Class Frm_KososoiyatAvamel
             qry = qry & " union all  SELECT  0 as r , ''  as   Noe,       '' as sale_sodor, '0' as mahe_sodor,'' as mahe_sodorA,'' as mahe_ejraA ,'' as mah_etabarA ,  ''  as   sale_ejra,  ''  as   mahe_ejra,  ''  as   sal_etabar,  ''  as   mah_etabar, ''  as    mabnaye_mohasebe,   name_karkard as name_mazaya , cast('0' as bit) as bime , cast('0' as bit) as maliat , cast('0' as bit) as bazneshastegi , cast('0' as bit) as anbashtgar , cast('0' as bit) as moavage_sale_jari , cast('0' as bit) as moavage_na_pazir , cast('0' as bit) as estegrar, ''  as   tarjome_ebarat_mohasabati ,'' as tarjome_ebarat_mohasabatiA,'' as code_h,'' as name_h  FROM     p_av_karkard where name_karkard<>N'مسافت' and  name_karkard<>N'مدت ماموریت بدون بیتوته' and name_karkard<>N'مدت ماموریت با بیتوته' and  name_karkard not in(select name_karkard from   p_av_karkard_khososiat as a where code_makhfi in(select max(code_makhfi) from p_av_karkard_khososiat where a.code_estekhdam=code_estekhdam and a.name_karkard=name_karkard  and code_estekhdam=@code_estekhdam     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ) )      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  " & xsh_Qrysmazaya2
 
 
-            table1 = FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
+            table1 = objDbfunctions.FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
 
         End If
 
@@ -81,7 +81,7 @@ Partial Public Class Frm_KososoiyatAvamel
             qry = qry & " union all SELECT      distinct  0 AS r, p_av_moarefi_mazaya.noe_mazaya AS Noe, '' AS sale_sodor, '0' AS mahe_sodor, '' AS mahe_sodorA, '' AS mahe_ejraA, '' AS mah_etabarA, '' AS sale_ejra, '' AS mahe_ejra, '' AS sal_etabar,    '' AS mah_etabar, '' AS mabnaye_mohasebe, p_av_moarefi_mazaya.name_mazaya, CAST('0' AS bit) AS bime, CAST('0' AS bit) AS maliat, CAST('0' AS bit) AS bazneshastegi, CAST('0' AS bit)   AS anbashtgar, CAST('0' AS bit) AS moavage_sale_jari, CAST('0' AS bit) AS moavage_na_pazir, CAST('0' AS bit) AS estegrar, '' AS tarjome_ebarat_mohasabati, '' AS tarjome_ebarat_mohasabatiA,   '0' as code_h, '0' as name_h, '0' as code_g, '0' as code_k,    '0' as code_m, '0' as code_t, '0' as code_t2, '0' as code_v1,   '0' as code_v2 FROM            p_mazaya_estekhdam_show RIGHT OUTER JOIN     p_av_moarefi_mazaya ON p_mazaya_estekhdam_show.name_mazaya = p_av_moarefi_mazaya.name_mazaya  and  p_mazaya_estekhdam_show.salmali='" & id_salmali & "'  and  p_mazaya_estekhdam_show.code_estekhdam=@code_estekhdam  and  p_mazaya_estekhdam_show.code_dy='" & code_dy & "' and  p_mazaya_estekhdam_show.code_da='" & code_da & "'   where   p_av_moarefi_mazaya.name_mazaya <>'' and p_av_moarefi_mazaya.name_mazaya is not null and  p_av_moarefi_mazaya.name_mazaya not in(select name_mazaya from   p_av_mazaya_khososiat as a where code_makhfi in(select max(code_makhfi) from p_av_mazaya_khososiat where a.code_estekhdam=code_estekhdam and p_av_moarefi_mazaya.name_mazaya=name_mazaya  and code_estekhdam=@code_estekhdam     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ) )      and p_av_moarefi_mazaya.code_a='" & code_a & "'  and p_av_moarefi_mazaya.code_sh='" & code_sh & "' and p_av_moarefi_mazaya.code_b='" & code_b & "' and p_av_moarefi_mazaya.code_da='" & code_da & "' and p_av_moarefi_mazaya.code_dy='" & code_dy & "'     and  p_av_moarefi_mazaya.name_mazaya in(SELECT name_mazaya from p_av_moarefi_mazaya_show  " & _
              "   where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and noe_pay>-1  )  and p_av_moarefi_mazaya.name_mazaya<>N'رند کردن حقوق'  " & xsh_Qrysmazaya2
 
-            table1 = FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
+            table1 = objDbfunctions.FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
 
             'hesabdari
             Try
@@ -90,7 +90,7 @@ Partial Public Class Frm_KososoiyatAvamel
 
 
                         Dim tablesh As New DataTable
-                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_mazaya_estekhdam_hesab   where name_mazaya=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
+                        tablesh = objDbfunctions.FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_mazaya_estekhdam_hesab   where name_mazaya=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
                         If tablesh.Rows.Count > 0 Then
                             Xcode_h = ""
                             Xname_h = ""
@@ -136,7 +136,7 @@ Partial Public Class Frm_KososoiyatAvamel
             qry = qry & " union all SELECT    distinct    0 AS r, p_av_moarefi_kosorat.noe_kosorat AS Noe, '' AS sale_sodor, '0' AS mahe_sodor, '' AS mahe_sodorA, '' AS mahe_ejraA, '' AS mah_etabarA, '' AS sale_ejra, '' AS mahe_ejra, '' AS sal_etabar,    '' AS mah_etabar, '' AS mabnaye_mohasebe, p_av_moarefi_kosorat.name_kosorat, CAST('0' AS bit) AS bime, CAST('0' AS bit) AS maliat, CAST('0' AS bit) AS bazneshastegi, CAST('0' AS bit)   AS anbashtgar, CAST('0' AS bit) AS moavage_sale_jari, CAST('0' AS bit) AS moavage_na_pazir, CAST('0' AS bit) AS estegrar, '' AS tarjome_ebarat_mohasabati, '' AS tarjome_ebarat_mohasabatiA,    '0' as  code_h,  '0' as  name_h,  '0' as  code_g,  '0' as  code_k,     '0' as  code_m,  '0' as  code_t,  '0' as  code_t2,  '0' as  code_v1,    '0' as  code_v2 FROM            p_kosorat_estekhdam_show RIGHT OUTER JOIN     p_av_moarefi_kosorat ON p_kosorat_estekhdam_show.name_kosorat = p_av_moarefi_kosorat.name_kosorat  and  p_kosorat_estekhdam_show.salmali='" & id_salmali & "'  and  p_kosorat_estekhdam_show.code_estekhdam=@code_estekhdam  and  p_kosorat_estekhdam_show.code_dy='" & code_dy & "' and  p_kosorat_estekhdam_show.code_da='" & code_da & "'   where   p_av_moarefi_kosorat.name_kosorat <>'' and p_av_moarefi_kosorat.name_kosorat is not null and  p_av_moarefi_kosorat.name_kosorat not in(select name_kosorat from     p_av_kosorat_khososiat as a where code_makhfi in(select max(code_makhfi) from p_av_kosorat_khososiat where a.code_estekhdam=code_estekhdam and p_av_moarefi_kosorat.name_kosorat=name_kosorat  and code_estekhdam=@code_estekhdam     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ) ) and p_av_moarefi_kosorat.name_kosorat<>N'مشمول بازنشستگی'  and p_av_moarefi_kosorat.name_kosorat<>N'مشمول بیمه' and p_av_moarefi_kosorat.name_kosorat<>N'مشمول مالیات' and p_av_moarefi_kosorat.name_kosorat<>N'مقرری ماه اول' and p_av_moarefi_kosorat.name_kosorat<>N'مالیات' and p_av_moarefi_kosorat.name_kosorat<>N'معوقه مالیات'     and p_av_moarefi_kosorat.code_a='" & code_a & "'  and p_av_moarefi_kosorat.code_sh='" & code_sh & "' and p_av_moarefi_kosorat.code_b='" & code_b & "' and p_av_moarefi_kosorat.code_da='" & code_da & "' and p_av_moarefi_kosorat.code_dy='" & code_dy & "'    " & xsh_Qrysmazaya2
 
 
-            table1 = FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
+            table1 = objDbfunctions.FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
 
             'hesabdari
             Try
@@ -144,7 +144,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     For rr = 0 To table1.Rows.Count - 1
 
                         Dim tablesh As New DataTable
-                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_kosorat_estekhdam_hesab   where name_kosorat=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
+                        tablesh = objDbfunctions.FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_kosorat_estekhdam_hesab   where name_kosorat=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
                         If tablesh.Rows.Count > 0 Then
                             Xcode_h = ""
                             Xname_h = ""
@@ -188,7 +188,7 @@ Partial Public Class Frm_KososoiyatAvamel
             qry = qry & " union all SELECT   distinct     0 AS r, p_av_moarefi_taahodat.noe_taahodat AS Noe, '' AS sale_sodor, '0' AS mahe_sodor, '' AS mahe_sodorA, '' AS mahe_ejraA, '' AS mah_etabarA, '' AS sale_ejra, '' AS mahe_ejra, '' AS sal_etabar,    '' AS mah_etabar, '' AS mabnaye_mohasebe, p_av_moarefi_taahodat.name_taahodat, CAST('0' AS bit) AS bime, CAST('0' AS bit) AS maliat, CAST('0' AS bit) AS bazneshastegi, CAST('0' AS bit)   AS anbashtgar, CAST('0' AS bit) AS moavage_sale_jari, CAST('0' AS bit) AS moavage_na_pazir, CAST('0' AS bit) AS estegrar, '' AS tarjome_ebarat_mohasabati, '' AS tarjome_ebarat_mohasabatiA,    '0' as  code_h,  '0' as  name_h,  '0' as  code_g,  '0' as  code_k,     '0' as  code_m,  '0' as  code_t,  '0' as  code_t2,  '0' as  code_v1,    '0' as  code_v2 FROM            p_taahodat_estekhdam_show RIGHT OUTER JOIN     p_av_moarefi_taahodat ON p_taahodat_estekhdam_show.name_taahodat = p_av_moarefi_taahodat.name_taahodat  and  p_taahodat_estekhdam_show.salmali='" & id_salmali & "'  and  p_taahodat_estekhdam_show.code_estekhdam=@code_estekhdam  and  p_taahodat_estekhdam_show.code_dy='" & code_dy & "' and  p_taahodat_estekhdam_show.code_da='" & code_da & "'   where   p_av_moarefi_taahodat.name_taahodat <>'' and p_av_moarefi_taahodat.name_taahodat is not null and  p_av_moarefi_taahodat.name_taahodat not in(select name_taahodat from  p_av_taahodat_khososiat as a where code_makhfi in(select max(code_makhfi) from p_av_taahodat_khososiat where a.code_estekhdam=code_estekhdam and p_av_moarefi_taahodat.name_taahodat=name_taahodat  and code_estekhdam=@code_estekhdam    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ) )     and p_av_moarefi_taahodat.code_a='" & code_a & "'  and p_av_moarefi_taahodat.code_sh='" & code_sh & "' and p_av_moarefi_taahodat.code_b='" & code_b & "' and p_av_moarefi_taahodat.code_da='" & code_da & "' and p_av_moarefi_taahodat.code_dy='" & code_dy & "'     " & xsh_Qrysmazaya2
 
 
-            table1 = FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
+            table1 = objDbfunctions.FunQry_param(qry, "@code_estekhdam", Val(te1.Text))
 
             'hesabdari
             Try
@@ -196,7 +196,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     For rr = 0 To table1.Rows.Count - 1
 
                         Dim tablesh As New DataTable
-                        tablesh = FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_taahodat_estekhdam_hesab   where name_taahodat=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
+                        tablesh = objDbfunctions.FunQry_param("SELECT code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2 ,  code_m1,   code_m2, code_m3 from  p_taahodat_estekhdam_hesab   where name_taahodat=@name and code_estekhdam=@code_estekhdam  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", "@code_estekhdam", Val(te1.Text), "@name", table1.Rows(rr)("name_mazaya").ToString.Trim)
                         If tablesh.Rows.Count > 0 Then
                             Xcode_h = ""
                             Xname_h = ""
@@ -310,26 +310,5 @@ Partial Public Class Frm_KososoiyatAvamel
     End Sub
 
 #End Region
-
-    ''' <summary>
-    ''' Runs a query on the company database with its (name, value) pairs as parameters; a failing
-    ''' query gives an empty table, as FunQry does.
-    ''' </summary>
-    Private Function FunQry_param(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim table As New DataTable
-        Using com As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
-            com.CommandTimeout = 0
-            For i As Integer = 0 To values.Length - 2 Step 2
-                com.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
-            Next
-            Try
-                Using da As New SqlClient.SqlDataAdapter(com)
-                    da.Fill(table)
-                End Using
-            Catch ex As Exception
-            End Try
-        End Using
-        Return table
-    End Function
 
 End Class

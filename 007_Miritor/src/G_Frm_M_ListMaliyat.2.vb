@@ -32,12 +32,12 @@ Partial Public Class G_Frm_M_ListMaliyat
                      " and code_p not in(select code_p from p_ep_bime_darmani where  tarikh_ejra<=@sal + '/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah((c1.SelectedIndex + 1)).ToString & "/01'  and " & _
                      " ( vaziat_bime_shode =N'بازنشسته' or vaziat_bime_shode =N'وظیفه بگیر') and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ))    "
 
-        dtlist = FunQry_param(sqllist, "@sal", t1.Text.Trim)
+        dtlist = objDbfunctions.FunQry_param(sqllist, "@sal", t1.Text.Trim)
 
 
         Dim tblmaliat As New DataTable
 
-        tblmaliat = FunQry_param("select * from P_SanadPardakhtMaliyat " & _
+        tblmaliat = objDbfunctions.FunQry_param("select * from P_SanadPardakhtMaliyat " & _
             " where  Sal=@sal and mah='" & (c1.SelectedIndex + 1).ToString & "' " & _
              "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", "@sal", t1.Text.Trim)
 
@@ -55,7 +55,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                 End If
                 If CheckBox1.Checked = True Then
                     Dim tblhogogmohasebemah As New DataTable
-                    tblhogogmohasebemah = FunQry_param(" select magdar from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
+                    tblhogogmohasebemah = objDbfunctions.FunQry_param(" select magdar from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
                          "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", "@sal", t1.Text.Trim)
                     If tblhogogmohasebemah.Rows.Count < 1 Then
                         If tahiyeNamedy = "" Then
@@ -83,11 +83,11 @@ Partial Public Class G_Frm_M_ListMaliyat
         If tblmaliat.Rows.Count < 1 Then
             Dim tblMaliyat As New DataTable
             If CheckBox1.Checked = False Then
-                tblMaliyat = FunQry_param(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
+                tblMaliyat = objDbfunctions.FunQry_param(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
                          "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", "@sal", t1.Text.Trim)
             End If
             Dim tblmaliatEydi As New DataTable
-            tblmaliatEydi = FunQry_param("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
+            tblmaliatEydi = objDbfunctions.FunQry_param("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
                                 " where Id In (select Id from p_M_Mohasebe_EydiSarbarg where sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", "@sal", t1.Text.Trim)
             Dim MabMaliayatEydi As Double = 0
             If tblmaliatEydi.Rows.Count > 0 And CheckBx1.Checked = False Then
@@ -212,7 +212,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                     TextKol = TextKol & "," & Val(MabMabnaMaliyat.ToString).ToString
                 End If
                 Dim tblmount As New DataTable
-                tblmount = FunQry_param("select sum(MabBad) from P_SanadPardakhtMaliyat " & _
+                tblmount = objDbfunctions.FunQry_param("select sum(MabBad) from P_SanadPardakhtMaliyat " & _
                                     " where  ((Sal=@sal and mah<'" & (c1.SelectedIndex + 1).ToString & "' )or Sal<@sal)" & _
                                     "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", "@sal", t1.Text.Trim)
                 If tblmaliat.Rows.Count > 0 And CheckBox1.Checked = False Then
@@ -426,13 +426,13 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         codem = codem & "," & 1
                         Dim tbletlatvpardakhtsal As DataTable
-                        tbletlatvpardakhtsal = FunQry_param("select count (sal_jari) from       p_M_Mohasebe_Hogog    where noe_amalkar='sum_daryafti' and sal_jari=@sal and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@sal", t1.Text.Trim)
+                        tbletlatvpardakhtsal = objDbfunctions.FunQry_param("select count (sal_jari) from       p_M_Mohasebe_Hogog    where noe_amalkar='sum_daryafti' and sal_jari=@sal and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@sal", t1.Text.Trim)
 
                         codem = codem & "," & Trim(tbletlatvpardakhtsal.Rows(0).Item(0).ToString)
 
                         Dim tblPayanKar As DataTable
 
-                        tblPayanKar = FunQry_param("select code_p from p_Ev_Ahkam_Moshakhasat where   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and   code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and " & ClsFunction.toPersianSQL(" name_hokm=N'حکم پایان خدمت' ") & _
+                        tblPayanKar = objDbfunctions.FunQry_param("select code_p from p_Ev_Ahkam_Moshakhasat where   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and   code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and " & ClsFunction.toPersianSQL(" name_hokm=N'حکم پایان خدمت' ") & _
                          "  and date_ejra>=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' ", "@sal", t1.Text.Trim)
 
 
@@ -474,7 +474,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Else
                             codem = codem & ","
                         End If
-                        tblOther = FunQry_param("select vaziat_moafiat,VaziatMahalKhamat,maskan,darsad_maskan,otomobil,darsad_otomobil from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   and tarikh_ejra in (select max(tarikh_ejra) from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   ) ", "@sal", t1.Text.Trim)
+                        tblOther = objDbfunctions.FunQry_param("select vaziat_moafiat,VaziatMahalKhamat,maskan,darsad_maskan,otomobil,darsad_otomobil from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   and tarikh_ejra in (select max(tarikh_ejra) from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   ) ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + 1
 
@@ -498,7 +498,7 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         End If
                         Dim tblEze As New DataTable
-                        tblEze = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblEze = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                         "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                             "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری'  ", "@sal", t1.Text.Trim)
                         Dim Mabeze As Double = 0
@@ -506,17 +506,17 @@ Partial Public Class G_Frm_M_ListMaliyat
                             Mabeze = Val(tblEze.Rows(0)(0).ToString)
                         End If
 
-                        tblEze = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblEze = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                            "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", "@sal", t1.Text.Trim)
                         If tblEze.Rows.Count > 0 Then
                             If Val(tblEze.Rows(0)(0).ToString) = 0 Then
                                 Dim tblhogogKolipardakhti As New DataTable
-                                tblEze = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                tblEze = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                    "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                        "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", "@sal", t1.Text.Trim)
 
-                                tblhogogKolipardakhti = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                tblhogogKolipardakhti = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                       "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                           "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", "@sal", t1.Text.Trim)
 
@@ -538,12 +538,12 @@ Partial Public Class G_Frm_M_ListMaliyat
                             codem = codem & ",0"
                         End If
                         Dim Mabeydihogog As DataTable
-                        Mabeydihogog = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        Mabeydihogog = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                              "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                  "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", "@sal", t1.Text.Trim)
 
                         Dim tblMashmolMaliatasli As New DataTable
-                        tblMashmolMaliatasli = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblMashmolMaliatasli = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                            "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", "@sal", t1.Text.Trim)
 
@@ -601,17 +601,17 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & "," & 0
 
 
-                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                             "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", "@sal", t1.Text.Trim)
 
                         Dim tblMashmolMaliatasli2 As DataTable
-                        tblMashmolMaliatasli2 = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblMashmolMaliatasli2 = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                           "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
                             If Val(tblOther.Rows(0)(0).ToString) = 0 Then
-                                tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                                tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                    "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                        "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", "@sal", t1.Text.Trim)
                                 If tblOther.Rows.Count > 0 Then
@@ -631,7 +631,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
 
 
-                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                           "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری' ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
@@ -644,7 +644,7 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         If InStr(set_data.name_shercat, "میانه") > 0 And set_narmafzar.NoeMali = 1 Then
 
-                            tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                            tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                   "    and  sal_jari=@sal " & _
                                                   "and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
                                                   " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' ) and name_amalkar in(select top(1) name_mazaya from p_av_mazaya_khososiat where  p_M_Mohasebe_HogogShowKoliFuShow.code_dy=code_dy and p_M_Mohasebe_HogogShowKoliFuShow.code_da=code_da and p_M_Mohasebe_HogogShowKoliFuShow.code_estakhdam =code_estekhdam and maliat='1' and (sale_sodor<@sal or (sale_sodor=@sal and " & _
@@ -654,7 +654,7 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         Else
 
-                            tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                            tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                   "    and  sal_jari=@sal " & _
                                                   "and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
                                                   " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' )  ", "@sal", t1.Text.Trim)
@@ -673,14 +673,14 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
                         codem = codem & ",0"
                         If set_narmafzar.NoeMali = 3 Then
-                            tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                            tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                   "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                       "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  name_amalkar = N'عیدی و پاداش'  ", "@sal", t1.Text.Trim)
 
                         Else
 
                             If CheckBx1.Checked = False Then
-                                tblOther = FunQry_param("select sum(Mablag) from p_M_Mohasebe_Eydi " & _
+                                tblOther = objDbfunctions.FunQry_param("select sum(Mablag) from p_M_Mohasebe_Eydi " & _
                                                                     " where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                                    "    and  Id In (select Id from p_M_Mohasebe_EydiSarbarg where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", "@sal", t1.Text.Trim)
 
@@ -692,7 +692,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Else
                             codem = codem & ",0"
                         End If
-                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                             "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and (name_amalkar = N'پایانکار' or  name_amalkar = N'پایان کار' or  name_amalkar = N'مانده مرخصی'  or  name_amalkar = N'باز خرید مرخصی'  or  name_amalkar = N'باز خرید سنوات')  ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
@@ -707,7 +707,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
                         Dim TblEydimahaneHogogi As New DataTable
 
-                        TblEydimahaneHogogi = FunQry_param("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
+                        TblEydimahaneHogogi = objDbfunctions.FunQry_param("select sum(Maliayat) from p_M_Mohasebe_Eydi " & _
                                                                     " where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                                    "    and  Id In (select Id from p_M_Mohasebe_EydiSarbarg where  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", "@sal", t1.Text.Trim)
                         Dim Mabeydimahanehogogi As Double = 0
@@ -718,7 +718,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Dim Tbl As New DataTable
                         If set_narmafzar.NoeMali = 3 Then
 
-                            Tbl = FunQry_param("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ,0,@sal ," & (c1.SelectedIndex).ToString & " ) " & _
+                            Tbl = objDbfunctions.FunQry_param("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ,0,@sal ," & (c1.SelectedIndex).ToString & " ) " & _
                                                         "where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                      "    and    sal_jari=@sal and mah_jari=" & (c1.SelectedIndex).ToString & "    " & _
                              "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and    name_amalkar=N'مالیات'   ", "@sal", t1.Text.Trim)
@@ -735,7 +735,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                             MaberHogogi = 0
                         End If
 
-                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                             "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
@@ -743,7 +743,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Else
                             codem = codem & "," & Mabeydimahanehogogi.ToString
                         End If
-                        tblOther = FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
+                        tblOther = objDbfunctions.FunQry_param(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                             "    and  sal_jari=@sal and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", "@sal", t1.Text.Trim)
                         If tblOther.Rows.Count > 0 Then
@@ -800,7 +800,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                                     End If
                                 End If
                                 Dim tblEtlatTaahol3 As DataTable
-                                tblEtlatTaahol3 = FunQry_param("select count (sal_jari) from       p_M_Mohasebe_HogogShowKoliFuShow    where noe_amalkar='sum_daryafti' and ((sal_jari=@sal and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' ) or sal_jari<@sal) and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'", "@sal", t1.Text.Trim)
+                                tblEtlatTaahol3 = objDbfunctions.FunQry_param("select count (sal_jari) from       p_M_Mohasebe_HogogShowKoliFuShow    where noe_amalkar='sum_daryafti' and ((sal_jari=@sal and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' ) or sal_jari<@sal) and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'", "@sal", t1.Text.Trim)
                                 If tblEtlatTaahol3.Rows.Count > 0 Then
                                     If Val(tblEtlatTaahol3.Rows(0)(0).ToString) > 1 Then
                                         sabiq = sabiq & "," & 2
@@ -918,7 +918,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                                 End If
 
                                 Dim tblBimet As DataTable
-                                tblBimet = FunQry_param("select noe_bime,name_bime,shomare_daftarche from p_ep_bime_sarbarg where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
+                                tblBimet = objDbfunctions.FunQry_param("select noe_bime,name_bime,shomare_daftarche from p_ep_bime_sarbarg where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
                                    " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and " & _
                                    " ( tarikh_bime_shode <>'' and tarikh_bime_shode is not null and tarikh_bime_shode in(select max(tarikh_bime_shode)  from p_ep_bime_sarbarg where tarikh_bime_shode<=@sal + '/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' and " & _
                                   "code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
@@ -1099,26 +1099,5 @@ Partial Public Class G_Frm_M_ListMaliyat
 
     End Sub
 
-
-    ''' <summary>
-    ''' Runs a query on the company database with its (name, value) pairs as parameters; a failing
-    ''' query gives an empty table, as FunQry does.
-    ''' </summary>
-    Private Function FunQry_param(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim table As New DataTable
-        Using com As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
-            com.CommandTimeout = 0
-            For i As Integer = 0 To values.Length - 2 Step 2
-                com.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
-            Next
-            Try
-                Using da As New SqlClient.SqlDataAdapter(com)
-                    da.Fill(table)
-                End Using
-            Catch ex As Exception
-            End Try
-        End Using
-        Return table
-    End Function
 
 End Class
