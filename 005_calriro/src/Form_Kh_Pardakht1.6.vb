@@ -138,7 +138,10 @@ Partial Public Class Form_Kh_Pardakht1
 
 
                         If dt5.Rows.Count > 0 And nmahal_s_chek <> "" And nmahal_daryaft_chek <> "" Then
-                            cmd.Parameters.AddWithValue("@mablag_chek", CDec(Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString)))
+                            cmd.Parameters.AddWithValue("@mablag_chek", CDec(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)))
+                            cmd.Parameters.AddWithValue("@sh_jari", Trim(CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView)("sh_jari").ToString))
+                            cmd.Parameters.AddWithValue("@saheb_chek", Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString))
+                            cmd.Parameters.AddWithValue("@SharhChek", Trim(DataGridView1.CurrentRow.Cells(43).Value.ToString))
                         End If
 
                         cmd.Parameters.AddWithValue("@noe", noepay)

@@ -218,6 +218,54 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' With the samat setting that copies cheque rows (copyradifchek) on, Enter in the payee column of a
+    ' typed cheque row adds the next row as its copy: the amount and the payee as that row has them.
+    <Fact>
+    Public Sub ChequeRowIsCopiedWhenTheSettingIsOn()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from pardakht1 where salmali=@y and code_dy='0'; delete from pardakht2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+                Exec("update samat set copyradifchek=1 where code_dy='0'")
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Account(y, "لوازم اداری", 8, 3, 9)
+                Dim rows As DataTable = Nothing
+                Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
+                    Sub(f)
+                        Try
+                            TypeIn(f, "t15", "خرید لوازم")
+                            Ctl(Of CheckBox)(f, "ch1").Checked = True
+                            TypeIn(f, "t13", "100000")
+                            Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                            Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Press(f, "ToolStripMenuItem5")
+                            Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                            For Each cell In {({3, "200000"}), ({4, "777"}), ({5, ThisShamsiYear & "/12/01"}), ({10, "رضایی"})}
+                                g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
+                                Typing(g, CStr(cell(1)))
+                            Next
+                            g.CurrentCell = g.Rows(0).Cells(10)
+                            g.CurrentCell.Selected = True
+                            Key(g, Keys.Enter)
+                            rows = Query("select r, mablag_chek, saheb_chek from pardakht2 where salmali=@y and code_dy='0' order by r", args:={"@y", y})
+                        Finally
+                            If Trim(Ctl(Of Control)(f, "t4").Text) = "" Then Press(f, "ToolStripButton1")
+                        End Try
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(p) Picking(p, "803009"))
+                Assert.True(rows IsNot Nothing, String.Join(" / ", seen))
+                Assert.Equal({"1:200000:رضایی", "2:200000:رضایی"}, rows.Rows.Cast(Of DataRow).Select(Function(r) Val(r(0) & "") & ":" & Val(r(1) & "") & ":" & Trim(r(2) & "")).ToArray())
+            End Using
+        Finally
+            Exec("update samat set copyradifchek=0 where code_dy='0'")
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' A cheque received with a receipt (ReceivedCheque) is deposited through "نقد و واگذاری": deposit
     ' chosen, the bank picked with F1, the cheques loaded and this one ticked; Save books the deposit:
     ' debit the cheques at the banks and credit their contra account (the defaults), and the
