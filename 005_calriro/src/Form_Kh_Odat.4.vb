@@ -114,7 +114,7 @@ Partial Public Class Form_Kh_Odat
 
                                 If Val(DataGridView1.Rows(n).Cells(26).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(27).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(28).Value.ToString) = 0 Then
 
-                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(n).Cells(25).Value.ToString) & "'and code_g='" &
+                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(n).Cells(25).Value.ToString) & "'and code_g='" &
                                                             Val(DataGridView1.Rows(n).Cells(24).Value.ToString) & "'and code_m='" &
                                                             Val(DataGridView1.Rows(n).Cells(26).Value.ToString) & "' and code_t='" &
                                                             Val(DataGridView1.Rows(n).Cells(27).Value.ToString) & "' and salmali=" & Val(id_salmali) & "and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
@@ -170,7 +170,7 @@ Partial Public Class Form_Kh_Odat
 
                                 If Val(DataGridView1.Rows(n).Cells(26).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(27).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(28).Value.ToString) = 0 Then
 
-                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(n).Cells(25).Value.ToString) & "'and code_g='" &
+                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(n).Cells(25).Value.ToString) & "'and code_g='" &
                                                             Val(DataGridView1.Rows(n).Cells(24).Value.ToString) & "'and code_m='" &
                                                             Val(DataGridView1.Rows(n).Cells(26).Value.ToString) & "' and code_t='" &
                                                             Val(DataGridView1.Rows(n).Cells(27).Value.ToString) & "' and salmali=" & Val(id_salmali) & "and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
@@ -241,7 +241,7 @@ Partial Public Class Form_Kh_Odat
 
                                 If Val(DataGridView1.Rows(n).Cells(33).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(34).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(35).Value.ToString) = 0 Then
 
-                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(n).Cells(32).Value.ToString) & "'and code_g='" &
+                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(n).Cells(32).Value.ToString) & "'and code_g='" &
                                                             Val(DataGridView1.Rows(n).Cells(31).Value.ToString) & "'and code_m='" &
                                                             Val(DataGridView1.Rows(n).Cells(33).Value.ToString) & "' and code_t='" &
                                                             Val(DataGridView1.Rows(n).Cells(34).Value.ToString) & "' and salmali=" & Val(id_salmali) & "and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
@@ -290,7 +290,7 @@ Partial Public Class Form_Kh_Odat
 
                                 If Val(DataGridView1.Rows(n).Cells(33).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(34).Value.ToString) > 0 And Val(DataGridView1.Rows(n).Cells(35).Value.ToString) = 0 Then
 
-                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(n).Cells(32).Value.ToString) & "'and code_g='" &
+                                    QueryWithBranchCodes(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(n).Cells(32).Value.ToString) & "'and code_g='" &
                                                             Val(DataGridView1.Rows(n).Cells(31).Value.ToString) & "'and code_m='" &
                                                             Val(DataGridView1.Rows(n).Cells(33).Value.ToString) & "' and code_t='" &
                                                             Val(DataGridView1.Rows(n).Cells(34).Value.ToString) & "' and salmali=" & Val(id_salmali) & "and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")

@@ -89,7 +89,7 @@ Partial Public Class Form_Kh_Vosol1
 
                                 If Val(DataGridView1.Rows(i).Cells(19).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(20).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(21).Value.ToString) = 0 Then
 
-                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(19).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(20).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
+                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(19).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(20).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
 
                                 End If
 
@@ -119,7 +119,7 @@ Partial Public Class Form_Kh_Vosol1
 
                                 If Val(DataGridView1.Rows(i).Cells(19).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(20).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(21).Value.ToString) = 0 Then
 
-                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(19).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(20).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
+                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(19).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(20).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
 
                                 End If
 
@@ -178,7 +178,7 @@ Partial Public Class Form_Kh_Vosol1
 
                                 If Val(DataGridView1.Rows(i).Cells(26).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(27).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(28).Value.ToString) = 0 Then
 
-                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(i).Cells(25).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(24).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(26).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(27).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
+                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(i).Cells(25).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(24).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(26).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(27).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
 
                                 End If
 
@@ -208,7 +208,7 @@ Partial Public Class Form_Kh_Vosol1
 
                                 If Val(DataGridView1.Rows(i).Cells(26).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(27).Value.ToString) > 0 And Val(DataGridView1.Rows(i).Cells(28).Value.ToString) = 0 Then
 
-                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='0' where code_k='" & Val(DataGridView1.Rows(i).Cells(25).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(24).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(26).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(27).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
+                                    objDbfunctions.FunQry(" update tafsili_hasab set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(i).Cells(25).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(24).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(26).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(27).Value.ToString) & "' and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
 
                                 End If
 
