@@ -6,16 +6,16 @@ Partial Public Class Form_Show_Taraz2
     Private Sub TextBoxX7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX7.TextChanged
         ' Example: "1234567" becomes "1,234,567", and 1234.56 rounds to "1,235". Setting Text
         ' raises this event again, but stripping the commas first gives the same string on that
-        ' second pass. Empty or non-numeric text makes CDec throw, and zero formats as an empty
-        ' string.
-        TextBoxX7.Text = Format(CDec(Replace(TextBoxX7.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        ' second pass. Val reads empty text (a cleared box, or zero, which formats as an empty
+        ' string) as 0, so clearing the box leaves it empty.
+        TextBoxX7.Text = Format(Val(Replace(TextBoxX7.Text, ",", "")), "###,###,###,###,###,###,###,###")
         ' Replacing Text moves the caret to the start, so it is put back at the end.
         TextBoxX7.SelectionStart = Len(TextBoxX7.Text)
     End Sub
     Private Sub TextBoxX2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX2.TextChanged
-        ' Same formatting as TextBoxX7: commas are stripped before CDec so already-grouped text
+        ' Same formatting as TextBoxX7: commas are stripped before Val so already-grouped text
         ' converts, and digits are regrouped in threes.
-        TextBoxX2.Text = Format(CDec(Replace(TextBoxX2.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX2.Text = Format(Val(Replace(TextBoxX2.Text, ",", "")), "###,###,###,###,###,###,###,###")
         TextBoxX2.SelectionStart = Len(TextBoxX2.Text)
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -47,7 +47,7 @@ Partial Public Class Form_Show_Taraz2
         Dim bd, bc As Decimal
         bc = 0
         bd = 0
-        ' With no rows both totals stay 0 and the text boxes show 0.
+        ' With no rows both totals stay 0 and the text boxes stay empty.
         If DataGridView1.Rows.Count > 0 Then
 
 
