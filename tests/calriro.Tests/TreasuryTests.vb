@@ -872,6 +872,45 @@ Public Class TreasuryTests
             Assert.Equal({"1-1-3:360000:0", "4-2-7:0:360000"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "درآمد پایانه"))
         End Using
     End Sub
+    ' A line of the taxpayer terminal's sheet on an expense account of an organisation (NoeMali 1),
+    ' with one cost-centre allocation: a new quantity (column 7) or unit price (column 8) gives the
+    ' line its new amount, and the allocation takes that amount.
+    <Theory>
+    <InlineData(7, "4", 480000)>
+    <InlineData(8, "150000", 450000)>
+    Public Sub TaxpayerSheetLineEditMovesItsOneAllocation(col As Integer, typed As String, amount As Integer)
+        Dim kind As Integer = set_narmafzar.NoeMali
+        Try
+            Using w = AccountingWindow.Open()
+                set_narmafzar.NoeMali = 1
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from DaramadTax1 where salmali=@y and code_dy='0'; delete from DaramadTax2 where salmali=@y and code_dy='0'; delete from sanad2markazhazines where salmali=@y and code_dy='0'", args:={"@y", y})
+                Account(y, "بانک ملی", 1, 1, 3)
+                Account(y, "هزینه آب", 8, 2, 7)
+                Dim mab As String = ""
+                Dim seen = ClickThrough(w.Item("ثبتدرآمدپایانهمودیانToolStripMenuItem1"),
+                    Sub(f)
+                        Press(f, "NewToolStripButton")
+                        Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
+                        Ctl(Of ComboBox)(f, "ComboBox19").SelectedIndex = 1
+                        Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 0
+                        TypeIn(f, "TextBox3", "آب")
+                        Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        SheetLine(g, "802007", "3", "120000")
+                        Exec("insert into sanad2markazhazines (salmali,code_s,r,code_a,code_sh,code_b,code_da,code_dy,code_goroh,code_zirgoroh,mab) values (@y,@s,@r,'0','0','0','0','0',1,1,360000)",
+                             args:={"@y", y, "@s", CInt(Val(Ctl(Of Control)(f, "TextBox1").Text)), "@r", CInt(Val(g.Rows(0).Cells(21).Value & ""))})
+                        g.CurrentCell = g.Rows(0).Cells(col)
+                        Typing(g, typed)
+                        mab = String.Join(";", Query("select mab from sanad2markazhazines where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0")))
+                    End Sub,
+                    Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "3"))
+                Assert.True(mab = CStr(amount), mab & " / " & String.Join(" / ", seen))
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
     ' An itemised procurement sheet (صورت ریز اقلام) gets its place of payment from the F1 picker and is
     ' written when Enter is pressed in its description; the line typed into it takes its account
     ' and amount. Its ticked line is posted by Save to a new voucher: debit the line's account,
