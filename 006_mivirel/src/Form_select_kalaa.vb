@@ -107,7 +107,7 @@ Public Class Form_select_kalaa
             Form_kardaks_kalaa1.c_g_k = Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
             Form_kardaks_kalaa1.c_m_k = Trim(DataGridView2.CurrentRow.Cells(2).Value.ToString)
             Form_kardaks_kalaa1.TextBox6.Text = Trim(Form_entegal_anbar_r1.TextBox6.Text)
-            Form_kardaks_kalaa1.TextBox13.Text = Trim(Form_Havale_Anbar_riyali.TextBox2.Text)
+            Form_kardaks_kalaa1.TextBox13.Text = Trim(Form_entegal_anbar_r1.TextBox2.Text)
 
             Form_kardaks_kalaa1.kardaks()
             Dim val_meghdar_pas_ab As Long = Form_kardaks_kalaa1.m_v_m
@@ -159,7 +159,7 @@ Public Class Form_select_kalaa
             Form_kardaks_kalaa1.c_g_k = Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
             Form_kardaks_kalaa1.c_m_k = Trim(DataGridView2.CurrentRow.Cells(2).Value.ToString)
             Form_kardaks_kalaa1.TextBox6.Text = Trim(Form_havala_masraf_dakhalia.DataGridView1.CurrentRow.Cells(1).Value.ToString)
-            Form_kardaks_kalaa1.TextBox13.Text = Trim(Form_Havale_Anbar_riyali.TextBox2.Text)
+            Form_kardaks_kalaa1.TextBox13.Text = Trim(Form_havala_masraf_dakhalia.TextBox2.Text)
 
             Form_kardaks_kalaa1.kardaks()
             Dim val_meghdar_pas_ab As Long = Form_kardaks_kalaa1.m_v_m

@@ -588,6 +588,53 @@ Public Class WarehouseTests
         Assert.Equal(3, CInt(Sql("select tadad from entegal_anbar where salmali=@p0 and code=1 and code_k=11", CInt(Year))))
     End Sub
     <Fact>
+    Public Sub TransferLineOfAnItemTakenFromThePickerIsValuedUpToTheTransfersDate()
+        Records.Base()
+        ClearDocuments()
+        Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('1', '11', @p0, @p1, @p2, 111)", "گچ", "کیسه", CInt(Year))
+        Dim seen As New List(Of String), price As Object = Nothing
+        Forget("Form_entegal_anbar_r1")
+        Dim t = Answer(seen)
+        Try
+            ' Plaster comes in at 2500 before the transfer's date and at 4500 after it.
+            For Each r In {New Object() {"1402/05/01", 2500}, New Object() {"1402/06/01", 4500}}
+                Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
+                    Sub(f)
+                        SetText(f, "TextBox2", CStr(r(0)))
+                        SetText(f, "TextBox15", "خرید گچ")
+                        Press(Member(f, "TextBox15"), Keys.Enter)
+                        Cell(Grid(f), 0, 3, "111")
+                        Cell(Grid(f), 0, 8, 4)
+                        Cell(Grid(f), 0, 9, r(1))
+                        Click(f, "SaveToolStripButton")
+                    End Sub)
+            Next
+            ' Group 11's item 1 has the same code 111, so typing it opens the item picker.
+            Sql("insert into groh_kala (code, name, salmali, amval, khadamat) values (11, @p0, @p1, 0, 0)", "رنگ", CInt(Year))
+            Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('11', '1', @p0, @p1, @p2, 111)", "رنگ روغنی", "قوطی", CInt(Year))
+            Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار فرعی", CInt(Year))
+            Within(Of Form_entegal_anbar_r1)(Sub() Item(Main, "انتقالبینانبارهاToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/20")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox8", "92")
+                    Press(Member(f, "TextBox8"), Keys.Enter)
+                    Within(Of Form_select_kalaa)(Sub() Cell(Grid(f), 0, 1, "111"),
+                        Sub(p)
+                            Dim list = CType(Member(p, "DataGridView2"), DataGridView)
+                            list.CurrentCell = list.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(3).Value) = "گچ").Cells(0)
+                            Click(p, "ToolStripButton1")
+                        End Sub)
+                    price = Grid(f).Rows(0).Cells(5).Value
+                End Sub)
+        Finally
+            t.Stop()
+            Forget("Form_entegal_anbar_r1")
+        End Try
+        Assert.Equal(2500.0, CDbl(price))
+    End Sub
+
+    <Fact>
     Public Sub UnitsAssetOpeningBalanceLineDoesNotKeepAnAssetNumberAlreadyUsed()
         Records.Base()
         Sql("delete from mojode_aval_dore_amval_vahedha")
