@@ -345,6 +345,30 @@ Public Class Form_voroda
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         Dim da As SqlDataAdapter
         Dim ds As DataSet
+            directory = CurDir()
+            da = New SqlDataAdapter
+            ds = New DataSet
+            da.SelectCommand = New SqlCommand
+            da.SelectCommand.Connection = con
+            da.SelectCommand.CommandText = "SELECT * FROM vorod where code=@code and ramze=@ramze"
+            da.SelectCommand.Parameters.AddWithValue("@code", TextBox3.Text)
+            da.SelectCommand.Parameters.AddWithValue("@ramze", Fensaro.Form_tarif_karbar_a.Translate(Trim(TextBox2.Text)))
+            da.SelectCommand.CommandType = CommandType.Text
+            da.Fill(ds, "vorod")
+            Dim dv1 As New DataView(ds.Tables("vorod"))
+            dv1.Sort = "code"
+            falag = 0
+            Dim x2 As Integer = dv1.Find(TextBox3.Text)
+            If x2 < 0 Then
+                Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد کنید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                If Trim(TextBox1.Text) = "" Then
+                    Me.ActiveControl = TextBox3
+                Else
+                    Me.ActiveControl = TextBox2
+
+                End If
+                Exit Sub
+            End If
             Dim dt As New DataTable
             dt = objDbfunctions.FunQry(" SELECT  shercat,sal_mali,anbar,vahed, kala, hasab, tarif_karbar, takhir_ramz, tahia_poshtiban, bazyabi_poshtiban, bazkardan_gofl, gabz_riali, havale_riali, entagal_anbar, gabz_amval,havale_amval,forosh_amval, mojode_aval, kardaks, gozaresh_anbardari, daftar_anbar, daftar_amval ,mojode_a_d_a,mojode_a_d_a_v,entagalamval,DarkhastKar, DarKastKharid,DarkhastKala FROM vorod where code=" & Val(TextBox3.Text) & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
@@ -444,30 +468,6 @@ Public Class Form_voroda
                 If dt.Rows(0).Item("DarkhastKala") = False Then
                     Form_main.درخواستکالاازانبارToolStripMenuItem1.Enabled = False
                 End If
-            End If
-            directory = CurDir()
-            da = New SqlDataAdapter
-            ds = New DataSet
-            da.SelectCommand = New SqlCommand
-            da.SelectCommand.Connection = con
-            da.SelectCommand.CommandText = "SELECT * FROM vorod where code=@code and ramze=@ramze"
-            da.SelectCommand.Parameters.AddWithValue("@code", TextBox3.Text)
-            da.SelectCommand.Parameters.AddWithValue("@ramze", Fensaro.Form_tarif_karbar_a.Translate(Trim(TextBox2.Text)))
-            da.SelectCommand.CommandType = CommandType.Text
-            da.Fill(ds, "vorod")
-            Dim dv1 As New DataView(ds.Tables("vorod"))
-            dv1.Sort = "code"
-            falag = 0
-            Dim x2 As Integer = dv1.Find(TextBox3.Text)
-            If x2 < 0 Then
-                Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد کنید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                If Trim(TextBox1.Text) = "" Then
-                    Me.ActiveControl = TextBox3
-                Else
-                    Me.ActiveControl = TextBox2
-
-                End If
-                Exit Sub
             End If
         da.SelectCommand.CommandText = " SELECT code,name  FROM sal_mali where payan=( SELECT max(payan)  FROM sal_mali ) and code=( SELECT max(code)  FROM sal_mali )"
         da.SelectCommand.CommandType = CommandType.Text

@@ -46,8 +46,10 @@ Public Class SignInTests
     <Fact>
     Public Sub WrongPasswordKeepsTheMainWindowClosed()
         Connect()
-        SeedUser(902, "right")
+        ' A user without a right: a wrong password takes none of the menu's items away.
+        SeedUser(902, "right", "False")
         Main.Hide()
+        Item(Main, "حوالهانبارمقداریToolStripMenuItem1").Enabled = True
         Dim v = Voroda
         SetText(v, "TextBox3", "902")
         SetText(v, "TextBox2", "wrong")
@@ -58,8 +60,10 @@ Public Class SignInTests
             Assert.False(Main.Visible)
             Assert.Contains(seen, Function(s) s.Contains("لطفا اطلاعات را صحیح وارد کنید"))
             Assert.Equal(4, CInt(Sql("select Flag from vorod where code=@p0", 902)))
+            Assert.True(Item(Main, "حوالهانبارمقداریToolStripMenuItem1").Enabled)
         Finally
             t.Stop()
+            Item(Main, "حوالهانبارمقداریToolStripMenuItem1").Enabled = True
         End Try
     End Sub
 
