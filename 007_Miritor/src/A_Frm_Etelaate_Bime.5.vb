@@ -98,6 +98,9 @@ Partial Public Class A_Frm_Etelaate_Bime
         code_makhfi = Val(TextboxX_chekadAll7.Text)
 
         dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.DataTable)
+        ' The lock was taken under the date the row had when it was opened for editing.
+        Dim tarikh_ghabli As String = Trim(t1.Text)
+        If dt.Rows.Count > 0 Then tarikh_ghabli = Trim(dt.Rows(0).Item(0).ToString)
 
         Dim cm = New SqlCommand
         cm.Connection = ClsFunction.setcon
@@ -133,7 +136,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         ' This releases the lock taken in edit_bazneshastegi. Form name with "_3", user, date,
         ' salmali and the five set_data codes must match that insert exactly, or the row stays
         ' locked to this user.
-        objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_3'  and   CodeKarbar =" & code_karbar & " and code ='" & Replace(Trim(t1.Text), "'", "''") & "' and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_3'  and   CodeKarbar =" & code_karbar & " and code ='" & Replace(tarikh_ghabli, "'", "''") & "' and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
         reset_bazneshastegi()
 
@@ -158,8 +161,8 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
         Try
             ' The lock is removed before the row is deleted, so it is released whether or not the
-            ' delete then succeeds.
-            objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_3'  and   CodeKarbar =" & code_karbar & " and code ='" & Replace(Trim(t1.Text), "'", "''") & "' and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            ' delete then succeeds. It is keyed by the stored date, under which it was taken.
+            objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_3'  and   CodeKarbar =" & code_karbar & " and code ='" & Replace(Trim(dt.Rows(0).Item(0).ToString), "'", "''") & "' and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
             objDbfunctions.FunQry("delete from p_darsade_bazneshastegi where code_makhfi='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.DataTable)
             reset_bazneshastegi()

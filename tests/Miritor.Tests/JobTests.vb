@@ -728,4 +728,31 @@ Partial Public Class PayrollTests
         Assert.Equal(5000000D, CDec(rows.Rows(0)(0)))
         Assert.Equal(20000000D, CDec(rows.Rows(0)(1)))
     End Sub
+
+    ' "اطلاعات بیمه", tab بازنشستگی: an execution date saved, then opened with Edit and saved under a
+    ' later date, is stored under the later date, and no lock of the user is left on either date.
+    <Fact>
+    Public Sub RetirementShareMovedToAnotherDateLeavesNoLock()
+        Dim r As New Random()
+        Dim day As String = Year & "/" & CStr(r.Next(7, 10)).PadLeft(2, "0"c) & "/" & CStr(r.Next(10, 29))
+        Dim later As String = Year & "/" & CStr(r.Next(10, 13)) & "/" & CStr(r.Next(10, 29))
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتبیمهToolStripMenuItem")),
+                Window(Of A_Frm_Etelaate_Bime)(Sub(f)
+                                                   Tab(f, "TabControl1", "TabItem4")
+                                                   Field(Of Control)(f, "t1").Text = day
+                                                   Field(Of Control)(f, "t2").Text = "1"
+                                                   Click(f, "saveToolStripButton1")
+                                                   ClickRow(Field(Of DataGridView)(f, "DataGridView5"), 0, day)
+                                                   Click(f, "editToolStripButton1")
+                                                   Field(Of Control)(f, "t1").Text = later
+                                                   Click(f, "saveToolStripButton1")
+                                                   f.Close()
+                                               End Sub))
+        Assert.True(Query("select code_makhfi from p_darsade_bazneshastegi where tarikh_ejra=@p0", later).Rows.Count = 1, String.Join(" / ", Shown))
+        Using cmd As New SqlCommand("select count(*) from FrmFlag where FrmName=N'A_Frm_Etelaate_Bime_3' and CodeKarbar=100 and code in (@p0,@p1)", Fensaro.set_data.con_Sys)
+            cmd.Parameters.AddWithValue("@p0", day)
+            cmd.Parameters.AddWithValue("@p1", later)
+            Assert.Equal(0, CInt(cmd.ExecuteScalar()))
+        End Using
+    End Sub
 End Class
