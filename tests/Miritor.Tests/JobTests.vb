@@ -755,4 +755,34 @@ Partial Public Class PayrollTests
             Assert.Equal(0, CInt(cmd.ExecuteScalar()))
         End Using
     End Sub
+
+    ' "انواع استخدام": an employment type opened with Edit and saved under a new name is renamed in
+    ' the council; the company's second council's type of the same code keeps its own name.
+    <Fact>
+    Public Sub EditedEmploymentTypeLeavesAnotherCouncilsTypeOfTheSameCode()
+        Dim other As String = "9902"
+        Dim name As String = "قراردادی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code As Integer
+        Payroll(EmploymentType(name))
+        code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", name)
+        SecondCouncil(other)
+        Dim kept As String() = Nothing
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "انواعاستخدامToolStripMenuItem1")),
+                    Window(Of B_Frm_Estekhtam)(Sub(f)
+                                                   ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 0, CStr(code))
+                                                   Click(f, "editToolStripButton")
+                                                   Field(Of Control)(f, "TextBox2").Text = name & " اصلاح"
+                                                   Click(f, "SaveToolStripButton")
+                                                   f.Close()
+                                               End Sub))
+            kept = Query("select noe_estekhdam from p_estekhdam where code_estekhdam=@p0 and code_dy=@p1", code, other).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString().Trim()).ToArray()
+        Finally
+            For Each table As String In {"p_sal_mali", "p_estekhdam"}
+                Query("delete from " & table & " where code_dy=@p0", other)
+            Next
+        End Try
+        Assert.Equal(1, Query("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0 and code_dy=@p1", name & " اصلاح", Scope).Rows.Count)
+        Assert.Equal({"رسمی"}, kept)
+    End Sub
 End Class
