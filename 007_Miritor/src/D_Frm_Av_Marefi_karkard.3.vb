@@ -201,7 +201,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
         Try
             objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & code_karbar & " and code =N'" & Trim(TextBox2.Tag).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_av_karkard where name_karkard =N'" & Trim(TextBox2.Tag).Replace("'", "''") & "'   ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry_param("delete from p_av_karkard where name_karkard =@name_karkard and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   ", "@name_karkard", Trim(TextBox2.Tag), "@code_a", code_a, "@code_sh", code_sh, "@code_b", code_b, "@code_da", code_da, "@code_dy", code_dy)
             reset_karkard()
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)

@@ -785,4 +785,35 @@ Partial Public Class PayrollTests
         Assert.Equal(1, Query("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0 and code_dy=@p1", name & " اصلاح", Scope).Rows.Count)
         Assert.Equal({"رسمی"}, kept)
     End Sub
+
+    ' "معرفی کارکرد": a work-time item the user made, opened with Edit and deleted, is gone from the
+    ' council; another council's item of the same name stays.
+    <Fact>
+    Public Sub DeletedWorkItemStaysInAnotherCouncil()
+        Session()
+        Dim other As String = "9902"
+        Dim name As String = "کارکرد " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim left As String() = Nothing
+        Query("insert into p_av_karkard(name_karkard,olaviat,sabt,flag,parameter,code_a,code_sh,code_b,code_da,code_dy) values(@p0,99,1,0,N'karkard99','0','0','0','0',@p1)", name, other)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                           Click(f, "NewToolStripButton")
+                                                           Field(Of Control)(f, "TextBox2").Text = name
+                                                           Click(f, "SaveToolStripButton")
+                                                           f.Close()
+                                                       End Sub),
+                    Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                           ClickRow(Field(Of DataGridView)(f, "DataGridView2"), 0, name)
+                                                           Click(f, "editToolStripButton")
+                                                           Click(f, "deleteToolStripButton")
+                                                           f.Close()
+                                                       End Sub))
+            left = Query("select code_dy from p_av_karkard where name_karkard=@p0", name).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString().Trim()).ToArray()
+        Finally
+            Query("delete from p_av_karkard where code_dy=@p0", other)
+        End Try
+        Assert.Equal({other}, left)
+    End Sub
 End Class
