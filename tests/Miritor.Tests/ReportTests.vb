@@ -174,4 +174,35 @@ Partial Public Class PayrollTests
         Assert.Equal(2, totals.Count)
         Assert.Equal(30.0, Val(totals(1).Split({vbCrLf}, StringSplitOptions.None).Last()))
     End Sub
+
+    ' "لیست سالیانه" (side bar): F1 in its items box lists a period's first-month stipend (مقرری
+    ' ماه اول, noe_amalkar mogarrymahaval) among the deductions, under all kinds (the group's
+    ' first choice) as under the deductions' choice.
+    <Fact>
+    Public Sub AnnualListItemsShowTheFirstMonthsStipendAsADeduction()
+        Session()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim listed As New List(Of String)
+        Dim stages As New List(Of Stage) From {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem19"))}
+        For Each group As Integer In {0, 2}
+            Dim g As Integer = group
+            stages.Add(Window(Of G_Frm_M_gozaresh_Hogog1)(Sub(f)
+                                                              Field(Of ComboBox)(f, "c2").SelectedIndex = g
+                                                              Press(f, "t4", Keys.F1)
+                                                          End Sub))
+            stages.Add(Window(Of F1_Frm_AvamelHogog)(Sub(picker)
+                                                         Application.RaiseIdle(EventArgs.Empty)
+                                                         listed.AddRange(Field(Of DataGridView)(picker, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(2).Value & "") = "مقرری ماه اول").Select(Function(r) Trim(r.Cells(1).Value & "")))
+                                                         picker.Close()
+                                                     End Sub))
+        Next
+        stages.Add(Window(Of G_Frm_M_gozaresh_Hogog1)(Sub(f) f.Close()))
+        Query("insert into p_M_Mohasebe_Hogog(code_estakhdam,sal_jari,mah_jari,code_p,olaviat,noe_amalkar,name_amalkar,magdar,code_a,code_sh,code_b,code_da,code_dy) values(1,@p0,1,@p1,'0','mogarrymahaval',N'مقرری ماه اول',1000000,'0','0','0','0',@p2)", Year, code, Scope)
+        Try
+            Payroll(stages.ToArray())
+        Finally
+            Query("delete from p_M_Mohasebe_Hogog where code_p=@p0 and code_dy=@p1", code, Scope)
+        End Try
+        Assert.Equal({"کسورات", "کسورات"}, listed.ToArray())
+    End Sub
 End Class
