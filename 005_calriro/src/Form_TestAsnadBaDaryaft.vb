@@ -65,7 +65,7 @@ Public Class Form_TestAsnadBaDaryaft
         If shart = "مغایرت اسناد دریافتنی نزد صندوق - سند افتتاحیه" Then
             ' A cheque counts as matched only when a voucher line on account 9/15/1 has its number
             ' in sh_fish and the same amount. A matching number alone is not enough.
-            dt = objDbfunctions.FunQry("select  code_d,mablag_chek,sh_chek  from daryaft2 as a where code_d='0' and salmali='" & set_data.id_salmali & "' and sh_chek not in( select sh_fish from sanad2 where mab_bad>'0' and mab_bad=a.mablag_chek  and  noe_atf=N'سند افتتاحيه'  and salmali='" & set_data.id_salmali & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' AND (code_g = 9) AND (code_k = 15) AND (code_m = 1)  )   ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("select  code_d,mablag_chek,sh_chek  from daryaft2 as a where code_d='0' and salmali='" & set_data.id_salmali & "' and sh_chek not in( select sh_fish from sanad2 where mab_bad>'0' and mab_bad=a.mablag_chek  and  (noe_atf=N'سند افتتاحیه' or noe_atf=N'سند افتتاحيه')  and salmali='" & set_data.id_salmali & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' AND (code_g = 9) AND (code_k = 15) AND (code_m = 1)  )   ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
@@ -76,7 +76,7 @@ Public Class Form_TestAsnadBaDaryaft
                 Next
             End If
 
-            dt = objDbfunctions.FunQry("select code_s,mab_bad,sh_fish from sanad2 as a where  mab_bad>'0' and noe_atf=N'سند افتتاحيه'  and salmali='" & set_data.id_salmali & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' AND (code_g = 9) AND (code_k = 15) AND (code_m = 1)  and sh_fish not in(select  sh_chek  from daryaft2 where  a.mab_bad=mablag_chek  and code_d='0' and salmali='" & set_data.id_salmali & "' )    ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("select code_s,mab_bad,sh_fish from sanad2 as a where  mab_bad>'0' and (noe_atf=N'سند افتتاحیه' or noe_atf=N'سند افتتاحيه')  and salmali='" & set_data.id_salmali & "' and  sharh_articl<>N'بابت بستن حسابهای موقت'and  sharh_articl<>N'بابت بستن حسابهای دائمی' AND (code_g = 9) AND (code_k = 15) AND (code_m = 1)  and sh_fish not in(select  sh_chek  from daryaft2 where  a.mab_bad=mablag_chek  and code_d='0' and salmali='" & set_data.id_salmali & "' )    ", ClsFunction.DataType.DataTable)
 
             If dt.Rows.Count > 0 Then
                 For kol = 0 To dt.Rows.Count - 1
