@@ -39,7 +39,7 @@ Partial Public Class Form_salmali
         End If
         If set_narmafzar.NoeMali = 1 Then
             InsertCoding("Sha" & sal, False, idsal)
-            If set_narmafzar.NoeMali = 3 And sal = "1402" Then 'بودجه پیشنهادی اصلاح شود
+            If set_narmafzar.NoeMali = 1 And sal = "1402" Then 'بودجه پیشنهادی اصلاح شود
                 'درآمد
                 'reset budje pishnahdi
                 objDbfunctions.FunQry("update budje_pishnahadi_daramad" & _
