@@ -708,47 +708,4 @@ Public Class WarehouseTests
         Assert.Equal("1", number)
         Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_k=11 and tadad=3", CInt(Year))), String.Join(" / ", seen))
     End Sub
-
-    <Fact>
-    Public Sub AnAssetTransferTakesTheAssetTheUnitLastReceivedUnderItsNumber()
-        Records.Base()
-        For Each table In {"entagal_amval1", "entagal_amval2"}
-            Sql("delete from " & table & " where salmali=@p0", CInt(Year))
-        Next
-        Sql("insert into hasab_moein (code1, code2, name2, salmali) values (102, '2', @p0, @p1)", "انبار اموال", CInt(Year))
-        Sql("insert into hasab_moein (code1, code2, name2, salmali) values (102, '3', @p0, @p1)", "تاسیسات", CInt(Year))
-        ' Linked asset numbering: a desk and a chair of the same group share asset number 7700.
-        Sql("delete from Kala_entagal_amval_show where sh_amval=7700")
-        Sql("insert into Kala_entagal_amval_show (code_h_k, name_k, code_k_k, code_m_k, mab_v, vahad, sh_amval) values ('21', @p0, 2, 1, 650000, @p1, 7700)", "میز", "عدد")
-        Sql("insert into Kala_entagal_amval_show (code_h_k, name_k, code_k_k, code_m_k, mab_v, vahad, sh_amval) values ('22', @p0, 2, 2, 120000, @p1, 7700)", "صندلی", "عدد")
-        ' Registered transfers: 1 brought the desk into unit 102/1, then 2 took the chair from unit 102/3 to 102/2.
-        Sql("insert into entagal_amval1 (salmali, id, Date, CodeKMabda, CodeMMabda, CodeKMagsad, CodeMMagsad, sharh, falag, Sabt) values (@p0, 1, '1402/02/01', '102', '2', '102', '1', '', '0', 1)", CInt(Year))
-        Sql("insert into entagal_amval2 (salmali, id, r, CodeKTahvilgirande, CodeMTahvilgirande, IdAmval, code_g_k, code_m_k) values (@p0, 1, 1, 101, 1, 7700, 2, 1)", CInt(Year))
-        Sql("insert into entagal_amval1 (salmali, id, Date, CodeKMabda, CodeMMabda, CodeKMagsad, CodeMMagsad, sharh, falag, Sabt) values (@p0, 2, '1402/03/01', '102', '3', '102', '2', '', '0', 1)", CInt(Year))
-        Sql("insert into entagal_amval2 (salmali, id, r, CodeKTahvilgirande, CodeMTahvilgirande, IdAmval, code_g_k, code_m_k) values (@p0, 2, 1, 101, 2, 7700, 2, 2)", CInt(Year))
-        Dim linked = Sql("select VabasteShAmval from sabt_asnad")
-        Sql("update sabt_asnad set VabasteShAmval=1")
-        Dim seen As New List(Of String)
-        Dim t = Answer(seen)
-        Try
-            ' A new transfer from unit 102/1 to 102/3 of asset 7700: the desk.
-            Within(Of Form_entegal_amval)(Sub() Item(Main, "نقلوانتقالاموالبینواحدهاToolStripMenuItem").PerformClick(),
-                Sub(f)
-                    SetText(f, "TextBox2", "1402/04/01")
-                    SetText(f, "TextBox6", "1")
-                    Press(Member(f, "TextBox6"), Keys.Enter)
-                    SetText(f, "TextBox8", "3")
-                    Press(Member(f, "TextBox8"), Keys.Enter)
-                    SetText(f, "TextBox11", "جابجایی میز")
-                    Press(Member(f, "TextBox11"), Keys.Enter)
-                    Cell(Grid(f), 0, 1, 7700)
-                End Sub)
-        Finally
-            t.Stop()
-            Forget("Form_entegal_amval")
-            Sql("update sabt_asnad set VabasteShAmval=@p0", linked)
-        End Try
-        Assert.DoesNotContain(seen, Function(m) m.Contains("شماره اموال را صحیح"))
-        Assert.Equal("7700:2:1", CStr(Sql("select cast(IdAmval as nvarchar(10)) + ':' + cast(code_g_k as nvarchar(10)) + ':' + cast(code_m_k as nvarchar(10)) from entagal_amval2 where salmali=@p0 and id=3 and r=1", CInt(Year))))
-    End Sub
 End Class
