@@ -3,8 +3,8 @@ Imports Miritor
 Partial Public Class PayrollTests
     ' "حکم کارگزینی" as Decree does, of decree type title under decree number, issued on issued and
     ' in force from Farvardin 1 of this year.
-    Private Shared Function DecreeFrom(ByVal code As String, ByVal title As String, ByVal number As String, ByVal paid As PaidStaff, ByVal issued As String, ByVal basePay As Decimal) As Stage()
-        Dim stages As Stage() = Decree(code, title, Function() paid.Type, paid.TypeName, basePay)
+    Private Shared Function DecreeFrom(ByVal code As String, ByVal title As String, ByVal number As String, ByVal paid As PaidStaff, ByVal issued As String, ByVal basePay As Decimal, Optional ByVal retirement As Boolean = False) As Stage()
+        Dim stages As Stage() = Decree(code, title, Function() paid.Type, paid.TypeName, basePay, retirement)
         stages(2) = Window(Of F_Frm_Ev_Ahkam_Moshakhasat)(Sub(f)
                                                               For Each pair In {({"tt1", title}), ({"t5", number}), ({"tt2", CStr(paid.Type)}), ({"t7", paid.TypeName}), ({"tt5", Year & "/01/01"}),
                                                                                 ({"tt6", issued}), ({"tt7", Year & "/01/01"}), ({"tt8", ""}), ({"tsals", "0"})}

@@ -155,10 +155,10 @@ Partial Public Class PayrollTests
     End Sub
 
     ' "معرفی کسورات": a fixed (حکمی) deduction of its own, taken from the person's pay (no account
-    ' or organisation), with its properties for employment type code from this month (earlier months
-    ' whose pay is calculated refuse new properties).
-    Private Shared Function Deduction(ByVal name As String, ByVal type As Func(Of Integer)) As Stage()
-        Dim month As Integer = New Globalization.PersianCalendar().GetMonth(Date.Now)
+    ' or organisation), with its properties for employment type code from this month, or the month
+    ' given (earlier months whose pay is calculated refuse new properties).
+    Private Shared Function Deduction(ByVal name As String, ByVal type As Func(Of Integer), Optional ByVal month As Integer = 0) As Stage()
+        If month = 0 Then month = New Globalization.PersianCalendar().GetMonth(Date.Now)
         Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکسوراتToolStripMenuItem1")),
                 Window(Of D_Frm_Av_marefi_Kosorat1)(Sub(f)
                                                         Click(f, "NewToolStripButton")

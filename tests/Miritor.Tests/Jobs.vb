@@ -4,13 +4,15 @@ Imports Miritor
 ' The payroll's jobs as a person does them from the payroll window: each returns the stages that
 ' open the job's window from its menu item, fill it and press its buttons.
 Partial Public Class PayrollTests
-    ' "انواع استخدام": an employment type of the council (its main kind, قراردادی).
-    Private Shared Function EmploymentType(ByVal name As String) As Stage()
+    ' "انواع استخدام": an employment type of the council (its main kind, قراردادی); early, its
+    ' option to pay a month before the previous month's voucher.
+    Private Shared Function EmploymentType(ByVal name As String, Optional ByVal early As Boolean = False) As Stage()
         Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "انواعاستخدامToolStripMenuItem1")),
                 Window(Of B_Frm_Estekhtam)(Sub(f)
                                                Click(f, "NewToolStripButton")
                                                Field(Of ComboBox)(f, "c10").SelectedIndex = 0
                                                Field(Of Control)(f, "TextBox2").Text = name
+                                               Field(Of CheckBox)(f, "CheckBx1").Checked = early
                                                Click(f, "SaveToolStripButton")
                                                f.Close()
                                            End Sub)}
@@ -115,8 +117,9 @@ Partial Public Class PayrollTests
     ' this year, taxable and insurable (on its خصوصیات tab, after choosing the type on the نوع
     ' استخدام tab), on the first basis its kind offers: base pay (حکمی) fixed; the effective work
     ' time (کارکرد موثر, محاسباتی) by days, through its formula, 30; with condition, the formula's
-    ' condition 3 >= 1, built with the window's greater-or-equal button.
-    Private Shared Function EarningFor(ByVal name As String, ByVal kind As String, ByVal type As Func(Of Integer), Optional ByVal condition As Boolean = False) As Stage()
+    ' condition 3 >= 1, built with the window's greater-or-equal button; with retirement, also in the
+    ' retirement base and counted for the first month's stipend.
+    Private Shared Function EarningFor(ByVal name As String, ByVal kind As String, ByVal type As Func(Of Integer), Optional ByVal condition As Boolean = False, Optional ByVal retirement As Boolean = False) As Stage()
         Dim stages As New List(Of Stage)(Earnings(name, kind))
         stages.RemoveAt(stages.Count - 1)
         ' An earning another employment type has: chosen in the list, then its نوع استخدام tab.
@@ -135,6 +138,8 @@ Partial Public Class PayrollTests
                                                           Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = 0
                                                           Field(Of CheckBox)(f, "CheckBoxX12").Checked = True
                                                           Field(Of CheckBox)(f, "CheckBoxX9").Checked = True
+                                                          Field(Of CheckBox)(f, "CheckBoxX2").Checked = retirement
+                                                          Field(Of CheckBox)(f, "CheckBoxX1").Checked = retirement
                                                           Field(Of ComboBox)(f, "ComboBox8").SelectedIndex = 0
                                                           If kind <> "حکمی" Then Click(f, "ButtonX1")
                                                       End Sub))
@@ -177,8 +182,9 @@ Partial Public Class PayrollTests
 
     ' "حکم کارگزینی": a pay decree of the person (numbered with their code) under decree type
     ' title and employment type code, issued and in force from Farvardin 1 of this year, its base
-    ' pay (حقوق پایه) the given amount a month, in the council's tax group 2 (گروه عادی).
-    Private Shared Function Decree(ByVal code As String, ByVal title As String, ByVal type As Func(Of Integer), ByVal typeName As String, ByVal basePay As Decimal) As Stage()
+    ' pay (حقوق پایه) the given amount a month, in the council's tax group 2 (گروه عادی); with
+    ' retirement, under the retirement insurance.
+    Private Shared Function Decree(ByVal code As String, ByVal title As String, ByVal type As Func(Of Integer), ByVal typeName As String, ByVal basePay As Decimal, Optional ByVal retirement As Boolean = False) As Stage()
         Dim day As String = Year & "/01/01"
         Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "حکمکارگزینیToolStripMenuItem")),
                 Window(Of F_Frm_Ev_Ahkam)(Sub(f)
@@ -199,6 +205,7 @@ Partial Public Class PayrollTests
                 Window(Of F_Frm_Ev_Ahkam_Sayer)(Sub(f)
                                                     Field(Of CheckBox)(f, "c1").Checked = True
                                                     Field(Of Control)(f, "t5").Text = "2"
+                                                    If retirement Then Field(Of CheckBox)(f, "c4").Checked = True
                                                     Click(f, "ToolStripButton4")
                                                     f.Close()
                                                 End Sub),

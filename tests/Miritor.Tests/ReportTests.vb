@@ -177,13 +177,27 @@ Partial Public Class PayrollTests
 
     ' "لیست سالیانه" (side bar): F1 in its items box lists a period's first-month stipend (مقرری
     ' ماه اول, noe_amalkar mogarrymahaval) among the deductions, under all kinds (the group's
-    ' first choice) as under the deductions' choice.
+    ' first choice) as under the deductions' choice. The stipend is a raise's first month: a person
+    ' under the retirement insurance (بیمه بازنشستگی سهم کارمند), paid for Farvardin at 30,000,000
+    ' base pay, gets in Ordibehesht a raise decree (حکم افزایش حقوق) of 36,000,000.
     <Fact>
     Public Sub AnnualListItemsShowTheFirstMonthsStipendAsADeduction()
         Session()
         Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim paid As New PaidStaff With {.TypeName = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6)}
+        Dim type As Func(Of Integer) = Function() paid.Type
+        Dim raise As String = "حکم افزایش حقوق " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim listed As New List(Of String)
-        Dim stages As New List(Of Stage) From {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem19"))}
+        Dim stages As New List(Of Stage)
+        stages.AddRange(EmploymentType(paid.TypeName, early:=True))
+        stages.Add(Window(Of Frm_Main_payroll)(Sub(m) paid.Type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", paid.TypeName)))
+        For Each part As Stage() In {EarningFor("کارکرد موثر", "محاسباتی", type), EarningFor("حقوق پایه", "حکمی", type, retirement:=True),
+                                     Deduction("بیمه بازنشستگی سهم کارمند", type, 1), Person(code, "سارا", "رحیمی"), DecreeType("حکم استخدام"),
+                                     DecreeFrom(code, "حکم استخدام", code & "1", paid, Year & "/01/01", 30000000D, True), MonthlyPay(type, 1),
+                                     DecreeType(raise), DecreeFrom(code, raise, code & "2", paid, Year & "/02/01", 36000000D, True), MonthlyPay(type, 2)}
+            stages.AddRange(part)
+        Next
+        stages.Add(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem19")))
         For Each group As Integer In {0, 2}
             Dim g As Integer = group
             stages.Add(Window(Of G_Frm_M_gozaresh_Hogog1)(Sub(f)
@@ -197,12 +211,7 @@ Partial Public Class PayrollTests
                                                      End Sub))
         Next
         stages.Add(Window(Of G_Frm_M_gozaresh_Hogog1)(Sub(f) f.Close()))
-        Query("insert into p_M_Mohasebe_Hogog(code_estakhdam,sal_jari,mah_jari,code_p,olaviat,noe_amalkar,name_amalkar,magdar,code_a,code_sh,code_b,code_da,code_dy) values(1,@p0,1,@p1,'0','mogarrymahaval',N'مقرری ماه اول',1000000,'0','0','0','0',@p2)", Year, code, Scope)
-        Try
-            Payroll(stages.ToArray())
-        Finally
-            Query("delete from p_M_Mohasebe_Hogog where code_p=@p0 and code_dy=@p1", code, Scope)
-        End Try
+        Payroll(stages.ToArray())
         Assert.Equal({"کسورات", "کسورات"}, listed.ToArray())
     End Sub
 End Class
