@@ -787,7 +787,8 @@ Partial Public Class PayrollTests
     End Sub
 
     ' "معرفی کارکرد": a work-time item the user made, opened with Edit and deleted, is gone from the
-    ' council; another council's item of the same name stays.
+    ' council; another council's item of the same name stays (these two councils are read: the save
+    ' writes the item to every registered council, as the other parts' tests may leave some).
     <Fact>
     Public Sub DeletedWorkItemStaysInAnotherCouncil()
         Session()
@@ -810,9 +811,9 @@ Partial Public Class PayrollTests
                                                            Click(f, "deleteToolStripButton")
                                                            f.Close()
                                                        End Sub))
-            left = Query("select code_dy from p_av_karkard where name_karkard=@p0", name).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString().Trim()).ToArray()
+            left = Query("select code_dy from p_av_karkard where name_karkard=@p0 and code_dy in (@p1,@p2)", name, Scope, other).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString().Trim()).ToArray()
         Finally
-            Query("delete from p_av_karkard where code_dy=@p0", other)
+            Query("delete from p_av_karkard where name_karkard=@p0", name)
         End Try
         Assert.Equal({other}, left)
     End Sub
