@@ -874,7 +874,8 @@ Public Class TreasuryTests
     End Sub
     ' A line of the taxpayer terminal's sheet on an expense account of an organisation (NoeMali 1),
     ' with one cost-centre allocation: a new quantity (column 7) or unit price (column 8) gives the
-    ' line its new amount, and the allocation takes that amount.
+    ' line its new amount, and the allocation takes that amount. No window of the suite writes a
+    ' cost-centre allocation (sanad2markazhazines), so the line's one allocation is put in place.
     <Theory>
     <InlineData(7, "4", 480000)>
     <InlineData(8, "150000", 450000)>

@@ -587,6 +587,7 @@ Public Class WarehouseTests
         Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_a2='92' and name_a1=@p1 and name_a2=@p2", CInt(Year), "انبار مرکزی", "انبار فرعی")), String.Join(" / ", seen))
         Assert.Equal(3, CInt(Sql("select tadad from entegal_anbar where salmali=@p0 and code=1 and code_k=11", CInt(Year))))
     End Sub
+
     <Fact>
     Public Sub TransferLineOfAnItemTakenFromThePickerIsValuedUpToTheTransfersDate()
         Records.Base()
