@@ -176,10 +176,12 @@ Partial Public Class Form_sabt_sanada
                     cid1.Parameters.AddWithValue("@sh_atf", 0)
                     cid1.Parameters.AddWithValue("@noe_atf", "ثبت بودجه مصوب")
                     cid1.ExecuteNonQuery()
-                    ' r1 advances only after a successful insert. A row whose insert throws is
-                    ' skipped without using up a line number.
+                    ' r1 advances only after a successful insert. A row whose insert throws
+                    ' shows its error and stops the posting, which then returns False.
                     r1 = r1 + 1
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
             Next
         End If
@@ -237,6 +239,8 @@ Partial Public Class Form_sabt_sanada
                     cid1.ExecuteNonQuery()
                     r1 = r1 + 1
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
             Next
         End If
@@ -302,6 +306,8 @@ Partial Public Class Form_sabt_sanada
                 cid2.ExecuteNonQuery()
                 r1 = r1 + 1
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Function
             End Try
         End If
         Ds1 = Nothing
