@@ -561,7 +561,10 @@ Partial Public Class Form_ٍErsal
             End If
 
         Catch ex As Exception
-
+            If Me.Visible = True Then
+                Pmsgbox.ShowMessage(1, "ارسال انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
+            Return False
         End Try
 
     End Function
