@@ -25,8 +25,7 @@ Partial Public Class Form_sanad_ha1Del
     ''' <summary>
     ''' Builds and previews or prints the expense voucher for document TextBox1. When ChapMostagim
     ''' is True it prints straight to the printer and returns without opening the preview. Every
-    ''' failure, including a missing settings row, is swallowed by the outer Catch, so the only
-    ''' visible result is that nothing appears.
+    ''' failure, including a missing settings row, ends in the outer Catch, which shows its error.
     ''' </summary>
     Sub print_SanadHazine(ByVal ChapMostagim As Boolean)
         Dim nums As Decimal = 0D
@@ -530,7 +529,7 @@ Partial Public Class Form_sanad_ha1Del
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
