@@ -297,6 +297,8 @@ Partial Public Class C_Frm_Etlate_persnel12
 
                 Exit Sub
             End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
 
