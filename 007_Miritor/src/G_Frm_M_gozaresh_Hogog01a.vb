@@ -58,7 +58,7 @@ Public Class G_Frm_M_gozaresh_Hogog01a
         End Select
         Dim status_ As Boolean = False
         Me.dt_p.Rows.Clear()
-        Me.dt_p = objDbfunctions.FunQry("SELECT distinct  p_M_Mohasebe_Hogog.code_p, p_etlate_persnel.name_p + N' ' + p_etlate_persnel.family_p AS name_p,  p_M_Mohasebe_Hogog.olaviat, p_M_Mohasebe_Hogog.code_estakhdam  FROM         p_M_Mohasebe_Hogog LEFT OUTER JOIN p_etlate_persnel ON p_M_Mohasebe_Hogog.code_p = p_etlate_persnel.code_p where p_M_Mohasebe_Hogog.noe<>'" & Chr(49) & "' and p_M_Mohasebe_Hogog.code_estakhdam=" & Val(Me.te1.Text) & "  and p_M_Mohasebe_Hogog.code_a='" & set_data.code_a & "'  and p_M_Mohasebe_Hogog.code_sh='" & set_data.code_sh & "' and p_M_Mohasebe_Hogog.code_b='" & set_data.code_b & "' and p_M_Mohasebe_Hogog.code_da='" & set_data.code_da & "' and p_M_Mohasebe_Hogog.code_dy='" & set_data.code_dy & "'  and p_etlate_persnel.code_a='" & set_data.code_a & "'  and p_etlate_persnel.code_sh='" & set_data.code_sh & "' and p_etlate_persnel.code_b='" & set_data.code_b & "' and p_etlate_persnel.code_da='" & set_data.code_da & "' and p_etlate_persnel.code_dy='" & set_data.code_dy & "'    and p_M_Mohasebe_Hogog.sal_jari=" & Val(Me.t1.Text) & " and p_M_Mohasebe_Hogog.mah_jari=" & Val(Me.c1.SelectedIndex) + 1 & " " & s3 & s4 & " ", ClsFunction.DataType.DataTable)
+        Me.dt_p = objDbfunctions.FunQry("SELECT distinct  p_M_Mohasebe_Hogog.code_p, p_etlate_persnel.name_p + N' ' + p_etlate_persnel.family_p AS name_p,  p_M_Mohasebe_Hogog.olaviat, p_M_Mohasebe_Hogog.code_estakhdam  FROM         p_M_Mohasebe_Hogog LEFT OUTER JOIN p_etlate_persnel ON p_M_Mohasebe_Hogog.code_p = p_etlate_persnel.code_p where p_M_Mohasebe_Hogog.noe<>'" & Chr(49) & "' and p_M_Mohasebe_Hogog.code_estakhdam=" & Val(Me.te1.Text) & "  and p_M_Mohasebe_Hogog.code_a='" & set_data.code_a & "'  and p_M_Mohasebe_Hogog.code_sh='" & set_data.code_sh & "' and p_M_Mohasebe_Hogog.code_b='" & set_data.code_b & "' and p_M_Mohasebe_Hogog.code_da='" & set_data.code_da & "' and p_M_Mohasebe_Hogog.code_dy='" & set_data.code_dy & "'  and p_etlate_persnel.code_a='" & set_data.code_a & "'  and p_etlate_persnel.code_sh='" & set_data.code_sh & "' and p_etlate_persnel.code_b='" & set_data.code_b & "' and p_etlate_persnel.code_da='" & set_data.code_da & "' and p_etlate_persnel.code_dy='" & set_data.code_dy & "'    and p_M_Mohasebe_Hogog.sal_jari=" & Val(Me.t1.Text) & " and p_M_Mohasebe_Hogog.mah_jari=" & Val(Me.c1.SelectedIndex) + 1 & " " & s1 & s2 & " ", ClsFunction.DataType.DataTable)
         Return status_
 
     End Function
@@ -487,7 +487,7 @@ Public Class G_Frm_M_gozaresh_Hogog01a
 
     Private Sub t3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t3.TextChanged
         If Trim(Me.t3.Text) <> "" Then
-            s1 = "  and  code_p  like N'%" & Trim(Me.t3.Text).Replace("'", "''") & "%' "
+            s1 = "  and  p_M_Mohasebe_Hogog.code_p  like N'%" & Trim(Me.t3.Text).Replace("'", "''") & "%' "
         Else
             s1 = ""
         End If
@@ -495,7 +495,7 @@ Public Class G_Frm_M_gozaresh_Hogog01a
     End Sub
     Private Sub t4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t4.TextChanged
         If Trim(Me.t4.Text) <> "" Then
-            s2 = "  and  name_k  like N'%" & Trim(Me.t4.Text).Replace("'", "''") & "%' "
+            s2 = "  and  (p_etlate_persnel.name_p+ ' ' + p_etlate_persnel.family_p)  like N'%" & Trim(Me.t4.Text).Replace("'", "''") & "%' "
         Else
             s2 = ""
         End If

@@ -124,6 +124,7 @@ Partial Public Class PayrollTests
         Assert.Equal("301001", account)
     End Sub
 
+
     ' The monthly calculation (ورود اطلاعات ماهانه گروهی, محاسبه) of a person hired under a decree
     ' (حکم استخدام) in the council's normal tax group: pay from the decree, tax from the tax table
     ' the council's registration made (گروه عادی: nothing up to 27,500,000 a month, 10% above, up
@@ -439,6 +440,26 @@ Partial Public Class PayrollTests
         Assert.Equal(CDbl(paid.Pay), cells("sum_mazaya"))
         Assert.Equal(CDbl(paid.Tax), cells("mablag_maliat"))
         Assert.Equal(CDbl(paid.Pay - paid.Tax), cells("sum_daryafti"))
+    End Sub
+
+    ' The monthly salary list's search boxes over its left list (the month's staff not chosen): a
+    ' code no one has leaves the list empty; the paid person's family name lists them.
+    <Fact>
+    Public Sub MonthlySalaryListSearchesItsLeftList()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim found As New List(Of Integer)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem16")),
+                Window(Of G_Frm_M_gozaresh_Hogog01a)(Sub(list)
+                                                         Field(Of Control)(list, "te1").Text = CStr(paid.Type)
+                                                         Field(Of Control)(list, "t1").Text = CStr(Year)
+                                                         Field(Of ComboBox)(list, "c1").SelectedIndex = 0
+                                                         For Each search As String() In {({"t3", paid.Code & "9"}), ({"t3", ""}), ({"t4", "کریمی"})}
+                                                             Field(Of Control)(list, search(0)).Text = search(1)
+                                                             If search(1) <> "" Then found.Add(Field(Of DataGridView)(list, "DataGridView1").Rows.Cast(Of DataGridViewRow).Count(Function(r) Trim(r.Cells(1).Value & "") = paid.Code))
+                                                         Next
+                                                         list.Close()
+                                                     End Sub))
+        Assert.Equal({0, 1}, found.ToArray())
     End Sub
 
     ' --- rules the jobs rest on ---
