@@ -124,6 +124,51 @@ Partial Public Class PayrollTests
         Assert.Equal("301001", account)
     End Sub
 
+    ' "خصوصیات عوامل حقوقی": a deduction of an employment type paid for Farvardin and Ordibehesht,
+    ' issued in Khordad and in force from Farvardin, given a validity (تاریخ اعتبار) of Farvardin of
+    ' this year, its month picked with F1: refused, as Ordibehesht's pay comes after it.
+    <Fact>
+    Public Sub ItemsPropertiesRefuseAValidityBeforeCalculatedPay()
+        Dim paid As PaidStaff = PaidAt(30000000D, True)
+        Dim name As String = "قسط " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim type As Func(Of Integer) = Function() paid.Type
+        Dim current As Action(Of Object, Integer) = Sub(grid, column)
+                                                        Dim row As DataGridViewRow = CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Trim(c.Value & "") = name))
+                                                        For Each cell As DataGridViewCell In row.Cells
+                                                            If cell.Visible Then
+                                                                CType(grid, DataGridView).CurrentCell = cell
+                                                                If grid.CurrentColumn.Index = column Then Exit For
+                                                            End If
+                                                        Next
+                                                    End Sub
+        Dim stages As New List(Of Stage)(MonthlyPay(type, 2))
+        stages.AddRange(Deduction(name, type, 3, 1))
+        stages.Add(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "خصوصیاتعواملحقوقیToolStripMenuItem")))
+        stages.Add(Window(Of Frm_KososoiyatAvamel)(Sub(f)
+                                                       Field(Of ComboBox)(f, "Combobox_fensaro1").SelectedIndex = 2
+                                                       Field(Of Control)(f, "te1").Text = CStr(paid.Type)
+                                                       Field(Of Control)(f, "t1").Text = CStr(Year)
+                                                       Click(f, "EditToolStripButton")
+                                                       Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                       current(grid, 6)
+                                                       grid.BeginEdit(True)
+                                                       grid.EditingControl.Text = CStr(Year)
+                                                       grid.EndEdit()
+                                                       current(grid, 7)
+                                                       Invoke(f, "DataGridView1_KeyDown1", grid, New KeyEventArgs(Keys.F1))
+                                                   End Sub))
+        stages.Add(Window(Of F1_Frm_Entekhab)(Sub(picker)
+                                                  Dim grid As DataGridView = Field(Of DataGridView)(picker, "DataGridView1")
+                                                  ClickRow(grid, 0, "فروردین")
+                                                  Invoke(picker, "DataGridView1_KeyDown", grid, New KeyEventArgs(Keys.Enter))
+                                              End Sub))
+        stages.Add(Window(Of Frm_KososoiyatAvamel)(Sub(f)
+                                                       Click(f, "SaveToolStripButton")
+                                                       f.Close()
+                                                   End Sub))
+        Payroll(stages.ToArray())
+        Assert.Contains("بعد از تاریخ اعتبار فوق حقوق ثبت شده است", Shown)
+    End Sub
 
     ' The monthly calculation (ورود اطلاعات ماهانه گروهی, محاسبه) of a person hired under a decree
     ' (حکم استخدام) in the council's normal tax group: pay from the decree, tax from the tax table
@@ -157,9 +202,11 @@ Partial Public Class PayrollTests
 
     ' "معرفی کسورات": a fixed (حکمی) deduction of its own, taken from the person's pay (no account
     ' or organisation), with its properties for employment type code from this month, or the month
-    ' given (earlier months whose pay is calculated refuse new properties).
-    Private Shared Function Deduction(ByVal name As String, ByVal type As Func(Of Integer), Optional ByVal month As Integer = 0) As Stage()
+    ' given (earlier months whose pay is calculated refuse new properties), in force from then or
+    ' from the month start.
+    Private Shared Function Deduction(ByVal name As String, ByVal type As Func(Of Integer), Optional ByVal month As Integer = 0, Optional ByVal start As Integer = 0) As Stage()
         If month = 0 Then month = New Globalization.PersianCalendar().GetMonth(Date.Now)
+        If start = 0 Then start = month
         Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکسوراتToolStripMenuItem1")),
                 Window(Of D_Frm_Av_marefi_Kosorat1)(Sub(f)
                                                         Click(f, "NewToolStripButton")
@@ -175,7 +222,7 @@ Partial Public Class PayrollTests
                                                         Field(Of Control)(f, "TextBoxX1").Text = CStr(Year)
                                                         Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = month - 1
                                                         Field(Of Control)(f, "TextBoxX11").Text = CStr(Year)
-                                                        Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = month - 1
+                                                        Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = start - 1
                                                         If Field(Of ComboBox)(f, "ComboBox8").Enabled Then Field(Of ComboBox)(f, "ComboBox8").SelectedIndex = 0
                                                         Click(f, "SaveToolStripButton")
                                                         f.Close()

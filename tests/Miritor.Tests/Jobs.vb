@@ -246,13 +246,14 @@ Partial Public Class PayrollTests
     End Function
 
     ' A person paid for Farvardin, as PaidPerson, at the given base pay in an employment type of
-    ' their own; the tax is 10% of what is above 27,500,000 (the council's normal tax group).
-    Private Shared Function PaidAt(ByVal pay As Decimal) As PaidStaff
+    ' their own (early, paid a month before the previous month's voucher); the tax is 10% of what
+    ' is above 27,500,000 (the council's normal tax group).
+    Private Shared Function PaidAt(ByVal pay As Decimal, Optional ByVal early As Boolean = False) As PaidStaff
         Session()
         Dim p As New PaidStaff With {.Code = CStr(New Random().Next(100000, 999999)), .TypeName = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6),
                                      .Pay = pay, .Tax = Math.Max(0D, pay - 27500000D) * 10D / 100D}
         Dim typeCode As Func(Of Integer) = Function() p.Type
-        Payroll(EmploymentType(p.TypeName),
+        Payroll(EmploymentType(p.TypeName, early),
                 Window(Of Frm_Main_payroll)(Sub(m) p.Type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", p.TypeName)),
                 EarningFor("کارکرد موثر", "محاسباتی", typeCode),
                 EarningFor("حقوق پایه", "حکمی", typeCode),
