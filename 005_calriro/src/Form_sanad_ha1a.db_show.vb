@@ -208,6 +208,7 @@ Partial Public Class Form_sanad_ha1a
                     SanadHazine3Deh(ChapMostagim)
             End Select
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
