@@ -369,12 +369,13 @@ Partial Public Class Form_daryaft_a
             Else
                 da_insert.Parameters.AddWithValue("@code_f_b_kh", 0)
             End If
-            ' A failed insert is ignored, so the code fields below are still filled.
+            ' A failed insert shows its error and returns before the code fields below are filled.
             Try
                 da_insert.ExecuteNonQuery()
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
         End If

@@ -78,6 +78,8 @@ Partial Public Class Form_daryaft_a
                 Exit Sub
             End If
             insert()
+            ' A failed header insert leaves a new receipt's code empty, and nothing more is saved.
+            If Trim(TextBox1.Text) = "" Then Exit Sub
 
 
             ' insert1 runs only while the grid is empty, so a first cheque row is created once.

@@ -75,4 +75,50 @@ Public Class ReceiptTests
         End Try
         Assert.Equal(0, CInt(Sql("select count(*) from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
     End Sub
+
+    <Fact>
+    Public Sub AReceiptWhoseHeaderIsRefusedLeavesThePreviousReceiptAlone()
+        Records.Base()
+        For Each t In {"daryaft1", "daryaft2"}
+            Sql("delete from " & t & " where salmali=@p0", CInt(Year))
+        Next
+        Dim seen As New List(Of String)
+        Dim msg = Answer(seen)
+        Try
+            ' Receipt 1: 1500 in cash, saved with Enter.
+            Dim f = DefaultForm("Form_daryaft_a")
+            Display(f)
+            Try
+                Type(CType(Member(f, "TextBox12"), TextBox), "1500")
+                Type(CType(Member(f, "TextBox13"), TextBox), "نقد")
+                Press(Member(f, "TextBox13"), Keys.Enter)
+            Finally
+                ' The window keeps an unregistered receipt open; a new window is opened for the next one.
+                f.Close()
+                If f.Visible Then f.Hide()
+                Forget("Form_daryaft_a")
+            End Try
+            ' A new receipt of 2000 whose description is longer than its 500-character column: the
+            ' header is refused. The description is then shortened and Enter pressed again.
+            f = DefaultForm("Form_daryaft_a")
+            Display(f)
+            Try
+                Type(CType(Member(f, "TextBox12"), TextBox), "2000")
+                SetText(f, "TextBox13", New String("ت"c, 501))
+                Press(Member(f, "TextBox13"), Keys.Enter)
+                SetText(f, "TextBox13", "چک")
+                Press(Member(f, "TextBox13"), Keys.Enter)
+            Finally
+                f.Close()
+                If f.Visible Then f.Hide()
+                Forget("Form_daryaft_a")
+            End Try
+        Finally
+            msg.Stop()
+        End Try
+        ' Receipt 2 holds the new receipt, receipt 1 keeps its one cheque line, and the refusal was shown.
+        Assert.Equal(2000, CInt(Sql("select vaghe_nagde from daryaft1 where salmali=@p0 and code_d=2", CInt(Year))))
+        Assert.Equal("1500:1", CStr(Sql("select cast(vaghe_nagde as nvarchar(10)) + ':' + cast((select count(*) from daryaft2 where salmali=@p0 and code_d=1) as nvarchar(10)) from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
+        Assert.Contains(seen, Function(m) m.Contains("truncated"))
+    End Sub
 End Class
