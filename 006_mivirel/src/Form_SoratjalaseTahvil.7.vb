@@ -3,8 +3,9 @@ Partial Public Class Form_SoratjalaseTahvil
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Every exception in this handler lands in the empty Catch. An error on any check therefore
-    ''' ends the whole key press quietly, and the function-key calls further down are skipped too.
+    ''' Every exception in this handler lands in the Catch, which shows its message. An error on
+    ''' any check therefore ends the whole key press, and the function-key calls further down are
+    ''' skipped too.
     ''' </summary>
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         Try
@@ -244,6 +245,7 @@ Partial Public Class Form_SoratjalaseTahvil
                 Call print()
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
