@@ -153,8 +153,9 @@ Public Class G_Frm_M_gozaresh_Hogog_M1
                 Try
                     If F1_Frm_AvamelHogog.DataGridView1.Rows(j).Cells(0).Value = True Then
 
-                        ' The column name is the row index plus 2, so names stay unique even when
-                        ' two items share a header text.
+                        ' The column is added under the row index plus 2, so names stay unique even
+                        ' when two items share a header text, then named with its key letter in
+                        ' front ("M5", "o6"), the letter print and print_fish classify it by.
                         DataGridView1.Columns.Add((j + 2).ToString,
                                                   F1_Frm_AvamelHogog.DataGridView1.Rows(j).Cells(2).Value.ToString.Trim)
                         DataGridView1.Columns((j + 2).ToString).DefaultCellStyle.Format = "N0"
@@ -163,6 +164,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M1
                         ' noe_amalkar. Together with the header text, it identifies the item.
                         DataGridView1.Columns((j + 2).ToString).Tag =
                             F1_Frm_AvamelHogog.DataGridView1.Rows(j).Cells(4).Value.ToString.Trim
+                        DataGridView1.Columns((j + 2).ToString).Name = DataGridView1.Columns((j + 2).ToString).Tag & (j + 2).ToString
                         has_sharh += 1
 
                     End If
