@@ -166,7 +166,15 @@ Partial Public Class PayrollTests
                                                        Click(f, "SaveToolStripButton")
                                                        f.Close()
                                                    End Sub))
-        Payroll(stages.ToArray())
+        ' A deduction may not be issued after today, so the program's day (the server's date) is one
+        ' of Khordad, whatever month the run falls in.
+        Dim today As Date = Miritor.modPublic.dRemoteDate
+        Miritor.modPublic.dRemoteDate = New Globalization.PersianCalendar().ToDateTime(Year, 3, 15, 0, 0, 0, 0)
+        Try
+            Payroll(stages.ToArray())
+        Finally
+            Miritor.modPublic.dRemoteDate = today
+        End Try
         Assert.Contains("بعد از تاریخ اعتبار فوق حقوق ثبت شده است", Shown)
     End Sub
 
