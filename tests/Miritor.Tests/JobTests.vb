@@ -166,10 +166,11 @@ Partial Public Class PayrollTests
                                                        Click(f, "SaveToolStripButton")
                                                        f.Close()
                                                    End Sub))
-        ' A deduction may not be issued after today, so the program's day (the server's date) is one
-        ' of Khordad, whatever month the run falls in.
+        ' A deduction may not be issued after today, so a run in Farvardin or Ordibehesht takes a
+        ' day of Khordad as the program's day (the server's date); a later run keeps its own.
         Dim today As Date = Miritor.modPublic.dRemoteDate
-        Miritor.modPublic.dRemoteDate = New Globalization.PersianCalendar().ToDateTime(Year, 3, 15, 0, 0, 0, 0)
+        Dim khordad As Date = New Globalization.PersianCalendar().ToDateTime(Year, 3, 15, 0, 0, 0, 0)
+        If today < khordad Then Miritor.modPublic.dRemoteDate = khordad
         Try
             Payroll(stages.ToArray())
         Finally
