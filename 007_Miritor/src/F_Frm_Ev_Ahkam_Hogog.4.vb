@@ -421,7 +421,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                                         mblgh = 4768440
                                     End If
                                     If sal = 9 Then
-                                        mblgh = 4552410
+                                        mblgh = 4966500
                                     End If
                                     If sal = 10 Then
                                         mblgh = 4966500
