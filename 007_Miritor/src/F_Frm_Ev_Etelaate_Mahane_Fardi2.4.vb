@@ -5,8 +5,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
     ''' <summary>
     ''' Saves the edited grid row i for the chosen employee, year, month and code. Row 1 is saved on
-    ''' every call, whatever i is, and then row i. When i is 1, the second pass finds the row the
-    ''' first pass wrote and only updates it.
+    ''' every call, whatever i is, when the grid has one, and then row i. When i is 1, the second
+    ''' pass finds the row the first pass wrote and only updates it.
     ''' </summary>
     Private Sub dg_end_edite(ByVal i As Integer, Optional ByVal sabt_a As Boolean = False)
         Dim dt_sabt As New DataTable
@@ -40,6 +40,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         End If
 
         Dim dt As New DataTable
+        If DataGridView1.Rows.Count > 1 Then
         ' A row counts as existing when it matches on year, month, code_p, the first character of
         ' noe, and name. A match means update, otherwise insert.
         dt = Qry_Param("select code_estakhdam from p_Ev_Etelaate_Mahane  where code_estakhdam=" & Val(t1.Text) & " and code_a='" & set_data.code_a & "'  and " & _
@@ -97,6 +98,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         Catch ex As Exception
 
         End Try
+        End If
 
         Dim dt2 As New DataTable
         dt2 = Qry_Param("select code_estakhdam from p_Ev_Etelaate_Mahane  where code_estakhdam=" & Val(t1.Text) & " and code_a='" & set_data.code_a & "'  and " & _

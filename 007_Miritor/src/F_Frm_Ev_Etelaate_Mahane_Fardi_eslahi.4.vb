@@ -36,7 +36,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
     ''' <summary>
     ''' Saves grid row 1 first and then the current row, each by insert or update on the key
     ''' (code_estakhdam, sal_jari, mah_jari, code_p, noe, name). Row 1 is written on every edit,
-    ''' even when another row was edited. The grid must hold at least two rows.
+    ''' even when another row was edited, when the grid has one.
     ''' </summary>
     Private Sub dg_end_edite()
 
@@ -62,6 +62,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
 
             End If
 
+            If DataGridView1.Rows.Count > 1 Then
             ' Month is SelectedIndex + 1, e.g. index 4 saves as month 5.
             dt = objDbfunctions.FunQry("select code_estakhdam from p_Ev_Etelaate_Mahane  where code_estakhdam=" & Val(t1.Text) & _
                                           " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " and code_p=N'" & Replace(Trim(t6.Text), "'", "''") & _
@@ -106,6 +107,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             Catch ex As Exception
 
             End Try
+            End If
 
             ' If the current row is row 1, this lookup finds the row just inserted and updates it
             ' again.
@@ -169,15 +171,15 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
                         ' the zeroed row.
                         DataGridView1.CurrentRow.Cells(4).Value = 0
 
-                        ' First zeroes this item and clears its flag. The next statement clears
-                        ' flag on every row of the month for this employee and code_p, which
-                        ' releases the lock. Magdar on those rows is set to 0 too.
+                        ' First zeroes this item's correction and clears its flag. The next
+                        ' statement clears flag on every row of the month for this employee and
+                        ' code_p, which releases the lock.
                         objDbfunctions.FunQry("update  p_Ev_Etelaate_Mahane set " & _
-                              " magdar='0',flag='0' where code_estakhdam=" & Val(t1.Text) & _
+                              " moavage='0',flag='0' where code_estakhdam=" & Val(t1.Text) & _
                              " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " and code_p=N'" & Replace(Trim(t6.Text), "'", "''") & "' and noe=N'" & Replace(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString), "'", "''") & "' and  name=N'" & Replace(Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString), "'", "''") & "' ", ClsFunction.DataType.DataTable)
 
                         objDbfunctions.FunQry("update  p_Ev_Etelaate_Mahane set " & _
-                            " magdar='0',flag='0' where code_estakhdam=" & Val(t1.Text) & _
+                            " flag='0' where code_estakhdam=" & Val(t1.Text) & _
                            " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " and code_p=N'" & Replace(Trim(t6.Text), "'", "''") & "' ", ClsFunction.DataType.DataTable)
                         ' Leaving here skips set_sabt_edit, so a rejected value never reaches it.
                         Exit Sub
