@@ -424,10 +424,10 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                                         mblgh = 4966500
                                     End If
                                     If sal = 10 Then
-                                        mblgh = 4966500
+                                        mblgh = 5136030
                                     End If
                                     If sal = 11 Then
-                                        mblgh = 5136030
+                                        mblgh = 5315670
                                     End If
                                     If sal = 12 Then
                                         mblgh = 5315670
