@@ -161,7 +161,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
         set_sabt()
         CheckBx1.Checked = True
         Dim dt_pasandaz As New DataTable
-        dt_pasandaz = objDbfunctions.FunQry("select sabt, flag from p_Ev_Ahkam_Sayer where Pasandaz='1' and code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "' and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt_pasandaz = objDbfunctions.FunQry_param("select sabt, flag from p_Ev_Ahkam_Sayer where Pasandaz='1' and code_p=@code_p and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", "@code_p", Trim(t1.Text))
         If dt_pasandaz.Rows.Count < 1 Then
             CheckBx1.Checked = False
         End If
