@@ -40,7 +40,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         End If
 
         Dim dt As New DataTable
-        If DataGridView1.Rows.Count > 1 Then
+        If DataGridView1.Rows.Count > 1 AndAlso Not DataGridView1.Rows(1).IsNewRow Then
         ' A row counts as existing when it matches on year, month, code_p, the first character of
         ' noe, and name. A match means update, otherwise insert.
         dt = Qry_Param("select code_estakhdam from p_Ev_Etelaate_Mahane  where code_estakhdam=" & Val(t1.Text) & " and code_a='" & set_data.code_a & "'  and " & _
