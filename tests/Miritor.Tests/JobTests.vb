@@ -132,15 +132,6 @@ Partial Public Class PayrollTests
         Dim paid As PaidStaff = PaidAt(30000000D, True)
         Dim name As String = "قسط " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim type As Func(Of Integer) = Function() paid.Type
-        Dim current As Action(Of Object, Integer) = Sub(grid, column)
-                                                        Dim row As DataGridViewRow = CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Trim(c.Value & "") = name))
-                                                        For Each cell As DataGridViewCell In row.Cells
-                                                            If cell.Visible Then
-                                                                CType(grid, DataGridView).CurrentCell = cell
-                                                                If grid.CurrentColumn.Index = column Then Exit For
-                                                            End If
-                                                        Next
-                                                    End Sub
         Dim stages As New List(Of Stage)(MonthlyPay(type, 2))
         stages.AddRange(Deduction(name, type, 3, 1))
         stages.Add(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "خصوصیاتعواملحقوقیToolStripMenuItem")))
@@ -150,11 +141,8 @@ Partial Public Class PayrollTests
                                                        Field(Of Control)(f, "t1").Text = CStr(Year)
                                                        Click(f, "EditToolStripButton")
                                                        Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
-                                                       current(grid, 6)
-                                                       grid.BeginEdit(True)
-                                                       grid.EditingControl.Text = CStr(Year)
-                                                       grid.EndEdit()
-                                                       current(grid, 7)
+                                                       TypeInto(grid, name, 6, CStr(Year))
+                                                       grid.CurrentCell = grid.CurrentRow.Cells(7)
                                                        Invoke(f, "DataGridView1_KeyDown1", grid, New KeyEventArgs(Keys.F1))
                                                    End Sub))
         stages.Add(Window(Of F1_Frm_Entekhab)(Sub(picker)
