@@ -118,7 +118,8 @@ Public Class ReceiptTests
         End Try
         ' Receipt 2 holds the new receipt, receipt 1 keeps its one cheque line, and the refusal was shown.
         Assert.Equal(2000, CInt(Sql("select vaghe_nagde from daryaft1 where salmali=@p0 and code_d=2", CInt(Year))))
-        Assert.Equal("1500:1", CStr(Sql("select cast(vaghe_nagde as nvarchar(10)) + ':' + cast((select count(*) from daryaft2 where salmali=@p0 and code_d=1) as nvarchar(10)) from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
+        Assert.Equal(1500, CInt(Sql("select vaghe_nagde from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
+        Assert.Equal(1, CInt(Sql("select count(*) from daryaft2 where salmali=@p0 and code_d=1", CInt(Year))))
         Assert.Contains(seen, Function(m) m.Contains("truncated"))
     End Sub
 End Class
