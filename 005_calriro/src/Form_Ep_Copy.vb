@@ -97,7 +97,7 @@ Partial Public Class Form_Ep_Copy
                     code_insert_k = k2
                     code_insert_m = m2
                     code_insert_t1 = t1_2
-                    code_insert_t1 = t2_2
+                    code_insert_t2 = t2_2
                     ' The existing-row check is keyed only by the target group v1_2 and the source
                     ' code, not by the g to t path.
                     dt = objDbfunctions.FunQry("SELECT *  from zirgroh_vabaste   where  code_groh='" & v1_2 & "'  and code_m='" & Val(dtab1.Rows(0)("code_t2").ToString) & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
