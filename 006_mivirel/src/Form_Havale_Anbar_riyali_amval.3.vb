@@ -300,7 +300,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             name1 = Trim(dt.Rows(0).Item(1).ToString)
         End If
 
-        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh3 & "' and date_ta>='" & tarikh3 & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
 
             samat2 = Trim(dt.Rows(0).Item(0).ToString)

@@ -296,7 +296,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             name1 = Trim(dt1.Rows(0).Item(1).ToString)
 
         End If
-        dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQryAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
 
             samat2 = Trim(dt1.Rows(0).Item(0).ToString)

@@ -44,7 +44,7 @@ Public Class ReportTests
     End Sub
 
     ' A parameter value the report was handed, as its header prints it.
-    Private Shared Function Parameter(viewer As Form, name As String) As String
+    Friend Shared Function Parameter(viewer As Form, name As String) As String
         Dim fields = Member(Member(Member(Member(viewer, "CrystalReportViewer1"), "ReportSource"), "DataDefinition"), "ParameterFields")
         Return CStr(Member(fields.GetType().GetProperty("Item", {GetType(String)}).GetValue(fields, {name}), "CurrentValue"))
     End Function

@@ -179,6 +179,44 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub AnAssetIssuePrintedOnItsOwnLayoutNamesTheSecondSignerBesideTheStorekeeper()
+        Records.Base()
+        ClearDocuments()
+        ' The year's signers, as the accounting settings hold them: the storekeeper and the second signer.
+        Accounts("delete from amzakonadegan where code in (93,94)")
+        Accounts("insert into amzakonadegan (code, amzakonade, semat, name, date_as, date_ta, code_a, code_sh, code_b, code_da, code_dy) values (93, @p0, @p0, @p1, '1402/01/01', '1402/12/29', '0', '0', '0', '0', '0')", "انباردار", "رضا انباری")
+        Accounts("insert into amzakonadegan (code, amzakonade, semat, name, date_as, date_ta, code_a, code_sh, code_b, code_da, code_dy) values (94, @p0, @p0, @p1, '1402/01/01', '1402/12/29', '0', '0', '0', '0', '0')", "دوم", "مریم سعیدی")
+        Dim company = Fensaro.set_data.name_shercat
+        Dim signers As New List(Of String)
+        Dim t = Answer()
+        Try
+            ' Signed in to the council whose asset issues print on their own layout.
+            Fensaro.set_data.name_shercat = "شهرداری اسکو"
+            AssetReceipt()
+            Dim amval = CInt(Sql("select sh_amval from g_anbar2 where salmali=@p0 and noe='b'", CInt(Year)))
+            Within(Of Form_Havale_Anbar_riyali_amval)(Sub() Item(Main, "حوالهاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/03")
+                    SetText(f, "TextBox3", "تحویل میز")
+                    Press(Member(f, "TextBox3"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, amval)
+                    Cell(Grid(f), 0, 6, 1)
+                    Cell(Grid(f), 0, 8, 1)
+                    Click(f, "SaveToolStripButton")
+                    ' The registered issue printed with each of the window's two print buttons.
+                    For Each button In {"ToolStripButton3", "PrintToolStripButton"}
+                        Within(Of Form_gozaresh)(Sub() Click(f, button), Sub(g) signers.Add(ReportTests.Parameter(g, "name1") & "|" & ReportTests.Parameter(g, "name2")))
+                    Next
+                End Sub)
+        Finally
+            t.Stop()
+            Fensaro.set_data.name_shercat = company
+            Accounts("delete from amzakonadegan where code in (93,94)")
+        End Try
+        Assert.Equal({"رضا انباری|مریم سعیدی", "رضا انباری|مریم سعیدی"}, signers.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub AssetRegisterPrintsTheAssetOfAnAssetReceipt()
         Records.Base()
         ClearDocuments()
