@@ -119,9 +119,9 @@ Partial Public Class Form_chek_moshtary_a
                 End If
             End If
             If Trim(TabControl1.SelectedTab.Name) = "TabItem3" Then
-                If DataGridView3.CurrentCell.ColumnIndex = 12 And Not Val(DataGridView3.CurrentCell.Value.ToString) = 0 Then
+                If DataGridView4.CurrentCell.ColumnIndex = 12 And Not Val(DataGridView4.CurrentCell.Value.ToString) = 0 Then
 
-                    Form_daryaft_a.TextBox1.Text = Val(DataGridView3.CurrentCell.Value.ToString)
+                    Form_daryaft_a.TextBox1.Text = Val(DataGridView4.CurrentCell.Value.ToString)
                     Form_daryaft_a.ShowDialog()
                 End If
             End If
@@ -153,9 +153,9 @@ Partial Public Class Form_chek_moshtary_a
         Catch ex As Exception
 
         End Try
-        ' Payment links exist only on tabs 4 to 6.
+        ' Payment links exist only on tabs 3, 5 and 6.
         Try
-            If Trim(TabControl1.SelectedTab.Name) = "TabItem4" Then
+            If Trim(TabControl1.SelectedTab.Name) = "TabItem3" Then
                 If DataGridView4.CurrentCell.ColumnIndex = 14 And Not Val(DataGridView4.CurrentCell.Value.ToString) = 0 Then
 
                     Form_pardakhta.TextBox1.Text = Val(DataGridView4.CurrentCell.Value.ToString)

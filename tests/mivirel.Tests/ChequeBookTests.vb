@@ -157,4 +157,30 @@ Public Class ChequeBookTests
                   End Sub)
         Assert.Equal({CObj("556677")}, all.ToArray())
     End Sub
+    <Fact>
+    Public Sub TheHandedOverTabsLinksOpenItsChequesReceiptAndPayment()
+        NewYear()
+        ' A cheque of customer 12 taken in on receipt 5 and handed over to supplier 30 on payment 1.
+        Sql("insert into chek_vagozarshode_moshtary (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_daryaft, name_daryaft, daryaft, sanad_daryaft, pay, sanad_pay, code_chek) values (@p0, 1, 900000, '445566', '1402/08/01', '1402/05/12', '7788', @p1, 12, @p2, '30', @p3, '5', '0', '1', '0', 8)", CInt(Year), "ملی", "حسن رضایی", "علی کریمی")
+        Dim receipt As String = Nothing, payment As String = Nothing
+        ' Neither the receipt nor the payment window is open yet, as after sign-in.
+        Forget("Form_daryaft_a")
+        Forget("Form_pardakhta")
+        Try
+            InTheBook(Sub(f)
+                          ' The handed-over tab, loaded; its receipt cell, then its payment cell, each followed with the grid's menu.
+                          CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem3"), DevComponents.DotNetBar.TabItem)
+                          Run(f, "Button48_Click_1", Nothing, EventArgs.Empty)
+                          Dim grid = CType(Member(f, "DataGridView4"), DataGridView)
+                          grid.CurrentCell = grid.Rows(0).Cells(12)
+                          Within(Of Form_daryaft_a)(Sub() Click(f, "ToolStripMenuItem1"), Sub(d) receipt = Txt(d, "TextBox1"))
+                          grid.CurrentCell = grid.Rows(0).Cells(14)
+                          Within(Of Form_pardakhta)(Sub() Click(f, "ToolStripMenuItem1"), Sub(p) payment = Txt(p, "TextBox1"))
+                      End Sub)
+        Finally
+            Forget("Form_daryaft_a")
+            Forget("Form_pardakhta")
+        End Try
+        Assert.Equal({"5", "1"}, {receipt, payment})
+    End Sub
 End Class
