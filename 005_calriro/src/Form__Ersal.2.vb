@@ -232,7 +232,10 @@ Partial Public Class Form_ٍErsal
                 Try
                     SqlCo1.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    If Me.Visible = True Then
+                        Pmsgbox.ShowMessage(1, "ارسال انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    End If
+                    Exit Sub
                 End Try
             Else
                 Return
