@@ -708,7 +708,9 @@ Partial Public Class Form_ٍErsal
             Else
             End If
         Catch ex As Exception
-
+            If Me.Visible = True Then
+                Pmsgbox.ShowMessage(1, "ارسال انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
     End Sub
 End Class
