@@ -124,6 +124,10 @@ Partial Public Class Form_ٍErsal
                 Try
                     mycommand.ExecuteNonQuery()
                 Catch ex As Exception
+                    If Me.Visible = True Then
+                        Pmsgbox.ShowMessage(1, "ارسال انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    End If
+                    Return False
                 End Try
 
             Else
