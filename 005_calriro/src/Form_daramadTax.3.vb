@@ -114,9 +114,9 @@ Partial Public Class Form_DaramadTax
         Try
             If DataGridView1.CurrentCell.ColumnIndex = 7 Then
                 ' When column 9 already holds an amount and there is no price, the price is
-                ' derived instead. 1000 over a quantity of 3 gives 333.33.
+                ' derived instead. 1000 over a quantity of 3 gives 333.33; a quantity of 0 leaves it.
                 If Val(DataGridView1.CurrentRow.Cells(9).Value) > 0 And Val(DataGridView1.CurrentRow.Cells(8).Value) = 0 Then
-                    DataGridView1.CurrentRow.Cells(8).Value = Math.Round(Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) / Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2)
+                    If Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) <> 0 Then DataGridView1.CurrentRow.Cells(8).Value = Math.Round(Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) / Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2)
                 Else
                     ' The amount is rounded to a whole number with Math.Round's default to-even
                     ' rule. 2.5 × 401 = 1002.5 becomes 1002, while 1003.5 would become 1004.
@@ -185,8 +185,8 @@ Partial Public Class Form_DaramadTax
         Try
             If DataGridView1.CurrentCell.ColumnIndex = 9 Then
                 ' Editing the amount rewrites the price, not the quantity. 1000 with a quantity of
-                ' 4 gives 250.
-                DataGridView1.CurrentRow.Cells(8).Value = Math.Round(Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) / Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2)
+                ' 4 gives 250. With no quantity the price is left as it is.
+                If Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) <> 0 Then DataGridView1.CurrentRow.Cells(8).Value = Math.Round(Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) / Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2)
 
                 If (NoeMali = 1 And salmali >= 1399 And Val(DataGridView1.CurrentRow.Cells(14).Value) = 8) Or (NoeMali = 3 And salmali >= 1402 And Val(DataGridView1.CurrentRow.Cells(14).Value) = 7 And Val(DataGridView1.CurrentRow.Cells(15).Value) > 1) Then
                     Dim dt1z As New DataTable
