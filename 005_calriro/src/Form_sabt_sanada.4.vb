@@ -6,7 +6,8 @@ Partial Public Class Form_sabt_sanada
     ''' <summary>
     ''' Posts the ticked cheques of Form_Kh_AsnadDarjaryanVosol1 to a voucher and returns True only
     ''' when every step ran. A new voucher is made when sabt_new is True; otherwise lines are added
-    ''' to the voucher selected in DataGridView2.
+    ''' to the voucher selected in DataGridView2. The header, lines and receipt stamp are written in
+    ''' one transaction; a step that throws rolls back those already written and passes on.
     ''' </summary>
     Private Function sabt_Form_Kh_Form_Kh_AsnadDarjaryanvosol() As Boolean
         Dim code_s As Integer
@@ -17,6 +18,7 @@ Partial Public Class Form_sabt_sanada
         Dim sharh_articl, shrfish As String
         Dim adaptor As SqlDataAdapter
         Dim ds As DataSet
+        Dim tr As SqlTransaction = Nothing
         ' The result starts as False so that every Exit Function below reports that nothing was
         ' completed.
         Sabt_Form_Kh_Form_Kh_AsnadDarjaryanvosol = False
@@ -68,6 +70,7 @@ Partial Public Class Form_sabt_sanada
             radif = Val(ds.Tables("sanad2").Rows(0).Item(0).ToString) + 1
         End If
 
+        Try
         If sabt_new = True Then
 
             ' A new voucher may not be dated earlier than the latest voucher for the same keys.
@@ -98,9 +101,11 @@ Partial Public Class Form_sabt_sanada
                 ty11 = 1
             End If
 
+            tr = ClsFunction.setcon().BeginTransaction()
             rst = New SqlCommand
 
             rst.Connection = ClsFunction.setcon()
+            rst.Transaction = tr
             rst.CommandText = "insert into sanad1(salmali,code_s,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@code_s,@date_s,@sharh,@taraz,@sabt_m,@sabt_g,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
 
             rst.Parameters.AddWithValue("@salmali", id_salmali)
@@ -121,6 +126,7 @@ Partial Public Class Form_sabt_sanada
             rst = New SqlCommand
 
             rst.Connection = ClsFunction.setcon()
+            rst.Transaction = tr
             ' Atf is set to the new voucher number in a separate update after the insert, using
             ' the same key columns that the insert wrote.
             rst.CommandText = "update sanad1 set Atf=@Atf  where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
@@ -142,6 +148,7 @@ Partial Public Class Form_sabt_sanada
             ' For an existing voucher, posting stops with False when test_sand rejects it. This
             ' runs after the date check and the line-number read.
             If test_sand(Val(DataGridView2.CurrentRow.Cells(0).Value.ToString), "") = False Then Exit Function
+            tr = ClsFunction.setcon().BeginTransaction()
         End If
 
         sharh_articl = ""
@@ -162,6 +169,7 @@ Partial Public Class Form_sabt_sanada
                     rst = New SqlCommand
 
                     rst.Connection = ClsFunction.setcon()
+                    rst.Transaction = tr
 
                     rst.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
@@ -206,6 +214,7 @@ Partial Public Class Form_sabt_sanada
                     rst2 = New SqlCommand
 
                     rst2.Connection = ClsFunction.setcon()
+                    rst2.Transaction = tr
 
                     rst2.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
@@ -250,6 +259,7 @@ Partial Public Class Form_sabt_sanada
                     rst3 = New SqlCommand
 
                     rst3.Connection = ClsFunction.setcon()
+                    rst3.Transaction = tr
                     rst3.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                     rst3.Parameters.AddWithValue("@salmali", id_salmali)
@@ -292,6 +302,7 @@ Partial Public Class Form_sabt_sanada
                     rst4 = New SqlCommand
 
                     rst4.Connection = ClsFunction.setcon()
+                    rst4.Transaction = tr
                     rst4.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                     rst4.Parameters.AddWithValue("@salmali", id_salmali)
@@ -341,6 +352,7 @@ Partial Public Class Form_sabt_sanada
         rst = New SqlCommand
 
         rst.Connection = ClsFunction.setcon()
+        rst.Transaction = tr
 
         rst.CommandText = " update daryaft1kh set sanad=@sanad where    Noe=1 and  code_d=@code_d and salmali=@salmali  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  "
         rst.CommandType = CommandType.Text
@@ -355,6 +367,11 @@ Partial Public Class Form_sabt_sanada
         rst.Parameters.AddWithValue("@code_da", If(code_da, ""))
         rst.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
         rst.ExecuteNonQuery()
+        tr.Commit()
+        Catch ex As Exception
+            If tr IsNot Nothing Then tr.Rollback()
+            Throw
+        End Try
 
 
         ' The form shows the voucher number that was used, whether it was new or extended.
