@@ -46,7 +46,7 @@ Partial Public Class Form_sanad_ha1Del
         Dim Nametarafhesab1, Nametarafhesab2, Nametarafhesab3 As String
 
         ' This flag becomes True only when a bank or payment row supplied a payee. It selects the
-        ' cheque wording and is the only path that builds and prints the report.
+        ' cheque wording; the report is also built when the petty-cash fallback found a row.
         Dim FlagSanadH As Boolean
 
         Dim DtSerch As DataTable
@@ -654,7 +654,7 @@ Partial Public Class Form_sanad_ha1Del
 
             End If
 
-            If FlagSanadH Then
+            If FlagSanadH OrElse DtSerch.Rows.Count > 0 Then
                 Dim rp As Sanade_hazinehSh3B
                 rp = New Sanade_hazinehSh3B
                 ' The flag is raised only for the duration of the seting call and is reset

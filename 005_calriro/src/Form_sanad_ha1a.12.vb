@@ -83,7 +83,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
                         shBanksh = Trim(dt10r.Rows(0).Item(0).ToString)
                         ' alaghe marks that a payment line was found. It picks the payee
-                        ' certification wording and decides whether the report is produced.
+                        ' certification wording.
                         alaghe = True
                         Exit For
                     End If
@@ -318,8 +318,8 @@ Partial Public Class Form_sanad_ha1a
                 tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt10r.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(MabHorofi) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
             End If
-            ' The report is filled and shown only when a payment line was found.
-            If alaghe = True Then
+            ' The report is filled and shown once a payment or petty-cash line was found.
+            If alaghe = True OrElse dt10r.Rows.Count > 0 Then
                 Dim repr As New Sanade_hazinehDeh3
 
 

@@ -476,7 +476,7 @@ Partial Public Class Form_sanad_ha1a
                 tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt3.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(mablagh_hst11) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
 
             End If
-            If fl2 = True Then
+            If fl2 = True OrElse dt3.Rows.Count > 0 Then
                 Dim P As New Sanade_hazinehDeh3B
                 chap_samat = True
                 seting(P)

@@ -51,7 +51,7 @@ Partial Public Class Form_sanad_ha1a
         Dim vagh_bank As String = "", vagh_bank2 As String = "", vagh_bank3 As String = ""
 
         ' Set True once any row fills a slot in the passes below. It decides the certificate
-        ' wording and whether the report is built at all.
+        ' wording.
         Dim Flage_Qbank As Boolean = False
         Dim Dt As New DataTable
         Dim Dt2 As New DataTable
@@ -760,9 +760,9 @@ b1:
 
             End If
 
-            ' The report is built and sent only when a row was matched by one of the two passes
-            ' above.
-            If Flage_Qbank = True Then
+            ' The report is built and sent once a row was matched by one of the passes above,
+            ' the petty-cash fallback included.
+            If Flage_Qbank = True OrElse Dt.Rows.Count > 0 Then
 
                 Dim rpt As New Sanade_hazinehDeh7B
                 ' chap_samat is True only for the duration of rep_set.seting and is lowered again
