@@ -272,7 +272,9 @@ Partial Public Class D_Frm_Av_Vam_Fardi
                 End If
 
             Catch ex As Exception
-
+                ' A statement that threw is shown before the form is reset below, so the failure
+                ' is not taken for a save.
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
             ' The form is reset after the Try block either way, including when a statement inside
