@@ -261,8 +261,8 @@ Public Class Form_entakhab_hasab_asli
     ''' Sends the current grid row to the caller named by active_form and, for payroll callers, also
     ''' stores the account codes in the matching *_estekhdam_hesab table. Hidden-cell values go
     ''' through Val, so a DBNull code becomes 0 and is written as '0'. Every branch tests the same
-    ''' active_form except the M_Frm_As_Kasregeste_Vam one. Any exception leaves the window open
-    ''' with no message, and anything already written stays written.
+    ''' active_form except the M_Frm_As_Kasregeste_Vam one. Any exception is shown and leaves the
+    ''' window open, and anything already written stays written.
     ''' </summary>
     Private Sub entakab()
         Try
@@ -515,7 +515,9 @@ Public Class Form_entakhab_hasab_asli
                 M_Frm_As_Pardakht_alalhasab.t9.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
             End If
         Catch ex As Exception
-            ' On any error the window stays open and the caller keeps whatever was already set.
+            ' On any error it is shown, the window stays open and the caller keeps whatever was
+            ' already set.
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End Try
 

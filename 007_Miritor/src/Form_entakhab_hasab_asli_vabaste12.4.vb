@@ -5,9 +5,9 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
     ''' Copies the account chosen on the active tab into the form named by active_form, then closes
     ''' this window. The fields copied are its code, its name and its numeric code parts. The
     ''' branches are separate Ifs on distinct strings, so at most one of them runs. An unmatched
-    ''' active_form writes nothing but still closes. Any exception jumps to the empty Catch and
-    ''' skips Me.Close(). The window then stays open, and every write made before the failure stays
-    ''' in place.
+    ''' active_form writes nothing but still closes. Any exception jumps to the Catch, which shows
+    ''' it and skips Me.Close(). The window then stays open, and every write made before the failure
+    ''' stays in place.
     ''' </summary>
     Private Sub entakab()
         Try
@@ -691,7 +691,7 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
             ' Reached only when nothing above threw. Otherwise the window stays open.
             Me.Close()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 End Class

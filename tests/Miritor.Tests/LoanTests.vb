@@ -87,6 +87,25 @@ Partial Public Class PayrollTests
         Assert.Equal(paid.Pay - paid.Tax - 2000000D, amount("sum_daryafti"))
     End Sub
 
+    ' A person's loan (وام): the account picker (F1 in the receiving account box) with its select
+    ' button (انتخاب) pressed before an account is picked says why it can't take it, and stays open.
+    <Fact>
+    Public Sub LoanAccountPickerSaysWhyItTakesNoAccount()
+        Dim said As Integer = -1
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "وامفردیToolStripMenuItem")),
+                Window(Of D_Frm_Av_Vam_Fardi)(Sub(f) Press(f, "t9", Keys.F1)),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker)
+                                                                  Application.RaiseIdle(EventArgs.Empty)
+                                                                  Dim before As Integer = Shown.Count
+                                                                  Click(picker, "ToolStripButton1")
+                                                                  said = Shown.Count - before
+                                                                  Assert.True(picker.Visible, "the picker closed")
+                                                                  picker.Close()
+                                                              End Sub),
+                Window(Of D_Frm_Av_Vam_Fardi)(Sub(f) f.Close()))
+        Assert.Equal(1, said)
+    End Sub
+
     ' A new loan (معرفی وام) of the kind ورودی, picked in the kind box before it is saved.
     <Fact>
     Public Sub NewLoanIsSavedWithTheKindPicked()
