@@ -228,6 +228,13 @@ Partial Public Class A_Frm_Etelaate_Bime
         TextBoxX8.Enabled = True
         t2.Enabled = True
         t3.Enabled = True
+        ' This section's own buttons (its toolbar stays hidden) gate its save, edit and delete, and
+        ' F2 in its boxes and grid (the window takes F4, F5 and F8 first), so they follow the main
+        ' toolbar's buttons.
+        saveToolStripButton3.Enabled = saveToolStripButton1.Enabled
+        deleteToolStripButton3.Enabled = deleteToolStripButton1.Enabled
+        editToolStripButton3.Enabled = editToolStripButton1.Enabled
+        newToolStripButton3.Enabled = newToolStripButton1.Enabled
     End Sub
     ''' <summary>
     ''' Sets which controls are enabled for the date in the box. A stored row with sabt or flag set
@@ -263,6 +270,11 @@ Partial Public Class A_Frm_Etelaate_Bime
             t2.Enabled = True
             t3.Enabled = True
         End If
+        ' As in set_sabt_edit_bazneshastegi, this section's own buttons follow the main toolbar's.
+        saveToolStripButton3.Enabled = saveToolStripButton1.Enabled
+        deleteToolStripButton3.Enabled = deleteToolStripButton1.Enabled
+        editToolStripButton3.Enabled = editToolStripButton1.Enabled
+        newToolStripButton3.Enabled = newToolStripButton1.Enabled
 
     End Sub
     ''' <summary>

@@ -821,6 +821,35 @@ Partial Public Class PayrollTests
         End Using
     End Sub
 
+    ' "اطلاعات بیمه", tab بازنشستگی: a saved execution date opened with Edit (answered Yes) stays
+    ' open for editing when F2 is pressed in its date box, as New is off while it is edited.
+    <Fact>
+    Public Sub EditedRetirementShareIsKeptOnF2()
+        Dim r As New Random()
+        Dim day As String = Year & "/0" & CStr(r.Next(2, 7)) & "/" & CStr(r.Next(10, 29))
+        Dim code As String = "", kept As String = "", editing As Boolean = False
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتبیمهToolStripMenuItem")),
+                Window(Of A_Frm_Etelaate_Bime)(Sub(f)
+                                                   Tab(f, "TabControl1", "TabItem4")
+                                                   Field(Of Control)(f, "t1").Text = day
+                                                   Field(Of Control)(f, "t2").Text = "1"
+                                                   Click(f, "saveToolStripButton1")
+                                                   ClickRow(Field(Of DataGridView)(f, "DataGridView5"), 0, day)
+                                                   Dim box As Control = Field(Of Control)(f, "TextboxX_chekadAll7")
+                                                   code = box.Text
+                                                   Click(f, "editToolStripButton1")
+                                                   KeyIn(f, "t1", Keys.F2)
+                                                   kept = box.Text
+                                                   editing = Not box.Enabled AndAlso Field(Of Control)(f, "t2").Enabled
+                                                   ' The entry is saved again, so the window closes.
+                                                   If editing Then Click(f, "saveToolStripButton1")
+                                                   f.Close()
+                                               End Sub))
+        Assert.True(code <> "", String.Join(" / ", Shown))
+        Assert.Equal(code, kept)
+        Assert.True(editing)
+    End Sub
+
     ' "انواع استخدام": an employment type opened with Edit and saved under a new name is renamed in
     ' the council; the company's second council's type of the same code keeps its own name.
     <Fact>

@@ -317,6 +317,17 @@ Partial Public Class PayrollTests
         Invoke(f, box & "_KeyDown", c, New KeyEventArgs(key))
     End Sub
 
+    ' A key pressed in a box of a window whose KeyPreview is on, as a real key goes: the window's
+    ' KeyDown first, then the box's unless the window marked the key handled.
+    Private Shared Sub KeyIn(ByVal f As Form, ByVal box As String, ByVal key As Keys)
+        Dim c As Control = Field(Of Control)(f, box)
+        c.Focus()
+        Dim e As New KeyEventArgs(key)
+        Dim onKeyDown As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic)
+        onKeyDown.Invoke(f, {e})
+        If Not e.Handled Then onKeyDown.Invoke(c, {e})
+    End Sub
+
     ' The council's code of an employment type or other record, by its name.
     Private Shared Function CodeOf(ByVal sql As String, ByVal name As String) As Integer
         Return CInt(Query(sql & " and code_dy=@p1", name, Scope).Rows(0)(0))
