@@ -57,7 +57,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         If e.KeyCode = Keys.F2 Then
             ' F2 does nothing while the new button is disabled, so reset cannot run outside its
             ' allowed state.
-            If newToolStripButton3.Enabled = False Then Exit Sub
+            If newToolStripButton1.Enabled = False Then Exit Sub
             reset_bazneshastegi()
         End If
 

@@ -43,7 +43,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' button is disabled.
     ''' </summary>
     Private Sub sabt_bazneshastegi()
-        If saveToolStripButton3.Enabled = False Then Exit Sub
+        If saveToolStripButton1.Enabled = False Then Exit Sub
 
         Dim code_makhfi As Integer
         ' If a code is loaded but the date box is empty, the stored date is read back so the date
@@ -150,7 +150,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         End Try
     End Sub
     Private Sub delete_bazneshastegi()
-        If deleteToolStripButton3.Enabled = False Then Exit Sub
+        If deleteToolStripButton1.Enabled = False Then Exit Sub
         dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(t1.Text) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -177,7 +177,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' then records the lock and marks the row.
     ''' </summary>
     Private Sub edit_bazneshastegi()
-        If editToolStripButton3.Enabled = False Then Exit Sub
+        If editToolStripButton1.Enabled = False Then Exit Sub
 
         If Trim(t1.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا تاریخ اجرا را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -228,13 +228,6 @@ Partial Public Class A_Frm_Etelaate_Bime
         TextBoxX8.Enabled = True
         t2.Enabled = True
         t3.Enabled = True
-        ' This section's own buttons (its toolbar stays hidden) gate its save, edit and delete, and
-        ' F2 in its boxes and grid (the window takes F4, F5 and F8 first), so they follow the main
-        ' toolbar's buttons.
-        saveToolStripButton3.Enabled = saveToolStripButton1.Enabled
-        deleteToolStripButton3.Enabled = deleteToolStripButton1.Enabled
-        editToolStripButton3.Enabled = editToolStripButton1.Enabled
-        newToolStripButton3.Enabled = newToolStripButton1.Enabled
     End Sub
     ''' <summary>
     ''' Sets which controls are enabled for the date in the box. A stored row with sabt or flag set
@@ -270,11 +263,6 @@ Partial Public Class A_Frm_Etelaate_Bime
             t2.Enabled = True
             t3.Enabled = True
         End If
-        ' As in set_sabt_edit_bazneshastegi, this section's own buttons follow the main toolbar's.
-        saveToolStripButton3.Enabled = saveToolStripButton1.Enabled
-        deleteToolStripButton3.Enabled = deleteToolStripButton1.Enabled
-        editToolStripButton3.Enabled = editToolStripButton1.Enabled
-        newToolStripButton3.Enabled = newToolStripButton1.Enabled
 
     End Sub
     ''' <summary>
