@@ -33,13 +33,7 @@ Partial Public Class PayrollTests
         Chart(Sub(f)
                   Pick(f, "2")
                   ClickRow(Field(Of DataGridView)(f, "DataGridView4"), 0, "7")
-                  Dim box As Control = Field(Of Control)(f, "TextBoxX1")
-                  box.Focus()
-                  ' The key as Windows delivers it: down, which the form sees first (KeyPreview), then up.
-                  Dim process As MethodInfo = GetType(Control).GetMethod("ProcessKeyMessage", BindingFlags.Instance Or BindingFlags.NonPublic)
-                  For Each msg As Integer In {&H100, &H101}
-                      process.Invoke(box, {Message.Create(box.Handle, msg, New IntPtr(CInt(Keys.F5)), IntPtr.Zero)})
-                  Next
+                  KeyIn(f, "TextBoxX1", Keys.F5)
               End Sub)
         Assert.Equal(0, Query("select code_t from tafsili_hasab where salmali=@p0 and code_g=1 and code_k=12 and code_m=2 and code_t=7 and code_dy=@p1", ChartYear, Scope).Rows.Count)
         Assert.Equal(1, Query("select code_k from kol_hasab where salmali=@p0 and code_g=1 and code_k=1 and code_dy=@p1", ChartYear, Scope).Rows.Count)

@@ -317,15 +317,15 @@ Partial Public Class PayrollTests
         Invoke(f, box & "_KeyDown", c, New KeyEventArgs(key))
     End Sub
 
-    ' A key pressed in a box of a window whose KeyPreview is on, as a real key goes: the window's
-    ' KeyDown first, then the box's unless the window marked the key handled.
+    ' A key pressed in a box as Windows delivers it: down, which the window sees first where its
+    ' KeyPreview is on and the box only unless the window handled it, then up.
     Private Shared Sub KeyIn(ByVal f As Form, ByVal box As String, ByVal key As Keys)
         Dim c As Control = Field(Of Control)(f, box)
         c.Focus()
-        Dim e As New KeyEventArgs(key)
-        Dim onKeyDown As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic)
-        onKeyDown.Invoke(f, {e})
-        If Not e.Handled Then onKeyDown.Invoke(c, {e})
+        Dim process As MethodInfo = GetType(Control).GetMethod("ProcessKeyMessage", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each msg As Integer In {&H100, &H101}
+            process.Invoke(c, {Message.Create(c.Handle, msg, New IntPtr(CInt(key)), IntPtr.Zero)})
+        Next
     End Sub
 
     ' The council's code of an employment type or other record, by its name.
